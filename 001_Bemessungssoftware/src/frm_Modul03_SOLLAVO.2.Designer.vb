@@ -1,0 +1,4 @@
+Partial Class frm_Modul03_SOLLAVO
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,7 @@
+Partial Public Class frm_Modul13_SOLLAVO
+
+    Inherits System.Windows.Forms.Form
+#Region "Code optimiert"
+#End Region
+
+End Class

@@ -1,0 +1,112 @@
+Imports BemessungsSoftware.frm_comWarning
+Imports System.Data.OleDb
+Imports TXTextControl
+
+
+Partial Class frm_Modul14_SOLLAVO
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lab_t39symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t39head As System.Windows.Forms.Label
+    Friend WithEvents txt_gRest As MyControls.MyTextBox
+    Friend WithEvents lab_t38index As System.Windows.Forms.Label
+    Friend WithEvents lab_t38unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t38symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t38head As System.Windows.Forms.Label
+    Friend WithEvents txt_q1 As MyControls.MyTextBox
+    Friend WithEvents lab_t32index As System.Windows.Forms.Label
+    Friend WithEvents lab_t32unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t32symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t32head As System.Windows.Forms.Label
+    Friend WithEvents txt_g As MyControls.MyTextBox
+    Friend WithEvents lab_t31index As System.Windows.Forms.Label
+    Friend WithEvents lab_t31unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t31symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t31head As System.Windows.Forms.Label
+    Friend WithEvents panel31B As System.Windows.Forms.Panel
+    Friend WithEvents txt_L_ef As MyControls.MyTextBox
+    Friend WithEvents lab_t37index As System.Windows.Forms.Label
+    Friend WithEvents lab_t37unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t37symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t37head As System.Windows.Forms.Label
+    Friend WithEvents txt_nd As MyControls.MyTextBox
+    Friend WithEvents lab_t36index As System.Windows.Forms.Label
+    Friend WithEvents lab_t36unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t36symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t36head As System.Windows.Forms.Label
+    Friend WithEvents txt_Md As MyControls.MyTextBox
+    Friend WithEvents lab_t35index As System.Windows.Forms.Label
+    Friend WithEvents lab_t35unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t35symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t35head As System.Windows.Forms.Label
+    Friend WithEvents txt_Vd As MyControls.MyTextBox
+    Friend WithEvents lab_t34index As System.Windows.Forms.Label
+    Friend WithEvents lab_t34unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t34symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t34head As System.Windows.Forms.Label
+    Friend WithEvents grp_NKL As System.Windows.Forms.GroupBox
+    Friend WithEvents txt_NKL As MyControls.MyTextBox
+    Friend WithEvents opt_NKL3 As System.Windows.Forms.RadioButton
+    Friend WithEvents opt_NKL2 As System.Windows.Forms.RadioButton
+    Friend WithEvents opt_NKL1 As System.Windows.Forms.RadioButton
+    Friend WithEvents P04 As System.Windows.Forms.Panel
+    Friend WithEvents txt_lSr As MyControls.MyTextBox
+    Friend WithEvents txt_dSr As MyControls.MyTextBox
+    Friend WithEvents txt_Kopfform As MyControls.MyTextBox
+    Friend WithEvents txt_SrTyp As MyControls.MyTextBox
+    Friend WithEvents lab_t44head As System.Windows.Forms.Label
+    Friend WithEvents lab_t43head As System.Windows.Forms.Label
+    Friend WithEvents lab_t42head As System.Windows.Forms.Label
+    Friend WithEvents lab_t41head As System.Windows.Forms.Label
+    Friend WithEvents Tree_VM As System.Windows.Forms.TreeView
+    Friend WithEvents btn_P04 As System.Windows.Forms.Button
+    Friend WithEvents P05 As System.Windows.Forms.Panel
+    Friend WithEvents PicErgebnis As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_P05 As System.Windows.Forms.Button
+    Friend WithEvents PicSystemImage As System.Windows.Forms.PictureBox
+    Friend WithEvents grp34 As System.Windows.Forms.GroupBox
+    Friend WithEvents txt_Richtung As MyControls.MyTextBox
+    Friend WithEvents opt33B As System.Windows.Forms.RadioButton
+    Friend WithEvents opt33A As System.Windows.Forms.RadioButton
+    Friend WithEvents grp32 As System.Windows.Forms.GroupBox
+    Friend WithEvents txt_vorgebohrt As MyControls.MyTextBox
+    Friend WithEvents txt_sVM As MyControls.MyTextBox
+    Friend WithEvents cbox_31 As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_ALFA_Sr_GRAD As MyControls.MyTextBox
+    Friend WithEvents txt_VMAnordnung As MyControls.MyTextBox
+    Friend WithEvents opt32C As System.Windows.Forms.RadioButton
+    Friend WithEvents opt32B As System.Windows.Forms.RadioButton
+    Friend WithEvents opt32A As System.Windows.Forms.RadioButton
+    Friend WithEvents grp24 As System.Windows.Forms.GroupBox
+    Friend WithEvents txt_FKLBauteil2 As MyControls.MyTextBox
+    Friend WithEvents txt_MatBauteil2 As MyControls.MyTextBox
+    Friend WithEvents lab_FKLBauteil2 As System.Windows.Forms.Label
+    Friend WithEvents dd_FKLBauteil2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lab_MatBauteil2 As System.Windows.Forms.Label
+    Friend WithEvents dd_MatBauteil2 As System.Windows.Forms.ComboBox
+    Friend WithEvents txt_h2 As MyControls.MyTextBox
+    Friend WithEvents lab_t22index As System.Windows.Forms.Label
+    Friend WithEvents lab_t22unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t22symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t22head As System.Windows.Forms.Label
+    Friend WithEvents txt_b2 As MyControls.MyTextBox
+    Friend WithEvents lab_t21index As System.Windows.Forms.Label
+    Friend WithEvents lab_t21unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t21symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t21head As System.Windows.Forms.Label
+    Friend WithEvents grp12 As System.Windows.Forms.GroupBox
+    Friend WithEvents lab_t14index As System.Windows.Forms.Label
+    Friend WithEvents lab_t14unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t14symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t14head As System.Windows.Forms.Label
+    Friend WithEvents txt_LSys As MyControls.MyTextBox
+    Friend WithEvents lab_t13index As System.Windows.Forms.Label
+    Friend WithEvents lab_t13unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t13symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t13head As System.Windows.Forms.Label
+    Friend WithEvents lab_t25index As System.Windows.Forms.Label
+    Friend WithEvents lab_t25unit As System.Windows.Forms.Label
+    Friend WithEvents lab_t25symbol As System.Windows.Forms.Label
+    Friend WithEvents lab_t25head As System.Windows.Forms.Label
+
+End Class
