@@ -3,7 +3,7 @@ using System.Data;
 using System.Windows.Forms;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
-using StructurenDefinieren.SructurenDefInterface;
+using static StructurenDefinieren.SructurenDefInterface;
 
 namespace MyDBCom
 {

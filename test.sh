@@ -1,0 +1,9 @@
+#!/usr/bin/env bash
+# Builds every part, stand-in and test project, then runs all tests under Mono (with a virtual display).
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build Bemessungssoftware.slnx -c Debug -nologo -clp:ErrorsOnly
+packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+export MONO_IOMAP=all
+xvfb-run -a mono "$runner" bin/tests/Debug/*.Tests.dll -parallel none

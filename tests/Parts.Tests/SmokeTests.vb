@@ -1,0 +1,6 @@
+Public Class SmokeTests
+    <Fact>
+    Public Sub Smoke()
+        Assert.True(True)
+    End Sub
+End Class
