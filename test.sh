@@ -5,5 +5,6 @@ cd "$(dirname "$0")"
 dotnet build Bemessungssoftware.slnx -c Debug -nologo -clp:ErrorsOnly
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+bin=bin; [ -n "${BuildSlot:-}" ] && [ "$BuildSlot" != main ] && bin="bin/$BuildSlot"
 export MONO_IOMAP=all
-xvfb-run -a mono "$runner" bin/tests/Debug/*.Tests.dll -parallel none
+xvfb-run -a mono "$runner" "$bin"/tests/Debug/*.Tests.dll -parallel none
