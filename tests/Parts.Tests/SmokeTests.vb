@@ -1,6 +1,0 @@
-Public Class SmokeTests
-    <Fact>
-    Public Sub Smoke()
-        Assert.True(True)
-    End Sub
-End Class
