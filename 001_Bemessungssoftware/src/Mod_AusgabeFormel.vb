@@ -78,7 +78,7 @@ Module Mod_AusgabeFormel
             ElseIf Mid(TextCode, Pos1, 11) = "[BLOCK_VAR]" Then
                 Pos2 = InStr(Pos1, TextCode, "[/BLOCK_VAR]")
                 InpTxt = Mid(TextCode, Pos1 + 11, Pos2 - (Pos1 + 11))
-                Dim CByOutTxt As String = get_VariableValueForOutput(InpTxt)
+                Dim CByOutTxt As String = VariableValueForOutput(InpTxt)
                 Call PrintParagraph(Display, CByOutTxt, CurPnt, True)
                 Pos1 = Pos2 + 11
             End If
@@ -107,7 +107,7 @@ Module Mod_AusgabeFormel
                 InpTxt = Left(InpTxt, Pos2 - 1)
                 TagPos1 = InStr(InpTxt, "[IS]") - 1
                 Dim CurVariableToOutput As String = Left(InpTxt, TagPos1)
-                Dim VariableValue As String = get_VariableValueForOutput(CurVariableToOutput)
+                Dim VariableValue As String = VariableValueForOutput(CurVariableToOutput)
                 TagPos1 = TagPos1 + 5
                 TagPos2 = InStr(InpTxt, "[THEN]") - 1
                 Dim CheckValue As String = Mid(InpTxt, TagPos1, TagPos2 - TagPos1 + 1)
@@ -147,12 +147,12 @@ Module Mod_AusgabeFormel
                 Pos2 = InStr(Pos1, TextCode, "[/TAB]")
                 InpTxt = Mid(TextCode, Pos1 + 5, Pos2 - (Pos1 + 5))
                 ' Only stores the tab text; nothing is drawn here.
-                SeitenTabs = InpTxt
+                set_SeitenTabs(InpTxt)
                 Pos1 = Pos2 + 5
             ElseIf Mid(TextCode, Pos1, 11) = "[BLOCK_VAR]" Then
                 Pos2 = InStr(Pos1, TextCode, "[/BLOCK_VAR]")
                 InpTxt = Mid(TextCode, Pos1 + 11, Pos2 - (Pos1 + 11))
-                Dim CByOutTxt As String = get_VariableValueForOutput(InpTxt)
+                Dim CByOutTxt As String = VariableValueForOutput(InpTxt)
                 Call PrintParagraph(Display, CByOutTxt, CurPnt, OutPut)
                 Pos1 = Pos2 + 11
             ElseIf Mid(TextCode, Pos1, 6) = "[LINE]" Then
@@ -297,7 +297,7 @@ Module Mod_AusgabeFormel
                 TmpTextCode = Left(TmpTextCode, Pos2 - 1)
                 ThenPos = InStr(TmpTextCode, "[IS]") - 1
                 Dim CurVariableToOutput As String = Left(TmpTextCode, ThenPos)
-                VariableValue = get_VariableValueForOutput(CurVariableToOutput)
+                VariableValue = VariableValueForOutput(CurVariableToOutput)
                 ThenPos = ThenPos + 5
                 ElsePos = InStr(TmpTextCode, "[THEN]") - 1
                 Dim CheckValue As String = Mid(TmpTextCode, ThenPos, ElsePos - ThenPos + 1)
@@ -358,13 +358,13 @@ Module Mod_AusgabeFormel
                 Pos2 = InStr(TmpTextCode, "[/FORM]")
                 TmpTextCode = Left(TmpTextCode, Pos2 - 1)
                 Pos1 = Pos1 + 5 + Pos2 + 6
-                CurExpText = get_FormulaCodeFromDB(TmpTextCode)
+                CurExpText = FormulaCodeFromDB(TmpTextCode)
                 If Left(CurExpText, 5) = "[VAR]" Then
                     ' A stored formula made of one variable tag is replaced by the variable's
                     ' value. Mid from 6 with length Len - 11 drops the 5-character [VAR] and the
                     ' 6-character [/VAR]; "[VAR]ab[/VAR]" (length 13) leaves "ab".
                     TmpTextCode = Mid(CurExpText, 6, Len(CurExpText) - 11)
-                    CurExpText = get_VariableValueForOutput(TmpTextCode)
+                    CurExpText = VariableValueForOutput(TmpTextCode)
                 End If
                 BasePnt = CurPnt
                 Call AusgabeFormel(Display, CurExpText, CurPnt, OutPut, Box)
@@ -375,7 +375,7 @@ Module Mod_AusgabeFormel
                 Pos2 = InStr(TmpTextCode, "[/TXTID]")
                 TmpTextCode = Left(TmpTextCode, Pos2 - 1)
                 Pos1 = Pos1 + 6 + Pos2 + 7
-                CurTextElement = get_TextElement(TmpTextCode)
+                CurTextElement = TextElement(TmpTextCode)
                 BasePnt = CurPnt
                 Call AusgabeFormel(Display, CurTextElement, CurPnt, OutPut, Box)
                 CurPnt.Y = BasePnt.Y
@@ -384,7 +384,7 @@ Module Mod_AusgabeFormel
                 TmpTextCode = Right(TextCode, Len(TextCode) - (Pos1 + 4))
                 Pos2 = InStr(TmpTextCode, "[/VAR]")
                 TmpTextCode = Left(TmpTextCode, Pos2 - 1)
-                VariableValue = get_VariableValueForOutput(TmpTextCode)
+                VariableValue = VariableValueForOutput(TmpTextCode)
                 BasePnt = CurPnt
                 Call AusgabeFormel(Display, VariableValue, CurPnt, OutPut, Box)
                 Pos1 = Pos1 + 4 + Pos2 + 5

@@ -3,7 +3,7 @@ Imports System.Math
 Imports Bemessungssoftware.Mod_FormInitialisierung.BasicPos
 Imports Bemessungssoftware.Mod_FormInitialisierung.Positionen
 Module Mod_KopfFussZeilen
-    Private CurFnt As Font = Bemessungssoftware.Mod_AusgabeFormel.FontProperties("NAME=Microsoft Sans Serif,SIZE=10")
+    Private CurFnt As Font = Bemessungssoftware.Mod_AusgabeFormel.set_FontProperties("NAME=Microsoft Sans Serif,SIZE=10")
     Private CurTextHeight As Single
     Private CurCursorPos As Point
     Private DeltaLineFaktor As Integer
@@ -36,9 +36,9 @@ Module Mod_KopfFussZeilen
 
 
     Sub KopfFussZeileStandard(ByVal Pages As String)
-        CurTextHeight = TextHight(CurOutputArea, CurFnt)
+        CurTextHeight = get_TextHight(CurOutputArea, CurFnt)
         ' The three column widths add up to 100.
-        SeitenTabs = "[COL]40/L,20/C,40/R[/COL]"
+        set_SeitenTabs("[COL]40/L,20/C,40/R[/COL]")
         CurCursorPos.Y = PageProperties.BorderTop
         DeltaLineFaktor = -1
 
@@ -71,8 +71,8 @@ Module Mod_KopfFussZeilen
     End Sub
 
     Sub KopfFussZeileSingleVersionSOLLAVO(ByVal Pages As String)
-        CurTextHeight = TextHight(CurOutputArea, CurFnt)
-        SeitenTabs = "[COL]40/L,20/C,40/R[/COL]"
+        CurTextHeight = get_TextHight(CurOutputArea, CurFnt)
+        set_SeitenTabs("[COL]40/L,20/C,40/R[/COL]")
         CurCursorPos.Y = PageProperties.BorderTop
         DeltaLineFaktor = -1
 
@@ -99,8 +99,8 @@ Module Mod_KopfFussZeilen
 
 
     Sub KopfFussZeileSOLLAVO(ByVal Pages As String)
-        CurTextHeight = TextHight(CurOutputArea, CurFnt)
-        SeitenTabs = "[COL]40/L,20/C,40/R[/COL]"
+        CurTextHeight = get_TextHight(CurOutputArea, CurFnt)
+        set_SeitenTabs("[COL]40/L,20/C,40/R[/COL]")
         CurCursorPos.Y = PageProperties.BorderTop
         DeltaLineFaktor = -1
 
@@ -139,8 +139,8 @@ Module Mod_KopfFussZeilen
     End Sub
 
     Sub KopfFussZeileMELLENIA(ByVal Pages As String)
-        CurTextHeight = TextHight(CurOutputArea, CurFnt)
-        SeitenTabs = "[COL]40/L,40/C,20/R[/COL]"
+        CurTextHeight = get_TextHight(CurOutputArea, CurFnt)
+        set_SeitenTabs("[COL]40/L,40/C,20/R[/COL]")
         CurCursorPos.Y = PageProperties.BorderTop
         DeltaLineFaktor = -1
 
@@ -182,8 +182,8 @@ Module Mod_KopfFussZeilen
 
 
     Sub KopfFussZeilePRIROTO(ByVal Pages As String)
-        CurTextHeight = TextHight(CurOutputArea, CurFnt)
-        SeitenTabs = "[COL]35/L,55/L,10/R[/COL]"
+        CurTextHeight = get_TextHight(CurOutputArea, CurFnt)
+        set_SeitenTabs("[COL]35/L,55/L,10/R[/COL]")
         CurCursorPos.Y = PageProperties.BorderTop
         DeltaLineFaktor = -1
 

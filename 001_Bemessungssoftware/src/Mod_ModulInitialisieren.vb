@@ -226,7 +226,7 @@ Private Sub set_ControlOnDefault(ByVal CurCon As Control)
     If TypeOf (CurCon) Is MyControls.MyTextBox Then
         Con = CType(CurCon, MyControls.MyTextBox)
         If Not Con.Linked Is Nothing Then
-            If Con.InputTyp = eInputTyp.Input_with_Standart Then
+            If Con.InputTyp = EINGABE_PARA Then
                 set_ValueToSearchedControl(Con, Con.DefaultValue)
             End If
             ' Text that already equals the default is first changed, so the final assignment

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 Imports MyDBCom
 
 Module Mod_NormEinstellungen

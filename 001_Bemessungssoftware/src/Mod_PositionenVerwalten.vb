@@ -254,8 +254,8 @@ Module Mod_PositionenVerwalten
         ' =============================================================================================
         get_PositionDataSet()
         
-        DBCom.DataIntoProjektverwaltung = CurProjData
-        DBCom.DataIntoPositionen = CurProjData
+        DBCom.set_DataIntoProjektverwaltung(CurProjData)
+        DBCom.set_DataIntoPositionen(CurProjData)
 
     End Sub
 

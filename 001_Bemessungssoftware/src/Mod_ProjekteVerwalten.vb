@@ -230,7 +230,7 @@ Module Mod_ProjekteVerwalten
         DBCom.ProjektDatenbankenInitialisieren(FileDirectory)
 
         'Projekt ggf. anpassen wenn auf alter Version geführt
-        Dim VersionsKonverter As String = get_ProjectTemplateVersion()
+        Dim VersionsKonverter As String = ProjectTemplateVersion()
 
         'Datatable Projekt erstellen
         Dim ProjektEigenschaftenTab As DataTable

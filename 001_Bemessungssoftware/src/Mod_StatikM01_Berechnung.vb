@@ -29,13 +29,13 @@ Module Mod_StatikM01_Berechnung
 
         frmStatus = New frm_Status
         M01.WahlAnordnung = True
-        VarText1 = DBCom.TextByTextID("01glob0001", Sprache.LandesKennungInput)
-        VarText2 = DBCom.TextByTextID("01glob0002", Sprache.LandesKennungInput)
-        URSACHE_DAEM_DICKE = DBCom.TextByTextID("01URSACHE1", Sprache.LandesKennungInput)
-        URSACHE_DAEM_PRESSUNG = DBCom.TextByTextID("01URSACHE2", Sprache.LandesKennungInput)
-        URSACHE_SCHRAUBE_GEO = DBCom.TextByTextID("01URSACHE5", Sprache.LandesKennungInput)
-        URSACHE_SCHRAUBE = DBCom.TextByTextID("01URSACHE4", Sprache.LandesKennungInput)
-        URSACHE_GL = DBCom.TextByTextID("01URSACHE3", Sprache.LandesKennungInput)
+        VarText1 = DBCom.get_TextByTextID("01glob0001", Sprache.LandesKennungInput)
+        VarText2 = DBCom.get_TextByTextID("01glob0002", Sprache.LandesKennungInput)
+        URSACHE_DAEM_DICKE = DBCom.get_TextByTextID("01URSACHE1", Sprache.LandesKennungInput)
+        URSACHE_DAEM_PRESSUNG = DBCom.get_TextByTextID("01URSACHE2", Sprache.LandesKennungInput)
+        URSACHE_SCHRAUBE_GEO = DBCom.get_TextByTextID("01URSACHE5", Sprache.LandesKennungInput)
+        URSACHE_SCHRAUBE = DBCom.get_TextByTextID("01URSACHE4", Sprache.LandesKennungInput)
+        URSACHE_GL = DBCom.get_TextByTextID("01URSACHE3", Sprache.LandesKennungInput)
         With frmStatus
             .Show()
             .Top = CurCalModul.CurForm.Top
@@ -105,18 +105,18 @@ Module Mod_StatikM01_Berechnung
             Case "SOLLAVO"
                 AnordnungStreckt = 2
                 AnordnungCalc = 1
-                txtStreckt = DBCom.TextByTextID("01glob0002", Sprache.LandesKennungInput)
-                txtCalc = DBCom.TextByTextID("01glob0001", Sprache.LandesKennungInput)
+                txtStreckt = DBCom.get_TextByTextID("01glob0002", Sprache.LandesKennungInput)
+                txtCalc = DBCom.get_TextByTextID("01glob0001", Sprache.LandesKennungInput)
             Case "TORDETRO", "MELLENIA"
                 AnordnungStreckt = 1
                 AnordnungCalc = 2
-                txtStreckt = DBCom.TextByTextID("01glob0001", Sprache.LandesKennungInput)
-                txtCalc = DBCom.TextByTextID("01glob0002", Sprache.LandesKennungInput)
+                txtStreckt = DBCom.get_TextByTextID("01glob0001", Sprache.LandesKennungInput)
+                txtCalc = DBCom.get_TextByTextID("01glob0002", Sprache.LandesKennungInput)
             Case "GALDETRA"
                 AnordnungStreckt = 2
                 AnordnungCalc = 0
-                txtStreckt = DBCom.TextByTextID("01glob0001", Sprache.LandesKennungInput)
-                txtCalc = DBCom.TextByTextID("01glob0002", Sprache.LandesKennungInput)
+                txtStreckt = DBCom.get_TextByTextID("01glob0001", Sprache.LandesKennungInput)
+                txtCalc = DBCom.get_TextByTextID("01glob0002", Sprache.LandesKennungInput)
         End Select
 
         ' Pressure-resistant insulation is checked with arrangement 0 only, otherwise with

@@ -63,7 +63,7 @@ Module Mod_StatikM03_Ausgabe
 
             ' Wraps the header in brackets and appends element 1 of the screw's node path, e.g.
             ' "X" becomes "(X + element)".
-            OutputVariables("VAR1_HEADER") = "(" & OutputVariables("VAR1_HEADER") & " + " & AllgemeineRoutinen.AllgemeineRoutinenClass.xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 1) & ")"
+            OutputVariables("VAR1_HEADER") = "(" & OutputVariables("VAR1_HEADER") & " + " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 1) & ")"
 
             .Add("BT1_HL", CurVar.CaptionHolz1)
 
@@ -169,7 +169,7 @@ Module Mod_StatikM03_Ausgabe
                     .Add("Schraube", "1 x " & SrListe(SchraubenIndex).VM_Typ & " " & (SrListe(SchraubenIndex).d_1 * 10).ToString("0.0") & _
                     "x" & (SrListe(SchraubenIndex).l_s * 10).ToString("0") & " (" & SrListe(SchraubenIndex).ZulNr & ")")
                 Case "PRIROTO"
-                    .Add("Schraube", SrListe(SchraubenIndex).Kopfform & " " & AllgemeineRoutinen.AllgemeineRoutinenClass.xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 1) & " - " & AllgemeineRoutinen.AllgemeineRoutinenClass.xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 2) & " - " & AllgemeineRoutinen.AllgemeineRoutinenClass.xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 4) & " (" & CurVar.Connection.VM.MainParas.ArtNr & ")")
+                    .Add("Schraube", SrListe(SchraubenIndex).Kopfform & " " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 1) & " - " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 2) & " - " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 4) & " (" & CurVar.Connection.VM.MainParas.ArtNr & ")")
             End Select
 
             .Add("l_effKopf", CStr((CurVar.Connection.VM.VMKopf.L_ef * LaengeFactor_1mm).ToString("0.0")))

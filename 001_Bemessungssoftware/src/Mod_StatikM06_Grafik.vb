@@ -29,8 +29,8 @@ Module Mod_StatikM06_Grafik
         Dim AsymbolSr As Char
 
         'zeichnungsmaßstab: 1   0.8  0.75  0.666
-        Dim vZ_x As Single = BruttoWidth - PicScale * 124
-        Dim vZ_y As Single = BruttoHeight - PicScale * 89.8
+        Dim vZ_x As Single = PageProperties.BruttoWidth - PicScale * 124
+        Dim vZ_y As Single = PageProperties.BruttoHeight - PicScale * 89.8
 
         If GeoFromInput Then
             'geometrie aus TextBozen einlesen:

@@ -186,8 +186,8 @@ Module Mod_StatikM13_Ausgabe
         OutputVariables.Add("g_M_VM", SrListe(SchraubenIndex).g_Max.ToString("0.00"))
         OutputVariables.Add("R_d", CurVar.QuerschnittsWerte_t0.TQS(0).VM.R_horVMd.ToString("0.00"))
         OutputVariables.Add("vorgebohrt", IIf(CurVar.ScherVerbindung.Connection.VM.Vorgebohrt, "TRUE", "FALSE"))
-        OutputVariables.Add("Formel_f1k", FormelText_f1k(SrListe(SchraubenIndex).VM_Typ))
-        OutputVariables.Add("Formel_f2k", FormelText_f2k(SrListe(SchraubenIndex).VM_Typ))
+        OutputVariables.Add("Formel_f1k", get_FormelText_f1k(SrListe(SchraubenIndex).VM_Typ))
+        OutputVariables.Add("Formel_f2k", get_FormelText_f2k(SrListe(SchraubenIndex).VM_Typ))
 
         ' These keys exist only at a screw angle of 90°. Slots 0 to 9 are always filled. Unused
         ' slots get FALSE and empty strings, so the report can refer to a fixed set of keys.
@@ -343,15 +343,15 @@ Module Mod_StatikM13_Ausgabe
         OutputVariables.Add("zul_w2", (CurVar.Eingabe.L_Sys / 200).ToString("0.00"))
 
 
-        OutputVariables.Add("Tab_EZL", Mod_LastfallKombination.PrintCodeEinzellastfaelle)
+        OutputVariables.Add("Tab_EZL", Mod_LastfallKombination.get_PrintCodeEinzellastfaelle)
 
-        OutputVariables.Add("Tab_LF_Kombi_1", Mod_LastfallKombination.PrintCodeKombinationen(1))
+        OutputVariables.Add("Tab_LF_Kombi_1", Mod_LastfallKombination.get_PrintCodeKombinationen(1))
 
-        OutputVariables.Add("Tab_LF_Kombi_10", Mod_LastfallKombination.PrintCodeKombinationen(10))
+        OutputVariables.Add("Tab_LF_Kombi_10", Mod_LastfallKombination.get_PrintCodeKombinationen(10))
 
-        OutputVariables.Add("Tab_LF_Kombi_11", Mod_LastfallKombination.PrintCodeKombinationen(11))
+        OutputVariables.Add("Tab_LF_Kombi_11", Mod_LastfallKombination.get_PrintCodeKombinationen(11))
 
-        OutputVariables.Add("Tab_LF_Kombi_12", Mod_LastfallKombination.PrintCodeKombinationen(12))
+        OutputVariables.Add("Tab_LF_Kombi_12", Mod_LastfallKombination.get_PrintCodeKombinationen(12))
 
         'Info zum Nachweisende
         OutputVariables.Add("NameSB", CurSachbearbeiter.Name)

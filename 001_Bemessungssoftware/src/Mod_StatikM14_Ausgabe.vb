@@ -257,8 +257,8 @@ Module Mod_StatikM14_Ausgabe
             .Add("R_90d", CurVar.Ergebnisse.R_90d.ToString("0.00"))
 
             .Add("vorgebohrt", IIf(CurVar.Para.VM.Vorgebohrt, "TRUE", "FALSE"))
-            .Add("Formel_f1k", FormelText_f1k(SrListe(SchraubenIndex).VM_Typ))
-            .Add("Formel_f2k", FormelText_f2k(SrListe(SchraubenIndex).VM_Typ))
+            .Add("Formel_f1k", get_FormelText_f1k(SrListe(SchraubenIndex).VM_Typ))
+            .Add("Formel_f2k", get_FormelText_f2k(SrListe(SchraubenIndex).VM_Typ))
 
             ' The arrangement text depends on nBauteile and nVM. More than one component always
             ' gives the same text.

@@ -330,8 +330,8 @@ Module Mod_StatikM15_Ausgabe
 
             .Add("vorgebohrt", CStr(IIf(CurVar.ScherVerbindung.Connection.VM.Vorgebohrt, "TRUE", "FALSE")))
 
-            .Add("Formel_f1k", Mod_Statik_TordetroSchrauben.FormelText_f1k(SrListe(SchraubenIndex).VM_Typ))
-            .Add("Formel_f2k", Mod_Statik_TordetroSchrauben.FormelText_f2k(SrListe(SchraubenIndex).VM_Typ))
+            .Add("Formel_f1k", Mod_Statik_TordetroSchrauben.get_FormelText_f1k(SrListe(SchraubenIndex).VM_Typ))
+            .Add("Formel_f2k", Mod_Statik_TordetroSchrauben.get_FormelText_f2k(SrListe(SchraubenIndex).VM_Typ))
 
             'Plattenbeul und Schubfeldnachweis für GZT und GZG:
             Dim maxSigma_Md, max_f_md, maxSigma_Nd, max_f_Nd, maxTau_zd, max_f_vd, maxF_ld, NUE_M, NUE_N, NUE_V, NUE_VM As Single
@@ -467,13 +467,13 @@ Module Mod_StatikM15_Ausgabe
             .Add("zul_w2", (CurVar.Eingabe.L_Sys / 200).ToString("0.00"))
 
 
-            OutputVariables.Add("Tab_EZL", PrintCodeEinzelLastfaelle)
+            OutputVariables.Add("Tab_EZL", get_PrintCodeEinzellastfaelle)
 
-            OutputVariables.Add("Tab_LF_Kombi_1", PrintCodeKombinationen(kombinationsNummer.Lastkombination_1))
-            OutputVariables.Add("Tab_LF_Kombi_10", PrintCodeKombinationen(kombinationsNummer.Auslenkung_1))
-            OutputVariables.Add("Tab_LF_Kombi_11", PrintCodeKombinationen(kombinationsNummer.Auslenkung_2))
-            OutputVariables.Add("Tab_LF_Kombi_12", PrintCodeKombinationen(kombinationsNummer.Auslenkung_3_quasi_staendig))
-            OutputVariables.Add("Tab_LF_Kombi_13", PrintCodeKombinationen(kombinationsNummer.Schwingung))
+            OutputVariables.Add("Tab_LF_Kombi_1", get_PrintCodeKombinationen(kombinationsNummer.Lastkombination_1))
+            OutputVariables.Add("Tab_LF_Kombi_10", get_PrintCodeKombinationen(kombinationsNummer.Auslenkung_1))
+            OutputVariables.Add("Tab_LF_Kombi_11", get_PrintCodeKombinationen(kombinationsNummer.Auslenkung_2))
+            OutputVariables.Add("Tab_LF_Kombi_12", get_PrintCodeKombinationen(kombinationsNummer.Auslenkung_3_quasi_staendig))
+            OutputVariables.Add("Tab_LF_Kombi_13", get_PrintCodeKombinationen(kombinationsNummer.Schwingung))
 
             .Add("NameSB", CurSachbearbeiter.Name)
             ' The prefix is added only to a non-empty number, so an empty phone or fax leaves no

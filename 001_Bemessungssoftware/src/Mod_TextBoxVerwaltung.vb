@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports MyDBCom.DBCommands
 Imports TXTextControl
 Imports AllgemeineRoutinen.AllgemeineRoutinenClass
-Imports Bemessungssoftware.MyControls
+Imports MyControls
 
 Module Mod_TextBoxVerwaltung
 

@@ -22,8 +22,8 @@ Public Class frm_DIN1055LZ
 
 
         If GlobalString01 = "4" Then
-            MessageBox.Show(DBCom.TextByTextID("910capT4", Sprache.LandesKennungInput))
-            Dim CaptionText As String = DBCom.TextByTextID("910capT4", Sprache.LandesKennungInput)
+            MessageBox.Show(DBCom.get_TextByTextID("910capT4", Sprache.LandesKennungInput))
+            Dim CaptionText As String = DBCom.get_TextByTextID("910capT4", Sprache.LandesKennungInput)
         Else
             TabName = "T5"
         End If
@@ -193,10 +193,10 @@ Public Class frm_DIN1055LZ
         txt_02.Text = LZ
         lab_03.Text = Verweis
         txt_03.Text = ""
-        If InStr(Verweis, "F1") > 0 Then txt_03.Text = DBCom.TextByTextID("01txt31F1", Sprache.LandesKennungInput)
+        If InStr(Verweis, "F1") > 0 Then txt_03.Text = DBCom.get_TextByTextID("01txt31F1", Sprache.LandesKennungInput)
         If InStr(Verweis, "F2") > 0 Then txt_03.Text = CStr(IIf(txt_03.Text = "", "", _
             txt_03.Text & ", ") & _
-            DBCom.TextByTextID("01txt31F2", Sprache.LandesKennungInput))
+            DBCom.get_TextByTextID("01txt31F2", Sprache.LandesKennungInput))
         ' The sk value is everything after the first "V"; for example, "F1V0,85" appends "sk=0,85"
         ' after the F1 note, separated by ", ".
         If InStr(Verweis, "V") > 0 Then txt_03.Text = _

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 Imports AllgemeineRoutinen.AllgemeineRoutinenClass
 Imports MyDBCom.DBCommands
 
@@ -78,7 +78,7 @@ Public Class frm_EditVM_DB
     Private Sub Tree_VM_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles Tree_VM.AfterSelect
         ' Only nodes at level 4 or deeper are read as holding an SrListe index in Tag; other
         ' selections leave the fields unchanged.
-        If LevelOfNode(Tree_VM.SelectedNode) < 4 Then Exit Sub
+        If get_LevelOfNode(Tree_VM.SelectedNode) < 4 Then Exit Sub
 
         Dim NrOfSrTyp As Integer
         NrOfSrTyp = CInt(Val(Tree_VM.SelectedNode.Tag))

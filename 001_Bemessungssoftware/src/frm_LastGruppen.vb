@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 Imports MyDBCom
 
 Public Class frm_LastGruppen

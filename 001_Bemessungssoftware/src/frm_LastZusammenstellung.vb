@@ -86,13 +86,13 @@ Public Class frm_LastZusammenstellung
         'Alle myTextBoxen bezüglich ihrer Eigenschaften initialisieren
         For J = 0 To 18 Step 2
             TCell = ColOfCells(J) 'MyTextBoxen
-            TCell.MyTBox.InputTyp = InpTyp.TextFixiert
+            TCell.MyTBox.InputTyp = EINGABE_TEXT
             TCell.MyTBox.TextAlign = HorizontalAlignment.Left
             TCell.MyLab.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
             TCell = Nothing
 
             TCell2 = ColOfCells(J + 1) 'Zahlenfelder
-            TCell2.MyTBox.InputTyp = InpTyp.Dezimal
+            TCell2.MyTBox.InputTyp = EINGABE_ZAHL
             TCell2.MyTBox.TextAlign = HorizontalAlignment.Right
             TCell2.MyLab.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
             TCell2 = Nothing
@@ -100,7 +100,7 @@ Public Class frm_LastZusammenstellung
 
     End Sub
 
-    Private Sub Cells_MyValueChanged(ByVal Obj As Object, ByVal CurValue As String)
+    Private Sub Cells_MyValueChanged(ByVal Obj As Object)
         Dim J As Integer
         Dim sum As Single
 

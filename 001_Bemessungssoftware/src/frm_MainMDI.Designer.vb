@@ -42,7 +42,7 @@ Partial Class frm_MainMDI
     Friend WithEvents imgList_TreeViewVM As System.Windows.Forms.ImageList
     Friend WithEvents PrintDoc As System.Drawing.Printing.PrintDocument
     Friend WithEvents MenuItem_0401 As System.Windows.Forms.MenuItem
-    Friend WithEvents OleDbConnection1 As System.Data.OleDb.OleDbConnection
+    Friend WithEvents OleDbConnection1 As OleDb.OleDbConnection
     Friend WithEvents MenuItem_0301 As System.Windows.Forms.MenuItem
     Friend WithEvents ProjektSpeichern As System.Windows.Forms.ToolBarButton
     Friend WithEvents ProjektOeffnen As System.Windows.Forms.ToolBarButton
@@ -219,7 +219,7 @@ Partial Class frm_MainMDI
         Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.imgList_TreeViewVM = New System.Windows.Forms.ImageList(Me.components)
         Me.PrintDoc = New System.Drawing.Printing.PrintDocument
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
+        Me.OleDbConnection1 = New OleDb.OleDbConnection
         Me.FolderBrowserDialog = New System.Windows.Forms.FolderBrowserDialog
         Me.ContextMenuEinwirkungen = New System.Windows.Forms.ContextMenu
         Me.MenuItem0201 = New System.Windows.Forms.MenuItem

@@ -3,7 +3,7 @@ Imports System.Globalization.CultureInfo
 Imports MyMsgBox.ClassMyMsgBox
 Imports MyDBCom.DBCommands
 Imports System.ComponentModel
-Imports System.Data.OleDb
+Imports OleDb
 
 ''' <summary>
 ''' Main MDI window. It hosts the structure form and the position manager in panels and recomputes
@@ -34,7 +34,7 @@ Public Class frm_MainMDI
         '----------------------------------------------------------------------------------------------------------------------------------------------------------'
         Try
 
-            Select Case ProgCustomization                        'Abhängig vom Programm-Design
+            Select Case FIRM                        'Abhängig vom Programm-Design
                 Case "RENSAVIK"
                     Me.MainMDI_Panel2.Visible = False
                     Me.MainMDI_Panel3.Visible = False
@@ -160,7 +160,7 @@ Public Class frm_MainMDI
 
         ' Norm menu items are found and stored by their Text, so their texts must equal the
         ' NormKennung values.
-        Dim SelNormItem As MenuItem = MenuItemFromItemByText(MenuItem_0502, CurrentNorm.NormKennung)
+        Dim SelNormItem As MenuItem = get_MenuItemFromItemByText(MenuItem_0502, CurrentNorm.NormKennung)
         If Not IsNothing(SelNormItem) Then SelNormItem.Checked = True
         frmSTRUCTURE.Show()
         ' A hidden structure uses the smaller window size.
@@ -174,7 +174,7 @@ Public Class frm_MainMDI
             Me.Height = 768
         End If
         Me.BackColor = GlobalBackroundColor
-        GetModulInformation("PosVer01")
+        get_ModulProperties("PosVer01")
         'Steuerelemente werden mit Controls aus der Datenbank belegt
         SteuerelementeInitialisieren()
 
@@ -204,7 +204,7 @@ Public Class frm_MainMDI
 
 
         'Abhängig vom Programm-Design (Bemessungssoftware)
-        Select Case ProgCustomization
+        Select Case FIRM
             ' Runs after RefreshMainForm and hides all country buttons for RENSAVIK.
             Case "RENSAVIK"
                 Me.Country_00.Visible = False
@@ -256,7 +256,7 @@ Public Class frm_MainMDI
                 .MdiParent = Me
 
                 'Handle graphics:
-                Select Case ProgCustomization
+                Select Case FIRM
                     Case "RENSAVIK"
                         Me.MainMDI_Panel1.Controls.Add(frmSTRUCTURE)
                         ' 170 is left free below the structure form. The tree leaves 50 for chk12
@@ -349,7 +349,7 @@ Public Class frm_MainMDI
         ' For TORDETRO the close path depends on the update state. A cancelled save ends the
         ' program without asking. A failed download asks with message 1027, and only a Yes plus a
         ' successful ControledProgramExit lets it close.
-        If ProgCustomization.Equals("TORDETRO") = True Then       'Abhängig vom Programm-Design (nur für Windows)
+        If FIRM.Equals("TORDETRO") = True Then       'Abhängig vom Programm-Design (nur für Windows)
             If UpdateVerw.SaveAbgebrochen = True Then
                 schliesseProgramm()
             ElseIf UpdateVerw.DownloadErfolgreich = False Then
@@ -440,7 +440,7 @@ Public Class frm_MainMDI
         ' The selected tree node's text is the position name used for the lookup. An empty
         ' ModulIndex is answered with message 1003.
         If frmSTRUCTURE.tree_Module.SelectedNode Is Nothing Then Exit Sub
-        Dim SelPos As PrivateClassPositionenVerwalten = PositionByName(frmSTRUCTURE.tree_Module.SelectedNode.Text)
+        Dim SelPos As PrivateClassPositionenVerwalten = get_PositionByName(frmSTRUCTURE.tree_Module.SelectedNode.Text)
         If SelPos.ModulIndex = "" Then
             ShowMyMessage(1003)
             Exit Sub
@@ -455,7 +455,7 @@ Public Class frm_MainMDI
     End Sub
     Private Sub POSITION_LOESCHEN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If frmSTRUCTURE.tree_Module.SelectedNode Is Nothing Then Exit Sub
-        Dim SelPos As PrivateClassPositionenVerwalten = PositionByName(frmSTRUCTURE.tree_Module.SelectedNode.Text)
+        Dim SelPos As PrivateClassPositionenVerwalten = get_PositionByName(frmSTRUCTURE.tree_Module.SelectedNode.Text)
         If SelPos.ModulIndex = "" Then
             ShowMyMessage(1003)
             Exit Sub
@@ -565,7 +565,7 @@ Public Class frm_MainMDI
                     Dim CurCheckValue As String
                     curPos_1 = InStr(loopInput + 4, PrintStrg, "[IS]")
                     checkKeys = Mid(PrintStrg, loopInput + 4, curPos_1 - (loopInput + 4))
-                    CurCheckValue = get_VariableValueForOutput(checkKeys)
+                    CurCheckValue = VariableValueForOutput(checkKeys)
                     curPos_1 = curPos_1 + 4
                     curPos_2 = InStr(loopInput, PrintStrg, "[THEN]")
                     checkValues = Mid(PrintStrg, curPos_1, curPos_2 - curPos_1)
@@ -607,7 +607,7 @@ Public Class frm_MainMDI
 
             With PrintDialog
                 If .ShowDialog() = DialogResult.OK Then
-                    Dim SupportedPaperSizes As Printing.PaperSizeCollection = PrintDoc.PrinterSettings.PaperSizes
+                    Dim SupportedPaperSizes As Printing.PrinterSettings.PaperSizeCollection = PrintDoc.PrinterSettings.PaperSizes
                     Dim psize As Printing.PaperSize
                     For Each psize In SupportedPaperSizes
                         PrintDoc.DocumentName = CurPosition.CurPosProperties.PositionName

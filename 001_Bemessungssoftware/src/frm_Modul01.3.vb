@@ -1,5 +1,5 @@
 Imports System.Math
-Imports System.Data.OleDb
+Imports OleDb
 Imports TXTextControl
 Imports Bemessungssoftware.Mod_AllgemeineDefinitionen
 Imports Bemessungssoftware.Mod_StatikM01_Berechnung

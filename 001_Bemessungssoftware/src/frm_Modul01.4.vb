@@ -1,6 +1,6 @@
 #Region "Imports"
 Imports VB = Microsoft.VisualBasic
-Imports System.Data.OleDb
+Imports OleDb
 Imports TXTextControl
 Imports Bemessungssoftware.UpdateVerwalten
 Imports Bemessungssoftware.LoadCombinations
@@ -325,8 +325,8 @@ Partial Public Class frm_Modul01
                 ' SrListe.
                 If IsNumeric(NewNode.Tag) Then
                     ToolIndex = NewNode.Tag
-                    If Not SrListe.Item(ToolIndex).ToolTipText = "" Then
-                        frmMainMDI.ToolTip.SetToolTip(Me.Tree_VM, SrListe.Item(ToolIndex).ToolTipText)
+                    If Not SrListe(ToolIndex).ToolTipText = "" Then
+                        frmMainMDI.ToolTip.SetToolTip(Me.Tree_VM, SrListe(ToolIndex).ToolTipText)
                     Else
                         frmMainMDI.ToolTip.RemoveAll()
                     End If
@@ -386,7 +386,7 @@ Partial Public Class frm_Modul01
         End If
 
         If CheckCurrentTextBox Then
-            If CurMyTextBox.InputTyp = TextBoxTyp.Zuweisung Then
+            If CurMyTextBox.InputTyp = EINGABE_ZAHL Then
 
                 If CurMyTextBox.Name = "txt_HueNN" Or CurMyTextBox.Name = "txt_s" Then
                     ' Zone "0" means the snow load is entered by hand, so sk is read back from
@@ -496,7 +496,7 @@ Partial Public Class frm_Modul01
 
             Else
 
-                ' Inputs that are not Zuweisung boxes are all read through
+                ' Inputs that are not number boxes (EINGABE_ZAHL) are all read through
                 ' get_TextEingabeParameter.
                 Call get_TextEingabeParameter()
 
@@ -535,15 +535,15 @@ Partial Public Class frm_Modul01
             End If
         End If
 
-        ' SonderFall boxes do not get their error display updated here.
-        If CurMyTextBox.InputTyp <> TextBoxTyp.SonderFall Then
+        ' Parameter boxes (EINGABE_PARA) do not get their error display updated here.
+        If CurMyTextBox.InputTyp <> EINGABE_PARA Then
             SET_ErrorProvider(CurMyTextBox, CurMyTextBox.ErrorNr)
         End If
 
         ' Any change to an input other than a text entry or the four screw boxes clears the screw
         ' selection and resets CalculationDone. The results then rerun for the new inputs. The
         ' cleared boxes are in the excluded list, so clearing them does not loop back here.
-        If Not (CurMyTextBox.InputTyp = TextBoxTyp.TextEing Or CurMyTextBox.Name = "txt_Pakete" Or CurMyTextBox.Name = "txt_dSr" Or CurMyTextBox.Name = "txt_lSr" _
+        If Not (CurMyTextBox.InputTyp = EINGABE_TEXT Or CurMyTextBox.Name = "txt_Pakete" Or CurMyTextBox.Name = "txt_dSr" Or CurMyTextBox.Name = "txt_lSr" _
             Or CurMyTextBox.Name = "txt_SrTyp" Or CurMyTextBox.Name = "txt_Kopfform") Then
             txt_dSr.Text = ""
             txt_lSr.Text = ""

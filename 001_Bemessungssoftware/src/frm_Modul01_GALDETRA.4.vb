@@ -191,7 +191,7 @@ Partial Public Class frm_Modul01_GALDETRA
         ' Entry 0 is a general text. When it is selected, an empty string is passed to the
         ' calculation.
         dd_SelVM.Items.Clear()
-        dd_SelVM.Items.Add(DBCom.TextByTextID("01ddSelVM0001", Sprache.LandesKennungInput))
+        dd_SelVM.Items.Add(DBCom.get_TextByTextID("01ddSelVM0001", Sprache.LandesKennungInput))
         For Each n As TreeNode In Tree_VM.Nodes
             dd_SelVM.Items.Add(n.Text)
         Next
@@ -294,7 +294,7 @@ Partial Public Class frm_Modul01_GALDETRA
         txt_ddOrt.Text = dd_Standort.SelectedIndex
         ' With wind zone 0 the pressure is typed in by hand, so a change of site must not
         ' overwrite it.
-        If Val(SelectedRadioButton(grp24).Tag) <> 0 Then
+        If Val(get_SelectedRadioButton(grp24).Tag) <> 0 Then
             qWind_schreiben()
         End If
     End Sub
@@ -359,7 +359,7 @@ Partial Public Class frm_Modul01_GALDETRA
 
         ' ToString follows the current culture's decimal separator, and Val reads only a point.
         ' The text is therefore written with a point so it can be parsed again.
-        txt_qWind.Text = AllgemeineRoutinen.AllgemeineRoutinenClass.KommaInPunkt(get_Geschwindigkeitsdruck(CInt(Val(SelectedRadioButton(grp24).Tag)), dd_Standort.SelectedIndex + 1, HoeheID).ToString("0.00"))
+        txt_qWind.Text = AllgemeineRoutinen.AllgemeineRoutinenClass.KommaInPunkt(get_Geschwindigkeitsdruck(CInt(Val(get_SelectedRadioButton(grp24).Tag)), dd_Standort.SelectedIndex + 1, HoeheID).ToString("0.00"))
 
     End Sub
 
@@ -446,7 +446,7 @@ Partial Public Class frm_Modul01_GALDETRA
                 If NachweisM01.Eingabe.DaeDruckfest = True Then
                     NachweisM01.VarId = 0
                 Else
-                    NachweisM01.VarId = Val(SelectedRadioButton(P05).Tag)
+                    NachweisM01.VarId = Val(get_SelectedRadioButton(P05).Tag)
                 End If
 
                 ' Throws if Tree_VM has no selected node.
@@ -513,7 +513,7 @@ Partial Public Class frm_Modul01_GALDETRA
                 .HuNN1000 = True
             End If
 
-            .WLZ = Val(SelectedRadioButton(grp24).Tag)
+            .WLZ = Val(get_SelectedRadioButton(grp24).Tag)
             .NorddtTiefebene = IIf(chk_31.Checked, True, False)
 
             ' An empty site list means wind zone 0. Only then is the typed pressure used;
@@ -565,14 +565,14 @@ Partial Public Class frm_Modul01_GALDETRA
             If opt_Mat1GL.Checked Then
                 .MatGLisNH = True
                 .MatName = opt_Mat1GL.Text
-                zahlNrSp = SelectedRadioButton(P_GL_NH).Tag
+                zahlNrSp = get_SelectedRadioButton(P_GL_NH).Tag
                 .bGL = Val(txt_hGL.Text) / 10
                 .hGL = Val(txt_bGL.Text) / 10
                 .MatIndexGL = 5
             Else
                 .MatGLisNH = False
                 .MatName = opt_Mat2GL.Text
-                zahlNrSp = SelectedRadioButton(P_GL_OSB).Tag
+                zahlNrSp = get_SelectedRadioButton(P_GL_OSB).Tag
                 .bGL = 20
                 ' For the second material the height comes from the selected button's Tag, so Tag
                 ' "220" gives 22. The width is fixed at 20.
@@ -604,7 +604,7 @@ Partial Public Class frm_Modul01_GALDETRA
         NachweisM01.Berechnung.Schnee.DF_1.ALFA_Grad = Val(txt_DN.Text)
         NachweisM01.Berechnung.Schnee.DF_1.Schneefanggitter = False
         NachweisM01.Berechnung.Schnee.A = Val(txt_HueNN.Text)
-        NachweisM01.Berechnung.Schnee.Zone = SelectedRadioButton(grp32).Tag
+        NachweisM01.Berechnung.Schnee.Zone = get_SelectedRadioButton(grp32).Tag
         get_Schneelast_DIN1055T5_2005(NachweisM01.Berechnung.Schnee)
 
     End Sub

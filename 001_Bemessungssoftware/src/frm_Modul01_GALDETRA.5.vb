@@ -308,6 +308,7 @@ Partial Public Class frm_Modul01_GALDETRA
         Call set_SelectedTreeNodeIntoInfoBoxes(Tree_VM.SelectedNode, txt_SrTyp, txt_Kopfform, txt_dSr, txt_lSr)
 
     End Sub
+    Private cNode As TreeNode
     Private Sub tree_VM_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tree_VM.MouseMove
         ' ###########################################################################################################################
         ' Funktion zur Handhzabung des Tooltips des Treeviews

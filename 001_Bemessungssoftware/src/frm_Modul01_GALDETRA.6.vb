@@ -6,10 +6,10 @@ Partial Public Class frm_Modul01_GALDETRA
         If chk_31.Checked Then
             ' txt_chk holds the option as the text "1" or "0".
             txt_chk.Text = "1"
-            FontSelectedControl(chk_31) = True
+            set_FontSelectedControl(chk_31, True)
         Else
             txt_chk.Text = "0"
-            FontSelectedControl(chk_31) = False
+            set_FontSelectedControl(chk_31, False)
         End If
 
         ' Runs on both check and uncheck, so any supplementary entry is discarded whenever the

@@ -63,10 +63,10 @@ Partial Public Class frm_Modul01_SOLLAVO
         txt_optHNN.Text = "opt26"
 
         '### Einlesen Ortliste für alle Standorte
-        ListeStandortSituation(0) = ItemListForComboBox("01cbox-0")
-        ListeStandortSituation(1) = ItemListForComboBox("01cbox-1")
-        ListeStandortSituation(2) = ItemListForComboBox("01cbox-2")
-        ListeStandortSituation(3) = ItemListForComboBox("01cbox-3")
+        ListeStandortSituation(0) = get_ItemListForComboBox("01cbox-0")
+        ListeStandortSituation(1) = get_ItemListForComboBox("01cbox-1")
+        ListeStandortSituation(2) = get_ItemListForComboBox("01cbox-2")
+        ListeStandortSituation(3) = get_ItemListForComboBox("01cbox-3")
 
         '### Optionsbutton 24 (Windlastzone)
         For Each Ctrl As Control In grp24.Controls
@@ -237,7 +237,7 @@ Partial Public Class frm_Modul01_SOLLAVO
                 Dim Chk As Boolean
                 Dim BTN As Button = ColOfPanelButtons(I)
                 If BTN.Name = CurBTN.Name Then Chk = True Else Chk = False
-                FontSelectedControl(BTN) = Chk
+                set_FontSelectedControl(BTN, Chk)
             Next
 
             ' The panel number comes from the last two characters of the button name, so "btn_P05"
@@ -311,7 +311,7 @@ Partial Public Class frm_Modul01_SOLLAVO
                     NachweisM01.VarId = 0
                 Else
                     '.####### Variable Nachweise
-                    NachweisM01.VarId = Val(SelectedRadioButton(P05).Tag)
+                    NachweisM01.VarId = Val(get_SelectedRadioButton(P05).Tag)
                 End If
 
                 ' Tree_VM must have a selected node here, or this line throws.
@@ -371,7 +371,7 @@ Partial Public Class frm_Modul01_SOLLAVO
 
             ' An empty field gives Val 0, so HuNN1000 is True.
             If Val(txt_HueNN.Text) > 1000 Then Eingabe.HuNN1000 = False Else Eingabe.HuNN1000 = True
-            Eingabe.WLZ = Val(SelectedRadioButton(grp24).Tag)
+            Eingabe.WLZ = Val(get_SelectedRadioButton(grp24).Tag)
 
             ' A wind pressure entered by the user counts only in zone 0. All other zones pass 0.
             If opt_WLZ0.Checked Then
@@ -435,14 +435,14 @@ Partial Public Class frm_Modul01_SOLLAVO
             If opt_Mat1GL.Checked Then
                 Eingabe.MatGLisNH = True
                 Eingabe.MatName = opt_Mat1GL.Text
-                MatIndexGL = SelectedRadioButton(P_GL_NH).Tag
+                MatIndexGL = get_SelectedRadioButton(P_GL_NH).Tag
                 Eingabe.bGL = Val(txt_bGL.Text)
                 Eingabe.hGL = Val(txt_hGL.Text)
                 Eingabe.MatIndexGL = 5
             ElseIf opt_Mat2GL.Checked Then
                 Eingabe.MatGLisNH = False
                 Eingabe.MatName = opt_Mat2GL.Text
-                MatIndexGL = SelectedRadioButton(P_GL_OSB).Tag
+                MatIndexGL = get_SelectedRadioButton(P_GL_OSB).Tag
                 Eingabe.bGL = 20
                 ' For board material the width is fixed at 20 and the height is the Tag divided by
                 ' 10. For example, Tag "220" gives 22.
@@ -451,7 +451,7 @@ Partial Public Class frm_Modul01_SOLLAVO
             Else
                 Eingabe.MatGLisNH = False
                 Eingabe.MatName = opt_Mat2GL.Text
-                MatIndexGL = SelectedRadioButton(P_GL_P7).Tag
+                MatIndexGL = get_SelectedRadioButton(P_GL_P7).Tag
                 Eingabe.bGL = 20
                 Eingabe.hGL = Val(MatIndexGL) / 10
                 Eingabe.MatIndexGL = 190
@@ -490,7 +490,7 @@ Partial Public Class frm_Modul01_SOLLAVO
         NachweisM01.Berechnung.Schnee.A = Val(txt_HueNN.Text)
 
         ' The snow zone is the Tag of the checked snow-load option.
-        NachweisM01.Berechnung.Schnee.Zone = SelectedRadioButton(grp32).Tag
+        NachweisM01.Berechnung.Schnee.Zone = get_SelectedRadioButton(grp32).Tag
 
         '### Berechnung Schneelast mit DIN 1055-T5 / 2005
         get_Schneelast_DIN1055T5_2005(NachweisM01.Berechnung.Schnee)
@@ -544,7 +544,7 @@ Partial Public Class frm_Modul01_SOLLAVO
                 txt_qWind.Enabled = False
                 txt_qWind.Text = ""
                 txt_qWind.MustInput = False
-                ListContent(dd_Standort) = ListeStandortSituation(CInt(RBTN.Tag) - 1) & "0"
+                set_ListContent(dd_Standort, ListeStandortSituation(CInt(RBTN.Tag) - 1) & "0")
             End If
 
             If Not opt_WLZ0.Checked Then

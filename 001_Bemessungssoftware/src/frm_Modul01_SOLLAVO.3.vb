@@ -333,6 +333,7 @@ Partial Public Class frm_Modul01_SOLLAVO
 
     End Sub
 
+    Private curNode As TreeNode
     Private Sub tree_VM_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Tree_VM.MouseMove
 
         Dim x As Integer
@@ -532,7 +533,7 @@ Partial Public Class frm_Modul01_SOLLAVO
 
                             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-                            NachweisM01.Eingabe = get_EingabeParameter()
+                            NachweisM01.Eingabe = EingabeParameter()
 
                             Call Nachweis_M01_ForAllScrews(NachweisM01, "")
 

@@ -14,11 +14,11 @@ Partial Public Class frm_Modul01_SOLLAVO
         Else
             Gelaendekategorie = 3
         End If
-        Dim Windzone As Integer = CInt(Val(Mod_RadioButtonsVerwalten.SelectedRadioButton(grp24).Tag))
+        Dim Windzone As Integer = CInt(Val(Mod_RadioButtonsVerwalten.get_SelectedRadioButton(grp24).Tag))
         ' +1 makes the site index one-based; culture formatting may give a comma, which is then
         ' replaced.
         txt_qWind.Text = AllgemeineRoutinen.AllgemeineRoutinenClass.KommaInPunkt( _
-             Mod_Statik_DIN1055_T4.Geschwindigkeitsdruck(Windzone, dd_Standort.SelectedIndex + 1, Gelaendekategorie).ToString("0.00"))
+             Mod_Statik_DIN1055_T4.get_Geschwindigkeitsdruck(Windzone, dd_Standort.SelectedIndex + 1, Gelaendekategorie).ToString("0.00"))
     End Sub
 
 End Class

@@ -11,7 +11,7 @@ Partial Public Class frm_Modul03
         Dim CurRadioBtoon As RadioButton
 
 
-        Select Case ProgrammCreator
+        Select Case FIRM
             Case "SOLLAVO"
             Case "TORDETRO"
         End Select

@@ -330,7 +330,7 @@ Partial Public Class frm_Modul03_PRIROTO
                 'Wenn die Eingaben noch nicht berechnet wurden
                 If CalculationDone = False Then
                     Me.Cursor = Cursors.WaitCursor
-                    NachweisM03 = Me.EingabeParameter
+                    NachweisM03 = Me.get_EingabeParameter
                     ' The check runs on the parameters read from the inputs at this moment.
                     Call Nachweis_M03_ForAllScrews(NachweisM03)
                     CalculationDone = True
@@ -342,7 +342,7 @@ Partial Public Class frm_Modul03_PRIROTO
             ElseIf CurPanelNr = 6 Then
                 If CalculationDone = False Then
                     Me.Cursor = Cursors.WaitCursor
-                    NachweisM03 = Me.EingabeParameter
+                    NachweisM03 = Me.get_EingabeParameter
                     Call Nachweis_M03_ForAllScrews(NachweisM03)
                     CalculationDone = True
                     Me.Cursor = Cursors.Default

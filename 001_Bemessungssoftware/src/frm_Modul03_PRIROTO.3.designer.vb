@@ -345,7 +345,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_b.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_b.Format = Nothing
         Me.txt_b.GrpIndex = 7
-        Me.txt_b.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_b.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_b.Linked = Nothing
         Me.txt_b.Location = New System.Drawing.Point(205, 145)
         Me.txt_b.MaxDef = 9999.9R
@@ -403,7 +403,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_VMGeo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_VMGeo.Format = Nothing
         Me.txt_VMGeo.GrpIndex = 7
-        Me.txt_VMGeo.InputTyp = MyControls.MyTextBox.Inputtyp.Manuell
+        Me.txt_VMGeo.InputTyp = MyControls.MyTextBox.InputTypen.Manuell
         Me.txt_VMGeo.Linked = Nothing
         Me.txt_VMGeo.Location = New System.Drawing.Point(320, 185)
         Me.txt_VMGeo.MaxDef = 0R
@@ -455,7 +455,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_TFKKopf.ErrorNr = 0
         Me.txt_TFKKopf.Format = "0"
         Me.txt_TFKKopf.GrpIndex = 7
-        Me.txt_TFKKopf.InputTyp = MyControls.MyTextBox.Inputtyp.Manuell
+        Me.txt_TFKKopf.InputTyp = MyControls.MyTextBox.InputTypen.Manuell
         Me.txt_TFKKopf.Linked = Nothing
         Me.txt_TFKKopf.Location = New System.Drawing.Point(590, 110)
         Me.txt_TFKKopf.MaxDef = 3.0R
@@ -496,7 +496,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_TFKSchaft.ErrorNr = 0
         Me.txt_TFKSchaft.Format = "0"
         Me.txt_TFKSchaft.GrpIndex = 7
-        Me.txt_TFKSchaft.InputTyp = MyControls.MyTextBox.Inputtyp.Manuell
+        Me.txt_TFKSchaft.InputTyp = MyControls.MyTextBox.InputTypen.Manuell
         Me.txt_TFKSchaft.Linked = Nothing
         Me.txt_TFKSchaft.Location = New System.Drawing.Point(590, 80)
         Me.txt_TFKSchaft.MaxDef = 3.0R
@@ -529,7 +529,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_fuk.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_fuk.Format = "0"
         Me.txt_fuk.GrpIndex = 7
-        Me.txt_fuk.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_fuk.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_fuk.Linked = Nothing
         Me.txt_fuk.Location = New System.Drawing.Point(525, 55)
         Me.txt_fuk.MaxDef = 99999.0R
@@ -587,7 +587,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_ls.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_ls.Format = "0.0"
         Me.txt_ls.GrpIndex = 7
-        Me.txt_ls.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_ls.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_ls.Linked = Nothing
         Me.txt_ls.Location = New System.Drawing.Point(205, 115)
         Me.txt_ls.MaxDef = 9999.9R
@@ -645,7 +645,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_dk.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_dk.Format = "0.0"
         Me.txt_dk.GrpIndex = 7
-        Me.txt_dk.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_dk.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_dk.Linked = Nothing
         Me.txt_dk.Location = New System.Drawing.Point(205, 85)
         Me.txt_dk.MaxDef = 999.9R
@@ -703,7 +703,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_d1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_d1.Format = "0.0"
         Me.txt_d1.GrpIndex = 7
-        Me.txt_d1.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_d1.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_d1.Linked = Nothing
         Me.txt_d1.Location = New System.Drawing.Point(205, 55)
         Me.txt_d1.MaxDef = 8.0R
@@ -761,7 +761,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_Bez.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_Bez.Format = "0"
         Me.txt_Bez.GrpIndex = 7
-        Me.txt_Bez.InputTyp = MyControls.MyTextBox.Inputtyp.LogikStufe
+        Me.txt_Bez.InputTyp = MyControls.MyTextBox.InputTypen.LogikStufe
         Me.txt_Bez.Linked = Nothing
         Me.txt_Bez.Location = New System.Drawing.Point(205, 25)
         Me.txt_Bez.MaxDef = 0R
@@ -945,7 +945,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_lSr.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_lSr.Format = Nothing
         Me.txt_lSr.GrpIndex = 0
-        Me.txt_lSr.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_lSr.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_lSr.Linked = Nothing
         Me.txt_lSr.Location = New System.Drawing.Point(385, 195)
         Me.txt_lSr.MaxDef = 0R
@@ -967,7 +967,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_dSr.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_dSr.Format = Nothing
         Me.txt_dSr.GrpIndex = 0
-        Me.txt_dSr.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_dSr.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_dSr.Linked = Nothing
         Me.txt_dSr.Location = New System.Drawing.Point(385, 140)
         Me.txt_dSr.MaxDef = 0R
@@ -989,7 +989,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_Kopfform.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_Kopfform.Format = Nothing
         Me.txt_Kopfform.GrpIndex = 0
-        Me.txt_Kopfform.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_Kopfform.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_Kopfform.Linked = Nothing
         Me.txt_Kopfform.Location = New System.Drawing.Point(385, 85)
         Me.txt_Kopfform.MaxDef = 0R
@@ -1011,7 +1011,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_SrTyp.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_SrTyp.Format = Nothing
         Me.txt_SrTyp.GrpIndex = 0
-        Me.txt_SrTyp.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_SrTyp.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_SrTyp.Linked = Nothing
         Me.txt_SrTyp.Location = New System.Drawing.Point(385, 30)
         Me.txt_SrTyp.MaxDef = 0R
@@ -1107,7 +1107,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_N_d.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_N_d.Format = Nothing
         Me.txt_N_d.GrpIndex = 0
-        Me.txt_N_d.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_N_d.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_N_d.Linked = Nothing
         Me.txt_N_d.Location = New System.Drawing.Point(540, 28)
         Me.txt_N_d.MaxDef = 0R
@@ -1165,7 +1165,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_ALFA_XY.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_ALFA_XY.Format = Nothing
         Me.txt_ALFA_XY.GrpIndex = 0
-        Me.txt_ALFA_XY.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_ALFA_XY.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_ALFA_XY.Linked = Nothing
         Me.txt_ALFA_XY.Location = New System.Drawing.Point(215, 55)
         Me.txt_ALFA_XY.MaxDef = 0R
@@ -1223,7 +1223,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_V_d.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_V_d.Format = Nothing
         Me.txt_V_d.GrpIndex = 0
-        Me.txt_V_d.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_V_d.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_V_d.Linked = Nothing
         Me.txt_V_d.Location = New System.Drawing.Point(216, 28)
         Me.txt_V_d.MaxDef = 0R
@@ -1295,7 +1295,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_LED.ErrorNr = 0
         Me.txt_LED.Format = Nothing
         Me.txt_LED.GrpIndex = 0
-        Me.txt_LED.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_LED.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_LED.Linked = Nothing
         Me.txt_LED.Location = New System.Drawing.Point(232, 128)
         Me.txt_LED.MaxDef = 0R
@@ -1390,7 +1390,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_NKL.ErrorNr = 0
         Me.txt_NKL.Format = Nothing
         Me.txt_NKL.GrpIndex = 0
-        Me.txt_NKL.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_NKL.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_NKL.Linked = Nothing
         Me.txt_NKL.Location = New System.Drawing.Point(240, 128)
         Me.txt_NKL.MaxDef = 0R
@@ -1524,7 +1524,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_starr.ErrorNr = 0
         Me.txt_starr.Format = Nothing
         Me.txt_starr.GrpIndex = 0
-        Me.txt_starr.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_starr.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_starr.Linked = Nothing
         Me.txt_starr.Location = New System.Drawing.Point(5, 165)
         Me.txt_starr.MaxDef = 0R
@@ -1567,7 +1567,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_t3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_t3.Format = Nothing
         Me.txt_t3.GrpIndex = 0
-        Me.txt_t3.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_t3.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_t3.Linked = Nothing
         Me.txt_t3.Location = New System.Drawing.Point(216, 140)
         Me.txt_t3.MaxDef = 0R
@@ -1624,7 +1624,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_FKLBauteil3.ErrorNr = 0
         Me.txt_FKLBauteil3.Format = Nothing
         Me.txt_FKLBauteil3.GrpIndex = 0
-        Me.txt_FKLBauteil3.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_FKLBauteil3.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_FKLBauteil3.Linked = Nothing
         Me.txt_FKLBauteil3.Location = New System.Drawing.Point(268, 80)
         Me.txt_FKLBauteil3.MaxDef = 0R
@@ -1645,7 +1645,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_MatBauteil3.ErrorNr = 0
         Me.txt_MatBauteil3.Format = Nothing
         Me.txt_MatBauteil3.GrpIndex = 0
-        Me.txt_MatBauteil3.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_MatBauteil3.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_MatBauteil3.Linked = Nothing
         Me.txt_MatBauteil3.Location = New System.Drawing.Point(268, 24)
         Me.txt_MatBauteil3.MaxDef = 0R
@@ -1725,7 +1725,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_chk21.ErrorNr = 0
         Me.txt_chk21.Format = Nothing
         Me.txt_chk21.GrpIndex = 0
-        Me.txt_chk21.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_chk21.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_chk21.Linked = Nothing
         Me.txt_chk21.Location = New System.Drawing.Point(245, 8)
         Me.txt_chk21.MaxDef = 0R
@@ -1770,7 +1770,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_ALFA1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_ALFA1.Format = Nothing
         Me.txt_ALFA1.GrpIndex = 0
-        Me.txt_ALFA1.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_ALFA1.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_ALFA1.Linked = Nothing
         Me.txt_ALFA1.Location = New System.Drawing.Point(220, 16)
         Me.txt_ALFA1.MaxDef = 0R
@@ -1890,7 +1890,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_tSt.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_tSt.Format = Nothing
         Me.txt_tSt.GrpIndex = 0
-        Me.txt_tSt.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_tSt.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_tSt.Linked = Nothing
         Me.txt_tSt.Location = New System.Drawing.Point(220, 90)
         Me.txt_tSt.MaxDef = 0R
@@ -1946,7 +1946,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_Stahlguete.ErrorNr = 0
         Me.txt_Stahlguete.Format = Nothing
         Me.txt_Stahlguete.GrpIndex = 0
-        Me.txt_Stahlguete.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_Stahlguete.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_Stahlguete.Linked = Nothing
         Me.txt_Stahlguete.Location = New System.Drawing.Point(260, 130)
         Me.txt_Stahlguete.MaxDef = 0R
@@ -2012,7 +2012,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_t2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_t2.Format = Nothing
         Me.txt_t2.GrpIndex = 0
-        Me.txt_t2.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_t2.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_t2.Linked = Nothing
         Me.txt_t2.Location = New System.Drawing.Point(217, 148)
         Me.txt_t2.MaxDef = 0R
@@ -2069,7 +2069,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_FKLBauteil2.ErrorNr = 0
         Me.txt_FKLBauteil2.Format = Nothing
         Me.txt_FKLBauteil2.GrpIndex = 0
-        Me.txt_FKLBauteil2.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_FKLBauteil2.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_FKLBauteil2.Linked = Nothing
         Me.txt_FKLBauteil2.Location = New System.Drawing.Point(268, 80)
         Me.txt_FKLBauteil2.MaxDef = 0R
@@ -2091,7 +2091,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_MatBauteil2.ErrorNr = 0
         Me.txt_MatBauteil2.Format = Nothing
         Me.txt_MatBauteil2.GrpIndex = 0
-        Me.txt_MatBauteil2.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_MatBauteil2.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_MatBauteil2.Linked = Nothing
         Me.txt_MatBauteil2.Location = New System.Drawing.Point(268, 24)
         Me.txt_MatBauteil2.MaxDef = 0R
@@ -2193,7 +2193,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_t1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_t1.Format = Nothing
         Me.txt_t1.GrpIndex = 0
-        Me.txt_t1.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_t1.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_t1.Linked = Nothing
         Me.txt_t1.Location = New System.Drawing.Point(217, 148)
         Me.txt_t1.MaxDef = 0R
@@ -2250,7 +2250,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_FKLBauteil1.ErrorNr = 0
         Me.txt_FKLBauteil1.Format = Nothing
         Me.txt_FKLBauteil1.GrpIndex = 0
-        Me.txt_FKLBauteil1.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_FKLBauteil1.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_FKLBauteil1.Linked = Nothing
         Me.txt_FKLBauteil1.Location = New System.Drawing.Point(268, 80)
         Me.txt_FKLBauteil1.MaxDef = 0R
@@ -2272,7 +2272,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_MatBauteil1.ErrorNr = 0
         Me.txt_MatBauteil1.Format = Nothing
         Me.txt_MatBauteil1.GrpIndex = 0
-        Me.txt_MatBauteil1.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_MatBauteil1.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_MatBauteil1.Linked = Nothing
         Me.txt_MatBauteil1.Location = New System.Drawing.Point(268, 24)
         Me.txt_MatBauteil1.MaxDef = 0R
@@ -2360,7 +2360,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_Klammer.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_Klammer.Format = Nothing
         Me.txt_Klammer.GrpIndex = 0
-        Me.txt_Klammer.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_Klammer.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_Klammer.Linked = Nothing
         Me.txt_Klammer.Location = New System.Drawing.Point(260, 5)
         Me.txt_Klammer.MaxDef = 0R
@@ -2439,7 +2439,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_ZS.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_ZS.Format = Nothing
         Me.txt_ZS.GrpIndex = 0
-        Me.txt_ZS.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_ZS.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_ZS.Linked = Nothing
         Me.txt_ZS.Location = New System.Drawing.Point(260, 5)
         Me.txt_ZS.MaxDef = 0R
@@ -2484,7 +2484,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_Scherfugen.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_Scherfugen.Format = Nothing
         Me.txt_Scherfugen.GrpIndex = 0
-        Me.txt_Scherfugen.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_Scherfugen.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_Scherfugen.Linked = Nothing
         Me.txt_Scherfugen.Location = New System.Drawing.Point(260, 5)
         Me.txt_Scherfugen.MaxDef = 0R
@@ -2550,7 +2550,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_BetaSr.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_BetaSr.Format = Nothing
         Me.txt_BetaSr.GrpIndex = 0
-        Me.txt_BetaSr.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_BetaSr.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_BetaSr.Linked = Nothing
         Me.txt_BetaSr.Location = New System.Drawing.Point(215, 110)
         Me.txt_BetaSr.MaxDef = 0R
@@ -2608,7 +2608,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_sVM.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_sVM.Format = Nothing
         Me.txt_sVM.GrpIndex = 0
-        Me.txt_sVM.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_sVM.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_sVM.Linked = Nothing
         Me.txt_sVM.Location = New System.Drawing.Point(215, 75)
         Me.txt_sVM.MaxDef = 0R
@@ -2666,7 +2666,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_Vorgebohrt.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_Vorgebohrt.Format = Nothing
         Me.txt_Vorgebohrt.GrpIndex = 0
-        Me.txt_Vorgebohrt.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_Vorgebohrt.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_Vorgebohrt.Linked = Nothing
         Me.txt_Vorgebohrt.Location = New System.Drawing.Point(260, 5)
         Me.txt_Vorgebohrt.MaxDef = 0R
@@ -2759,7 +2759,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_Schichtfolge.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_Schichtfolge.Format = Nothing
         Me.txt_Schichtfolge.GrpIndex = 0
-        Me.txt_Schichtfolge.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_Schichtfolge.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_Schichtfolge.Linked = Nothing
         Me.txt_Schichtfolge.Location = New System.Drawing.Point(255, 5)
         Me.txt_Schichtfolge.MaxDef = 0R
@@ -2826,7 +2826,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Me.txt_Schnittigkeit.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_Schnittigkeit.Format = Nothing
         Me.txt_Schnittigkeit.GrpIndex = 0
-        Me.txt_Schnittigkeit.InputTyp = MyControls.MyTextBox.Inputtyp.Zahleneingabe_nur_Positiv
+        Me.txt_Schnittigkeit.InputTyp = MyControls.MyTextBox.InputTypen.Zahleneingabe_nur_Positiv
         Me.txt_Schnittigkeit.Linked = Nothing
         Me.txt_Schnittigkeit.Location = New System.Drawing.Point(260, 5)
         Me.txt_Schnittigkeit.MaxDef = 0R

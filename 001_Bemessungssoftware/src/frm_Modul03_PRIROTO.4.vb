@@ -246,7 +246,7 @@ Partial Public Class frm_Modul03_PRIROTO
                 End If
             End If
 
-            If curTBox.InputTyp = TextInputType.DoubleType Then
+            If curTBox.InputTyp = EINGABE_ZAHL Then
 
                 ' A box whose member group is hidden by the current layout is cleared if invalid,
                 ' so it does not block its group. opt13 hides the txt_tSt group, and opt14 hides

@@ -202,7 +202,7 @@ Partial Public Class frm_Modul03_SOLLAVO
 
     If Mod_FormInitialisierung.CheckCurrentTextBox Then
 
-      If CurTBox.InputTyp = TypeDesTextBoxes.InputFelder Then
+      If CurTBox.InputTyp = EINGABE_ZAHL Then
 
         If CurTBox.Name = "txt_V_d" Or CurTBox.Name = "txt_N_d" Then
 

@@ -374,7 +374,7 @@ Partial Public Class frm_Modul03_SOLLAVO
         get_EingabeParameter.Connection.Holz1.MatProp.Material.IndexTabM1 = get_MaterialListIndex(CType(Me.dd_MatBauteil1.SelectedItem, System.String)).IndexTabM1
         get_EingabeParameter.Connection.Holz1.MatProp.Material.HWS = get_MaterialListIndex(CType(Me.dd_MatBauteil1.SelectedItem, System.String)).HWS
         ' Requires a selection in dd_FKLBauteil1 whose index exists in Liste1FKL.
-        get_EingabeParameter.Connection.Holz1.MatProp.FKL.Index = CType(Liste1FKL(Me.dd_FKLBauteil1.SelectedIndex), FKLindex).Index
+        get_EingabeParameter.Connection.Holz1.MatProp.FKL.Index = CType(Liste1FKL(Me.dd_FKLBauteil1.SelectedIndex), PrivateListeFKLn).Index
         get_EingabeParameter.Connection.Holz1.MatProp.Material.Index = get_MaterialListIndex(CType(Me.dd_MatBauteil1.SelectedItem, System.String)).Index
         get_EingabeParameter.Connection.Holz1.t = Val(txt_t1.Text)
         get_EingabeParameter.Connection.Holz1.HolzSpalten.SpaltGefahr = get_MaterialListIndex(CType(Me.dd_MatBauteil1.SelectedItem, System.String)).Spaltgefahr
@@ -404,7 +404,7 @@ Partial Public Class frm_Modul03_SOLLAVO
         get_EingabeParameter.Connection.Holz2.MatProp.Material.IndexTabM1 = get_MaterialListIndex(CType(Me.dd_MatBauteil2.SelectedItem, System.String)).IndexTabM1
         get_EingabeParameter.Connection.Holz2.MatProp.Material.HWS = get_MaterialListIndex(CType(Me.dd_MatBauteil2.SelectedItem, System.String)).HWS
         ' Requires a selection in dd_FKLBauteil2 whose index exists in Liste2FKL.
-        get_EingabeParameter.Connection.Holz2.MatProp.FKL.Index = CType(Liste2FKL(Me.dd_FKLBauteil2.SelectedIndex), FKLindex).Index
+        get_EingabeParameter.Connection.Holz2.MatProp.FKL.Index = CType(Liste2FKL(Me.dd_FKLBauteil2.SelectedIndex), PrivateListeFKLn).Index
         get_EingabeParameter.Connection.Holz2.MatProp.Material.Index = get_MaterialListIndex(CType(Me.dd_MatBauteil2.SelectedItem, System.String)).Index
         get_EingabeParameter.Connection.Holz2.t = Val(txt_t2.Text)
         get_EingabeParameter.Connection.Holz2.HolzSpalten.SpaltGefahr = get_MaterialListIndex(CType(Me.dd_MatBauteil2.SelectedItem, System.String)).Spaltgefahr

@@ -10,6 +10,8 @@ Public Class frm_Modul09_SOLLAVO
     Private NachweisM09 As Mod_StatikM09_Berechnung.Statik_M09
     Private ColOfMyControlInM09 As New ArrayList
     Private NameOfCurTBox As String
+    Private Const intImageIndex_IsOK As Integer = 0
+    Private Const intImageIndex_NotOK As Integer = 1
     Private CurPanelNr As Integer
     Private CalculationDone As Boolean = False
 

@@ -61,8 +61,8 @@ Public Class frm_Modul10_SOLLAVO
         ListeMaterialItialisieren(dd_MatTraeger, "Modul10")
 
         'ComboBox mit der Liste der Anschlussverbindungsmittel übergeben
-        ListeAnschlussVM(0) = ItemListForComboBox("10cbox21-0")
-        ListeAnschlussVM(1) = ItemListForComboBox("10cbox21-1")
+        ListeAnschlussVM(0) = get_ItemListForComboBox("10cbox21-0")
+        ListeAnschlussVM(1) = get_ItemListForComboBox("10cbox21-1")
         Call set_ListContent(dd_VM, ListeAnschlussVM(0) & "0")
 
 
@@ -738,7 +738,7 @@ Public Class frm_Modul10_SOLLAVO
         Dim SearchF = "SELECT TextCode FROM Tab_TextCodeForOutput WHERE TextKey='M10-D-DIN1052-08';"
 
         'Setzen der Schrift und anderer Randbedingungen
-        TextDatatable = MyDBCom.DBCommands.getDataTableFromDB(SearchF, frmMainMDI.DBCom.ConProgrDB)
+        TextDatatable = MyDBCom.DBCommands.getDataTableFromDB(SearchF, DBCom.ConProgrDB)
 
         ' The query must return at least one row for this key.
         TextRow = TextDatatable.Rows(0)

@@ -510,6 +510,7 @@ Partial Public Class frm_Modul14_SOLLAVO
             PicSystemImage.Invalidate()
         End If
     End Sub
+    Private n As TreeNode
     Private Sub tree_VM_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tree_VM.MouseMove
 
         ' n caches the last node under the pointer, so the tooltip changes only when the pointer

@@ -1,5 +1,5 @@
 Imports BemessungsSoftware.frm_comWarning
-Imports System.Data.OleDb
+Imports OleDb
 Imports TXTextControl
 
 

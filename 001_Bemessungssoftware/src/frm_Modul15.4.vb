@@ -80,7 +80,7 @@ Partial Public Class frm_Modul15
 
         If CheckCurrentTextBox Then
 
-            If CurTBox.InputTyp = eInputTyp.InputTyp_Double Then
+            If CurTBox.InputTyp = EINGABE_ZAHL Then
             End If
 
             If CurTBox.Name = "txt_Kopfform" Then
@@ -98,7 +98,7 @@ Partial Public Class frm_Modul15
                     (txt_lSr.Text = "")) Then
 
                 Dim NodeToBeSelected As TreeNode
-                NodeToBeSelected = TreeNodeToBeSelected(Tree_VM, txt_SrTyp, txt_Kopfform, txt_dSr, txt_lSr)
+                NodeToBeSelected = get_TreeNodeToBeSelected(Tree_VM, txt_SrTyp, txt_Kopfform, txt_dSr, txt_lSr)
 
                 If Not IsNothing(NodeToBeSelected) Then
                     get_EingabeParameter()

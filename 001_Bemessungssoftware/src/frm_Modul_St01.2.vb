@@ -102,10 +102,10 @@ Partial Public Class frm_Modul_St01
         '******************************************************
         'Windzone
         '------------------------------------------------------------------
-        ListeStandortSituation(0) = ItemListForComboBox("01cbox-0")
-        ListeStandortSituation(1) = ItemListForComboBox("01cbox-1")
-        ListeStandortSituation(2) = ItemListForComboBox("01cbox-2")
-        ListeStandortSituation(3) = ItemListForComboBox("01cbox-3")
+        ListeStandortSituation(0) = get_ItemListForComboBox("01cbox-0")
+        ListeStandortSituation(1) = get_ItemListForComboBox("01cbox-1")
+        ListeStandortSituation(2) = get_ItemListForComboBox("01cbox-2")
+        ListeStandortSituation(3) = get_ItemListForComboBox("01cbox-3")
         For Each CurControl In grp22.Controls
             If TypeOf (CurControl) Is Windows.Forms.RadioButton Then
                 CurRadioButton = CType(CurControl, Windows.Forms.RadioButton)
@@ -114,7 +114,7 @@ Partial Public Class frm_Modul_St01
         Next
         opt_WLZ1.Checked = True : txt_optWLZ.Text = "opt_WLZ1"
         ' The default location list belongs to zone 1, matching opt_WLZ1.
-        ListContent(dd_Standort) = ListeStandortSituation(0) & "0"
+        set_ListContent(dd_Standort, ListeStandortSituation(0) & "0")
 
 
         '******************************************************
@@ -558,7 +558,7 @@ Partial Public Class frm_Modul_St01
                 dd_Standort.Enabled = True : txt_qWind.Enabled = False
                 txt_qWind.MustInput = False
                 ' Tags 1 to 4 select ListeStandortSituation(0..3).
-                ListContent(dd_Standort) = ListeStandortSituation(CInt(CurRadio.Tag) - 1) & "0"
+                set_ListContent(dd_Standort, ListeStandortSituation(CInt(CurRadio.Tag) - 1) & "0")
                 qWind_schreiben()
             End If
 

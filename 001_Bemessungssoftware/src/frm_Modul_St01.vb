@@ -4,7 +4,7 @@ Imports MatVekAlgebra.DoubleLinearAlgebra
 Imports MatVekAlgebra.IntegerLinearAlgebra
 Imports System.Math
 Imports StatCalc = Mod_StatikSt01_Berechnung.StatCalcSt01
-Imports StatPara = Mod_StatikSt01_Berechnung.StatikParaSt01
+Imports StatPara = Bemessungssoftware.Mod_StatikSt01_Berechnung.StatikParaSt01
 Imports modStatikJB = Mod_JB_BerechnungsFunktionen
 Imports AnalFunkTypes = Mod_StatikSt01_Berechnung.AnalFunkTypes
 

@@ -3,13 +3,13 @@ Option Explicit On
 Module Mod_DB_Commands
     '------------------------------------------------- Datenbankvariablen -------------------------------------------------'
     ' Defintion der benötigen OleDb Datenbank - Connections
-    Public ConProgrDB As System.Data.OleDb.OleDbConnection
-    Public ConProjectDB As System.Data.OleDb.OleDbConnection
-    Public ConNormDB As System.Data.OleDb.OleDbConnection
-    Public ConNormLastannahmenDB As System.Data.OleDb.OleDbConnection
-    Public ConVM_DB As System.Data.OleDb.OleDbConnection
-    Public ConMaste_DB As System.Data.OleDb.OleDbConnection
-    Public ConTemplate_DB As System.Data.OleDb.OleDbConnection
+    Public ConProgrDB As OleDb.OleDbConnection
+    Public ConProjectDB As OleDb.OleDbConnection
+    Public ConNormDB As OleDb.OleDbConnection
+    Public ConNormLastannahmenDB As OleDb.OleDbConnection
+    Public ConVM_DB As OleDb.OleDbConnection
+    Public ConMaste_DB As OleDb.OleDbConnection
+    Public ConTemplate_DB As OleDb.OleDbConnection
     ' Temporäre Variablen für die Übergabewerte aus Datenbanken
     Public Tab_Module As System.Data.DataTable
 
@@ -33,10 +33,10 @@ Module Mod_DB_Commands
     Public Sub ProgrammDatenbankenInitialisieren()
         Dim ConString As String
         ConString = "Data Source=" & MyPath & "struc_db" & DateiEndungProgrammDB & ";" & DB_PROVIDER & ";Jet OLEDB:Database Password=<PROGRAM_DB_PASSWORD>"
-        ConProgrDB = New System.Data.OleDb.OleDbConnection(ConString)
+        ConProgrDB = New OleDb.OleDbConnection(ConString)
         ' The template database is opened without a password, unlike the program database.
         ConString = "Data Source=" & MyPath & "file_temp" & DateiEndungProgrammDB & ";" & DB_PROVIDER
-        ConTemplate_DB = New System.Data.OleDb.OleDbConnection(ConString)
+        ConTemplate_DB = New OleDb.OleDbConnection(ConString)
 
         ' CurMasterDB is fixed here, so the Select below always takes the GALDETRA branch.
         Dim CurMasterDB As String = "GALDETRA"
@@ -52,12 +52,12 @@ Module Mod_DB_Commands
             ' Only this case also sets ConMaste_DB; every other case leaves it unchanged.
             Case "MIVEDOR"
                 ConString = "Data Source=" & MyPath & "DIN48351" & DateiEndungProgrammDB & ";" & DB_PROVIDER
-                ConMaste_DB = New System.Data.OleDb.OleDbConnection(ConString)
+                ConMaste_DB = New OleDb.OleDbConnection(ConString)
                 ConString = "Data Source=" & MyPath & "VM_I1_0_0" & DateiEndungProgrammDB & ";" & DB_PROVIDER
         End Select
         ' Built from whichever ConString the Select left behind, i.e. the last one assigned in the
         ' chosen case.
-        ConVM_DB = New System.Data.OleDb.OleDbConnection(ConString)
+        ConVM_DB = New OleDb.OleDbConnection(ConString)
     End Sub
 
 
@@ -69,7 +69,7 @@ Module Mod_DB_Commands
         Dim ConString As String
         ' DateiPfad is the full path of the project file including its extension, not a folder.
         ConString = "Data Source=" & DateiPfad & ";" & DB_PROVIDER
-        ConProjectDB = New System.Data.OleDb.OleDbConnection(ConString)
+        ConProjectDB = New OleDb.OleDbConnection(ConString)
     End Sub
 
 
@@ -77,11 +77,11 @@ Module Mod_DB_Commands
     '----------------------------- Datenbanktabelle aus einer Datenbank auslesen ----------------------------------'
     '------------------------------------------------------------------------------------------------------------------'
 
-    Public Function Abfrage_Tabelle(ByVal SelStr As String, ByVal DB_Con As System.Data.OleDb.OleDbConnection) As System.Data.DataTable
-        Dim CurDataAdapter As New System.Data.OleDb.OleDbDataAdapter
+    Public Function Abfrage_Tabelle(ByVal SelStr As String, ByVal DB_Con As OleDb.OleDbConnection) As System.Data.DataTable
+        Dim CurDataAdapter As New OleDb.OleDbDataAdapter
         Dim il As New System.Data.DataSet
         ' Connection& CommandObject für den Zugriff auf die Datenbank
-        Dim CommandSel As New System.Data.OleDb.OleDbCommand(SelStr)
+        Dim CommandSel As New OleDb.OleDbCommand(SelStr)
         CommandSel.Connection = DB_Con
         ' Abfrage des DataSets
         CurDataAdapter.SelectCommand = CommandSel
@@ -99,13 +99,13 @@ Module Mod_DB_Commands
     '------------------------------------------------------------------------------------------------------------------'
 
     Public Sub ProjektEigenschaftSetzen(ByVal CurPropertyName As String, ByVal CurPropertyVal As String)
-        Dim CurCommand As System.Data.OleDb.OleDbCommand
+        Dim CurCommand As OleDb.OleDbCommand
         Dim CurSqlStr As String
         ' OLE DB parameters are positional: the first value added fills Wert and the second fills
         ' ProjektEigenschaft. Swapping the two AddWithValue lines swaps them. If no row has this
         ' name, nothing is updated and no error is raised.
         CurSqlStr = "UPDATE Tab_ProjektEigenschaften SET Wert=? WHERE ProjektEigenschaft=?;"
-        CurCommand = New System.Data.OleDb.OleDbCommand(CurSqlStr, ConProjectDB)
+        CurCommand = New OleDb.OleDbCommand(CurSqlStr, ConProjectDB)
         ' Nothing is passed as an empty string, so no parameter ever gets Nothing.
         CurCommand.Parameters.AddWithValue("?", If(CurPropertyVal, ""))
         CurCommand.Parameters.AddWithValue("?", If(CurPropertyName, ""))
@@ -118,11 +118,11 @@ Module Mod_DB_Commands
     '------------------------------------------------------------------------------------------------------------------'
     '----------------------------- Neue Tabellenzeile in Access Datenbank anlegen ---------------------------------'
     '------------------------------------------------------------------------------------------------------------------'
-    Public Sub AddTableRow(ByVal KeyColumnName As String, ByVal NewKeyEntry As String, ByVal TableName As String, ByVal DB_Con As System.Data.OleDb.OleDbConnection)
+    Public Sub AddTableRow(ByVal KeyColumnName As String, ByVal NewKeyEntry As String, ByVal TableName As String, ByVal DB_Con As OleDb.OleDbConnection)
         ' SQL-Query zur Bestimmung der Komponenten berechnen 
-        Dim ilData As New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM " & TableName & ";", DB_Con)
+        Dim ilData As New OleDb.OleDbDataAdapter("SELECT * FROM " & TableName & ";", DB_Con)
         Dim ilDataSet As New System.Data.DataSet
-        Dim NewCommand As New System.Data.OleDb.OleDbCommand()
+        Dim NewCommand As New OleDb.OleDbCommand()
         NewCommand.Connection = DB_Con
         ' Table and column names are joined into the SQL text and only the key value is a
         ' parameter, so both names must be plain identifiers.
@@ -158,11 +158,11 @@ Module Mod_DB_Commands
     '------------------------------------------------------------------------------------------------------------------'
     '-------------------------------------------- Löschen einer Tabellenzeile in Access Datenbank anlegen -------------'
     '------------------------------------------------------------------------------------------------------------------'
-    Public Sub DelTableRow(ByVal KeyColumnName As String, ByVal SelKeyEntry As String, ByVal TableName As String, ByVal DB_Con As System.Data.OleDb.OleDbConnection)
+    Public Sub DelTableRow(ByVal KeyColumnName As String, ByVal SelKeyEntry As String, ByVal TableName As String, ByVal DB_Con As OleDb.OleDbConnection)
         ' SQL-Query zur Bestimmung der Komponenten berechnen 
-        Dim ilData As New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM " & TableName & ";", DB_Con)
+        Dim ilData As New OleDb.OleDbDataAdapter("SELECT * FROM " & TableName & ";", DB_Con)
         Dim ilDataSet As New System.Data.DataSet
-        Dim NewCommand As New System.Data.OleDb.OleDbCommand()
+        Dim NewCommand As New OleDb.OleDbCommand()
         NewCommand.Connection = DB_Con
         ' Deletes every row whose key equals SelKeyEntry, not just the first one.
         NewCommand.CommandText = "DELETE FROM " & TableName & " WHERE " & KeyColumnName & "=?;"
@@ -182,10 +182,10 @@ Module Mod_DB_Commands
         ' ***************************** Haupttabelle *****************************
         ' Verbindung zur Datenbank erstellen
         SelStr = "SELECT * FROM Tab_ProjektVerwaltung;"
-        Dim ilData2 As New System.Data.OleDb.OleDbDataAdapter(SelStr, ConProjectDB)
+        Dim ilData2 As New OleDb.OleDbDataAdapter(SelStr, ConProjectDB)
 
         '-- Projektverwaltung Position einfügen
-        Dim CurCommand As System.Data.OleDb.OleDbCommand
+        Dim CurCommand As OleDb.OleDbCommand
         Dim CurSqlStr As String
         ' The two status values are written into the SQL text rather than passed as parameters.
         ' Their string form must therefore be a valid SQL literal. The parameters below still
@@ -199,7 +199,7 @@ Module Mod_DB_Commands
             ", ErgebnisText=?" &
             " WHERE PositionName=?;"
 
-        CurCommand = New System.Data.OleDb.OleDbCommand(CurSqlStr, ConProjectDB)
+        CurCommand = New OleDb.OleDbCommand(CurSqlStr, ConProjectDB)
         CurCommand.Parameters.AddWithValue("?", If(CurProjData.CurPosProperties.ModulIndex, ""))
         CurCommand.Parameters.AddWithValue("?", If(CurProjData.CurPosProperties.Description, ""))
         CurCommand.Parameters.AddWithValue("?", If(CurProjData.CurPosProperties.ErgebnisText, ""))
@@ -214,10 +214,10 @@ Module Mod_DB_Commands
         ' ****************************** Position ********************************
         ' Verbindung zur Datenbank erstellen
         SelStr = "SELECT * FROM Tab_PosDaten;"
-        Dim ilData2 As New System.Data.OleDb.OleDbDataAdapter(SelStr, ConProjectDB)
+        Dim ilData2 As New OleDb.OleDbDataAdapter(SelStr, ConProjectDB)
 
         ' Erzeugen einer Kopplung über Command-Objekt zur Connection
-        Dim CurCommand As New System.Data.OleDb.OleDbCommand()
+        Dim CurCommand As New OleDb.OleDbCommand()
 
         '-- Text 10 einfügen
         Dim i As Integer
@@ -258,11 +258,11 @@ Module Mod_DB_Commands
     '-------------------------------- Position in Lastzusammenstellung ändern ---------------------------------------'
     '------------------------------------------------------------------------------------------------------------------'
 
-    Public Sub change_PosNameInLastzusammenstellung(ByVal CurLastData As PrivateLastzusammenstellungProperties, ByVal ConDB As System.Data.OleDb.OleDbConnection)
+    Public Sub change_PosNameInLastzusammenstellung(ByVal CurLastData As PrivateLastzusammenstellungProperties, ByVal ConDB As OleDb.OleDbConnection)
         Dim SelStr As String
         '-- Projektverwaltung Position einfügen !!!! Achtung verwendet NICHT ConProjectDB SONDERN ConDB zur Anpassung der Lastdatenbanken
         SelStr = "SELECT * FROM Tab_LastZusammenstellung;"
-        Dim ilData2 As New System.Data.OleDb.OleDbDataAdapter(SelStr, ConDB)
+        Dim ilData2 As New OleDb.OleDbDataAdapter(SelStr, ConDB)
 
 
         ' LastID is written into the SQL text. The three parameters fill ModulIndex, PositionName
@@ -273,9 +273,9 @@ Module Mod_DB_Commands
            ", Inhalt=?" &
            " WHERE LastID=" & CurLastData.LastID & ";"
         ' Erzeugen einer Kopplung über Command-Objekt zur Connection
-        Dim CurCommand As System.Data.OleDb.OleDbCommand
+        Dim CurCommand As OleDb.OleDbCommand
         ' Runs on the connection passed in, which may be a load database rather than ConProjectDB.
-        CurCommand = New System.Data.OleDb.OleDbCommand(SelStr, ConDB)
+        CurCommand = New OleDb.OleDbCommand(SelStr, ConDB)
         CurCommand.Parameters.AddWithValue("?", If(CurLastData.ModulIndex, ""))
         CurCommand.Parameters.AddWithValue("?", If(CurLastData.PostionName, ""))
         CurCommand.Parameters.AddWithValue("?", If(CurLastData.Inhalt, ""))
@@ -303,13 +303,13 @@ Module Mod_DB_Commands
         ' ***************************** Haupttabelle *****************************
         ' Verbindung zur Datenbank erstellen
         SelStr = "SELECT * FROM Tab_ProjektVerwaltung;"
-        Dim ilData2 As New System.Data.OleDb.OleDbDataAdapter(SelStr, ConProjectDB)
+        Dim ilData2 As New OleDb.OleDbDataAdapter(SelStr, ConProjectDB)
 
-        Dim CurCommand As System.Data.OleDb.OleDbCommand
+        Dim CurCommand As OleDb.OleDbCommand
 
         ' Every row carrying OldPosName is renamed. The parameter order is new name, description,
         ' old name.
-        CurCommand = New System.Data.OleDb.OleDbCommand("UPDATE Tab_ProjektVerwaltung SET PositionName=?, PosBeschreibung=? WHERE PositionName=?;", ConProjectDB)
+        CurCommand = New OleDb.OleDbCommand("UPDATE Tab_ProjektVerwaltung SET PositionName=?, PosBeschreibung=? WHERE PositionName=?;", ConProjectDB)
         CurCommand.Parameters.AddWithValue("?", If(NewPositionName, ""))
         CurCommand.Parameters.AddWithValue("?", If(NewPositionBeschreibung, ""))
         CurCommand.Parameters.AddWithValue("?", If(OldPosName, ""))
@@ -324,13 +324,13 @@ Module Mod_DB_Commands
         ' ****************************** Position ********************************
         ' Verbindung zur Datenbank erstellen
         SelStr = "SELECT * FROM Tab_PosDaten;"
-        Dim ilData2 As New System.Data.OleDb.OleDbDataAdapter(SelStr, ConProjectDB)
+        Dim ilData2 As New OleDb.OleDbDataAdapter(SelStr, ConProjectDB)
         ' Eingabe des Such-Textes
         SelStr = "UPDATE Tab_PosDaten SET PositionName=? WHERE PositionName=?;"
         ' Erzeugen einer Kopplung über Command-Objekt zur Connection
-        Dim CurCommand As System.Data.OleDb.OleDbCommand
+        Dim CurCommand As OleDb.OleDbCommand
         ' Parameter order is new name first and old name second, matching the SET and WHERE marks.
-        CurCommand = New System.Data.OleDb.OleDbCommand(SelStr, ConProjectDB)
+        CurCommand = New OleDb.OleDbCommand(SelStr, ConProjectDB)
         CurCommand.Parameters.AddWithValue("?", If(NewPositionName, ""))
         CurCommand.Parameters.AddWithValue("?", If(OldPosName, ""))
         ConProjectDB.Open()

@@ -3,7 +3,7 @@ Imports System.Xml
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports System.ComponentModel
 Imports System.Net
-Imports System.Data.OleDb
+Imports OleDb
 Imports MyMsgBox
 Imports MyDBCom
 

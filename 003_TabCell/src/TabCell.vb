@@ -51,7 +51,7 @@ Public Class TabCell
 
     Private _MyShowError As Boolean = True
     Private _MyErrList As String = "|||"
-    Private ErrList As String()
+    Private ErrList As String() = Split(_MyErrList, "|")
 
     Private _MySize As Drawing.Size
     Private _MyLocation As Drawing.Point
@@ -70,6 +70,17 @@ Public Class TabCell
     Private MaxPrefixLength As Integer = 3
 
 #End Region
+
+    ''' <summary>
+    ''' Values for MyInputType: every value of EINGABE_ZAHL or below is numeric input.
+    ''' </summary>
+    Public Enum MyInpType
+        NumInp_AllCharakterNeg = EINGABE_ZAHL
+    End Enum
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
 
 #Region "Public Events"
     Public Event MyValueChanged(ByVal Obj As Object)
@@ -170,6 +181,18 @@ Public Class TabCell
             _MyInputType = Value
             Check_InputTextBox()
         End Set
+    End Property
+
+    Public ReadOnly Property MyTBox() As MyControls.MyTextBox
+        Get
+            Return txt_Cell
+        End Get
+    End Property
+
+    Public ReadOnly Property MyLab() As Label
+        Get
+            Return lab_Cell
+        End Get
     End Property
 
     Public Property MyFormat() As String

@@ -20,15 +20,15 @@ namespace MyDBCom
 
         private string _DB_PROVIDER;
 
-        private System.Data.OleDb.OleDbConnection _conMaste_DB;
-        private System.Data.OleDb.OleDbConnection _conNormDB;
-        private System.Data.OleDb.OleDbConnection _conNormLastannahmenDB;
-        private System.Data.OleDb.OleDbConnection _conProgrDB;
-        private System.Data.OleDb.OleDbConnection _conProjectDB;
-        private System.Data.OleDb.OleDbConnection _conTemplate_DB;
+        private OleDb.OleDbConnection _conMaste_DB;
+        private OleDb.OleDbConnection _conNormDB;
+        private OleDb.OleDbConnection _conNormLastannahmenDB;
+        private OleDb.OleDbConnection _conProgrDB;
+        private OleDb.OleDbConnection _conProjectDB;
+        private OleDb.OleDbConnection _conTemplate_DB;
 
         // Deklarationen der DB-Connections
-        private System.Data.OleDb.OleDbConnection _conVM_DB;
+        private OleDb.OleDbConnection _conVM_DB;
 
         private string _FIRM;
 
@@ -76,43 +76,43 @@ namespace MyDBCom
             set { _curProject = value; }
         }
 
-        public System.Data.OleDb.OleDbConnection ConProgrDB
+        public OleDb.OleDbConnection ConProgrDB
     {
             get { return _conProgrDB; }
             set { _conProgrDB = value; }
         }
 
-        public System.Data.OleDb.OleDbConnection ConProjectDB
+        public OleDb.OleDbConnection ConProjectDB
     {
             get { return _conProjectDB; }
             set { _conProjectDB = value; }
         }
 
-        public System.Data.OleDb.OleDbConnection ConNormDB
+        public OleDb.OleDbConnection ConNormDB
     {
             get { return _conNormDB; }
             set { _conNormDB = value; }
         }
 
-        public System.Data.OleDb.OleDbConnection ConNormLastannahmenDB
+        public OleDb.OleDbConnection ConNormLastannahmenDB
     {
             get { return _conNormLastannahmenDB; }
             set { _conNormLastannahmenDB = value; }
         }
 
-        public System.Data.OleDb.OleDbConnection ConVM_DB
+        public OleDb.OleDbConnection ConVM_DB
     {
             get { return _conVM_DB; }
             set { _conVM_DB = value; }
         }
 
-        public System.Data.OleDb.OleDbConnection ConMaste_DB
+        public OleDb.OleDbConnection ConMaste_DB
     {
             get { return _conMaste_DB; }
             set { _conMaste_DB = value; }
         }
 
-        public System.Data.OleDb.OleDbConnection ConTemplate_DB
+        public OleDb.OleDbConnection ConTemplate_DB
     {
             get { return _conTemplate_DB; }
             set { _conTemplate_DB = value; }
@@ -172,15 +172,15 @@ namespace MyDBCom
 
             // MyPath is joined directly to the file name, so it must end with a path separator.
             DB_STRING = "Data Source=" + MyPath + "file_temp" + DateiEndungProgrammDB + ";" + DB_PROVIDER;
-            ConTemplate_DB = new System.Data.OleDb.OleDbConnection(DB_STRING);
+            ConTemplate_DB = new OleDb.OleDbConnection(DB_STRING);
 
             DB_STRING = "Data Source=" + MyPath + Struc_DB + DateiEndungProgrammDB + ";" + DB_PROVIDER + ";Jet OLEDB:Database Password=<DB_PASSWORD>";
-            ConProgrDB = new System.Data.OleDb.OleDbConnection(DB_STRING);
+            ConProgrDB = new OleDb.OleDbConnection(DB_STRING);
 
             // VM_DB and VM_PW must be set before this call; properties left null simply vanish
             // from the concatenated connection string.
             DB_STRING = "Data Source=" + MyPath + VM_DB + DateiEndungProgrammDB + ";" + DB_PROVIDER + ";Jet OLEDB:Database Password=" + VM_PW;
-            ConVM_DB = new System.Data.OleDb.OleDbConnection(DB_STRING);
+            ConVM_DB = new OleDb.OleDbConnection(DB_STRING);
         }
 
         /// <summary>
@@ -193,7 +193,7 @@ namespace MyDBCom
 
             // Projektdatenbank
             DB_STRING = "Data Source=" + DateiPfad + ";" + DB_PROVIDER;
-            ConProjectDB = new System.Data.OleDb.OleDbConnection(DB_STRING);
+            ConProjectDB = new OleDb.OleDbConnection(DB_STRING);
         }
 
         // Schreiben von Eigenschaften in die Tabelle Tab_Projekteigenschaften
@@ -202,7 +202,7 @@ namespace MyDBCom
         {
             string UpdStr;
             UpdStr = "UPDATE Tab_ProjektEigenschaften SET Wert=? WHERE ProjektEigenschaft=?;";
-            var com = new System.Data.OleDb.OleDbCommand(UpdStr, ConProjectDB);
+            var com = new OleDb.OleDbCommand(UpdStr, ConProjectDB);
             com.Parameters.AddWithValue("@Wert", CurPropertyVal ?? "");
             com.Parameters.AddWithValue("@ProjektEigenschaft", CurPropertyName ?? "");
             ConProjectDB.Open();
@@ -243,13 +243,13 @@ namespace MyDBCom
 
             // Selektieren der Projektverwaltungstabelle
             string SelStr = "SELECT * FROM Tab_ProjektVerwaltung;";
-            var cmd = new System.Data.OleDb.OleDbDataAdapter(SelStr, ConProjectDB);
+            var cmd = new OleDb.OleDbDataAdapter(SelStr, ConProjectDB);
 
             // Die Projektverwaltungstabelle
             UpdStr = "UPDATE Tab_ProjektVerwaltung SET ModulIndex=?, PosBeschreibung=?" + 
                      ", StatusBerechnung=" + Conversions.ToString(CurProjData.CurPosProperties.StatusBerechnung) + ", StatusNachweis=" + Conversions.ToString(CurProjData.CurPosProperties.StatusNachweis) + 
                      ", ErgebnisText=? WHERE PositionName=?;";
-            var com = new System.Data.OleDb.OleDbCommand(UpdStr, ConProjectDB);
+            var com = new OleDb.OleDbCommand(UpdStr, ConProjectDB);
             // OleDb binds '?' placeholders by position, so these four Add calls must follow the
             // order of the '?' in UpdStr, not their names.
             com.Parameters.AddWithValue("@ModulIndex", CurProjData.CurPosProperties.ModulIndex ?? "");
@@ -273,7 +273,7 @@ namespace MyDBCom
             var Werte = new System.Collections.Generic.List<string>();
 
             string SelStr = "SELECT * FROM Tab_PosDaten;";
-            var cmd = new System.Data.OleDb.OleDbDataAdapter(SelStr, ConProjectDB);
+            var cmd = new OleDb.OleDbDataAdapter(SelStr, ConProjectDB);
 
             // Die PosDaten-Tabelle
             UpdStr = "UPDATE Tab_PosDaten SET ";
@@ -306,7 +306,7 @@ namespace MyDBCom
             Werte.Add(CurProjData.MEMO[CurProjData.MEMO.GetUpperBound(0)]);
             UpdStr = UpdStr + "WHERE PositionName=?;";
             Werte.Add(CurProjData.CurPosProperties.PositionName);
-            var com = new System.Data.OleDb.OleDbCommand(UpdStr, ConProjectDB);
+            var com = new OleDb.OleDbCommand(UpdStr, ConProjectDB);
             foreach (string Wert in Werte)
                 com.Parameters.AddWithValue("@p" + com.Parameters.Count, Wert ?? "");
             ConProjectDB.Open();
@@ -318,17 +318,17 @@ namespace MyDBCom
         /// Works on the caller's connection, which must be closed when this is called because it is
         /// opened here.
         /// </summary>
-        public void change_PosNameInLastzusammenstellung(PrivateLastzusammenstellungProperties CurLastData, System.Data.OleDb.OleDbConnection ConDB)
+        public void change_PosNameInLastzusammenstellung(PrivateLastzusammenstellungProperties CurLastData, OleDb.OleDbConnection ConDB)
         {
             string UpdStr;
 
             string SelStr = "SELECT * FROM Tab_LastZusammenstellung;";
-            var cmd = new System.Data.OleDb.OleDbDataAdapter(SelStr, ConDB);
+            var cmd = new OleDb.OleDbDataAdapter(SelStr, ConDB);
 
             // LastID is inserted as text while the other values are bound as parameters, so the
             // three Add calls must stay in SET order.
             UpdStr = "UPDATE Tab_LastZusammenstellung SET ModulIndex=?, PositionName=?, Inhalt=? WHERE LastID=" + Conversions.ToString(CurLastData.LastID) + ";";
-            var com = new System.Data.OleDb.OleDbCommand(UpdStr, ConDB);
+            var com = new OleDb.OleDbCommand(UpdStr, ConDB);
             com.Parameters.AddWithValue("@ModulIndex", CurLastData.ModulIndex ?? "");
             com.Parameters.AddWithValue("@PositionName", CurLastData.PostionName ?? "");
             com.Parameters.AddWithValue("@Inhalt", CurLastData.Inhalt ?? "");
@@ -364,11 +364,11 @@ namespace MyDBCom
 
             // Selektieren der Projektverwaltungstabelle
             string SelStr = "SELECT * FROM Tab_ProjektVerwaltung;";
-            var cmd = new System.Data.OleDb.OleDbDataAdapter(SelStr, ConProjectDB);
+            var cmd = new OleDb.OleDbDataAdapter(SelStr, ConProjectDB);
 
             // Die Projektverwaltungstabelle
             UpdStr = "UPDATE Tab_ProjektVerwaltung SET PositionName=?, PosBeschreibung=? WHERE PositionName=?;";
-            var com = new System.Data.OleDb.OleDbCommand(UpdStr, ConProjectDB);
+            var com = new OleDb.OleDbCommand(UpdStr, ConProjectDB);
             com.Parameters.AddWithValue("@PositionName", NewPositionName ?? "");
             com.Parameters.AddWithValue("@PosBeschreibung", NewPositionBeschreibung ?? "");
             com.Parameters.AddWithValue("@OldPosName", OldPosName ?? "");
@@ -382,12 +382,12 @@ namespace MyDBCom
             string UpdStr;
 
             string SelStr = "SELECT * FROM Tab_PosDaten;";
-            var cmd = new System.Data.OleDb.OleDbDataAdapter(SelStr, ConProjectDB);
+            var cmd = new OleDb.OleDbDataAdapter(SelStr, ConProjectDB);
 
             // With no matching row with the old name, the update changes nothing and raises no
             // error.
             UpdStr = "UPDATE Tab_PosDaten SET PositionName=? WHERE PositionName=?;";
-            var com = new System.Data.OleDb.OleDbCommand(UpdStr, ConProjectDB);
+            var com = new OleDb.OleDbCommand(UpdStr, ConProjectDB);
             com.Parameters.AddWithValue("@PositionName", NewPositionName ?? "");
             com.Parameters.AddWithValue("@OldPosName", OldPosName ?? "");
             ConProjectDB.Open();
@@ -439,12 +439,12 @@ namespace MyDBCom
         public void change_Distributor(string Tab_Distributor, string ID)
         {
             string UpdStr = "UPDATE " + Tab_Distributor + " SET Aktiv = False WHERE Aktiv = True;";
-            var CurCOM = new System.Data.OleDb.OleDbCommand(UpdStr, ConProgrDB);
+            var CurCOM = new OleDb.OleDbCommand(UpdStr, ConProgrDB);
             ConProgrDB.Open();
             CurCOM.ExecuteNonQuery();
             UpdStr = "UPDATE " + Tab_Distributor + " SET Aktiv = True WHERE LandesID=?;";
             // If no row matches ID, the table is left with no active distributor.
-            CurCOM = new System.Data.OleDb.OleDbCommand(UpdStr, ConProgrDB);
+            CurCOM = new OleDb.OleDbCommand(UpdStr, ConProgrDB);
             CurCOM.Parameters.AddWithValue("@LandesID", ID ?? "");
             CurCOM.ExecuteNonQuery();
             ConProgrDB.Close();
@@ -453,11 +453,11 @@ namespace MyDBCom
         // neue Methoden für Versionen nach Konzept
 
         // Zugriff auf eine Tabelle der Datenbank
-        public static DataTable getDataTableFromDB(string SelStr, System.Data.OleDb.OleDbConnection DB_Con)
+        public static DataTable getDataTableFromDB(string SelStr, OleDb.OleDbConnection DB_Con)
         {
-            var CurOleAdap = new System.Data.OleDb.OleDbDataAdapter();
+            var CurOleAdap = new OleDb.OleDbDataAdapter();
             var CurDataSet = new DataSet();
-            var CurCmd = new System.Data.OleDb.OleDbCommand(SelStr);
+            var CurCmd = new OleDb.OleDbCommand(SelStr);
             CurCmd.Connection = DB_Con;
             CurOleAdap.SelectCommand = CurCmd;
             DB_Con.Open();
@@ -468,11 +468,11 @@ namespace MyDBCom
         }
 
         // Zugriff auf eine Tabelle der Datenbank mit einem Abfrageparameter
-        private static DataTable getDataTableFromDB(string SelStr, System.Data.OleDb.OleDbConnection DB_Con, string Wert)
+        private static DataTable getDataTableFromDB(string SelStr, OleDb.OleDbConnection DB_Con, string Wert)
         {
-            var CurOleAdap = new System.Data.OleDb.OleDbDataAdapter();
+            var CurOleAdap = new OleDb.OleDbDataAdapter();
             var CurDataSet = new DataSet();
-            var CurCmd = new System.Data.OleDb.OleDbCommand(SelStr);
+            var CurCmd = new OleDb.OleDbCommand(SelStr);
             CurCmd.Connection = DB_Con;
             CurCmd.Parameters.AddWithValue("@Wert", Wert ?? "");
             CurOleAdap.SelectCommand = CurCmd;
@@ -484,13 +484,13 @@ namespace MyDBCom
         }
 
         // Hinzufügen einer Tabellenzeile
-        public static void AddTableRow(string KeyColumnName, string NewKeyEntry, string TableName, System.Data.OleDb.OleDbConnection DB_Con)
+        public static void AddTableRow(string KeyColumnName, string NewKeyEntry, string TableName, OleDb.OleDbConnection DB_Con)
         {
             // The adapter and DataSet are not used by the insert.
-            var CurOleAdap = new System.Data.OleDb.OleDbDataAdapter("SELECT * FROM " + TableName + ";", DB_Con);
+            var CurOleAdap = new OleDb.OleDbDataAdapter("SELECT * FROM " + TableName + ";", DB_Con);
             var CurDataSet = new DataSet();
-            var CurCom = default(System.Data.OleDb.OleDbCommand);
-            CurCom = new System.Data.OleDb.OleDbCommand();
+            var CurCom = default(OleDb.OleDbCommand);
+            CurCom = new OleDb.OleDbCommand();
             CurCom.Connection = DB_Con;
             CurCom.CommandText = "INSERT INTO " + TableName + " (" + KeyColumnName + ") VALUES (?);";
             CurCom.Parameters.AddWithValue("@NewKeyEntry", NewKeyEntry ?? "");
@@ -500,12 +500,12 @@ namespace MyDBCom
         }
 
         // Löschen der Tabellenzeile
-        public static void DelTableRow(string KeyColumnName, string SelKeyEntry, string TableName, System.Data.OleDb.OleDbConnection DB_Con)
+        public static void DelTableRow(string KeyColumnName, string SelKeyEntry, string TableName, OleDb.OleDbConnection DB_Con)
         {
-            var CurOleAdap = new System.Data.OleDb.OleDbDataAdapter("SELECT * FROM " + TableName + ";", DB_Con);
+            var CurOleAdap = new OleDb.OleDbDataAdapter("SELECT * FROM " + TableName + ";", DB_Con);
             var CurDataSet = new DataSet();
-            var CurCom = default(System.Data.OleDb.OleDbCommand);
-            CurCom = new System.Data.OleDb.OleDbCommand();
+            var CurCom = default(OleDb.OleDbCommand);
+            CurCom = new OleDb.OleDbCommand();
             CurCom.Connection = DB_Con;
             CurCom.CommandText = "DELETE FROM " + TableName + " WHERE " + KeyColumnName + "=?;";
             CurCom.Parameters.AddWithValue("@SelKeyEntry", SelKeyEntry ?? "");

@@ -156,7 +156,7 @@ namespace MyDBCom
             string UpdStr;
 
             UpdStr = "UPDATE Tab_ProgrammParameter SET Wert=? WHERE Parameter='SpracheEingabe';";
-            var cmd = new System.Data.OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
+            var cmd = new OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
             // A null language code is stored as an empty string.
             cmd.Parameters.AddWithValue("@Wert", LandesKennungInput ?? "");
             // The connection is opened and closed around each statement; an exception leaves it
@@ -174,7 +174,7 @@ namespace MyDBCom
                 }
             }
             UpdStr = "UPDATE Tab_ProgrammParameter SET Wert='" + Convert.ToString(int_Eingabe) + "' WHERE Parameter='SpracheEingabeID';";
-            var com = new System.Data.OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
+            var com = new OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
             DBCom.ConProgrDB.Open();
             com.ExecuteNonQuery();
             DBCom.ConProgrDB.Close();
@@ -190,7 +190,7 @@ namespace MyDBCom
             string UpdStr;
 
             UpdStr = "UPDATE Tab_ProgrammParameter SET Wert=? WHERE Parameter='SpracheAusgabe';";
-            var cmd = new System.Data.OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
+            var cmd = new OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
             cmd.Parameters.AddWithValue("@Wert", LandesKennungOutput ?? "");
             DBCom.ConProgrDB.Open();
             cmd.ExecuteNonQuery();
@@ -205,7 +205,7 @@ namespace MyDBCom
                 }
             }
             UpdStr = "UPDATE Tab_ProgrammParameter SET Wert='" + Convert.ToString(int_Ausgabe) + "' WHERE Parameter='SpracheAusgabeID';";
-            var com = new System.Data.OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
+            var com = new OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
             DBCom.ConProgrDB.Open();
             com.ExecuteNonQuery();
             DBCom.ConProgrDB.Close();

@@ -1,5 +1,19 @@
 namespace MyControls
 {
+    /// <summary>
+    /// Values for MyTextBox.InputTyp, under the names the designers of the other parts use. The
+    /// program checks the codes 0 (number), 1 (text) and 2 (parameter set from another control).
+    /// </summary>
+    public enum MyTextBoxTyp
+    {
+        alle = 0
+    }
+
+    public enum InputTypes
+    {
+        NaturalNumber = 0
+    }
+
     public partial class MyTextBox
     {
         private string _DiplayText;
@@ -14,5 +28,19 @@ namespace MyControls
         private bool _MaxDefInclude;
         private string _DefaultValue;
         private int _ErrorNr;
+
+        public enum InputTypen
+        {
+            Int = 0,
+            Zahleneingabe_nur_Positiv = 0,
+            LogikStufe = 1,
+            Manuell = 2
+        }
+
+        public enum enuInputTyp
+        {
+            Numeric_NI = 0,
+            Character = 1
+        }
     }
 }
