@@ -190,7 +190,7 @@ Namespace Global.LoadConfig
                         .MyFormat = "10" : .MyTextAlign = HorizontalAlignment.Left
                     Else
                         .MyInputType = TabCell.TabCell.MyInpType.NumInp_AllCharakterNeg
-                        .MyMinDef = -999.99F : .MyFormat = "0.00"
+                        .MyMinDef = -999.99F : .MyMaxDef = 999.99F : .MyFormat = "0.00"
                         .MyTextAlign = HorizontalAlignment.Right
                     End If
                     .MyText = ""

@@ -32,7 +32,7 @@ Module Mod_StatikM10_Ausgabe
             .Add("k_mod", CurVar.Querzug.k_mod.ToString("0.00"))
             .Add("g_M", CurVar.Querzug.g_M.ToString("0.0"))
             .Add("f__t90k", (10 * CurVar.Querzug.charWerte.f_t90k).ToString("0.00"))
-            .Add("f__t90d", (10 * CurVar.Querzug.f_t90d).ToString("0.00"))
+            .Add("f__t90d", (10 * CurVar.Querzug.f__t90d).ToString("0.00"))
             .Add("a", CurVar.Querzug.a.ToString("0.0"))
             .Add("alfa", CurVar.Querzug.alfa.ToString("0.00"))
             ' The formula text names the limits used for t_ef (see QuerzugM10).

@@ -54,7 +54,7 @@ Module Mod_StatikM10_Berechnung
         Dim charWerte As StatikCharakteristischeWerte
         Dim k_mod As Single
         Dim g_M As Single
-        Dim f_t90d As Single
+        Dim f__t90d As Single
         Dim a As Single             'Abstand der obersten Reihe vom beanspruchten Rand
         Dim alfa As Single
         Dim t_ef As Single
@@ -112,7 +112,7 @@ Module Mod_StatikM10_Berechnung
             .charWerte = get_charFestigkeiten(M10.Eingabe.MatIndex, M10.Eingabe.b)
             .k_mod = get_kMod(M10.Eingabe.MatGrpIndex, M10.Eingabe.NKL, M10.Eingabe.LED)
             .g_M = 1.3
-            .f_t90d = .k_mod * .charWerte.f_t90k / .g_M
+            .f__t90d = .k_mod * .charWerte.f_t90k / .g_M
 
             .a = M10.Eingabe.h - M10.Eingabe.h_1
             .alfa = .a / M10.Eingabe.h
@@ -139,7 +139,7 @@ Module Mod_StatikM10_Berechnung
             End If
 
             ' The formula takes t_ef and h in mm and f_t,90,d in N/mm² and gives N.
-            .R_90d = .k_g * .k_s * .k_r * (6.5 + 18 * .alfa ^ 2) * (100 * .t_ef * M10.Eingabe.h) ^ 0.8 * 10 * .f_t90d / 1000
+            .R_90d = .k_g * .k_s * .k_r * (6.5 + 18 * .alfa ^ 2) * (100 * .t_ef * M10.Eingabe.h) ^ 0.8 * 10 * .f__t90d / 1000
             .Erforderlich = M10.Eingabe.F_90d > .R_90d
             .F_t90d = (1 - 3 * .alfa ^ 2 + 2 * .alfa ^ 3) * M10.Eingabe.F_90d
         End With

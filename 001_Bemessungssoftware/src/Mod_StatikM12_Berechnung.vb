@@ -144,12 +144,14 @@ Module Mod_StatikM12_Berechnung
     ''' <summary>
     ''' Screw values and the smallest layout that carries V_d: the fewest screws along the grain
     ''' (n0) for which the check at the tips holds, then the fewest across (n90). When no layout
-    ''' fits, the largest one is kept and False is returned.
+    ''' carries V_d, or the screw is longer than the beam is high, the largest layout is kept and
+    ''' False is returned.
     ''' </summary>
     Function SchraubeM12(ByVal CurSr As PrivateVM_Parameter, ByRef M12 As Statik_M12) As Boolean
         Dim Con As StatikParameterVerbindungsmittelDimensionierung
-        Dim n0max, n90max, n0 As Integer
+        Dim n0max, n90max, n0, n90 As Integer
         Dim R_d, R_0 As Single
+        Dim ok As Boolean
         Dim d As Single = CurSr.d_1
 
         With M12.Calcul
@@ -175,18 +177,54 @@ Module Mod_StatikM12_Berechnung
             R_d = Min(.R_axd, .R_kid)
 
             R_0 = .k_c90 * M12.Input.bLager * .l_ef1 * .f_c90d
+            .n0 = n0max
+            .n90 = n90max
             If CurSr.l_s > M12.Input.hT Then
-                .n0 = n0max
-                .n90 = n90max
+                ok = False
             ElseIf M12.Input.V_d <= R_0 Then
                 .n0 = 0
                 .n90 = 0
-            Else
-                .n0 = 0
+                ok = True
+            ElseIf R_d > 0 Then
                 For n0 = 1 To n0max
-                    If R_d > 0 And M12.Input.b_Lager_Check(l_ef2M12(M12, n0)) Then
+                    If M12.Input.bLager * l_ef2M12(M12, n0) * .f_c90d >= M12.Input.V_d Then
+                        n90 = Max(1, CInt(Ceiling((M12.Input.V_d - R_0) / (n0 * R_d))))
+                        If n90 <= n90max Then
+                            .n0 = n0
+                            .n90 = n90
+                            ok = True
+                            Exit For
+                        End If
                     End If
                 Next
+            End If
+
+            .n = .n0 * .n90
+            If .n = 0 Then
+                ' Without screws only the contact face is checked.
+                .l_ef2 = 0
+                .R_190d = R_0
+                .R_290d = R_0
+            Else
+                .l_ef2 = l_ef2M12(M12, .n0)
+                .R_190d = R_0 + .n * R_d
+                .R_290d = M12.Input.bLager * .l_ef2 * .f_c90d
+            End If
+            .R_90d = Min(.R_190d, .R_290d)
+        End With
+        Return ok
+    End Function
+
+    ''' <summary>
+    ''' Effective length at the screw tips: l_ef + (n0 - 1)·a1 + min(l_ef; a1c) at an end support,
+    ''' with a1c measured to the beam end, and 2·l_ef + (n0 - 1)·a1 at an intermediate support.
+    ''' </summary>
+    Private Function l_ef2M12(ByRef M12 As Statik_M12, ByVal n0 As Integer) As Single
+        With M12.Calcul
+            If M12.Input.LagerTyp = 1 Then
+                Return .l_ef + (n0 - 1) * .aSr.a1 + Min(.l_ef, .aSr.a1c + Max(0, M12.Input.dl_Lager))
+            Else
+                Return 2 * .l_ef + (n0 - 1) * .aSr.a1
             End If
         End With
     End Function

@@ -48,9 +48,9 @@ Module Mod_Statik_DIN_AnhangF
 
     ''' <summary>
     ''' Tab. F.2, indexed (MaterialKlassen.IndexTabM2, NKL - 1). Row 0: solid timber, glulam, LVL.
-    ''' Row 1: plywood. Row 2: OSB. Row 3: particleboard.
+    ''' Row 1: OSB. Row 2: resin-bonded particleboard.
     ''' </summary>
-    Private ReadOnly Tab_F2(,) As Single = {{0.6, 0.8, 2.0}, {0.8, 1.0, 2.5}, {1.5, 2.25, 0}, {2.25, 3.0, 0}}
+    Private ReadOnly Tab_F2(,) As Single = {{0.6, 0.8, 2.0}, {1.5, 2.25, 0}, {2.25, 3.0, 0}}
 
     ''' <summary>
     ''' Mean k_def of the cross-section parts; Modul13 and Modul14 set it, the load-case combination

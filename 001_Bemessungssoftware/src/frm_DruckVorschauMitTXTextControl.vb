@@ -89,6 +89,7 @@ Public Class frm_DruckVorschauMitTXTextControl
         XmlZuTextControl.OutputVariables = OutputVariables
         XmlZuTextControl.BMPCollection = BMPCollection
         XmlZuTextControl.MyPath = MyPath
+        XmlZuTextControl.SeitenBreite = SeitenBreite
         XmlZuTextControl.behandleRoot()
 
         ' Index 1 is "100%". Setting it raises SelectedIndexChanged, which applies the zoom after

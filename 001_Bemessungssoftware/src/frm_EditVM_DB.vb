@@ -88,7 +88,8 @@ Public Class frm_EditVM_DB
         ' The * 10 turns the stored value into mm for display, e.g. 0.8 shows as "8". CStr may
         ' give a comma, so the text goes through KommaInPunkt.
         txt_d1.Text = KommaInPunkt(CStr(SrListe(NrOfSrTyp).d_1 * 10))                   'Nenndurchmesser [mm]
-        txt_KopfForm.Text = SrListe(NrOfSrTyp).Kopfform                                 'Schrauben-Kopfform
+        ' The head-form code (Tag of the level-2 node) keys Tab_Schrauben; SrListe holds the display name.
+        txt_KopfForm.Text = CStr(Tree_VM.SelectedNode.Parent.Parent.Tag)               'Schrauben-Kopfform
         txt_ls.Text = KommaInPunkt(CStr(SrListe(NrOfSrTyp).l_s * 10))                   'Schrauben-Länge [mm]
         txt_dk.Text = KommaInPunkt(CStr(SrListe(NrOfSrTyp).d_k * 10))                   'Kopfdurchmesser [mm]
         txt_k.Text = KommaInPunkt(CStr(SrListe(NrOfSrTyp).k * 10))                      'Kopfhöhe [mm]

@@ -58,7 +58,7 @@ Partial Public Class frm_Modul07
     ''' </summary>
     Private SoluBMP As Bitmap
     Private PrintArea As Graphics
-    Private CurSysBMP As Image
+    Private CurSysBMP As System.Drawing.Image
 
     ''' <summary>
     ''' A Boolean field starts as False until it is assigned.

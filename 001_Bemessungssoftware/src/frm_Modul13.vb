@@ -46,7 +46,7 @@ Partial Public Class frm_Modul13
     ''' </summary>
     Dim SoluBMP As Bitmap
     Dim PrintArea As Graphics
-    Dim CurSysBMP As Image
+    Dim CurSysBMP As System.Drawing.Image
 
     ''' <summary>
     ''' Holds components that need disposal together with the form and is released in Dispose.

@@ -510,7 +510,7 @@ Public Class TextControlAllgemeineRoutinen
     ''' runs after variables, so its indexes count the inserted values.
     ''' </summary>
     Public Sub TextElementEinfuegen(ByVal textElement As String, ByRef tc As TXTextControl.TextControl)
-        Dim textCode As String = Me.DBCom.TextByTextID(textElement, Me.Sprache.LandesKennungInput)
+        Dim textCode As String = Me.DBCom.get_TextByTextID(textElement, Me.Sprache.LandesKennungInput)
         Dim TextLenght As Integer = textCode.Length
 
         Dim A, T, V As Integer
@@ -595,7 +595,7 @@ Public Class TextControlAllgemeineRoutinen
     ''' Handles only [SYM] and [TIEF]; any [VAR] tag stays in the cell text as written.
     ''' </summary>
     Public Sub TextElementInTabellenZelleEinfuegen(ByVal textElement As String, ByVal row As Integer, ByVal col As Integer, ByRef curTable As TXTextControl.Table, ByRef tc As TXTextControl.TextControl)
-        Dim textCode As String = Me.DBCom.TextByTextID(textElement, Me.Sprache.LandesKennungInput)
+        Dim textCode As String = Me.DBCom.get_TextByTextID(textElement, Me.Sprache.LandesKennungInput)
         Dim TextLenght As Integer = textCode.Length
         Dim A, T As Integer
         A = FindenSymbolPosition(textCode)
@@ -1270,7 +1270,7 @@ Public Class TextControlAllgemeineRoutinen
         A = textCode.IndexOf("[/TXTID]")
         ' [TXTID] is 7 characters long and [/TXTID] is 8.
         Tiefaufruf = textCode.Substring(T + 7, A - T - 7)
-        TiefstringInText = Me.DBCom.TextByTextID(Tiefaufruf, Me.Sprache.LandesKennungInput)
+        TiefstringInText = Me.DBCom.get_TextByTextID(Tiefaufruf, Me.Sprache.LandesKennungInput)
         NachText = textCode.Substring(A + 8, textCode.Length - A - 8)
 
         textCode = PreText & TiefstringInText & NachText

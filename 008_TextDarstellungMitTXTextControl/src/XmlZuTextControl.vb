@@ -755,7 +755,7 @@ Public Class XmlZuTextControl
             left = CInt(node.Attributes.GetNamedItem("LEFT").Value)
             right = CInt(node.Attributes.GetNamedItem("RIGHT").Value)
 
-            TextControlAllgemeineRoutinen.SpaltenRaender(col, top, bottom, left, right, curTable)
+            TextControlAllgemeineRoutinen.SpaltenRaender(top, bottom, left, right, col, curTable)
         End If
 
 
@@ -782,7 +782,7 @@ Public Class XmlZuTextControl
             left = CInt(node.Attributes.GetNamedItem("LEFT").Value)
             right = CInt(node.Attributes.GetNamedItem("RIGHT").Value)
 
-            TextControlAllgemeineRoutinen.ZeilenRaender(row, top, bottom, left, right, curTable)
+            TextControlAllgemeineRoutinen.ZeilenRaender(top, bottom, left, right, row, curTable)
         End If
         If node.Attributes.Count = 5 Then
             minheight = Single.Parse(AllgemeineRoutinen.AllgemeineRoutinenClass.PunktInKommaOrPunkt(node.Attributes.GetNamedItem("MINHEIGHT").Value))
@@ -792,7 +792,7 @@ Public Class XmlZuTextControl
             left = CInt(node.Attributes.GetNamedItem("LEFT").Value)
             right = CInt(node.Attributes.GetNamedItem("RIGHT").Value)
 
-            TextControlAllgemeineRoutinen.ZeilenRaender(row, top, bottom, left, right, curTable)
+            TextControlAllgemeineRoutinen.ZeilenRaender(top, bottom, left, right, row, curTable)
 
         End If
 

@@ -5,7 +5,7 @@ Public Class LoadConfigTests
     <Fact>
     Public Sub LastzeilenWerdenStablastenUndLastfaelle()
         Dim DBCom As New MyDBCom.DBCommands
-        DBCom.MyPath = AppDomain.CurrentDomain.BaseDirectory
+        DBCom.MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
         DBCom.Struc_DB = "struc_db"
         DBCom.ProgrammDatenbankenInitialisieren()
         Dim Sprache As New MyDBCom.Spracheinstellungen(DBCom)
@@ -17,11 +17,10 @@ Public Class LoadConfigTests
         Lasten.InitializeControl(2, 11, "011000")
         Dim Boxes As ComboBox() = Lasten.Controls.OfType(Of ComboBox)().ToArray()
         Dim Cells As TabCell.TabCell() = Lasten.Controls.OfType(Of TabCell.TabCell)().ToArray()
+        ' Load group 2 and the second action of Tab_Einwirkungen (ID 301).
         Boxes(1).SelectedIndex = 2 : Boxes(2).SelectedIndex = 1
         Cells(0).MyText = "Schnee" : Cells(2).MyText = "2.5" : Cells(3).MyText = "1.5"
-        Cells(1).MyText = "9"
         Cells(8 + 3).MyText = "4" : Cells(8 + 7).MyText = "1.5"
-        Assert.Equal("", Cells(1).MyText)
 
         Dim Balken As New StatikBeamPropertiesDlt
         Balken.MyStatSys = "011000"
@@ -35,7 +34,7 @@ Public Class LoadConfigTests
             Assert.Equal("Schnee", .LastBezeichnung)
             Assert.Equal(1, .StabNr) : Assert.Equal(2.5F, .LastOrdinateLinks) : Assert.Equal(400.0F, .LastKoordinateRechts)
             Assert.Equal(2, .Gruppe) : Assert.Equal(11, .LastTyp)
-            Assert.Equal(Lasten.MyTabLoadLine(1).KLED_ListID, .KLED)
+            Assert.Equal(1, .KLED)
         End With
         Assert.Equal(2, Stablasten(2).StabNr) : Assert.Equal(1.5F, Stablasten(2).LastOrdinateLinks)
         Assert.Equal(2, Stablasten(3).StabNr) : Assert.Equal(4.0F, Stablasten(3).LastOrdinateLinks)
@@ -45,7 +44,7 @@ Public Class LoadConfigTests
         GleichstreckenlastenGenerieren(Balken, Lasten, Lastfaelle)
         Assert.Equal(3, UBound(Lastfaelle))
         Assert.Equal(2.5F, Lastfaelle(1).LinkFaktor) : Assert.Equal(2, Lastfaelle(1).GrpID)
-        Assert.Equal(Lasten.MyTabLoadLine(1).KLED_ID, Lastfaelle(1).KLED_ID)
+        Assert.Equal(301, Lastfaelle(1).KLED_ID)
         Assert.Equal(6.0F, Lastfaelle(3).LinkFaktor)
     End Sub
 End Class

@@ -9,10 +9,10 @@ INSERT INTO Tab_LoadConfigTyp (LoadTyp, TextID) VALUES
 
 INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('LoadCfgHeader',
-   'Lastart|Gruppe|Einwirkung|Bezeichnung|Kragarm links|Feld 1|Feld 2|Feld 3|Feld 4|Kragarm rechts|Faktor|',
-   'Load type|Group|Action|Name|Left cantilever|Span 1|Span 2|Span 3|Span 4|Right cantilever|Factor|',
-   'Tipo di carico|Gruppo|Azione|Descrizione|Sbalzo sinistro|Campata 1|Campata 2|Campata 3|Campata 4|Sbalzo destro|Fattore|',
-   'Type de charge|Groupe|Action|Désignation|Console gauche|Travée 1|Travée 2|Travée 3|Travée 4|Console droite|Facteur|'),
+   'Lastart|Gruppe|Einwirkung|Bezeichnung|Krag. links|Feld 1|Feld 2|Feld 3|Feld 4|Krag. rechts|Faktor|',
+   'Load type|Group|Action|Name|Cant. left|Span 1|Span 2|Span 3|Span 4|Cant. right|Factor|',
+   'Tipo di carico|Gruppo|Azione|Descrizione|Sbalzo sin.|Campata 1|Campata 2|Campata 3|Campata 4|Sbalzo des.|Fattore|',
+   'Type de charge|Groupe|Action|Désignation|Console g.|Travée 1|Travée 2|Travée 3|Travée 4|Console d.|Facteur|'),
   ('LoadCfgTyp11', 'Gleichlast vertikal', 'Uniform load, vertical', 'Carico uniforme, verticale', 'Charge uniforme, verticale'),
   ('LoadCfgTyp12', 'Gleichlast rechtwinklig zur Stabachse', 'Uniform load, normal to the member', 'Carico uniforme, normale all''asta', 'Charge uniforme, normale à la barre'),
   ('LoadCfgTyp21', 'Linienlast vertikal (1: x1, 4: x2)', 'Linear load, vertical (1: x1, 4: x2)', 'Carico lineare, verticale (1: x1, 4: x2)', 'Charge linéaire, verticale (1: x1, 4: x2)'),

@@ -1,0 +1,20 @@
+-- Texts of the print preview's output descriptions (001_Bemessungssoftware/Ausgabe/<PrintKey>.xml,
+-- element TXTID), read in the input language.
+INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
+  ('M08-V-0001', 'Eingabewerte', 'Input values', 'Valori di input', 'Données d''entrée'),
+  ('M08-V-0002', 'Trägerbreite', 'Beam width', 'Larghezza della trave', 'Largeur de la poutre'),
+  ('M08-V-0003', 'Trägerhöhe', 'Beam depth', 'Altezza della trave', 'Hauteur de la poutre'),
+  ('M08-V-0004', 'Resthöhe am Auflager', 'Residual depth at the support', 'Altezza residua all''appoggio', 'Hauteur résiduelle à l''appui'),
+  ('M08-V-0005', 'Abstand der Auflagerkraft von der Ausklinkung', 'Distance of the support force from the notch', 'Distanza della reazione dall''intaglio', 'Distance de la réaction à l''entaille'),
+  ('M08-V-0006', 'Baustoff', 'Material', 'Materiale', 'Matériau'),
+  ('M08-V-0007', 'Nutzungsklasse', 'Service class', 'Classe di servizio', 'Classe de service'),
+  ('M08-V-0008', 'Klasse der Lasteinwirkungsdauer', 'Load-duration class', 'Classe di durata del carico', 'Classe de durée de charge'),
+  ('M08-V-0009', 'Bemessungswert der Auflagerkraft', 'Design value of the support force', 'Valore di progetto della reazione', 'Valeur de calcul de la réaction d''appui'),
+  ('M08-V-0010', 'Ergebnisse', 'Results', 'Risultati', 'Résultats'),
+  ('M08-V-0011', 'Bemessungswert der Schubfestigkeit', 'Design shear strength', 'Resistenza a taglio di progetto', 'Résistance de calcul au cisaillement'),
+  ('M08-V-0012', 'Schubtragfähigkeit am Auflager', 'Shear capacity at the support', 'Resistenza a taglio all''appoggio', 'Résistance au cisaillement à l''appui'),
+  ('M08-V-0013', 'Querzugkraft', 'Tension force perpendicular to the grain', 'Forza di trazione perpendicolare alla fibratura', 'Effort de traction transversale'),
+  ('M08-V-0014', 'Verstärkung', 'Reinforcement', 'Rinforzo', 'Renforcement'),
+  ('M08-V-0015', 'Ausziehtragfähigkeit der Schrauben', 'Withdrawal capacity of the screws', 'Resistenza all''estrazione delle viti', 'Résistance à l''arrachement des vis'),
+  ('M08-V-0016', 'Modifikationsbeiwert', 'Modification factor', 'Coefficiente di correzione', 'Coefficient de modification'),
+  ('M08-V-0017', 'Höhenverhältnis', 'Depth ratio', 'Rapporto delle altezze', 'Rapport des hauteurs');
