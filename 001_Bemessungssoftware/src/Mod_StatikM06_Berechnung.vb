@@ -276,7 +276,6 @@ Module Mod_StatikM06_Berechnung
         ' Compression screw: up from the joint to the NT top, down to the HT bottom or back face.
         If Not set_SchraubeM06(Sr, M06.SrNtHt, zF / q, If(M06.Eingabe.HtRiegel, Min((Ht.h - zF) / q, WegHt), WegHt), M06.Geo.Min_d_LSrO) And Paare Then ok = False
         M06.SrNtHt.SrO.SP_O = get_Punkt(zF, v1, zF / q)
-        M06.SrNtHt.SrO.SP_S = M06.SrNtHt.SrO.SP_O
         M06.Geo.mMassNt = zF / Tan(M06.Geo.dAlfaSr)
 
         ' The thread centroid keeps a2c from the HT side face and a1c from the NT end face.
@@ -315,7 +314,7 @@ Module Mod_StatikM06_Berechnung
         If M06.Eingabe.nSrGrp > 0 Then
             nErf = M06.Eingabe.nSrGrp
         ElseIf V_Grp > 0 Then
-            nErf = Max(1, CInt(Ceiling(M06.Eingabe.V_d / V_Grp)))
+            nErf = Max(1, CInt(Min(Ceiling(M06.Eingabe.V_d / V_Grp), nGrpMax + 1)))
         End If
         M06.nGrp = Min(nErf, nGrpMax)
         If V_Grp <= 0 Or nErf > nGrpMax Or M06.Eingabe.V_d > M06.nGrp * V_Grp Then ok = False
@@ -344,8 +343,8 @@ Module Mod_StatikM06_Berechnung
         M06.QuerZugNT = get_QuerZugM06(M06, Nt, hNt, h1, a1, nProGrp, ar, Nt.t, 2, Sr.d_1, M06.Eingabe.V_d * Cos(M06.Geo.Alfa_V))
 
         M06.QuerZugNW = M06.QuerZugHt.Eingabe.a_zu_h < 0.7 Or M06.QuerZugNT.Eingabe.a_zu_h < 0.7
-        If M06.QuerZugHt.Eingabe.a_zu_h < 0.7 And Not M06.Eingabe.V_d <= M06.QuerZugHt.Einwirkung.R_90d Then ok = False
-        If M06.QuerZugNT.Eingabe.a_zu_h < 0.7 And Not M06.Eingabe.V_d * Cos(M06.Geo.Alfa_V) <= M06.QuerZugNT.Einwirkung.R_90d Then ok = False
+        If M06.QuerZugHt.Eingabe.a_zu_h < 0.7 And Not (M06.Eingabe.V_d <= M06.QuerZugHt.Einwirkung.R_90d) Then ok = False
+        If M06.QuerZugNT.Eingabe.a_zu_h < 0.7 And Not (M06.Eingabe.V_d * Cos(M06.Geo.Alfa_V) <= M06.QuerZugNT.Einwirkung.R_90d) Then ok = False
 
         Return ok
     End Function

@@ -215,7 +215,7 @@ Module Mod_Statik_TordetroSchrauben
         'Mindestabstände Verbindungsmittel
         '************************************************************************************************
         Select Case SrTyp
-            Case Is = "ASSY VG"
+            Case Is = "ASSY VG", "DoTec/MZS plus"
                 ' This differs from get_aVM only in a2, a2c and a2t. Types not listed return all
                 ' zeros.
                 get_aVM_M10.a1 = 5
@@ -228,7 +228,7 @@ Module Mod_Statik_TordetroSchrauben
     End Function
     Public Function get_FormelText_f1k(ByVal SrTyp As String) As String
         Select Case SrTyp
-            Case Is = "ASSY VG"
+            Case Is = "ASSY VG", "DoTec/MZS plus"
                 ' The report text has to match the formula used in get_f_1k_Tordetro. Types not
                 ' listed return Nothing.
                 Return "80 · 10[HOCH]-6[/HOCH] · [VAR]roh[/VAR][HOCH]2[/HOCH] · 10[HOCH]-1[/HOCH]"

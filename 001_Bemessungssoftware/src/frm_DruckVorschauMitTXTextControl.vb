@@ -56,7 +56,7 @@ Public Class frm_DruckVorschauMitTXTextControl
         For i As Integer = 0 To BMPCollection.Count - 1
             Dim pic As System.Drawing.Bitmap
             pic = BMPCollection(i)
-            pic.Save(MyPath & "pic" & i & ".bmp")
+            pic.Save(Replace(MyPath, "\", "/") & "pic" & i & ".bmp")
         Next
 
         Dim lSettings As New LoadSettings()

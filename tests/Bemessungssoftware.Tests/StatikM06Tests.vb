@@ -1,7 +1,7 @@
 Imports Bemessungssoftware
 
-' Modul06: HT GL24h 16/40, NT C24 12/24 at 90°, crossed pairs of VG screws d = 8 mm, NKL 1, LED mittel
-' (k_mod 0,8). Hand check: both screws cross the joint 12 cm deep, a 24 cm screw sits 12 cm in each beam.
+' Modul06: HT GL24h 16/40, NT C24 12/24 at 90°, crossed pairs of fully threaded screws d = 8 mm as in
+' the catalogue (VG-08240), NKL 1, LED mittel (k_mod 0,8). Hand check: both screws cross the joint 12 cm deep, a 24 cm screw sits 12 cm in each beam.
 ' Tension screw R_ax,d = min(0,8/1,3·1,155·1·12·0,8 = 6,82; 0,8/1,3·0,98·0,857·12·0,8 = 4,96); compression
 ' screw NT side 0,8/1,3·0,98·0,857·(12 - 0,5)·0,8 = 4,76 governs. Pair: 2·4,76·sin 45° = 6,73 kN; the
 ' 12 cm NT takes 2 pairs (a2c 2,4, a2 2,0). NT transverse tension: rows 7,76 and 16,24 cm above its
@@ -23,8 +23,8 @@ Public Class StatikM06Tests
 
     Private Shared Function Schraube(l_s As Single) As PrivateVM_Parameter
         Dim Sr As PrivateVM_Parameter
-        Sr.VM_Typ = "ASSY VG" : Sr.d_1 = 0.8 : Sr.d_2 = 0.53 : Sr.d_k = 1.0 : Sr.k = 0.5
-        Sr.l_s = l_s : Sr.b = l_s : Sr.xf1k = 0.000008 : Sr.f_uk = 100 : Sr.VM_Node = New TreeNode
+        Sr.VM_Typ = "DoTec/MZS plus" : Sr.d_1 = 0.8 : Sr.d_2 = 0.53 : Sr.d_k = 1.0 : Sr.k = 0.5
+        Sr.l_s = l_s : Sr.b = l_s - 1 : Sr.bKopf = l_s - 1 : Sr.xf1k = 0.000008 : Sr.f_uk = 100 : Sr.VM_Node = New TreeNode
         Return Sr
     End Function
 
@@ -56,7 +56,7 @@ Public Class StatikM06Tests
         Assert.Equal("4.96", OutputVariables("R_axd1"))
         Assert.Equal("4.76", OutputVariables("R_axd"))
         Assert.Equal("13.45", OutputVariables("V_Ed"))
-        Assert.Equal("8.16", OutputVariables("maxR_cd"))
+        Assert.Equal("8.96", OutputVariables("maxR_cd"))
         Assert.Equal("False", OutputVariables("QUERZUG_HT"))
         Assert.Equal("True", OutputVariables("QUERZUG_NT"))
         Assert.Equal("10.49", OutputVariables("R_90d_NT"))

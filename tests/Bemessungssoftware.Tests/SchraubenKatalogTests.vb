@@ -1,0 +1,91 @@
+Imports System.IO
+Imports Bemessungssoftware
+
+' Issue 18: the screw catalogue of a module (Tree_VM, SrListe) from VM_B1_0_0, and the fastener database
+' editor frm_EditVM_DB (job 24). Both run on the program's globals as MAIN sets them, against a copy of
+' the fastener database so the editor's writes stay in this test.
+Public Class SchraubenKatalogTests
+
+    Private Shared Sub ProgrammDatenbankenOeffnen(VM_DB As String)
+        Dim Ordner As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        File.Copy(Ordner & "VM_B1_0_0.pbdb", Ordner & VM_DB & ".pbdb", True)
+        DBCom = New MyDBCom.DBCommands
+        DBCom.MyPath = Ordner : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = VM_DB
+        DBCom.ProgrammDatenbankenInitialisieren()
+        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
+        Sprache.SpracheinstellungenLesenKennungFuerEingabe()
+        Sprache.SpracheinstellungenLesenKennungFuerAusgabe()
+    End Sub
+
+    Private Shared Function Katalog(ModulIndex As String) As TreeView
+        CurCalModul.Key = ModulIndex
+        Dim Baum As New TreeView
+        VM_TreeInitialisieren(Baum)
+        Return Baum
+    End Function
+
+    <Fact>
+    Public Sub KatalogbaumEinesModulsHaeltDieSchraubenSeinerKombinationstabelle()
+        ProgrammDatenbankenOeffnen("VM_Katalogtest")
+        Dim Erwartet As DataTable = MyDBCom.DBCommands.getDataTableFromDB(
+            "SELECT Tab_Schrauben.SrTyp, Tab_Schrauben.ArtNr, Tab_Kombi_ModulTypDurchmesser.M_yk FROM Tab_Kombi_ModulTypDurchmesser " &
+            "INNER JOIN Tab_Schrauben ON Tab_Kombi_ModulTypDurchmesser.SrTyp = Tab_Schrauben.SrTyp AND " &
+            "Tab_Kombi_ModulTypDurchmesser.Kopfform = Tab_Schrauben.Kopfform AND Tab_Kombi_ModulTypDurchmesser.Durchmesser = Tab_Schrauben.d_1 " &
+            "WHERE Tab_Kombi_ModulTypDurchmesser.ModulIndex = 'Modul14'", DBCom.ConVM_DB)
+
+        Dim Baum As TreeView = Katalog("Modul14")
+
+        Assert.Equal({"DoTec", "DoTec/MZS plus"}, Baum.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        Assert.Equal(Erwartet.Rows.Count, SrListe.Length)
+        For Each Zeile As DataRow In Erwartet.Rows
+            Dim Sr = SrListe.Single(Function(s) s.ArtNr = CStr(Zeile("ArtNr")))
+            Assert.Equal(CStr(Zeile("SrTyp")), Sr.VM_Typ)
+            Assert.Equal(CSng(Zeile("M_yk")), Sr.M_yk)
+            Assert.Equal(Array.IndexOf(SrListe, Sr), CInt(Sr.VM_Node.Tag))
+        Next
+        ' Leaf DoTec\Senkkopf\d=8mm\L=120mm: values in cm, head form by its name, type values from Tab_SrTyp.
+        Dim Blatt = SrListe.Single(Function(s) s.ArtNr = "TG-08120")
+        Assert.Equal("DoTec\Senkkopf\d=8mm\L=120mm", Blatt.VM_Node.FullPath)
+        Assert.Equal("Senkkopf", Blatt.Kopfform)
+        Assert.Equal(0.8F, Blatt.d_1) : Assert.Equal(12.0F, Blatt.l_s) : Assert.Equal(8.0F, Blatt.b)
+        Assert.Equal(600, Blatt.VM_ID) : Assert.Equal(5, Blatt.VM_Grp) : Assert.Equal(0.000008F, Blatt.xf1k)
+    End Sub
+
+    <Fact>
+    Public Sub EditorAendertFuegtHinzuUndLoeschtSchraubenImKatalog()
+        ProgrammDatenbankenOeffnen("VM_Editortest")
+        CurCalModul.Key = "Modul14"
+        Dim Editor As New frm_EditVM_DB
+        Editor.Show()
+        Dim Baum = CType(Editor.Controls.Find("Tree_VM", True)(0), TreeView)
+        Dim Feld = Function(Name As String) Editor.Controls.Find(Name, True)(0)
+        Dim Klick = Sub(Name As String) CType(Feld(Name), Button).PerformClick()
+
+        ' Change: the thread length of DoTec 8x120 countersunk (the editor's tree is sorted by text, so
+        ' nodes are found by path). The editor asks before it updates; its questions are answered Yes.
+        Baum.SelectedNode = get_TreeNodeByFullPath(Baum, "DoTec\Senkkopf\d=8mm\L=120mm")
+        Assert.Equal("TG-08120", Feld("txt_ArtNr").Text)
+        Feld("txt_b").Text = "90"
+        Dim Antwort As New Timer With {.Interval = 200}
+        AddHandler Antwort.Tick, Sub()
+                                     For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                         If Dialog IsNot Editor AndAlso Dialog.Modal Then Dialog.DialogResult = DialogResult.Yes
+                                     Next
+                                 End Sub
+        Antwort.Start()
+        Klick("btn_11")
+        ' Add: a new length under the same diameter. Delete: the shortest one.
+        Feld("txt_ArtNr").Text = "TG-08130" : Feld("txt_ls").Text = "130"
+        Klick("btn_11")
+        Baum.SelectedNode = get_TreeNodeByFullPath(Baum, "DoTec\Senkkopf\d=8mm\L=80mm")
+        Klick("btn_12")
+        Antwort.Stop()
+        Editor.Close()
+
+        ' The module's catalogue, read anew, shows all three changes.
+        Dim Laengen = Katalog("Modul14").Nodes(0).Nodes(0).Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text)
+        Assert.Equal({"L=100mm", "L=120mm", "L=130mm", "L=160mm", "L=200mm", "L=240mm"}, Laengen)
+        Assert.Equal(9.0F, SrListe.Single(Function(s) s.ArtNr = "TG-08120").b)
+    End Sub
+
+End Class
