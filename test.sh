@@ -7,4 +7,6 @@ packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //'
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 bin=bin; [ -n "${BuildSlot:-}" ] && [ "$BuildSlot" != main ] && bin="bin/$BuildSlot"
 export MONO_IOMAP=all
-xvfb-run -a mono "$runner" "$bin"/tests/Debug/*.Tests.dll -parallel none
+# a window manager, as on a desktop: WinForms under Mono sets Form.ActiveForm only when one runs
+xvfb-run -a sh -c 'matchbox-window-manager -use_titlebar no & exec mono "$0" "$@"' \
+  "$runner" "$bin"/tests/Debug/*.Tests.dll -parallel none

@@ -162,6 +162,9 @@ Public Class frm_MainMDI
         ' NormKennung values.
         Dim SelNormItem As MenuItem = get_MenuItemFromItemByText(MenuItem_0502, CurrentNorm.NormKennung)
         If Not IsNothing(SelNormItem) Then SelNormItem.Checked = True
+        ' .NET resizes the window when it creates its handle, which has placed the structure and position
+        ' forms into Panel1 before they are shown; Mono raises no such resize.
+        RefreshMainForm()
         frmSTRUCTURE.Show()
         ' A hidden structure uses the smaller window size.
         If StructureVisible = False Then

@@ -4,12 +4,8 @@ Public Class frm_Structure
    Private PrevSelectedNode As System.Windows.Forms.TreeNode
    Private MailLink As String
    Private WebLink As String
-   Private Geladen As Boolean
 
    Private Sub frm_Structure_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-      ' Mono raises Load again whenever the handle is recreated (MdiParent, panel); .NET raises it once.
-      If Geladen Then Exit Sub
-      Geladen = True
       ' ----------------------------------------------
       ' Bildschirmposition festlegen / initialisieren
       ' ----------------------------------------------
