@@ -291,6 +291,8 @@ Module Mod_ProjekteVerwalten
 
         'Formtitle (Projektname) in Captionbereich für die Positionsanzeige auch schreiben
         frmPosVerwaltung.grp_PositionProperties.Text = CurProject.ProjectName
+        ' Hand the project over as SetNewProjectParas does; the project list is written from it.
+        DBCom.CurProject = CurProject
     End Sub
     Public Function check_ExistCurrentProject() As Boolean
         'Datatable Projektliste erstellen und alle Inhalte in das ComboBox laden

@@ -162,9 +162,11 @@ Public Class frm_MainMDI
         ' NormKennung values.
         Dim SelNormItem As MenuItem = get_MenuItemFromItemByText(MenuItem_0502, CurrentNorm.NormKennung)
         If Not IsNothing(SelNormItem) Then SelNormItem.Checked = True
-        ' .NET resizes the window when it creates its handle, which has placed the structure and position
-        ' forms into Panel1 before they are shown; Mono raises no such resize.
+        ' .NET resizes the window when it creates its handle, which has already placed the structure and
+        ' position forms in Panel1, at 0,0, before they are shown. Mono raises no such resize and stacks
+        ' MDI children like the MDI client does.
         RefreshMainForm()
+        frmSTRUCTURE.StartPosition = FormStartPosition.Manual
         frmSTRUCTURE.Show()
         ' A hidden structure uses the smaller window size.
         If StructureVisible = False Then
@@ -429,6 +431,8 @@ Public Class frm_MainMDI
 
     End Sub
     Private Sub PROJEKT_PROJEKTLISTE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The project dialog of the start: new, open or end.
+        DialogInitialisieren("Dialog01")
     End Sub
     Private Sub PROJEKT_PROGRAMMBEENDEN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ControledProgramExit() = True Then Application.Exit()
@@ -466,6 +470,7 @@ Public Class frm_MainMDI
         PositionLoeschen(SelPos)
     End Sub
     Private Sub POSITION_UMBENENNEN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        PositionUmbenennen()
     End Sub
     Private Sub POSITION_SCHLIESSEN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         PositionSchliessen(True)

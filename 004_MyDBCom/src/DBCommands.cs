@@ -341,12 +341,23 @@ namespace MyDBCom
 
         public void ProjektFlagEntfernen()
         {
+            var com = new OleDb.OleDbCommand("UPDATE Tab_ProjektListe SET Flag=False WHERE Flag=True;", ConProgrDB);
+            ConProgrDB.Open();
+            com.ExecuteNonQuery();
+            ConProgrDB.Close();
         }
 
         // Setzen des Projektdateinamens in die Projektliste (Flag _Project setzen)
 
         public void ProjektFlagSetzen(string ProjName)
         {
+            // The current project enters the list first, so that its row can carry the flag.
+            set_DataIntoProjektListe();
+            var com = new OleDb.OleDbCommand("UPDATE Tab_ProjektListe SET Flag=True WHERE ProjektName=?;", ConProgrDB);
+            com.Parameters.AddWithValue("@ProjektName", ProjName ?? "");
+            ConProgrDB.Open();
+            com.ExecuteNonQuery();
+            ConProgrDB.Close();
         }
 
         // Overload-Deklarationen von set_DataIntoProjektListe
@@ -355,6 +366,16 @@ namespace MyDBCom
 
         public void set_DataIntoProjektListe()
         {
+            // One row per project name; ProjektVerzeichnis holds the full path of the project file.
+            var com = new OleDb.OleDbCommand("DELETE FROM Tab_ProjektListe WHERE ProjektName=?;", ConProgrDB);
+            com.Parameters.AddWithValue("@ProjektName", CurProject.ProjectName ?? "");
+            ConProgrDB.Open();
+            com.ExecuteNonQuery();
+            com = new OleDb.OleDbCommand("INSERT INTO Tab_ProjektListe (ProjektName, ProjektVerzeichnis) VALUES (?, ?);", ConProgrDB);
+            com.Parameters.AddWithValue("@ProjektName", CurProject.ProjectName ?? "");
+            com.Parameters.AddWithValue("@ProjektVerzeichnis", CurProject.FileName ?? "");
+            com.ExecuteNonQuery();
+            ConProgrDB.Close();
         }
 
         // Positionsdaten ändern
