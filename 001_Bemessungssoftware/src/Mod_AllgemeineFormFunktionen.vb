@@ -1,6 +1,8 @@
 Module Mod_AllgemeineFormFunktionen
     Public Sub BildschirmGroesseBerechnungsModulEinstellen(ByVal CurForm As System.Windows.Forms.Form)
         With CurForm
+            ' Mono stacks an MDI child shown at its default location like the MDI client does.
+            .StartPosition = FormStartPosition.Manual
             .MdiParent = frmMainMDI
             .Left = frmSTRUCTURE.Width
             .Height = frmMainMDI.MainMDI_Panel1.Height - .Top

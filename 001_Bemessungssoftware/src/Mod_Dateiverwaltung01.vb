@@ -64,6 +64,9 @@ Module Mod_Dateiverwaltung01
             ' Only OK returns True. The chosen name stays in FileName on the shared dialog for the
             ' caller to read.
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
+                ' The callers take the project folder from the current directory, which the Windows
+                ' dialog moves to the chosen folder and Mono's does not.
+                Environment.CurrentDirectory = System.IO.Path.GetDirectoryName(.FileName)
                 Return True
             Else
                 Return False

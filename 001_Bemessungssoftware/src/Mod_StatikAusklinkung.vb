@@ -169,7 +169,7 @@ Module Mod_StatikAusklinkung
         AK.SchraubenVerstaerkung.a_2 = 2.5
         AK.SchraubenVerstaerkung.a_2c = 3
 
-      Case "ASSY VG"
+      Case "ASSY VG", "DoTec/MZS plus"
         AK.SchraubenVerstaerkung.a_1c = 5
         AK.SchraubenVerstaerkung.a_2 = 2.5
         AK.SchraubenVerstaerkung.a_2c = 3
@@ -261,6 +261,13 @@ Module Mod_StatikAusklinkung
 
             R_axk = Mod_VM_TreeVerwalten.SrListe(i).R_axk
             R_axd = AK.NW_Querschnitt.k_Mod * R_axk / Mod_VM_TreeVerwalten.SrListe(i).g_M
+          Case "MELLENIA"
+            Dim Con As StatikParameterVerbindungsmittelDimensionierung
+            Con.VMSpitze.L_ef = AK.SchraubenVerstaerkung.l_ef
+            Con.ALFA_VM_GRAD = 90
+            get_R_ax(Mod_VM_TreeVerwalten.SrListe(i), Con, AK.NW_Querschnitt.charWerte.ROH, AK.NW_Querschnitt.k_Mod, 0, 0)
+            R_axk = Mod_VM_TreeVerwalten.SrListe(i).R_axk
+            R_axd = Mod_VM_TreeVerwalten.SrListe(i).R_axd
         End Select
 
         ' This counts screws across b. For WT-T d 0.65 with b = 12: floor(9/1.625) + 1 = 6. For

@@ -144,11 +144,11 @@ Module Mod_VM_TreeVerwalten
             Case 2
                 'Ebene 2: Kopfform
                 CurSQLStr = "SELECT Tab_Kombi_ModulTypDurchmesser.ModulIndex, Tab_Kombi_ModulTypDurchmesser.SrTyp, " & _
-                      "Tab_Kombi_ModulTypDurchmesser.Kopfform, Tab_Kopfform." & Sprache.LandesKennungInput & " " & _
+                      "Tab_Kombi_ModulTypDurchmesser.Kopfform, Tab_Kopfform." & Sprache.LandesKennungInput & ", Tab_Kopfform." & Sprache.LandesKennungOutput & " " & _
                       "FROM Tab_Kombi_ModulTypDurchmesser " & _
                       "INNER JOIN Tab_Kopfform ON Tab_Kombi_ModulTypDurchmesser.Kopfform = Tab_Kopfform.Form " & " " & _
                       "GROUP BY Tab_Kombi_ModulTypDurchmesser.ModulIndex, Tab_Kombi_ModulTypDurchmesser.SrTyp, " & _
-                      "Tab_Kombi_ModulTypDurchmesser.Kopfform, Tab_Kopfform." & Sprache.LandesKennungInput & " " & _
+                      "Tab_Kombi_ModulTypDurchmesser.Kopfform, Tab_Kopfform." & Sprache.LandesKennungInput & ", Tab_Kopfform." & Sprache.LandesKennungOutput & " " & _
                       "HAVING (((Tab_Kombi_ModulTypDurchmesser.ModulIndex)='" & Replace(CurCalModul.Key, "'", "''") & "') AND " & _
                       "((Tab_Kombi_ModulTypDurchmesser.SrTyp)='" & Replace(CStr(ParentNode.Tag), "'", "''") & "'));"
                 ' The Tag holds the head-form code used in the later queries, while the node shows

@@ -389,6 +389,9 @@ Public Class frm_MainMDI
     ' Schließe Programm
     '----------------------------------------------------------------------------------------------------
     Private Sub schliesseProgramm()
+        ' Application.Exit raises Closing on this form again. .NET ignores an Exit inside an Exit;
+        ' Mono's would run this handler again without end, so it is taken off first.
+        RemoveHandler MyBase.Closing, AddressOf frm_MainMDI_Closing
         Application.Exit()
     End Sub
 
@@ -739,7 +742,7 @@ Public Class frm_MainMDI
     ''' saved with it, and CountryID is stored only when no end happened.
     ''' </summary>
     Private Sub LaenderEinstellung(ByVal NewCountryID As String)
-        DBCom.change_Distributor("sollavoTab_Distribution", NewCountryID)
+        DBCom.change_Distributor(TabNameDistribution, NewCountryID)
 
         frmSTRUCTURE.get_DistributionInformation(0)
 

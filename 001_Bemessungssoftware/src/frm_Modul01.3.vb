@@ -539,6 +539,7 @@ Partial Public Class frm_Modul01
             ' The Tag of the selected wind-zone button is the zone number. Tag 0 means the
             ' pressure is entered by hand.
             .WLZ = Val(get_SelectedRadioButton(grp24).Tag) ' #################################
+            If .WLZ = 0 Then .qWindDef = Val(txt_qWind.Text)
 
 
             .NorddtTiefebene = IIf(chk_31.Checked, True, False)

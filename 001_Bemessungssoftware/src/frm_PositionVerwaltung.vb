@@ -72,15 +72,15 @@ Public Class frm_PositionVerwaltung
         If CurBox.Text = "" Then
             ShowMyMessage(1005)
             CurBox.Enabled = False
-            CurBox.Text = CurPosition.CurPosProperties.PositionName
+            CurBox.Text = MemOldPositionName
         End If
         ' The duplicate check is skipped when the name is unchanged, so editing only the
         ' description raises no conflict. After either reset above, the save below still runs and
         ' writes the restored name with the edited description.
-        If check_IfPositionNameAlreadyExist(CurBox.Text) And CurBox.Text <> CurPosition.CurPosProperties.PositionName Then
+        If check_IfPositionNameAlreadyExist(CurBox.Text) And CurBox.Text <> MemOldPositionName Then
             ShowMyMessage(1001)
             CurBox.Enabled = False
-            CurBox.Text = CurPosition.CurPosProperties.PositionName
+            CurBox.Text = MemOldPositionName
         End If
 
         DBCom.change_PositionNameInProjektverwaltung(MemOldPositionName, CurBox.Text, txt_CurPosBeschreibung.Text)

@@ -1,19 +1,36 @@
 Imports System.Threading
 Imports Bemessungssoftware
 
-' Job 1: the program start. Sub MAIN runs on its own UI thread against the databases the build made
-' beside the exe; once its message loop idles (the start-up project dialog is up) the open windows
-' are read and the loop is left.
+' Job 1: the program start. Sub MAIN runs in an application domain of its own (its forms and globals stay
+' apart from the other tests), on its own UI thread, against the databases the build made beside the exe.
+' Once its message loop idles (the start-up project dialog is up) the open windows are read and the loop
+' is left.
 Public Class ProgrammStartTests
 
     <Fact>
     Public Sub StartZeigtModulbaumUndProjektdialog()
-        Dim ModulIndizes As New List(Of String)
-        Dim Gruppen As New List(Of String)
-        Dim DialogOffen As Boolean
-        Dim Fehler As Exception = Nothing
-        Dim Gelesen As Boolean
+        Dim Domain = AppDomain.CreateDomain("ProgrammStart", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Dim Start = CType(Domain.CreateInstanceAndUnwrap(GetType(ProgrammStart).Assembly.FullName, GetType(ProgrammStart).FullName), ProgrammStart)
+        Start.Ausfuehren()
 
+        Assert.Null(Start.Fehler)
+        Assert.True(Start.DialogOffen)
+        Assert.Equal({"Dach", "Verbindungen", "Verstärkungen", "Statik"}, Start.Gruppen)
+        Assert.Equal({"Modul01", "Modul03", "Modul06", "Modul07", "Modul08", "Modul10", "Modul12", "Modul13", "Modul14", "eks001"}, Start.ModulIndizes)
+    End Sub
+
+End Class
+
+Public Class ProgrammStart
+    Inherits MarshalByRefObject
+
+    Public Gruppen As New List(Of String)
+    Public ModulIndizes As New List(Of String)
+    Public DialogOffen As Boolean
+    Public Fehler As String
+
+    Public Sub Ausfuehren()
+        Dim Gelesen As Boolean
         Dim UiThread As New Thread(
             Sub()
                 AddHandler Application.Idle,
@@ -35,17 +52,12 @@ Public Class ProgrammStartTests
                 Try
                     GetType(frm_MainMDI).Assembly.EntryPoint.Invoke(Nothing, Nothing)
                 Catch ex As Exception
-                    Fehler = ex
+                    Fehler = ex.ToString()
                 End Try
             End Sub)
         UiThread.SetApartmentState(ApartmentState.STA)
         UiThread.Start()
-        Assert.True(UiThread.Join(TimeSpan.FromMinutes(2)), "MAIN did not come back")
-
-        Assert.Null(Fehler)
-        Assert.True(DialogOffen)
-        Assert.Equal({"Dach", "Verbindungen", "Verstärkungen", "Statik"}, Gruppen)
-        Assert.Equal({"Modul01", "Modul03", "Modul06", "Modul07", "Modul08", "Modul10", "Modul12", "Modul13", "Modul14", "eks001"}, ModulIndizes)
+        If Not UiThread.Join(TimeSpan.FromMinutes(2)) Then Fehler = "MAIN did not come back"
     End Sub
 
 End Class

@@ -24,6 +24,6 @@ CREATE TABLE Tab_TextCodeForOutput (TextKey TEXT PRIMARY KEY, TextCode MEMO);
 CREATE TABLE Tab_ModulMatKombi (ModulIndex TEXT, Nr INT, MaterialNr INT);
 -- One column per project template version, holding that version's column name (see file_temp TemplateVersion).
 CREATE TABLE Tab_KonvertPosData (Tabelle TEXT, [V-MELLENIA-01-01-2009] TEXT);
-CREATE TABLE MELLENIA_Tab_Distribution (Aktiv BOOLEAN NOT NULL DEFAULT 0, MainText MEMO NOT NULL, Mail TEXT, MailLink TEXT,
+CREATE TABLE MELLENIA_Tab_Distribution (LandesID TEXT PRIMARY KEY, Aktiv BOOLEAN NOT NULL DEFAULT 0, MainText MEMO NOT NULL, Mail TEXT, MailLink TEXT,
   Web1 TEXT, WebLink1 TEXT, Web2 TEXT, WebLink2 TEXT);
 CREATE TABLE sollavoTab_Distribution (LandesID TEXT PRIMARY KEY, Aktiv BOOLEAN NOT NULL DEFAULT 0);

@@ -1,0 +1,114 @@
+Imports System.Drawing
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports Bemessungssoftware
+Imports TXTextControl
+Imports TextDarstellungMitTXTextControl
+
+' Jobs 17 and 18, the output of a calculated position: Modul08, C24 12/24 notched to h_e = 16 cm, c = 10 cm,
+' NKL 1, LED mittel, V_d = 12 kN: alpha = 0,67, f_v,d = 0,8 · 0,20 / 1,3 = 0,123 kN/cm²,
+' R_d = 0,123 · 12 · 16 / 1,5 = 15,75 kN, F_t,90,d = 1,3 · 12 · (3 · (1/3)² - 2 · (1/3)³) = 4,04 kN.
+Public Class AusgabeTests
+
+    Public Sub New()
+        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        DBCom = New MyDBCom.DBCommands
+        DBCom.MyPath = MyPath
+        DBCom.Struc_DB = "struc_db"
+        DBCom.ProgrammDatenbankenInitialisieren()
+        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
+        Sprache.LandesKennungInput = "D"
+        NormEinstellungenLesen()
+        GlobaleMateriallisteEinlesen()
+    End Sub
+
+    ' The screen draws the module's template (ShowSolutions), the preview renders its <PrintKey>.xml and saves
+    ' it as RTF; the words follow the language, the values are the calculated ones.
+    <Fact>
+    Public Sub ErgebnisDerPositionInZweiSprachen()
+        SrListe = {StatikM10Tests.Schraube(20)}
+        Dim AK As Statik_Ausklinkung
+        With AK.Eingabe
+            .b = 12 : .h = 24 : .h_e = 16 : .c = 10 : .eps = 90 : .MatIndex = 5 : .MatGrpIndex = 0
+            .NKL = 1 : .LED = 3 : .NKL_Text = "NKL 1" : .LED_Text = "mittel" : .V_d = 12
+        End With
+        Nachweis_Ausklinkung(AK)
+        set_OutputVariablesM08(AK, 0)
+        Assert.Equal(15.75.ToString("0.00"), OutputVariables("R_d"))
+        Assert.Equal(4.04.ToString("0.00"), OutputVariables("F_t90d"))
+        Dim TextCode As String = CStr(MyDBCom.DBCommands.getDataTableFromDB(
+            "SELECT TextCode FROM Tab_TextCodeForOutput WHERE TextKey='M08-D-DIN1052-08';", DBCom.ConProgrDB).Rows(0)("TextCode"))
+        Using Skizze As New Bitmap(60, 30)
+            Skizze.Save(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "pic0.bmp"))
+        End Using
+
+        Dim Bildschirm As New List(Of Byte())
+        For Each Sprachwort In {({"D", "Querzugkraft"}), ({"GB", "Tension force perpendicular to the grain"})}
+            Sprache.LandesKennungInput = Sprachwort(0)
+            Sprache.LandesKennungOutput = Sprachwort(0)
+            Using Bild As New Bitmap(620, 260), Grafik As Graphics = Graphics.FromImage(Bild), Puffer As New MemoryStream()
+                InitialisizeBITMAP(Bild)
+                SendOutputToDisplay(Grafik, TextCode)
+                Bild.Save(Puffer, Imaging.ImageFormat.Png)
+                Bildschirm.Add(Puffer.ToArray())
+            End Using
+
+            Dim tc As New TextControl()
+            Dim Vorschau As New XmlZuTextControl(tc, MyPath & "M08-D-DIN1052-08.xml", DBCom, Sprache)
+            Vorschau.OutputVariables = OutputVariables
+            Vorschau.MyPath = MyPath
+            Vorschau.behandleRoot()
+            Dim Datei As String = Path.GetTempFileName()
+            tc.Save(Datei, StreamType.RichTextFormat)
+            Dim Rtf As String = File.ReadAllText(Datei)
+            File.Delete(Datei)
+            Assert.Contains(Sprachwort(1), Rtf)
+            Assert.Contains(OutputVariables("R_d"), Rtf)
+            Assert.Contains(OutputVariables("F_t90d"), Rtf)
+        Next
+        Assert.NotEqual(Bildschirm(0), Bildschirm(1))
+    End Sub
+
+    ' Printing with no calculation open (no position, or one closed) stops at message 1008 and draws nothing.
+    <Fact>
+    Public Sub DruckenOhneBerechnungZeigtNurDenHinweis()
+        CurCalModul = Nothing
+        MBox.DBCon = DBCom.ConProgrDB
+        MBox.LandesKennungInput = "D"
+        Dim Titel As String = Nothing
+        Dim Fehler As Exception = Nothing
+        Dim Leer As Boolean
+        Dim UiThread As New Thread(
+            Sub()
+                Try
+                    Dim Uhr As New Windows.Forms.Timer With {.Interval = 300}
+                    AddHandler Uhr.Tick,
+                        Sub()
+                            For Each Box As Form In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Modal).ToList()
+                                Titel = Box.Text
+                                Box.Close()
+                            Next
+                        End Sub
+                    Uhr.Start()
+                    Using Seite As New Bitmap(100, 140), Grafik As Graphics = Graphics.FromImage(Seite)
+                        Grafik.Clear(Color.White)
+                        Dim e As New Printing.PrintPageEventArgs(Grafik, New Rectangle(0, 0, 100, 140), New Rectangle(0, 0, 100, 140), Nothing)
+                        GetType(frm_MainMDI).GetMethod("PrintDoc_PrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).
+                            Invoke(frmMainMDI, New Object() {frmMainMDI.PrintDoc, e})
+                        Leer = Not e.HasMorePages AndAlso Enumerable.Range(0, 100).All(Function(x) Seite.GetPixel(x, 70).ToArgb() = Color.White.ToArgb())
+                    End Using
+                    Uhr.Stop()
+                Catch ex As Exception
+                    Fehler = ex
+                End Try
+            End Sub)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.Start()
+        Assert.True(UiThread.Join(TimeSpan.FromMinutes(1)), "the message was not closed")
+        Assert.Null(Fehler)
+        Assert.Equal("Hinweis", Titel)
+        Assert.True(Leer)
+    End Sub
+
+End Class

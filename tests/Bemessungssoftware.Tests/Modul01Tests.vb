@@ -1,0 +1,69 @@
+Imports Bemessungssoftware
+
+' Job Modul01 from its form with the module's rows. The form is shown as a window of its own: inside the
+' main window's panel, which no test shows, it would never load. Duopitch roof 35°, rafters e = 70 cm, 6 m
+' long, eaves 10 m (A = 120 m²), building 10 m high in wind zone 1 inland (q = 0,65 kN/m²), tiles
+' g = 0,55 kN/m² (+ 0,03 battens), snow zone 2 at 300 m, pressure-resistant insulation 140 mm (sigma_10 =
+' 0,10 N/mm²) on 24 mm boarding, counter batten C24 40/60, screws at 65° to the rafter.
+' The build-up 4 + 14 + 2,4 = 20,4 cm needs l >= 20,4 / cos 25° + 4 · 0,8 = 25,7 cm: DG 8x240 is too short.
+' DG 8x280: the head in the batten governs, R_ax,k = 10 · 10^-6 · 350² · 1,0² = 1,225 kN. Worst case 1,35 g
+' + 1,5 · 1,0 kN/m² maintenance load (k_mod 1,1): q_p = (1,35 · 0,58 + 1,5) · 0,70 · sin 35° = 0,917 kN/m,
+' e = 1,1 · 1,225 / 1,3 · cos 65° / 0,917 = 0,478 m -> 45 cm; battens 120 / 0,70 + 2 · 6 = 183,4 m: 408 screws.
+' Suction 0,9 g + 1,5 c_pe q with c_pe -1,2 / -2,0 / -1,5 (area, edge, corner; 35° interpolated) and
+' R_ax,d = 0,9 · 1,225 / 1,3 = 0,848 kN: e = 160 / 75 / 75 cm on 22,8 / 67,2 / 30,0 m², 22 + 137 + 62 = 221.
+Public Class Modul01Tests
+
+    Public Sub New()
+        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        DecimalChar = "."c : OpositDecimalChar = ","c
+        DBTabModule = "MELLENIA_Tab_Module"
+        DBCom = New MyDBCom.DBCommands
+        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
+        DBCom.ProgrammDatenbankenInitialisieren()
+        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
+        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
+        NormEinstellungenLesen()
+        GlobaleMateriallisteEinlesen()
+        UmschluesselungsTabelleSchrauben()
+    End Sub
+
+    <Fact>
+    Public Sub DaemmungAufSparrenBefestigen()
+        get_ModulProperties("Modul01")
+        CurCalModul = CurModul
+        SteuerelementeInitialisieren()
+        Dim Form = CType(CurCalModul.CurForm, frm_Modul01)
+        Form.Show()
+        set_MyTextBoxeOnDefault()
+        Form.txt_lSp.Text = "6" : Form.txt_lTraufe.Text = "10" : Form.txt_HueNN.Text = "300"
+        Form.opt_g2.Checked = True : Form.opt_s3.Checked = True : Form.opt42.Checked = True
+        Form.txt_E_Dae.Text = "5" : Form.txt_Sig10.Text = "0.1"
+        Assert.Equal("120.0", Form.txt_A.Text)
+        Assert.Equal("890", Form.txt_s.Text)
+        ' The insulation thickness is still missing.
+        Assert.Equal(3, Form.txt_d_Dae.ErrorNr)
+        Assert.False(Form.btn_P05.Enabled)
+        Form.txt_d_Dae.Text = "140"
+        Assert.True(Form.btn_P05.Enabled)
+
+        Form.btn_P05.PerformClick()
+        Assert.Equal(1, SrListe.Single(Function(s) s.ArtNr = "DG-08240").VM_Node.ImageIndex)
+        Dim Passt = SrListe.Single(Function(s) s.ArtNr = "DG-08280")
+        Assert.Equal(0, Passt.VM_Node.ImageIndex)
+        Assert.Equal("e_Sr=45cm, n_Sr=629", Passt.ToolTipText)
+
+        Form.Tree_VM.SelectedNode = Passt.VM_Node
+        Form.btn_P06.PerformClick()
+        Assert.Equal("45", OutputVariables("eSr"))
+        Assert.Equal("408", OutputVariables("nSr60"))
+        Assert.Equal({"160", "75", "75"}, {OutputVariables("e1Sr"), OutputVariables("e2Sr"), OutputVariables("e3Sr")})
+        Assert.Equal("221", OutputVariables("nSr90"))
+
+        ' The same velocity pressure entered by hand.
+        Form.opt_WLZ0.Checked = True : Form.txt_qWind.Text = "0.65"
+        Form.btn_P05.PerformClick()
+        Assert.Equal("e_Sr=45cm, n_Sr=629", SrListe.Single(Function(s) s.ArtNr = "DG-08280").ToolTipText)
+        Form.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,44 @@
+Imports Bemessungssoftware
+
+' Modul08: the notched beam end (DIN 1052:2008, 11.2) and its reinforcement with fully threaded screws.
+' C24 12/40 (f_v,k = 2,0 N/mm², rho_k = 350), notch to h_e = 30 cm, support force c = 10 cm from the notch,
+' NKL 1, LED mittel (k_mod = 0,8), V_d = 25 kN: alpha = 0,75,
+' k_v = 5 / (sqrt(400) · (sqrt(0,75 · 0,25) + 0,8 · 10/40 · sqrt(1/0,75 - 0,75²))) = 0,411,
+' f_v,d = 0,8 · 2,0 / 1,3 = 1,231 N/mm², R_d = k_v · 1,231 · 120 · 300 / 1,5 = 12,13 kN < 25 kN,
+' F_t,90,d = 1,3 · 25 · (3 · 0,25² - 2 · 0,25³) = 5,08 kN.
+Public Class Modul08Tests
+
+    Public Sub New()
+        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        DBCom = New MyDBCom.DBCommands
+        DBCom.MyPath = MyPath
+        DBCom.Struc_DB = "struc_db"
+        DBCom.ProgrammDatenbankenInitialisieren()
+        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
+        Sprache.LandesKennungInput = "D"
+        NormEinstellungenLesen()
+        GlobaleMateriallisteEinlesen()
+    End Sub
+
+    ' The 200 mm screw is centred on the notch depth: l_ef = 10 cm on each side of the crack,
+    ' R_ax,k = 0,98 · 0,8 · 10 = 7,84 kN, R_ax,d = 0,8 / 1,3 · 7,84 = 4,82 kN, two of them carry 5,08 kN
+    ' (four fit across b = 12 cm at a_2,c = 3d, a_2 = 2,5d). The 500 mm screw is longer than h.
+    <Fact>
+    Public Sub AusklinkungMitSchraubenVerstaerkung()
+        SrListe = {StatikM10Tests.Schraube(20), StatikM10Tests.Schraube(50)}
+        Dim AK As Statik_Ausklinkung
+        With AK.Eingabe
+            .b = 12 : .h = 40 : .h_e = 30 : .c = 10 : .eps = 90
+            .MatIndex = 5 : .MatGrpIndex = 0 : .NKL = 1 : .LED = 3 : .V_d = 25
+        End With
+        Nachweis_Ausklinkung(AK)
+        Assert.Equal(12.13, AK.NW_Querschnitt.R_d, 2)
+        Assert.Equal(5.078, AK.SchraubenVerstaerkung.F_t90d, 3)
+        Assert.Equal(10.0, SrListe(0).l_ef, 4)
+        Assert.Equal(4.82, SrListe(0).R_axd, 2)
+        Assert.Equal(2, SrListe(0).Anzahl)
+        Assert.Equal(0, SrListe(0).VM_Node.ImageIndex)
+        Assert.Equal(1, SrListe(1).VM_Node.ImageIndex)
+    End Sub
+
+End Class

@@ -1,0 +1,53 @@
+Imports Bemessungssoftware
+
+' Job Modul10 from its form: ModulInitialisieren opens frm_Modul10 with the module's rows, a new position
+' takes the controls table's defaults (C24 12/24, two rows of dowels d = 12 mm, F_90,d = 20 kN, NKL 1, LED
+' mittel: the connection StatikM10Tests checks by hand), P04 checks the catalogue, the tree selects a
+' screw, P05 shows its result; a row spacing that puts the top row at the loaded edge is refused.
+Public Class Modul10Tests
+
+    Public Sub New()
+        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        DecimalChar = "."c : OpositDecimalChar = ","c
+        DBTabModule = "MELLENIA_Tab_Module"
+        DBCom = New MyDBCom.DBCommands
+        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
+        DBCom.ProgrammDatenbankenInitialisieren()
+        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
+        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
+        NormEinstellungenLesen()
+        GlobaleMateriallisteEinlesen()
+        get_ListeKLED()
+        UmschluesselungsTabelleSchrauben()
+    End Sub
+
+    ' VG 8x200 from the loaded edge: 2 per side of R_ax,d = 3,86 kN carry F_t,90,d = 10 kN; VG 8x300 is
+    ' longer than h = 24 cm.
+    <Fact>
+    Public Sub NeuePositionRechnenUndSchraubeWaehlen()
+        ModulInitialisieren("Modul10")
+        set_MyTextBoxeOnDefault()
+        Dim Form = CType(CurCalModul.CurForm, frm_Modul10)
+        Assert.Equal("C24", Form.dd_FKLTraeger.Text)
+        Assert.Equal("Stabdübel", Form.dd_VM.Text)
+
+        Form.btn_P04.PerformClick()
+        Dim Passt = Array.FindIndex(SrListe, Function(s) s.ArtNr = "VG-08200")
+        Assert.Equal(0, SrListe(Passt).VM_Node.ImageIndex)
+        Assert.Equal(4, SrListe(Passt).Anzahl)
+        Assert.Equal(1, SrListe.Single(Function(s) s.ArtNr = "VG-08300").VM_Node.ImageIndex)
+
+        Form.Tree_VM.SelectedNode = SrListe(Passt).VM_Node
+        Assert.Equal("200", Form.txt_lSr.Text)
+        Assert.True(Form.btn_P05.Enabled)
+        Form.btn_P05.PerformClick()
+        Assert.Equal("3.86", OutputVariables("R_axd"))
+        Assert.Equal("4", OutputVariables("n_Sr"))
+
+        Form.txt_a1.Text = "15"
+        Assert.Equal(1002, Form.txt_a1.ErrorNr)
+        Assert.False(Form.btn_P04.Enabled)
+        Form.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,156 @@
+Imports System.IO
+Imports Bemessungssoftware
+Imports MyDBCom
+
+' Issue 14: the project jobs as the menu and the start-up dialog run them (ProjektNeu, ProjektOeffnen,
+' SavePosition, the "last project" flag read at the next start), on project files in a folder of their own.
+' The modal windows (file dialogs, Dialog03, message boxes) are answered as a user would.
+Friend Module ProjektUmgebung
+    ' The globals Sub MAIN sets for the MELLENIA edition before its main window opens.
+    Function ProgrammdatenLaden(Name As String) As String
+        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        DecimalChar = "."c : OpositDecimalChar = ","c
+        DBTabModule = "MELLENIA_Tab_Module" : TabName_StandardDialog = "Tab_StandarddialogMELLENIA"
+        DBCom = New DBCommands
+        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
+        DBCom.ProgrammDatenbankenInitialisieren()
+        Sprache = New Spracheinstellungen(DBCom)
+        Sprache.SpracheinstellungenLesenKennungFuerEingabe()
+        Sprache.SpracheinstellungenLesenKennungFuerAusgabe()
+        MBox.DBCon = DBCom.ConProgrDB : MBox.LandesKennungInput = Sprache.LandesKennungInput
+        NormEinstellungenLesen() : GlobaleMateriallisteEinlesen() : UmschluesselungsTabelleSchrauben()
+        ReDim CurPosition.T10(50) : ReDim CurPosition.T50(25) : ReDim CurPosition.MEMO(4)
+        CurProject = Nothing : CurCalModul = Nothing : CurPosition.CurPosProperties = Nothing
+        ' As the main window's Load: the module tree and the position manager with its tables.
+        frmSTRUCTURE.Show() : get_ModulStructureIntoProductTree()
+        get_ModulProperties("PosVer01") : SteuerelementeInitialisieren() : frmPosVerwaltung.Show()
+        CurModul = Nothing
+        Dim Ordner As String = Path.Combine(Path.GetTempPath(), Name)
+        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
+        Directory.CreateDirectory(Ordner)
+        Return Ordner
+    End Function
+
+    ' Answers the next window that Passt picks, once it shows.
+    Sub Beantworte(Passt As Func(Of Form, Boolean), Antwort As Action(Of Form))
+        Dim H As EventHandler = Nothing
+        H = Sub(s, e)
+                Dim F As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso Passt(x))
+                If F Is Nothing Then Return
+                RemoveHandler Application.Idle, H
+                Antwort(F)
+            End Sub
+        AddHandler Application.Idle, H
+    End Sub
+
+    Sub Meldung(Antwort As DialogResult)
+        ' A message box already answered is left to the next answer in a row.
+        Beantworte(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None, Sub(f) f.DialogResult = Antwort)
+    End Sub
+
+    ' The file dialog gets the file typed in and its Save/Open button pressed.
+    Sub Dateiwahl(Dialog As FileDialog, Datei As String)
+        Dialog.FileName = Datei
+        Beantworte(Function(f) f.GetType().Name = "DialogForm", Sub(f) CType(f.AcceptButton, Button).PerformClick())
+    End Sub
+
+    Function NeuesProjekt(Datei As String) As Boolean
+        Dateiwahl(frmMainMDI.SaveFileDialog, Datei)
+        Return ProjektNeu()
+    End Function
+
+    Function ProjektOeffnenAus(Datei As String) As Boolean
+        Dateiwahl(frmMainMDI.OpenFileDialog, Datei)
+        Return ProjektOeffnen()
+    End Function
+
+    ' New position: the module is chosen in the tree, name and description in Dialog03.
+    Sub NeuePosition(Name As String, ModulIndex As String)
+        frmSTRUCTURE.tree_Module.SelectedNode = get_NodeFromTreeView(frmSTRUCTURE.tree_Module, ModulIndex)
+        Beantworte(Function(f) TypeOf f Is frm_Dialog03,
+                   Sub(f)
+                       Dim D As frm_Dialog03 = CType(f, frm_Dialog03)
+                       D.txt_PositionBezeichnung.Text = Name
+                       D.txt_PositionBeschreibung.Text = "Auflager " & Name
+                       D.btn_OK.PerformClick()
+                   End Sub)
+        PositionNeu()
+    End Sub
+
+    Function Tabelle(SQL As String) As DataTable
+        Return DBCommands.getDataTableFromDB(SQL, DBCom.ConProjectDB)
+    End Function
+
+    Function Eingabe(Name As String) As MyControls.MyTextBox
+        Return CType(CurCalModul.CurForm.Controls.Find(Name, True)(0), MyControls.MyTextBox)
+    End Function
+End Module
+
+Public Class ProjekteTests
+    Implements IDisposable
+    Private ReadOnly Ordner As String = ProgrammdatenLaden("Projekte")
+
+    ' Opening a project flags it in the program database; the next test and the start test begin without.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DBCom.ProjektFlagEntfernen()
+    End Sub
+
+    <Fact>
+    Public Sub NeuesProjektIstDieVorlageMitSeinemNamen()
+        Assert.True(NeuesProjekt(Ordner & "/Haus.pbdb"))
+
+        Dim Tabellen As String = "SELECT name FROM sqlite_master WHERE type='table' ORDER BY name"
+        Assert.Equal(DBCommands.getDataTableFromDB(Tabellen, DBCom.ConTemplate_DB).Rows.Cast(Of DataRow)().Select(Function(r) r(0)),
+                     Tabelle(Tabellen).Rows.Cast(Of DataRow)().Select(Function(r) r(0)))
+        Dim Eigenschaft = Function(Name As String) Tabelle("SELECT Wert FROM Tab_ProjektEigenschaften WHERE ProjektEigenschaft='" & Name & "'").Rows(0)(0)
+        Assert.Equal("Haus", Eigenschaft("ProjektName"))
+        Assert.Equal(Today.ToString("dd-MM-yyyy"), Eigenschaft("ErstellungsDatum"))
+        Assert.Equal(CurrentTemplateVersion, ProjectTemplateVersion)
+        Assert.Equal(PROGRAMM_NAME & " - Haus.pbdb [---]", frmMainMDI.Text)
+    End Sub
+
+    ' Save (menu 0103 with a named project) writes the open position; opening the project again brings it back.
+    <Fact>
+    Public Sub GespeichertePositionKommtMitDemProjektZurueck()
+        NeuesProjekt(Ordner & "/Halle.pbdb")
+        NeuePosition("Pos 1", "Modul08")
+        Eingabe("txt_h").Text = "52.5"
+        SavePosition(CurPosition)
+        NeuesProjekt(Ordner & "/Leer.pbdb")
+
+        Assert.True(ProjektOeffnenAus(Ordner & "/Halle.pbdb"))
+        Assert.Equal("Halle", CurProject.ProjectName)
+        Assert.Equal("Verstärkung von Ausklinkungen", get_NodeFromTreeViewByPositionName(frmSTRUCTURE.tree_Module, "Pos 1").Parent.Text)
+        PositionOeffnen(get_PositionByName("Pos 1"))
+        Assert.IsType(Of frm_Modul08)(CurCalModul.CurForm)
+        Assert.Equal("52.5", Eingabe("txt_h").Text)
+        Assert.Equal("12", Eingabe("txt_b").Text)
+    End Sub
+
+    ' The opened project carries the flag of the project list, so the next start (check_ExistCurrentProject
+    ' in Sub MAIN) opens it instead of the start-up dialog; only the last one opened is flagged.
+    <Fact>
+    Public Sub ZuletztGeoeffnetesProjektOeffnetSichBeimNaechstenStart()
+        NeuesProjekt(Ordner & "/Alt.pbdb")
+        NeuesProjekt(Ordner & "/Neu.pbdb")
+        ProjektOeffnenAus(Ordner & "/Alt.pbdb")
+        ProjektOeffnenAus(Ordner & "/Neu.pbdb")
+        CurProject = Nothing
+
+        Assert.True(check_ExistCurrentProject())
+        Assert.Equal("Neu", CurProject.ProjectName)
+        Assert.Equal(1, DBCommands.getDataTableFromDB("SELECT * FROM Tab_ProjektListe WHERE Flag=TRUE", DBCom.ConProgrDB).Rows.Count)
+    End Sub
+
+    ' A file that is no project is refused where the project is read (Tab_ProjektEigenschaften); the open
+    ' project stays and nothing is flagged.
+    <Fact>
+    Public Sub DateiOhneProjektWirdAbgewiesen()
+        NeuesProjekt(Ordner & "/Haus.pbdb")
+        File.WriteAllText(Ordner & "/Notiz.pbdb", "keine Datenbank")
+
+        Assert.ThrowsAny(Of Exception)(Function() ProjektOeffnenAus(Ordner & "/Notiz.pbdb"))
+        Assert.Equal(Ordner & "/Haus.pbdb", CurProject.FileName)
+        Assert.Equal(0, DBCommands.getDataTableFromDB("SELECT * FROM Tab_ProjektListe WHERE Flag=TRUE", DBCom.ConProgrDB).Rows.Count)
+    End Sub
+End Class
