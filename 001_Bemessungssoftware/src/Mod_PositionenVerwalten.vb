@@ -149,7 +149,7 @@ Module Mod_PositionenVerwalten
     Sub PositionUmbenennen()
         ' Same as a click on the rename check box of the position manager, which is enabled only
         ' while a position is selected; unchecking it applies the new name and description.
-        If frmPosVerwaltung.check_PosUmbenennen.Enabled Then frmPosVerwaltung.check_PosUmbenennen.Checked = True
+        If frmPosVerwaltung.check_PosUmbenennen.Enabled Then frmPosVerwaltung.check_PosUmbenennen.CheckState = CheckState.Checked
     End Sub
 
     Sub PositionLoeschen(ByVal SelectedPosition As PrivateClassPositionenVerwalten)

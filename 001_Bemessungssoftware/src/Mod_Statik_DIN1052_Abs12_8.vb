@@ -146,11 +146,10 @@ Module Mod_Statik_DIN1052_Abs12_8
     With CurSr
       Select Case .MainParas.VM_ID
         Case Is = 600, 670, 681
-          ' Math.Sin and Math.Cos take radians, so ParaWT.BETA_Grad must hold radians here, as the
-          ' π/3 test in the 514 branch also assumes. At β = π/2 the divisor is 1; at β = 0 it is
-          ' 4/3, so f_1k drops to 75 %.
-          .MainParas.f_1k = .MainParas.xf1k * .VMSpitze.ROH_Mat ^ 2 / (Math.Sin(.VMSpitze.ParaWT.BETA_Grad) ^ 2 + 4 / 3 * Math.Cos(.VMSpitze.ParaWT.BETA_Grad) ^ 2)
-          f1k_Kopf = .MainParas.xf1k * .VMKopf.ROH_Mat ^ 2 / (Math.Sin(.VMKopf.ParaWT.BETA_Grad) ^ 2 + 4 / 3 * Math.Cos(.VMKopf.ParaWT.BETA_Grad) ^ 2)
+          ' ParaWT.BETA_Grad is in degrees, as every caller sets it; Math.Sin and Math.Cos take
+          ' radians. At β = 90° the divisor is 1; at β = 0 it is 4/3, so f_1k drops to 75 %.
+          .MainParas.f_1k = .MainParas.xf1k * .VMSpitze.ROH_Mat ^ 2 / (Math.Sin(.VMSpitze.ParaWT.BETA_Grad / 180 * Math.PI) ^ 2 + 4 / 3 * Math.Cos(.VMSpitze.ParaWT.BETA_Grad / 180 * Math.PI) ^ 2)
+          f1k_Kopf = .MainParas.xf1k * .VMKopf.ROH_Mat ^ 2 / (Math.Sin(.VMKopf.ParaWT.BETA_Grad / 180 * Math.PI) ^ 2 + 4 / 3 * Math.Cos(.VMKopf.ParaWT.BETA_Grad / 180 * Math.PI) ^ 2)
           f2k_Kopf = .MainParas.xf2k * .VMKopf.ROH_Mat ^ 2
 
           .VMKopf.f1k = f1k_Kopf

@@ -508,7 +508,8 @@ Partial Public Class frm_Modul01
             NachweisM01.Berechnung.Schnee.sk = Val(txt_s.Text) / 10 ^ 7
         End If
 
-        Dim Ret As StatikEingabeM01
+        ' Starts from the texts get_TextEingabeParameter has just read; the caller assigns the result.
+        Dim Ret As StatikEingabeM01 = NachweisM01.Eingabe
         Dim MatName As String
 
         'Allgemein
@@ -539,7 +540,7 @@ Partial Public Class frm_Modul01
             ' The Tag of the selected wind-zone button is the zone number. Tag 0 means the
             ' pressure is entered by hand.
             .WLZ = Val(get_SelectedRadioButton(grp24).Tag) ' #################################
-            If .WLZ = 0 Then .qWindDef = Val(txt_qWind.Text)
+            .qWindDef = IIf(.WLZ = 0, Val(txt_qWind.Text), 0)
 
 
             .NorddtTiefebene = IIf(chk_31.Checked, True, False)

@@ -66,8 +66,8 @@ Partial Public Class frm_Modul03
                 AddHandler r.CheckedChanged, AddressOf optScherfugen_CheckedChanged
             End If
         Next Curcontrol
-        Me.opt11A.Checked = True
-        Me.txt_Schnittigkeit.Text = "opt11A"
+        Me.opt12A.Checked = True
+        Me.txt_Scherfugen.Text = "opt12A"
 
         For Each Curcontrol In Me.grp12.Controls
             If TypeOf Curcontrol Is RadioButton Then

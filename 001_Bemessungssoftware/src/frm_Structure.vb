@@ -190,8 +190,9 @@ Public Class frm_Structure
       ' Kontrolle ob Unterpunkte
       If frmSTRUCTURE.tree_Module.SelectedNode.GetNodeCount(True) > 0 Then Exit Sub
 
-      ' Leave rename mode before a position is opened or created.
-      If frmPosVerwaltung.check_PosUmbenennen.Checked = True Then frmPosVerwaltung.check_PosUmbenennen.Checked = False
+      ' Leave rename mode before a position is opened or created. CheckState, not Checked: Mono raises
+      ' CheckStateChanged, which applies the rename, only for a change of CheckState.
+      If frmPosVerwaltung.check_PosUmbenennen.Checked = True Then frmPosVerwaltung.check_PosUmbenennen.CheckState = CheckState.Unchecked
 
       Dim PosKlasse As PrivateClassPositionenVerwalten = get_PositionByName(frmSTRUCTURE.tree_Module.SelectedNode.Text)
       ' An empty ModulIndex means no position exists yet for this node name, so a new one is
@@ -208,7 +209,7 @@ Public Class frm_Structure
       ' The selected node's Tag becomes the current module key. Rename mode is switched off on
       ' every new selection.
       CurMarketModulKey = frmSTRUCTURE.tree_Module.SelectedNode.Tag
-      If frmPosVerwaltung.check_PosUmbenennen.Checked = True Then frmPosVerwaltung.check_PosUmbenennen.Checked = False
+      If frmPosVerwaltung.check_PosUmbenennen.Checked = True Then frmPosVerwaltung.check_PosUmbenennen.CheckState = CheckState.Unchecked
       set_CurInfo()
    End Sub
 

@@ -37,7 +37,7 @@ Public Class Modul01Tests
         set_MyTextBoxeOnDefault()
         Form.txt_lSp.Text = "6" : Form.txt_lTraufe.Text = "10" : Form.txt_HueNN.Text = "300"
         Form.opt_g2.Checked = True : Form.opt_s3.Checked = True : Form.opt42.Checked = True
-        Form.txt_E_Dae.Text = "5" : Form.txt_Sig10.Text = "0.1"
+        Form.txt_E_Dae.Text = "5" : Form.txt_Sig10.Text = "0.1" : Form.txt_DaeName.Text = "Holzfaser"
         Assert.Equal("120.0", Form.txt_A.Text)
         Assert.Equal("890", Form.txt_s.Text)
         ' The insulation thickness is still missing.
@@ -59,10 +59,13 @@ Public Class Modul01Tests
         Assert.Equal({"160", "75", "75"}, {OutputVariables("e1Sr"), OutputVariables("e2Sr"), OutputVariables("e3Sr")})
         Assert.Equal("221", OutputVariables("nSr90"))
 
-        ' The same velocity pressure entered by hand.
+        ' The same velocity pressure entered by hand; choosing the screw again reruns the check, as when
+        ' a saved position opens.
         Form.opt_WLZ0.Checked = True : Form.txt_qWind.Text = "0.65"
-        Form.btn_P05.PerformClick()
+        Form.Tree_VM.SelectedNode = Nothing : Form.Tree_VM.SelectedNode = Passt.VM_Node
         Assert.Equal("e_Sr=45cm, n_Sr=629", SrListe.Single(Function(s) s.ArtNr = "DG-08280").ToolTipText)
+        Form.btn_P06.PerformClick()
+        Assert.Equal("Holzfaser", OutputVariables("NameDae"))
         Form.Close()
     End Sub
 

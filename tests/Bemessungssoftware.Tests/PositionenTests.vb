@@ -41,7 +41,7 @@ Public Class PositionenTests
         Assert.True(frmPosVerwaltung.txt_CurPosName.Enabled)
         frmPosVerwaltung.txt_CurPosName.Text = "Pos 3"
         Meldung(DialogResult.Yes)
-        frmPosVerwaltung.check_PosUmbenennen.Checked = False
+        frmPosVerwaltung.check_PosUmbenennen.CheckState = CheckState.Unchecked
         Assert.Equal(0, Zeilen("Pos 2"))
         Assert.Equal(2, Zeilen("Pos 3"))
         Assert.Equal("Pos 3", frmSTRUCTURE.tree_Module.SelectedNode.Text)
@@ -71,12 +71,12 @@ Public Class PositionenTests
         NeuePosition("Pos 1", "Modul08")
         PositionSchliessen()
         Waehlen("Pos 1")
-        frmPosVerwaltung.check_PosUmbenennen.Checked = True
+        frmPosVerwaltung.check_PosUmbenennen.CheckState = CheckState.Checked
         frmPosVerwaltung.txt_CurPosName.Text = ""
         frmPosVerwaltung.txt_CurPosBeschreibung.Text = "Stütze"
         Meldung(DialogResult.Yes)
         Meldung(DialogResult.OK)
-        frmPosVerwaltung.check_PosUmbenennen.Checked = False
+        frmPosVerwaltung.check_PosUmbenennen.CheckState = CheckState.Unchecked
         Assert.Equal("Stütze", Tabelle("SELECT PosBeschreibung FROM Tab_ProjektVerwaltung WHERE PositionName='Pos 1'").Rows(0)(0))
         Assert.Equal("Pos 1", frmPosVerwaltung.txt_CurPosName.Text)
     End Sub

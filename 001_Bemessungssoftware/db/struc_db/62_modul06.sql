@@ -108,50 +108,51 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M06-L-iH', 'H', 'H', 'H', 'H'), ('M06-L-V', 'V', 'V', 'V', 'V'), ('M06-L-alfa', 'α', 'α', 'α', 'α'),
   ('M06-L-cm', 'cm', 'cm', 'cm', 'cm'), ('M06-L-kN', 'kN', 'kN', 'kN', 'kN'), ('M06-L-grad', '°', '°', '°', '°');
 
--- Result template (frm_Modul06.ShowSolutions on screen, the paper print by PrintKey): the values of
--- set_OutputVariablesM06 for the selected screw, words from Tab_Language in the output language.
+-- Result template (frm_Modul06.ShowSolutions on screen, the paper print by PrintKey; OUTPUT_GUIDE.md): the
+-- values of set_OutputVariablesM06 for the selected screw, words from Tab_Language in the output language.
 INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M06-V-0001', 'Eingabewerte', 'Input values', 'Valori di input', 'Données d''entrée'),
   ('M06-V-0002', 'Hauptträger HT', 'Main beam HT', 'Trave principale HT', 'Poutre principale HT'),
   ('M06-V-0003', 'Nebenträger NT', 'Secondary beam NT', 'Trave secondaria NT', 'Solive NT'),
   ('M06-V-0004', 'Querschnitt', 'Cross-section', 'Sezione', 'Section'),
   ('M06-V-0005', 'Rohdichte', 'Density', 'Massa volumica', 'Masse volumique'),
-  ('M06-V-0006', 'Winkel zwischen HT und NT', 'Angle between HT and NT', 'Angolo tra HT e NT', 'Angle entre HT et NT'),
+  ('M06-V-0006', 'Anschlusswinkel', 'Connection angle', 'Angolo del collegamento', 'Angle de l''assemblage'),
   ('M06-V-0007', 'Auflagerkraft des NT', 'Support force of the NT', 'Reazione della NT', 'Réaction de la NT'),
   ('M06-V-0008', 'Nutzungsklasse', 'Service class', 'Classe di servizio', 'Classe de service'),
   ('M06-V-0009', 'Modifikationsbeiwert', 'Modification factor', 'Coefficiente di correzione', 'Coefficient de modification'),
   ('M06-V-0010', 'Schrauben', 'Screws', 'Viti', 'Vis'),
-  ('M06-V-0011', 'Zugschraube (Kopf im HT)', 'Tension screw (head in the HT)', 'Vite tesa (testa nella HT)', 'Vis tendue (tête dans la HT)'),
-  ('M06-V-0012', 'Druckschraube (Kopf im NT)', 'Compression screw (head in the NT)', 'Vite compressa (testa nella NT)', 'Vis comprimée (tête dans la NT)'),
-  ('M06-V-0013', 'Bemessungswert je Schraube', 'Design value per screw', 'Valore di progetto per vite', 'Valeur de calcul par vis'),
-  ('M06-V-0014', 'Tragfähigkeit des Anschlusses', 'Capacity of the connection', 'Resistenza del collegamento', 'Résistance de l''assemblage'),
-  ('M06-V-0015', 'Querzug im NT', 'Transverse tension in the NT', 'Trazione trasversale nella NT', 'Traction transversale dans la NT'),
-  ('M06-V-0016', 'Querzug im HT', 'Transverse tension in the HT', 'Trazione trasversale nella HT', 'Traction transversale dans la HT'),
-  ('M06-V-0017', 'Schraubenabstände', 'Screw spacings', 'Interassi delle viti', 'Espacements des vis'),
-  ('M06-V-0018', 'Lasteinwirkungsdauer', 'Load duration', 'Durata del carico', 'Durée de charge'),
-  ('M06-V-0019', 'Bearbeiter', 'Engineer', 'Progettista', 'Ingénieur');
+  ('M06-V-0011', 'Zugschraube (Kopf im HT)', 'Tension screw (head HT)', 'Vite tesa (testa in HT)', 'Vis tendue (tête en HT)'),
+  ('M06-V-0012', 'Druckschraube (Kopf im NT)', 'Compr. screw (head NT)', 'Vite compressa (testa NT)', 'Vis comprimée (tête NT)'),
+  ('M06-V-0013', 'Tragfähigkeit je Schraube', 'Capacity per screw', 'Resistenza per vite', 'Résistance par vis'),
+  ('M06-V-0014', 'Tragfähigkeit Anschluss', 'Connection capacity', 'Resistenza collegamento', 'Résistance assemblage'),
+  ('M06-V-0015', 'Querzug im NT', 'Tension perp. grain NT', 'Trazione trasv. NT', 'Traction transv. NT'),
+  ('M06-V-0016', 'Querzug im HT', 'Tension perp. grain HT', 'Trazione trasv. HT', 'Traction transv. HT'),
+  ('M06-V-0017', 'Ergebnisse', 'Results', 'Risultati', 'Résultats'),
+  ('M06-V-0018', 'Schraube: Zug; Knicken', 'Screw: tension; buckling', 'Vite: trazione; instab.', 'Vis: traction; flambement');
 
 INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M06-D-DIN1052-08', '
 [PARA][TAB][COL]100/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]1[/LDIS][FIXLH]0[/FIXLH][TXTID]Modul06[/TXTID] (DIN 1052:2008, 11.1.5, 12.8)[/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul06[/TXTID] (DIN 1052:2008, 11.1.5, 12.8)[/LINE]
 [/PARA]
-[PARA][TAB][COL]25/L,9/R,10/R,6/L,25/L,9/R,10/R,6/L[/COL][/TAB]
+[PARA][TAB][COL]24/L,9/R,11/R,6/L,25/L,9/R,11/R,5/L[/COL][/TAB]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M06-V-0001[/TXTID][/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M06-V-0002[/TXTID]||[VAR]FKL_HT[/VAR]||[TXTID]M06-V-0003[/TXTID]||[VAR]FKL_NT[/VAR]|[/LINE]
-[LINE][TXTID]M06-V-0004[/TXTID]|b/h =|[VAR]b_HT[/VAR]/[VAR]h_HT[/VAR]|cm|[TXTID]M06-V-0004[/TXTID]|b/h =|[VAR]b_NT[/VAR]/[VAR]h_NT[/VAR]|cm[/LINE]
-[LINE][TXTID]M06-V-0005[/TXTID]|[SYM]r[/SYM][TIEF]k[/TIEF] =|[VAR]ROH_HT[/VAR]|kg/m³|[TXTID]M06-V-0005[/TXTID]|[SYM]r[/SYM][TIEF]k[/TIEF] =|[VAR]ROH_NT[/VAR]|kg/m³[/LINE]
-[LINE][TXTID]M06-V-0006[/TXTID]|[SYM]a[/SYM][TIEF]H[/TIEF] =|[VAR]ALFA_H[/VAR]|°|[TXTID]M06-V-0007[/TXTID]|V[TIEF]d[/TIEF] =|[VAR]V_d[/VAR]|kN[/LINE]
-[LINE][TXTID]M06-V-0008[/TXTID], [TXTID]M06-V-0018[/TXTID]||[VAR]NKL[/VAR], [VAR]LED[/VAR]||[TXTID]M06-V-0009[/TXTID]|k[TIEF]mod[/TIEF] =|[VAR]k_mod_HT[/VAR]|[/LINE]
+[LINE][TXTID]M06-V-0004[/TXTID]|b/h =|[VAR]b_HT[/VAR]/[VAR]h_HT[/VAR]| cm|[TXTID]M06-V-0004[/TXTID]|b/h =|[VAR]b_NT[/VAR]/[VAR]h_NT[/VAR]| cm[/LINE]
+[LINE][TXTID]M06-V-0005[/TXTID]|[SYM]r[/SYM][TIEF]k[/TIEF] =|[VAR]ROH_HT[/VAR]| kg/m³|[TXTID]M06-V-0005[/TXTID]|[SYM]r[/SYM][TIEF]k[/TIEF] =|[VAR]ROH_NT[/VAR]| kg/m³[/LINE]
+[LINE][TXTID]M06-V-0006[/TXTID]|[SYM]a[/SYM][TIEF]H[/TIEF] =|[VAR]ALFA_H[/VAR]| °|[TXTID]M06-V-0007[/TXTID]|V[TIEF]d[/TIEF] =|[VAR]V_d[/VAR]| kN[/LINE]
+[LINE][TXTID]M06-V-0009[/TXTID]|k[TIEF]mod[/TIEF] =|[VAR]k_mod_HT[/VAR]||[TXTID]M06-V-0008[/TXTID]|NKL; KLED =|[VAR]NKL[/VAR]; [VAR]LED[/VAR]|[/LINE]
 [/PARA]
-[PARA][TAB][COL]32/L,30/R,28/R,10/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M06-V-0010[/TXTID]: [VAR]Schraube[/VAR][/LINE]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M06-V-0017[/TXTID]|a[TIEF]2[/TIEF] ; a[TIEF]2,c[/TIEF] =|[VAR]a2[/VAR] ; [VAR]a2c[/VAR]|cm[/LINE]
-[LINE][TXTID]M06-V-0011[/TXTID]|R[TIEF]ax,HT,d[/TIEF] ; R[TIEF]ax,NT,d[/TIEF] ; R[TIEF]t,d[/TIEF] =|[VAR]R_axHTd1[/VAR] ; [VAR]R_axNTd1[/VAR] ; [VAR]maxR_td[/VAR]|kN[/LINE]
-[IF]Paare[IS]True[THEN][LINE][TXTID]M06-V-0012[/TXTID]|R[TIEF]ax,HT,d[/TIEF] ; R[TIEF]ax,NT,d[/TIEF] ; R[TIEF]ki,d[/TIEF] =|[VAR]R_axHTd2[/VAR] ; [VAR]R_axNTd2[/VAR] ; [VAR]maxR_cd[/VAR]|kN[/LINE][/IF]
-[LINE][TXTID]M06-V-0013[/TXTID]|R[TIEF]ax,d[/TIEF] =|[VAR]R_axd[/VAR]|kN[/LINE]
-[LINE][TXTID]M06-V-0014[/TXTID]|[IF]Paare[IS]True[THEN]n · R[TIEF]ax,d[/TIEF] · sin 45°[ELSE]1.25 · n · R[TIEF]ax,d[/TIEF] · sin 45°[/IF] =|[VAR]V_Ed[/VAR]|kN[/LINE]
-[IF]QUERZUG_NT[IS]True[THEN][LINE][TXTID]M06-V-0015[/TXTID] (a/h = [VAR]a_ZU_h_NT[/VAR])|R[TIEF]90,d[/TIEF] =|[VAR]R_90d_NT[/VAR]|kN[/LINE][ELSE][LINE][TXTID]M06-V-0015[/TXTID]|a/h =|[VAR]a_ZU_h_NT[/VAR] ≥ 0.7|[/LINE][/IF]
-[IF]QUERZUG_HT[IS]True[THEN][LINE][TXTID]M06-V-0016[/TXTID] (a/h = [VAR]a_ZU_h_HT[/VAR])|R[TIEF]90,d[/TIEF] =|[VAR]R_90d_HT[/VAR]|kN[/LINE][ELSE][LINE][TXTID]M06-V-0016[/TXTID]|a/h =|[VAR]a_ZU_h_HT[/VAR] ≥ 0.7|[/LINE][/IF]
+[PARA][TAB][COL]34/L,40/R,15/R,11/L[/COL][/TAB]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M06-V-0017[/TXTID]: [VAR]Schraube[/VAR][/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]AUS-0002[/TXTID]|a[TIEF]2[/TIEF]; a[TIEF]2,c[/TIEF] =|[VAR]a2[/VAR]; [VAR]a2c[/VAR]| cm[/LINE]
+[LINE][TXTID]M06-V-0018[/TXTID]|R[TIEF]t,d[/TIEF]; R[TIEF]ki,d[/TIEF] =|[VAR]maxR_td[/VAR]; [VAR]maxR_cd[/VAR]| kN[/LINE]
+[LINE][TXTID]M06-V-0011[/TXTID]|R[TIEF]ax,HT,d[/TIEF]; R[TIEF]ax,NT,d[/TIEF] =|[VAR]R_axHTd1[/VAR]; [VAR]R_axNTd1[/VAR]| kN[/LINE]
+[IF]Paare[IS]True[THEN][LINE][TXTID]M06-V-0012[/TXTID]|R[TIEF]ax,HT,d[/TIEF]; R[TIEF]ax,NT,d[/TIEF] =|[VAR]R_axHTd2[/VAR]; [VAR]R_axNTd2[/VAR]| kN[/LINE][/IF]
+[LINE][TXTID]M06-V-0013[/TXTID]|R[TIEF]ax,d[/TIEF] =|[VAR]R_axd[/VAR]| kN[/LINE]
+[LINE][TXTID]M06-V-0014[/TXTID]|[IF]Paare[IS]True[THEN]n · R[TIEF]ax,d[/TIEF] · sin 45°[ELSE]1.25 · n · R[TIEF]ax,d[/TIEF] · sin 45°[/IF] =|[VAR]V_Ed[/VAR]| kN[/LINE]
+[IF]QUERZUG_NT[IS]True[THEN][LINE][TXTID]M06-V-0015[/TXTID] (a/h = [VAR]a_ZU_h_NT[/VAR])|R[TIEF]90,d[/TIEF] =|[VAR]R_90d_NT[/VAR]| kN[/LINE][ELSE][LINE][TXTID]M06-V-0015[/TXTID]|a/h =|[VAR]a_ZU_h_NT[/VAR] ≥ 0.7|[/LINE][/IF]
+[IF]QUERZUG_HT[IS]True[THEN][LINE][TXTID]M06-V-0016[/TXTID] (a/h = [VAR]a_ZU_h_HT[/VAR])|R[TIEF]90,d[/TIEF] =|[VAR]R_90d_HT[/VAR]| kN[/LINE][ELSE][LINE][TXTID]M06-V-0016[/TXTID]|a/h =|[VAR]a_ZU_h_HT[/VAR] ≥ 0.7|[/LINE][/IF]
 [/PARA]
 [PARA][TAB][COL]100/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M06-V-0019[/TXTID]: [VAR]NameSB[/VAR][VAR]TelSB[/VAR][VAR]FaxSB[/VAR], [VAR]Datum[/VAR][/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]AUS-0007[/TXTID]: [VAR]NameSB[/VAR][VAR]TelSB[/VAR][VAR]FaxSB[/VAR], [VAR]Datum[/VAR][/LINE]
 [/PARA]');

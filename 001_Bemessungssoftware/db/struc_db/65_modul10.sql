@@ -63,10 +63,9 @@ INSERT INTO Tab_Labels_Modul10 (ControlName, TextIndex, Size) VALUES
 -- The connection lists (one-sided, two-sided): items each ending in "|", the form appends the index to
 -- select. Nails and screws come first (t_ef up to 12·d), every later entry counts as dowel or bolt (6·d).
 INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
-  ('10cbox21-0', 'Nägel|Holzschrauben|Stabdübel|Passbolzen|Bolzen|', 'Nails|Wood screws|Dowels|Fitted bolts|Bolts|',
-   'Chiodi|Viti per legno|Spinotti|Bulloni calibrati|Bulloni|', 'Pointes|Vis à bois|Broches|Boulons ajustés|Boulons|'),
-  ('10cbox21-1', 'Nägel|Holzschrauben|Stabdübel|Bolzen, Passbolzen|', 'Nails|Wood screws|Dowels|Bolts, fitted bolts|',
-   'Chiodi|Viti per legno|Spinotti|Bulloni, bulloni calibrati|', 'Pointes|Vis à bois|Broches|Boulons, boulons ajustés|'),
+  ('10cbox21-0', 'Nägel|Schrauben|Stabdübel|Passbolzen|Bolzen|', 'Nails|Screws|Dowels|Fitted bolts|Bolts|',
+   'Chiodi|Viti|Spinotti|Bulloni calibrati|Bulloni|', 'Pointes|Vis|Broches|Boulons ajustés|Boulons|'),
+  ('10cbox21-1', 'Nägel|Schrauben|Stabdübel|Bolzen|', 'Nails|Screws|Dowels|Bolts|', 'Chiodi|Viti|Spinotti|Bulloni|', 'Pointes|Vis|Broches|Boulons|'),
   ('10btn_P01', 'Träger', 'Beam', 'Trave', 'Poutre'),
   ('10btn_P02', 'Anschluss', 'Connection', 'Collegamento', 'Assemblage'),
   ('10btn_P03', 'Belastung', 'Loading', 'Carico', 'Charge'),
@@ -90,7 +89,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('10lab_t25head', 'Durchmesser', 'Diameter', 'Diametro', 'Diamètre'),
   ('10lab_t26head', 'Einbindetiefe', 'Penetration depth', 'Profondità di infissione', 'Profondité d''ancrage'),
   ('10lab_t27head', 'Lichter Abstand', 'Clear distance', 'Distanza netta', 'Distance libre'),
-  ('10lab_t31head', 'Querzugkraft des Anschlusses', 'Force perpendicular to grain', 'Forza perpendicolare alla fibra', 'Effort perpendiculaire au fil'),
+  ('10lab_t31head', 'Querzugkraft', 'Force perp. to grain', 'Forza perp. alla fibra', 'Effort perp. au fil'),
   ('10opt_NKL1', 'NKL 1', 'SC 1', 'CS 1', 'CS 1'),
   ('10opt_NKL2', 'NKL 2', 'SC 2', 'CS 2', 'CS 2'),
   ('10opt_NKL3', 'NKL 3', 'SC 3', 'CS 3', 'CS 3'),
@@ -116,31 +115,31 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M10-V-0005', 'Klassen', 'Classes', 'Classi', 'Classes'),
   ('M10-V-0006', 'Anzahl der Reihen', 'Number of rows', 'Numero di file', 'Nombre de rangées'),
   ('M10-V-0007', 'Reihenabstand', 'Row spacing', 'Interasse file', 'Espacement rangées'),
-  ('M10-V-0008', 'Abstand zum unbel. Rand', 'Dist. to unloaded edge', 'Dist. dal bordo scarico', 'Dist. au bord non chargé'),
+  ('M10-V-0008', 'Abstand unbel. Rand', 'Dist. unloaded edge', 'Dist. bordo scarico', 'Dist. bord non chargé'),
   ('M10-V-0009', 'Abstand äußere VM', 'Spacing outer fasteners', 'Dist. mezzi esterni', 'Dist. organes extérieurs'),
-  ('M10-V-0010', 'einseitig', 'one-sided', 'su un lato', 'unilatéral'),
-  ('M10-V-0011', 'zweiseitig', 'two-sided', 'su due lati', 'bilatéral'),
+  ('M10-V-0010', 'einseitig', 'one-sided', 'un lato', 'unilatéral'),
+  ('M10-V-0011', 'zweiseitig', 'two-sided', 'due lati', 'bilatéral'),
   ('M10-V-0012', 'Einbindetiefe', 'Penetration depth', 'Profondità infissione', 'Profondeur d''ancrage'),
   ('M10-V-0013', 'Querzugkraft', 'Force perp. to grain', 'Forza perp. alla fibra', 'Effort perp. au fil'),
   ('M10-V-0014', 'Nachbaranschluss', 'Adjacent connection', 'Collegamento adiacente', 'Assemblage voisin'),
   ('M10-V-0015', 'Queranschluss', 'Transverse connection', 'Collegamento trasversale', 'Assemblage transversal'),
   ('M10-V-0016', 'Querzugfestigkeit', 'Tension strength perp.', 'Resist. trazione perp.', 'Résist. traction perp.'),
   ('M10-V-0017', 'Wirksame Anschlusstiefe', 'Effective conn. depth', 'Profondità efficace', 'Profondeur efficace'),
-  ('M10-V-0018', 'Höhenverhältnis, Beiwerte', 'Depth ratio, factors', 'Rapporto altezze, coeff.', 'Rapport haut., coeff.'),
-  ('M10-V-0019', 'Querzugtragfähigkeit', 'Resistance perp. to grain', 'Resistenza perp. fibra', 'Résistance perp. au fil'),
+  ('M10-V-0018', 'Höhenverhältnis', 'Depth ratio', 'Rapporto altezze', 'Rapport des hauteurs'),
+  ('M10-V-0019', 'Tragfähigkeit', 'Resistance', 'Resistenza', 'Résistance'),
   ('M10-V-0020', 'Verstärkung erforderlich', 'Reinforcement required', 'Rinforzo necessario', 'Renforcement nécessaire'),
   ('M10-V-0021', 'Keine Verstärkung erforderlich', 'No reinforcement required', 'Rinforzo non necessario', 'Pas de renforcement nécessaire'),
   ('M10-V-0022', 'Verstärkung', 'Reinforcement', 'Rinforzo', 'Renforcement'),
-  ('M10-V-0023', 'Tragfähigkeit je Schraube', 'Capacity per screw', 'Resistenza per vite', 'Résistance par vis'),
+  ('M10-V-0023', 'Je Schraube', 'Per screw', 'Per vite', 'Par vis'),
   ('M10-V-0024', 'Nachweis', 'Verification', 'Verifica', 'Vérification'),
-  ('M10-V-0025', 'Modifikation, Sicherheit', 'Modification, safety', 'Modifica, sicurezza', 'Modification, sécurité');
+  ('M10-V-0025', 'Modifikation, Sicherheit', 'Modification, safety', 'Modifica, sicurezza', 'Modification, sécurité'),
+  ('M10-V-0026', 'Beiwerte', 'Factors', 'Coefficienti', 'Coefficients');
 
 INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M10-D-DIN1052-08', '
 [PARA][TAB][COL]100/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul10[/TXTID] (DIN 1052:2008, 11.1.5)[/LINE]
 [/PARA]
 [PARA][TAB][COL]24/L,9/R,11/R,6/L,25/L,9/R,11/R,5/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M10-V-0001[/TXTID][/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M10-V-0002[/TXTID]|b =|[VAR]b[/VAR]| cm|[TXTID]M10-V-0003[/TXTID]|h =|[VAR]h[/VAR]| cm[/LINE]
 [LINE][TXTID]M10-V-0004[/TXTID]||[VAR]MAT[/VAR] [VAR]FKL[/VAR]||[TXTID]M10-V-0005[/TXTID]||[VAR]NKL[/VAR] ; [VAR]LED[/VAR]|[/LINE]
 [LINE][TXTID]M10-V-0006[/TXTID]|n =|[VAR]n[/VAR]||[TXTID]M10-V-0007[/TXTID]|a[TIEF]1[/TIEF] =|[VAR]a_1[/VAR]| cm[/LINE]
@@ -148,16 +147,17 @@ INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M10-D-DIN1052-08'
 [LINE][VAR]Anschluss[/VAR], [IF]einseitig[IS]TRUE[THEN][TXTID]M10-V-0010[/TXTID][ELSE][TXTID]M10-V-0011[/TXTID][/IF]|d[TIEF]VM[/TIEF] =|[VAR]d_VM[/VAR]| mm|[TXTID]M10-V-0012[/TXTID]|t[TIEF]VM[/TIEF] =|[VAR]t_VM[/VAR]| cm[/LINE]
 [LINE][TXTID]M10-V-0013[/TXTID]|F[TIEF]90,d[/TIEF] =|[VAR]F_90d[/VAR]| kN|[TXTID]M10-V-0014[/TXTID]|l[TIEF]g[/TIEF] =|[VAR]l_g[/VAR]| cm[/LINE]
 [/PARA]
-[PARA][TAB][COL]34/L,42/R,13/R,11/L[/COL][/TAB]
+[PARA][TAB][COL]34/L,34/R,21/R,11/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M10-V-0015[/TXTID][/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M10-V-0025[/TXTID]|k[TIEF]mod[/TIEF] ; [SYM]g[/SYM][TIEF]M[/TIEF] =|[VAR]k_mod[/VAR] ; [VAR]g_M[/VAR]|[/LINE]
 [LINE][TXTID]M10-V-0016[/TXTID]|[FORM]M10-F-01[/FORM] =|[VAR]f__t90d[/VAR]| N/mm²[/LINE]
 [LINE][TXTID]M10-V-0017[/TXTID]|t[TIEF]ef[/TIEF] = min {[VAR]Formel_tef[/VAR]} =|[VAR]t_ef[/VAR]| cm[/LINE]
-[LINE][TXTID]M10-V-0018[/TXTID]|[SYM]a[/SYM] = 1 - h[TIEF]1[/TIEF] / h ; k[TIEF]s[/TIEF] ; k[TIEF]r[/TIEF] ; k[TIEF]g[/TIEF] =|[VAR]alfa[/VAR] ; [VAR]k_s[/VAR] ; [VAR]k_r[/VAR] ; [VAR]k_g[/VAR]|[/LINE]
+[LINE][TXTID]M10-V-0018[/TXTID]|[SYM]a[/SYM] = 1 - h[TIEF]1[/TIEF] / h =|[VAR]alfa[/VAR]|[/LINE]
+[LINE][TXTID]M10-V-0026[/TXTID]|k[TIEF]s[/TIEF] ; k[TIEF]r[/TIEF] ; k[TIEF]g[/TIEF] =|[VAR]k_s[/VAR]; [VAR]k_r[/VAR]; [VAR]k_g[/VAR]|[/LINE]
 [LINE][TXTID]M10-V-0019[/TXTID]|[FORM]M10-F-02[/FORM] =|[VAR]R_90d[/VAR]| kN[/LINE]
 [IF]Verstaerkung[IS]TRUE[THEN][LINE][TXTID]M10-V-0020[/TXTID]|[FORM]M10-F-03[/FORM] =|[VAR]F_t90d[/VAR]| kN[/LINE][ELSE][LINE][TXTID]M10-V-0021[/TXTID] (F[TIEF]90,d[/TIEF] ≤ R[TIEF]90,d[/TIEF])[/LINE][/IF]
 [/PARA]
-[PARA][TAB][COL]34/L,42/R,13/R,11/L[/COL][/TAB]
+[PARA][TAB][COL]34/L,34/R,21/R,11/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M10-V-0022[/TXTID]: [VAR]Schraube[/VAR][/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]AUS-0003[/TXTID]|l[TIEF]ef[/TIEF] = min {[VAR]l_ef_u[/VAR] ; [VAR]l_ef_o[/VAR]} =|[VAR]l_ef[/VAR]| mm[/LINE]
 [LINE][TXTID]M10-V-0023[/TXTID]|[FORM]M10-F-04[/FORM] =|[VAR]R_axd[/VAR]| kN[/LINE]

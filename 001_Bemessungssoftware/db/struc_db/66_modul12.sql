@@ -87,8 +87,8 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M12-L-A', 'A', 'A', 'A', 'A'), ('M12-L-1', '1', '1', '1', '1'), ('M12-L-d', 'd', 'd', 'd', 'd'),
   ('M12-L-cm', 'cm', 'cm', 'cm', 'cm'), ('M12-L-kN', 'kN', 'kN', 'kN', 'kN');
 
--- Result template (frm_Modul12.ShowSolutions on screen, the paper print by PrintKey): the values of
--- set_OutputVariablesM12 for the selected screw, words from Tab_Language in the output language.
+-- Result template (frm_Modul12.ShowSolutions on screen, the paper print by PrintKey; OUTPUT_GUIDE.md): the
+-- values of set_OutputVariablesM12 for the selected screw, words from Tab_Language in the output language.
 INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M12-V-0001', 'Eingabewerte', 'Input values', 'Valori di input', 'Données d''entrée'),
   ('M12-V-0002', 'Träger', 'Beam', 'Trave', 'Poutre'),
@@ -100,45 +100,43 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M12-V-0008', 'Auflagerkraft', 'Support force', 'Reazione d''appoggio', 'Réaction d''appui'),
   ('M12-V-0009', 'Ergebnisse', 'Results', 'Risultati', 'Résultats'),
   ('M12-V-0010', 'Modifikationsbeiwert', 'Modification factor', 'Coefficiente di correzione', 'Coefficient de modification'),
-  ('M12-V-0011', 'Querdruckfestigkeit', 'Compressive strength perp. to grain', 'Resistenza a compressione trasversale', 'Résistance en compression transversale'),
-  ('M12-V-0012', 'Querdruckbeiwert', 'Factor for compression perp. to grain', 'Coefficiente di compressione trasversale', 'Coefficient de compression transversale'),
+  ('M12-V-0011', 'Querdruckfestigkeit', 'Compr. strength perp.', 'Resist. compr. trasv.', 'Résist. compr. transv.'),
+  ('M12-V-0012', 'Querdruckbeiwert', 'Compression factor', 'Coeff. compr. trasv.', 'Coeff. compr. transv.'),
   ('M12-V-0013', 'Kontaktlänge', 'Contact length', 'Lunghezza di contatto', 'Longueur de contact'),
-  ('M12-V-0014', 'Tragfähigkeit ohne Verstärkung', 'Capacity without reinforcement', 'Resistenza senza rinforzo', 'Résistance sans renfort'),
+  ('M12-V-0014', 'Ohne Verstärkung', 'Without reinforcement', 'Senza rinforzo', 'Sans renfort'),
   ('M12-V-0015', 'Verstärkung', 'Reinforcement', 'Rinforzo', 'Renfort'),
-  ('M12-V-0016', 'Schrauben längs ; quer', 'Screws along ; across', 'Viti longitudinali ; trasversali', 'Vis en long ; en travers'),
-  ('M12-V-0017', 'Eindrück- ; Knicktragfähigkeit', 'Pressing-in ; buckling capacity', 'Resistenza a penetrazione ; instabilità', 'Résistance à l''enfoncement ; au flambement'),
-  ('M12-V-0018', 'Tragfähigkeit am Auflager', 'Capacity at the support', 'Resistenza all''appoggio', 'Résistance à l''appui'),
-  ('M12-V-0019', 'Wirksame Länge an den Spitzen', 'Effective length at the tips', 'Lunghezza efficace alle punte', 'Longueur efficace aux pointes'),
-  ('M12-V-0020', 'Tragfähigkeit an den Spitzen', 'Capacity at the tips', 'Resistenza alle punte', 'Résistance aux pointes'),
-  ('M12-V-0021', 'Tragfähigkeit', 'Capacity', 'Resistenza', 'Résistance'),
-  ('M12-V-0022', 'Tragfähigkeit Kontakt ; Spitzen', 'Capacity at contact ; tips', 'Resistenza contatto ; punte', 'Résistance contact ; pointes'),
-  ('M12-V-0023', 'Schraubenabstände', 'Screw spacings', 'Interassi delle viti', 'Espacements des vis'),
-  ('M12-V-0024', 'Wirksame Einschraubtiefe', 'Effective penetration length', 'Lunghezza efficace di infissione', 'Longueur d''ancrage efficace'),
-  ('M12-V-0025', 'Lasteinwirkungsdauer', 'Load duration', 'Durata del carico', 'Durée de charge'),
-  ('M12-V-0026', 'Bearbeiter', 'Engineer', 'Progettista', 'Ingénieur');
+  ('M12-V-0016', 'Schrauben längs; quer', 'Screws along; across', 'Viti long.; trasv.', 'Vis en long; en travers'),
+  ('M12-V-0017', 'Eindrücken; Knicken', 'Pressing in; buckling', 'Penetrazione; instabilità', 'Enfoncement; flambement'),
+  ('M12-V-0018', 'Kontaktfläche; Spitzen', 'Contact face; tips', 'Contatto; punte', 'Contact; pointes'),
+  ('M12-V-0019', 'Länge an den Spitzen', 'Length at the tips', 'Lunghezza alle punte', 'Longueur aux pointes'),
+  ('M12-V-0020', 'Tragfähigkeit', 'Capacity', 'Resistenza', 'Résistance');
 
 INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M12-D-DIN1052-08', '
 [PARA][TAB][COL]100/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]1[/LDIS][FIXLH]0[/FIXLH][TXTID]Modul12[/TXTID] (DIN 1052:2008, 10.2.4)[/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul12[/TXTID] (DIN 1052:2008, 10.2.4)[/LINE]
 [/PARA]
-[PARA][TAB][COL]25/L,9/R,10/R,6/L,25/L,9/R,10/R,6/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M12-V-0002[/TXTID]||[VAR]MAT[/VAR] [VAR]FKL[/VAR]||[VAR]L_Typ[/VAR]|||[/LINE]
-[LINE][TXTID]M12-V-0003[/TXTID]|b/h =|[VAR]b_T[/VAR]/[VAR]h_T[/VAR]|cm|[TXTID]M12-V-0006[/TXTID]|b[TIEF]A[/TIEF]/l[TIEF]A[/TIEF] =|[VAR]b_L[/VAR]/[VAR]L_L[/VAR]|cm[/LINE]
-[LINE][TXTID]M12-V-0004[/TXTID]|[SYM]r[/SYM][TIEF]k[/TIEF] =|[VAR]ROH[/VAR]|kg/m³|[TXTID]M12-V-0007[/TXTID]|dl[TIEF]A[/TIEF] =|[VAR]dL_L[/VAR]|cm[/LINE]
-[LINE][TXTID]M12-V-0005[/TXTID], [TXTID]M12-V-0025[/TXTID]||[VAR]NKL[/VAR], [VAR]LED[/VAR]||[TXTID]M12-V-0008[/TXTID]|V[TIEF]d[/TIEF] =|[VAR]V_d[/VAR]|kN[/LINE]
+[PARA][TAB][COL]24/L,9/R,11/R,6/L,25/L,9/R,11/R,5/L[/COL][/TAB]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M12-V-0001[/TXTID][/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M12-V-0002[/TXTID]||[VAR]FKL[/VAR]||[VAR]L_Typ[/VAR]|||[/LINE]
+[LINE][TXTID]M12-V-0003[/TXTID]|b/h =|[VAR]b_T[/VAR]/[VAR]h_T[/VAR]| cm|[TXTID]M12-V-0006[/TXTID]|b[TIEF]A[/TIEF]/l[TIEF]A[/TIEF] =|[VAR]b_L[/VAR]/[VAR]L_L[/VAR]| cm[/LINE]
+[LINE][TXTID]M12-V-0004[/TXTID]|[SYM]r[/SYM][TIEF]k[/TIEF] =|[VAR]ROH[/VAR]| kg/m³|[TXTID]M12-V-0007[/TXTID]|dl[TIEF]A[/TIEF] =|[VAR]dL_L[/VAR]| cm[/LINE]
+[LINE][TXTID]M12-V-0008[/TXTID]|V[TIEF]d[/TIEF] =|[VAR]V_d[/VAR]| kN|[TXTID]M12-V-0005[/TXTID]|NKL; KLED =|[VAR]NKL[/VAR]; [VAR]LED[/VAR]|[/LINE]
 [/PARA]
-[PARA][TAB][COL]32/L,30/R,28/R,10/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M12-V-0011[/TXTID]|k[TIEF]mod[/TIEF] ; [SYM]g[/SYM][TIEF]M[/TIEF] ; f[TIEF]c,90,d[/TIEF] =|[VAR]k_mod[/VAR] ; [VAR]g_M[/VAR] ; [VAR]f_c90d[/VAR]|N/mm²[/LINE]
-[LINE][TXTID]M12-V-0012[/TXTID] ; [TXTID]M12-V-0013[/TXTID]|k[TIEF]c,90[/TIEF] ; l[TIEF]ef,1[/TIEF] =|[VAR]k_c90[/VAR] ; [VAR]l_ef1[/VAR]|mm[/LINE]
-[IF]n_Sr[IS]0[THEN][LINE][TXTID]M12-V-0014[/TXTID]|R[TIEF]90,d[/TIEF] =|[VAR]R_90d[/VAR]|kN[/LINE]
+[PARA][TAB][COL]34/L,40/R,15/R,11/L[/COL][/TAB]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M12-V-0009[/TXTID][/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M12-V-0010[/TXTID], [TXTID]AUS-0001[/TXTID]|k[TIEF]mod[/TIEF]; [SYM]g[/SYM][TIEF]M[/TIEF] =|[VAR]k_mod[/VAR]; [VAR]g_M[/VAR]|[/LINE]
+[LINE][TXTID]M12-V-0011[/TXTID]|f[TIEF]c,90,d[/TIEF] = k[TIEF]mod[/TIEF] · f[TIEF]c,90,k[/TIEF] / [SYM]g[/SYM][TIEF]M[/TIEF] =|[VAR]f_c90d[/VAR]| N/mm²[/LINE]
+[LINE][TXTID]M12-V-0012[/TXTID]; [TXTID]M12-V-0013[/TXTID]|k[TIEF]c,90[/TIEF]; l[TIEF]ef,1[/TIEF] = [VAR]Formel_lef1[/VAR] =|[VAR]k_c90[/VAR]; [VAR]l_ef1[/VAR]| mm[/LINE]
+[IF]n_Sr[IS]0[THEN][LINE][TXTID]M12-V-0014[/TXTID]|R[TIEF]90,d[/TIEF] = k[TIEF]c,90[/TIEF] · b[TIEF]A[/TIEF] · l[TIEF]ef,1[/TIEF] · f[TIEF]c,90,d[/TIEF] =|[VAR]R_90d[/VAR]| kN[/LINE]
 [ELSE][LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M12-V-0015[/TXTID]: [VAR]Schraube[/VAR][/LINE]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M12-V-0023[/TXTID]|a[TIEF]1[/TIEF] ; a[TIEF]2[/TIEF] ; a[TIEF]1,c[/TIEF] ; a[TIEF]2,c[/TIEF] =|[VAR]a_1[/VAR] ; [VAR]a_2[/VAR] ; [VAR]a_1c[/VAR] ; [VAR]a_2c[/VAR]|cm[/LINE]
-[LINE][TXTID]M12-V-0016[/TXTID]|n[TIEF]0[/TIEF] ; n[TIEF]90[/TIEF] =|[VAR]n_0[/VAR] ; [VAR]n_90[/VAR]|[/LINE]
-[LINE][TXTID]M12-V-0024[/TXTID]|l[TIEF]ef[/TIEF] ; l[TIEF]ef,2[/TIEF] =|[VAR]l_ef[/VAR] ; [VAR]l_ef2[/VAR]|mm[/LINE]
-[LINE][TXTID]M12-V-0017[/TXTID]|R[TIEF]ax,d[/TIEF] ; R[TIEF]ki,d[/TIEF] =|[VAR]R_axd[/VAR] ; [VAR]R_kid[/VAR]|kN[/LINE]
-[LINE][TXTID]M12-V-0022[/TXTID]|R[TIEF]1,90,d[/TIEF] ; R[TIEF]2,90,d[/TIEF] =|[VAR]R_190d[/VAR] ; [VAR]R_290d[/VAR]|kN[/LINE]
-[LINE][TXTID]M12-V-0021[/TXTID]|R[TIEF]90,d[/TIEF] = min(R[TIEF]1,90,d[/TIEF] ; R[TIEF]2,90,d[/TIEF]) =|[VAR]R_90d[/VAR]|kN[/LINE][/IF]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]AUS-0002[/TXTID]|a[TIEF]1[/TIEF]; a[TIEF]2[/TIEF]; a[TIEF]1,c[/TIEF]; a[TIEF]2,c[/TIEF] =|[VAR]a_1[/VAR]; [VAR]a_2[/VAR]; [VAR]a_1c[/VAR]; [VAR]a_2c[/VAR]| cm[/LINE]
+[LINE][TXTID]M12-V-0016[/TXTID]|n[TIEF]0[/TIEF]; n[TIEF]90[/TIEF] =|[VAR]n_0[/VAR]; [VAR]n_90[/VAR]|[/LINE]
+[LINE][TXTID]AUS-0003[/TXTID]|l[TIEF]ef[/TIEF] =|[VAR]l_ef[/VAR]| mm[/LINE]
+[LINE][TXTID]M12-V-0017[/TXTID]|R[TIEF]ax,d[/TIEF]; R[TIEF]ki,d[/TIEF] =|[VAR]R_axd[/VAR]; [VAR]R_kid[/VAR]| kN[/LINE]
+[LINE][TXTID]M12-V-0019[/TXTID]|l[TIEF]ef,2[/TIEF] = [VAR]Formel_lef2[/VAR] =|[VAR]l_ef2[/VAR]| mm[/LINE]
+[LINE][TXTID]M12-V-0018[/TXTID]|R[TIEF]1,90,d[/TIEF]; R[TIEF]2,90,d[/TIEF] =|[VAR]R_190d[/VAR]; [VAR]R_290d[/VAR]| kN[/LINE]
+[LINE][TXTID]M12-V-0020[/TXTID]|R[TIEF]90,d[/TIEF] = min(R[TIEF]1,90,d[/TIEF]; R[TIEF]2,90,d[/TIEF]) =|[VAR]R_90d[/VAR]| kN[/LINE][/IF]
 [/PARA]
 [PARA][TAB][COL]100/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M12-V-0026[/TXTID]: [VAR]NameSB[/VAR][VAR]TelSB[/VAR][VAR]FaxSB[/VAR], [VAR]Datum[/VAR][/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]AUS-0007[/TXTID]: [VAR]NameSB[/VAR][VAR]TelSB[/VAR][VAR]FaxSB[/VAR], [VAR]Datum[/VAR][/LINE]
 [/PARA]');
