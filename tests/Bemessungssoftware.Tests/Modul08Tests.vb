@@ -10,14 +10,16 @@ Public Class Modul08Tests
 
     Public Sub New()
         MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        DecimalChar = "."c : OpositDecimalChar = ","c
+        DBTabModule = "MELLENIA_Tab_Module"
         DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath
-        DBCom.Struc_DB = "struc_db"
+        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
         DBCom.ProgrammDatenbankenInitialisieren()
         Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D"
+        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
         NormEinstellungenLesen()
         GlobaleMateriallisteEinlesen()
+        UmschluesselungsTabelleSchrauben()
     End Sub
 
     ' The 200 mm screw is centred on the notch depth: l_ef = 10 cm on each side of the crack,
@@ -39,6 +41,23 @@ Public Class Modul08Tests
         Assert.Equal(2, SrListe(0).Anzahl)
         Assert.Equal(0, SrListe(0).VM_Node.ImageIndex)
         Assert.Equal(1, SrListe(1).VM_Node.ImageIndex)
+    End Sub
+
+    ' The form (with its rows, shown as a window of its own) refuses a residual depth below 0,3 · h: the
+    ' screw panel stays closed.
+    <Fact>
+    Public Sub ZuTiefeAusklinkungWirdAbgewiesen()
+        get_ModulProperties("Modul08")
+        CurCalModul = CurModul
+        SteuerelementeInitialisieren()
+        Dim Form = CType(CurCalModul.CurForm, frm_Modul08)
+        Form.Show()
+        set_MyTextBoxeOnDefault()
+        Assert.True(Form.btn_P04.Enabled)
+        Form.txt_h_e.Text = "10"
+        Assert.Equal(801, Form.txt_h_e.ErrorNr)
+        Assert.False(Form.btn_P04.Enabled)
+        Form.Close()
     End Sub
 
 End Class

@@ -1,9 +1,10 @@
 Imports Bemessungssoftware
 
-' Job Modul10 from its form: ModulInitialisieren opens frm_Modul10 with the module's rows, a new position
-' takes the controls table's defaults (C24 12/24, two rows of dowels d = 12 mm, F_90,d = 20 kN, NKL 1, LED
-' mittel: the connection StatikM10Tests checks by hand), P04 checks the catalogue, the tree selects a
-' screw, P05 shows its result; a row spacing that puts the top row at the loaded edge is refused.
+' Job Modul10 from its form with the module's rows, shown as a window of its own (inside the main window's
+' panel, which no test shows, it would never load). A new position takes the controls table's defaults
+' (C24 12/24, two rows of dowels d = 12 mm, F_90,d = 20 kN, NKL 1, LED mittel: the connection StatikM10Tests
+' checks by hand), P04 checks the catalogue, the tree selects a screw, P05 shows its result; rows that
+' reach past the beam are refused.
 Public Class Modul10Tests
 
     Public Sub New()
@@ -25,9 +26,12 @@ Public Class Modul10Tests
     ' longer than h = 24 cm.
     <Fact>
     Public Sub NeuePositionRechnenUndSchraubeWaehlen()
-        ModulInitialisieren("Modul10")
-        set_MyTextBoxeOnDefault()
+        get_ModulProperties("Modul10")
+        CurCalModul = CurModul
+        SteuerelementeInitialisieren()
         Dim Form = CType(CurCalModul.CurForm, frm_Modul10)
+        Form.Show()
+        set_MyTextBoxeOnDefault()
         Assert.Equal("C24", Form.dd_FKLTraeger.Text)
         Assert.Equal("Stabdübel", Form.dd_VM.Text)
 
@@ -38,10 +42,10 @@ Public Class Modul10Tests
         Assert.Equal(1, SrListe.Single(Function(s) s.ArtNr = "VG-08300").VM_Node.ImageIndex)
 
         Form.Tree_VM.SelectedNode = SrListe(Passt).VM_Node
-        Assert.Equal("200", Form.txt_lSr.Text)
+        Assert.Equal("L=200mm", Form.txt_lSr.Text)
         Assert.True(Form.btn_P05.Enabled)
         Form.btn_P05.PerformClick()
-        Assert.Equal("3.86", OutputVariables("R_axd"))
+        Assert.Equal(3.86.ToString("0.00"), OutputVariables("R_axd"))
         Assert.Equal("4", OutputVariables("n_Sr"))
 
         Form.txt_a1.Text = "15"

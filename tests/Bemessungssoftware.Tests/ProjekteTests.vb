@@ -21,6 +21,11 @@ Friend Module ProjektUmgebung
         NormEinstellungenLesen() : GlobaleMateriallisteEinlesen() : UmschluesselungsTabelleSchrauben()
         ReDim CurPosition.T10(50) : ReDim CurPosition.T50(25) : ReDim CurPosition.MEMO(4)
         CurProject = Nothing : CurCalModul = Nothing : CurPosition.CurPosProperties = Nothing
+        ' The windows Sub MAIN finds: new ones where a test before ended the program (Application.Exit
+        ' disposes them) or made them on another thread.
+        If frmMainMDI.IsDisposed OrElse frmMainMDI.InvokeRequired Then frmMainMDI = New frm_MainMDI
+        If frmSTRUCTURE.IsDisposed OrElse frmSTRUCTURE.InvokeRequired Then frmSTRUCTURE = New frm_Structure
+        If frmPosVerwaltung.IsDisposed OrElse frmPosVerwaltung.InvokeRequired Then frmPosVerwaltung = New frm_PositionVerwaltung
         ' As the main window's Load: the module tree and the position manager with its tables.
         frmSTRUCTURE.Show() : get_ModulStructureIntoProductTree()
         get_ModulProperties("PosVer01") : SteuerelementeInitialisieren() : frmPosVerwaltung.Show()

@@ -117,9 +117,9 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('03opt21', 'S 235', 'S 235', 'S 235', 'S 235'),
   ('03opt22', 'S 355', 'S 355', 'S 355', 'S 355'),
   ('03lab_t24head', 'Winkel zwischen den Bauteilen', 'Angle between the members', 'Angolo tra gli elementi', 'Angle entre les éléments'),
-  ('03lab_t31head', 'Scherkraft je Schraube', 'Shear force per screw', 'Forza di taglio per vite', 'Effort de cisaillement par vis'),
+  ('03lab_t31head', 'Scherkraft', 'Shear force', 'Forza di taglio', 'Effort de cisaillement'),
   ('03lab_t32head', 'Winkel Kraft - Faser', 'Angle force - grain', 'Angolo forza - fibratura', 'Angle effort - fil'),
-  ('03lab_t33head', 'Axialkraft je Schraube', 'Axial force per screw', 'Forza assiale per vite', 'Effort axial par vis'),
+  ('03lab_t33head', 'Axialkraft', 'Axial force', 'Forza assiale', 'Effort axial'),
   ('03opt_NKL1', 'NKL 1', 'SC 1', 'CS 1', 'CS 1'),
   ('03opt_NKL2', 'NKL 2', 'SC 2', 'CS 2', 'CS 2'),
   ('03opt_NKL3', 'NKL 3', 'SC 3', 'CS 3', 'CS 3'),
@@ -163,7 +163,7 @@ INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M03-D-DIN1052-08'
 [PARA][TAB][COL]100/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul03[/TXTID] (DIN 1052:2008, 12.2, 12.8)[/LINE]
 [/PARA]
-[PARA][TAB][COL]24/L,9/R,11/R,6/L,25/L,9/R,11/R,5/L[/COL][/TAB]
+[PARA][TAB][COL]24/L,9/R,11/R,6/L,24/L,9/R,11/R,6/L[/COL][/TAB]
 [IF]Mat_BT2[IS]H[THEN][LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][VAR]BT1_HL[/VAR]||[VAR]Mat1[/VAR] [VAR]FKL1[/VAR]||[VAR]BT2_HL[/VAR]||[VAR]Mat2[/VAR] [VAR]FKL2[/VAR]|[/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M03-V-0001[/TXTID]|t[TIEF]1[/TIEF] =|[VAR]t1[/VAR]| cm|[TXTID]M03-V-0001[/TXTID]|t[TIEF]2[/TIEF] =|[VAR]t2[/VAR]| cm[/LINE]
 [LINE][TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]1,k[/TIEF] =|[VAR]roh1[/VAR]| kg/m³|[TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]2,k[/TIEF] =|[VAR]roh2[/VAR]| kg/m³[/LINE]

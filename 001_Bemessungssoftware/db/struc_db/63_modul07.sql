@@ -31,7 +31,7 @@ INSERT INTO Tab_Controls_Modul07 (ControlName, GrpIndex, Format, Type, MustInput
   ('txt_SrVar', 3, NULL, 2, 1, 'T10-13', 'opt31A', 0, 0, 0, 0),
   ('txt_sVM', 3, '0.0', 0, 1, 'T10-14', '0', 0, 10, 1, 1),
   ('txt_BetaSr', 3, '0', 0, 1, 'T10-15', '60', 30, 90, 1, 1),
-  ('txt_N_d', 4, '0.00', 0, 1, 'T10-16', '5', 0, 1000, 1, 1),
+  ('txt_N_d', 4, '0.00', 0, 1, 'T10-16', '3', 0, 1000, 1, 1),
   ('txt_ALFA_XY', 4, '0', 0, 1, 'T10-17', '0', 0, 90, 1, 1),
   ('txt_LED', 4, NULL, 2, 1, 'T10-18', 'opt_LED3', 0, 0, 0, 0),
   ('txt_NKL', 4, NULL, 2, 1, 'T10-19', 'opt_NKL1', 0, 0, 0, 0),
@@ -91,4 +91,50 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('07btn_P06', 'Ergebnis', 'Result', 'Risultato', 'Résultat'),
   ('07opt31A', 'parallel', 'parallel', 'parallele', 'parallèles'),
   ('07opt31B', 'gekreuzt', 'crossed', 'incrociate', 'croisées'),
-  ('07lab_t43head', 'Kraft in der Fuge je Schraube', 'Force in the joint per screw', 'Forza nel giunto per vite', 'Effort dans le joint par vis');
+  ('07lab_t43head', 'Kraft in der Fuge', 'Force in the joint', 'Forza nel giunto', 'Effort dans le joint');
+
+-- Result template (frm_Modul07.ShowSolutions on screen, the paper print by PrintKey): the values of
+-- set_OutputVariablesM07 for the selected screw; the words Modul03 has too are its M03-V rows. The routine
+-- gives the utilisation mue = N_d / R_d, not R_d itself, so the capacity line shows the formula only.
+INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
+  ('M07-V-0001', 'Winkel zwischen den Bauteilen', 'Angle between the members', 'Angolo tra gli elementi', 'Angle entre les éléments'),
+  ('M07-V-0002', 'Winkel Schraube - Fuge', 'Angle screw - joint', 'Angolo vite - giunto', 'Angle vis - joint'),
+  ('M07-V-0003', 'Kraft in der Fuge', 'Force in the joint', 'Forza nel giunto', 'Effort dans le joint'),
+  ('M07-V-0004', 'Setztiefe', 'Countersinking depth', 'Profondità di incasso', 'Profondeur de noyure'),
+  ('M07-V-0005', 'Winkel Schraube - Faser', 'Angle screw - grain', 'Angolo vite - fibratura', 'Angle vis - fil'),
+  ('M07-V-0006', 'Bemessungswert je Schraube', 'Design value per screw', 'Valore di progetto per vite', 'Valeur de calcul par vis'),
+  ('M07-V-0007', 'parallel', 'parallel', 'parallele', 'parallèles'),
+  ('M07-V-0008', 'gekreuzt', 'crossed', 'incrociate', 'croisées'),
+  ('M07-V-0009', 'Tragfähigkeit', 'Capacity', 'Resistenza', 'Résistance'),
+  ('M07-V-0010', 'Schrauben', 'Screws', 'Viti', 'Vis');
+
+INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M07-D-DIN1052-08', '
+[PARA][TAB][COL]100/L[/COL][/TAB]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul07[/TXTID] (DIN 1052:2008, 12.8)[/LINE]
+[/PARA]
+[PARA][TAB][COL]24/L,9/R,11/R,6/L,24/L,9/R,11/R,6/L[/COL][/TAB]
+[IF]Mat_BT2[IS]H[THEN][LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][VAR]BT1_HL[/VAR]||[VAR]Mat1[/VAR] [VAR]FKL1[/VAR]||[VAR]BT2_HL[/VAR]||[VAR]Mat2[/VAR] [VAR]FKL2[/VAR]|[/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M03-V-0001[/TXTID]|t[TIEF]1[/TIEF] =|[VAR]t1[/VAR]| cm|[TXTID]M03-V-0001[/TXTID]|t[TIEF]2[/TIEF] =|[VAR]t2[/VAR]| cm[/LINE]
+[LINE][TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]1,k[/TIEF] =|[VAR]ROH1[/VAR]| kg/m³|[TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]2,k[/TIEF] =|[VAR]ROH2[/VAR]| kg/m³[/LINE]
+[LINE][TXTID]M03-V-0003[/TXTID]|[SYM]a[/SYM][TIEF]1[/TIEF] =|[VAR]KFW1[/VAR]| °|[TXTID]M03-V-0003[/TXTID]|[SYM]a[/SYM][TIEF]2[/TIEF] =|[VAR]KFW2[/VAR]| °[/LINE]
+[ELSE][LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][VAR]BT1_HL[/VAR]||[VAR]Mat1[/VAR] [VAR]FKL1[/VAR]||[VAR]BT2_HL[/VAR]||[VAR]StGuete[/VAR]|[/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M03-V-0001[/TXTID]|t[TIEF]1[/TIEF] =|[VAR]t1[/VAR]| cm|[TXTID]M03-V-0001[/TXTID]|t[TIEF]St[/TIEF] =|[VAR]tSt[/VAR]| mm[/LINE]
+[LINE][TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]1,k[/TIEF] =|[VAR]ROH1[/VAR]| kg/m³|[TXTID]M03-V-0005[/TXTID]|f[TIEF]y,k[/TIEF] =|[VAR]f_yk[/VAR]| kN/cm²[/LINE]
+[LINE][TXTID]M03-V-0003[/TXTID]|[SYM]a[/SYM][TIEF]1[/TIEF] =|[VAR]KFW1[/VAR]| °||||[/LINE][/IF]
+[LINE][TXTID]M07-V-0001[/TXTID]|[SYM]a[/SYM] =|[VAR]ALFA1[/VAR]| °|[TXTID]M07-V-0002[/TXTID]|[SYM]a[/SYM][TIEF]VM[/TIEF] =|[VAR]BETA_Sr[/VAR]| °[/LINE]
+[LINE][TXTID]M07-V-0003[/TXTID]|N[TIEF]d[/TIEF] =|[VAR]N_d[/VAR]| kN|[TXTID]M07-V-0004[/TXTID]|s[TIEF]VM[/TIEF] =|[VAR]s_VM[/VAR]| cm[/LINE]
+[LINE][TXTID]M03-V-0009[/TXTID]||[VAR]NKL[/VAR]; [VAR]LED[/VAR]||[TXTID]M03-V-0010[/TXTID]|k[TIEF]mod[/TIEF] =|[VAR]k_mod1[/VAR]|[/LINE]
+[/PARA]
+[PARA][TAB][COL]30/L,36/R,24/R,10/L[/COL][/TAB]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M07-V-0010[/TXTID]: [VAR]Schraube[/VAR], [IF]SrParallel[IS]True[THEN][TXTID]M07-V-0007[/TXTID][ELSE][TXTID]M07-V-0008[/TXTID][/IF][/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M07-V-0005[/TXTID]|[SYM]b[/SYM][TIEF]Kopf[/TIEF]; [SYM]b[/SYM][TIEF]Spitze[/TIEF] =|[VAR]BETA_Kopf[/VAR]; [VAR]BETA_Spitze[/VAR]| °[/LINE]
+[LINE][TXTID]AUS-0003[/TXTID]|l[TIEF]ef,Kopf[/TIEF]; l[TIEF]ef,Spitze[/TIEF] =|[VAR]l_efKopf[/VAR]; [VAR]l_efSpitze[/VAR]| cm[/LINE]
+[LINE][TXTID]AUS-0004[/TXTID]|f[TIEF]1,k,Kopf[/TIEF]; f[TIEF]1,k,Spitze[/TIEF] =|[VAR]f1k_Kopf[/VAR]; [VAR]f1k_Spitze[/VAR]| kN/cm²[/LINE]
+[LINE][TXTID]M03-V-0013[/TXTID]|R[TIEF]ax,d,Kopf[/TIEF]; R[TIEF]ax,d,Spitze[/TIEF] =|[VAR]R_axd_Kopf[/VAR]; [VAR]R_axd_Spitze[/VAR]| kN[/LINE]
+[LINE][TXTID]M07-V-0006[/TXTID]|R[TIEF]ax,d[/TIEF] =|[VAR]R_axd[/VAR]| kN[/LINE]
+[LINE][TXTID]M07-V-0009[/TXTID]|R[TIEF]d[/TIEF] = n · R[TIEF]ax,d[/TIEF] · [IF]SrParallel[IS]True[THEN](cos [SYM]a[/SYM][TIEF]VM[/TIEF] + sin [SYM]a[/SYM][TIEF]VM[/TIEF] / 4)[ELSE]cos [SYM]a[/SYM][TIEF]VM[/TIEF][/IF]||[/LINE]
+[LINE][TXTID]M03-V-0017[/TXTID]|N[TIEF]d[/TIEF] / R[TIEF]d[/TIEF] =|[VAR]mue[/VAR]| ≤ 1[/LINE]
+[/PARA]
+[PARA][TAB][COL]100/L[/COL][/TAB]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]AUS-0007[/TXTID]: [VAR]NameSB[/VAR][VAR]TelSB[/VAR][VAR]FaxSB[/VAR], [VAR]Datum[/VAR][/LINE]
+[/PARA]');

@@ -109,7 +109,8 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M12-V-0017', 'Eindrücken; Knicken', 'Pressing in; buckling', 'Penetrazione; instabilità', 'Enfoncement; flambement'),
   ('M12-V-0018', 'Kontaktfläche; Spitzen', 'Contact face; tips', 'Contatto; punte', 'Contact; pointes'),
   ('M12-V-0019', 'Länge an den Spitzen', 'Length at the tips', 'Lunghezza alle punte', 'Longueur aux pointes'),
-  ('M12-V-0020', 'Tragfähigkeit', 'Capacity', 'Resistenza', 'Résistance');
+  ('M12-V-0020', 'Tragfähigkeit', 'Capacity', 'Resistenza', 'Résistance'),
+  ('M12-V-0021', 'Beiwerte', 'Factors', 'Coefficienti', 'Coefficients');
 
 INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M12-D-DIN1052-08', '
 [PARA][TAB][COL]100/L[/COL][/TAB]
@@ -124,16 +125,17 @@ INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M12-D-DIN1052-08'
 [/PARA]
 [PARA][TAB][COL]34/L,40/R,15/R,11/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M12-V-0009[/TXTID][/LINE]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M12-V-0010[/TXTID], [TXTID]AUS-0001[/TXTID]|k[TIEF]mod[/TIEF]; [SYM]g[/SYM][TIEF]M[/TIEF] =|[VAR]k_mod[/VAR]; [VAR]g_M[/VAR]|[/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M12-V-0021[/TXTID]|k[TIEF]mod[/TIEF]; [SYM]g[/SYM][TIEF]M[/TIEF]; k[TIEF]c,90[/TIEF] =|[VAR]k_mod[/VAR]; [VAR]g_M[/VAR]; [VAR]k_c90[/VAR]|[/LINE]
 [LINE][TXTID]M12-V-0011[/TXTID]|f[TIEF]c,90,d[/TIEF] = k[TIEF]mod[/TIEF] · f[TIEF]c,90,k[/TIEF] / [SYM]g[/SYM][TIEF]M[/TIEF] =|[VAR]f_c90d[/VAR]| N/mm²[/LINE]
-[LINE][TXTID]M12-V-0012[/TXTID]; [TXTID]M12-V-0013[/TXTID]|k[TIEF]c,90[/TIEF]; l[TIEF]ef,1[/TIEF] = [VAR]Formel_lef1[/VAR] =|[VAR]k_c90[/VAR]; [VAR]l_ef1[/VAR]| mm[/LINE]
+[LINE][TXTID]M12-V-0013[/TXTID]|l[TIEF]ef,1[/TIEF] =|[VAR]l_ef1[/VAR]| mm[/LINE]
 [IF]n_Sr[IS]0[THEN][LINE][TXTID]M12-V-0014[/TXTID]|R[TIEF]90,d[/TIEF] = k[TIEF]c,90[/TIEF] · b[TIEF]A[/TIEF] · l[TIEF]ef,1[/TIEF] · f[TIEF]c,90,d[/TIEF] =|[VAR]R_90d[/VAR]| kN[/LINE]
 [ELSE][LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M12-V-0015[/TXTID]: [VAR]Schraube[/VAR][/LINE]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]AUS-0002[/TXTID]|a[TIEF]1[/TIEF]; a[TIEF]2[/TIEF]; a[TIEF]1,c[/TIEF]; a[TIEF]2,c[/TIEF] =|[VAR]a_1[/VAR]; [VAR]a_2[/VAR]; [VAR]a_1c[/VAR]; [VAR]a_2c[/VAR]| cm[/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]AUS-0002[/TXTID]|a[TIEF]1[/TIEF]; a[TIEF]2[/TIEF] =|[VAR]a_1[/VAR]; [VAR]a_2[/VAR]| cm[/LINE]
+[LINE]|a[TIEF]1,c[/TIEF]; a[TIEF]2,c[/TIEF] =|[VAR]a_1c[/VAR]; [VAR]a_2c[/VAR]| cm[/LINE]
 [LINE][TXTID]M12-V-0016[/TXTID]|n[TIEF]0[/TIEF]; n[TIEF]90[/TIEF] =|[VAR]n_0[/VAR]; [VAR]n_90[/VAR]|[/LINE]
 [LINE][TXTID]AUS-0003[/TXTID]|l[TIEF]ef[/TIEF] =|[VAR]l_ef[/VAR]| mm[/LINE]
 [LINE][TXTID]M12-V-0017[/TXTID]|R[TIEF]ax,d[/TIEF]; R[TIEF]ki,d[/TIEF] =|[VAR]R_axd[/VAR]; [VAR]R_kid[/VAR]| kN[/LINE]
-[LINE][TXTID]M12-V-0019[/TXTID]|l[TIEF]ef,2[/TIEF] = [VAR]Formel_lef2[/VAR] =|[VAR]l_ef2[/VAR]| mm[/LINE]
+[LINE][TXTID]M12-V-0019[/TXTID]|l[TIEF]ef,2[/TIEF] =|[VAR]l_ef2[/VAR]| mm[/LINE]
 [LINE][TXTID]M12-V-0018[/TXTID]|R[TIEF]1,90,d[/TIEF]; R[TIEF]2,90,d[/TIEF] =|[VAR]R_190d[/VAR]; [VAR]R_290d[/VAR]| kN[/LINE]
 [LINE][TXTID]M12-V-0020[/TXTID]|R[TIEF]90,d[/TIEF] = min(R[TIEF]1,90,d[/TIEF]; R[TIEF]2,90,d[/TIEF]) =|[VAR]R_90d[/VAR]| kN[/LINE][/IF]
 [/PARA]
