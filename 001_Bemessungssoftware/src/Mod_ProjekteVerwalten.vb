@@ -281,7 +281,9 @@ Module Mod_ProjekteVerwalten
         'Alle Projektstrukturen eines Bauteils einlesen und Projekttree initialisieren
         ProjektStrukturLesen()
 
-        If Not IsNothing(CurModul.CurForm) Then
+        ' The project dialog that opens the project (Dialog01) is still shown and closes itself
+        ' afterwards; Mono leaves the other windows disabled when a dialog is disposed while shown.
+        If Not IsNothing(CurModul.CurForm) AndAlso Not CurModul.CurForm.Modal Then
             'Alle Forms entladen
             CurModul.CurForm.Dispose()
         End If

@@ -13,6 +13,16 @@ Imports Bemessungssoftware
 Public Class Modul03Tests
 
     Public Sub New()
+        ProgrammDatenOeffnen()
+        get_ModulProperties("Modul03")
+        CurCalModul = CurModul
+        SteuerelementeInitialisieren()
+        CurCalModul.CurForm.Show()
+        set_MyTextBoxeOnDefault()
+    End Sub
+
+    ' The program's databases, languages, materials and head forms, as MAIN sets them.
+    Friend Shared Sub ProgrammDatenOeffnen()
         MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
         DecimalChar = "."c : OpositDecimalChar = ","c
         DBTabModule = "MELLENIA_Tab_Module"
@@ -25,11 +35,6 @@ Public Class Modul03Tests
         GlobaleMateriallisteEinlesen()
         get_ListeKLED()
         UmschluesselungsTabelleSchrauben()
-        get_ModulProperties("Modul03")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        CurCalModul.CurForm.Show()
-        set_MyTextBoxeOnDefault()
     End Sub
 
     Private Shared ReadOnly Property Form As frm_Modul03
@@ -38,11 +43,16 @@ Public Class Modul03Tests
         End Get
     End Property
 
+    ' With V_d and N_d both zero the form marks both boxes (Tab_ErrProvider 301) and locks the screw panel.
     <Fact>
     Public Sub SchraubenAufAbscherenHolzHolz()
         Assert.Equal("C24", Form.dd_FKLBauteil2.Text)
         Assert.Equal("Bauteil 2 (Spitze)", Form.grp22.Text)
+        Form.txt_V_d.Text = "0"
+        Assert.Equal({301, 301}, {Form.txt_V_d.ErrorNr, Form.txt_N_d.ErrorNr})
+        Assert.False(Form.btn_P04.Enabled)
         Form.txt_V_d.Text = "1.8"
+        Assert.True(Form.btn_P04.Enabled)
         Form.btn_P04.PerformClick()
         Dim Passt = SrListe.Single(Function(s) s.ArtNr = "TG-08120")
         Assert.Equal(0, Passt.VM_Node.ImageIndex)
@@ -54,15 +64,6 @@ Public Class Modul03Tests
         Form.btn_P05.PerformClick()
         Assert.Equal({"0.95", "1.82", "1.66", "0.96", "0.24", "1.90"},
                      {"f_h1d", "M_yd", "R_0d", "R_axd", "dR_d", "R_d"}.Select(Function(k) OutputVariables(k)).ToArray())
-    End Sub
-
-    ' V_d and N_d both zero: the form marks both boxes (Tab_ErrProvider 301) and locks the screw panel.
-    <Fact>
-    Public Sub OhneLastKeineSchraubenwahl()
-        Form.txt_V_d.Text = "0"
-        Assert.Equal(301, Form.txt_V_d.ErrorNr)
-        Assert.Equal(301, Form.txt_N_d.ErrorNr)
-        Assert.False(Form.btn_P04.Enabled)
     End Sub
 
 End Class

@@ -11,8 +11,7 @@ Imports Bemessungssoftware
 Public Class Modul07Tests
 
     Public Sub New()
-        Dim Rahmen As New Modul03Tests ' databases, language and materials as for Modul03
-        CurCalModul.CurForm.Close()
+        Modul03Tests.ProgrammDatenOeffnen()
         get_ModulProperties("Modul07")
         CurCalModul = CurModul
         SteuerelementeInitialisieren()
@@ -26,8 +25,13 @@ Public Class Modul07Tests
         End Get
     End Property
 
+    ' A screw angle below the table's 30° is refused and locks the screw panel.
     <Fact>
     Public Sub GeneigteSchraubenAufZugUndAbscheren()
+        Form.txt_BetaSr.Text = "20"
+        Assert.Equal(2, Form.txt_BetaSr.ErrorNr)
+        Assert.False(Form.btn_P05.Enabled)
+        Form.txt_BetaSr.Text = "60"
         Form.btn_P05.PerformClick()
         Dim Passt = SrListe.Single(Function(s) s.ArtNr = "VG-08240")
         Assert.Equal(0, Passt.VM_Node.ImageIndex)
@@ -40,14 +44,6 @@ Public Class Modul07Tests
         Form.btn_P06.PerformClick()
         Assert.Equal({"10.1", "7.34", "4.52", "0.93"},
                      {"l_efSpitze", "R_axk", "R_axd", "mue"}.Select(Function(k) OutputVariables(k)).ToArray())
-    End Sub
-
-    ' A screw angle below the table's 30° is refused and locks the screw panel.
-    <Fact>
-    Public Sub SchraubenwinkelZuFlach()
-        Form.txt_BetaSr.Text = "20"
-        Assert.Equal(2, Form.txt_BetaSr.ErrorNr)
-        Assert.False(Form.btn_P05.Enabled)
     End Sub
 
 End Class

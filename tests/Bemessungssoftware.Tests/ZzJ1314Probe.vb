@@ -30,6 +30,11 @@ Public Class ZzJ1314Probe
         SteuerelementeInitialisieren()
         CurCalModul.CurForm.Show()
         set_MyTextBoxeOnDefault()
+        For Each kv In Environment.GetEnvironmentVariable("J1314").Split(";"c)
+            If kv = "" Then Continue For
+            Dim c = Get_Control(CurCalModul.CurForm, kv.Split("="c)(0))
+            If TypeOf c Is RadioButton Then CType(c, RadioButton).Checked = True Else c.Text = kv.Split("="c)(1)
+        Next
         Knopf("btn_P04").PerformClick()
         For Each s In SrListe
             Console.WriteLine("SR " & s.ArtNr & " " & s.VM_Node.ImageIndex & " " & s.ToolTipText)

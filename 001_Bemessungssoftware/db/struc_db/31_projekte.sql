@@ -50,7 +50,8 @@ INSERT INTO Tab_Labels_PosVer01 (ControlName, TextIndex) VALUES ('lab_CurPosName
 -- A position needs a name: an empty one keeps the OK button of Dialog03/05 disabled (error 3).
 INSERT INTO Tab_Controls_Dialog03 (ControlName, MustInput) VALUES ('txt_PositionBezeichnung', 1), ('txt_PositionBeschreibung', 0);
 INSERT INTO Tab_Controls_Dialog06 (ControlName) VALUES ('txt_Name'), ('txt_Tel'), ('txt_Fax');
-INSERT INTO Tab_Controls_PosVer01 (ControlName) VALUES ('txt_CurPosName'), ('txt_CurPosBeschreibung');
+INSERT INTO Tab_Controls_PosVer01 (ControlName) VALUES ('txt_CurPosName'), ('txt_CurPosBeschreibung'), ('txt_CurPosStatusBerechnung'),
+  ('txt_CurPosStatusNachweise'), ('txt_CurPosErgebnisse');
 
 INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('PrjNeu', 'Neues Projekt anlegen...', 'Create a new project...', 'Crea un nuovo progetto...', 'Créer un nouveau projet...'),
