@@ -533,6 +533,7 @@ Partial Public Class frm_Modul_St01
                         picBox_Pult.Visible = False : picBox_Walm.Visible = False : _
                         picBox_Flach.Visible = True
         End Select
+        'XX If CurRadio.Checked And txt_optDachForm.Text <> CurRadio.Name Then txt_optDachForm.Text = CurRadio.Name
         RadioButtonCheckedChanced(CurRadio)
     End Sub
 
@@ -641,6 +642,7 @@ Partial Public Class frm_Modul_St01
 
         ' Completion is rechecked for the group of txt_DN2.
         continueCheck(txt_DN2.GrpIndex)
+        If CurButton.Checked And txt_optsAdd.Text <> CurButton.Name Then txt_optsAdd.Text = CurButton.Name
         RadioButtonCheckedChanced(CType(sender, System.Windows.Forms.RadioButton))
     End Sub
 

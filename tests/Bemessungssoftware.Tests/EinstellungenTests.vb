@@ -11,6 +11,8 @@ Public Class EinstellungenTests
     Private ReadOnly AlterPfad As String = MyPath
     Private ReadOnly AlteDB As MyDBCom.DBCommands = DBCom
     Private ReadOnly AlteSprache As MyDBCom.Spracheinstellungen = Sprache
+    Private ReadOnly AlteNorm As NormEinstellungen = CurrentNorm
+    Private ReadOnly AlterBearbeiter As StructurenDefinieren.SructurenDefInterface.PrivatePropertiesSachbearbeiter = CurSachbearbeiter
 
     Public Sub New()
         Directory.CreateDirectory(Ordner)
@@ -18,8 +20,6 @@ Public Class EinstellungenTests
             File.Copy(Datei, Path.Combine(Ordner, Path.GetFileName(Datei)))
         Next
         MyPath = Ordner & "\"
-        ' The main and structure forms new, in the order the module makes them (a test before may have closed them).
-        frmSTRUCTURE = Nothing : frmMainMDI = New frm_MainMDI : frmSTRUCTURE = New frm_Structure
         Neustart()
         DBTabModule = "MELLENIA_Tab_Module" : TabNameDistribution = "MELLENIA_Tab_Distribution"
     End Sub
@@ -28,7 +28,7 @@ Public Class EinstellungenTests
     Private Sub Neustart()
         DBCom = New MyDBCom.DBCommands
         DBCom.MyPath = MyPath
-        DBCom.Struc_DB = "struc_db"
+        DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
         DBCom.ProgrammDatenbankenInitialisieren()
         Sprache = New MyDBCom.Spracheinstellungen(DBCom)
         Sprache.SpracheinstellungenLesenKennungFuerEingabe(frmMainMDI.MenuItem_050101.MenuItems)
@@ -41,6 +41,7 @@ Public Class EinstellungenTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         MyPath = AlterPfad : DBCom = AlteDB : Sprache = AlteSprache
+        CurrentNorm = AlteNorm : CurSachbearbeiter = AlterBearbeiter
         Directory.Delete(Ordner, True)
     End Sub
 
@@ -68,11 +69,17 @@ Public Class EinstellungenTests
         Assert.StartsWith("The language setting", Meldung.get_MsgText("", Nothing, Nothing, 1031))
     End Sub
 
-    ' Job 20: the output language applies at once (load-duration texts) and is kept for the next start.
+    ' Job 20: the output language applies at once (load-duration texts, the head form a module's screw
+    ' catalogue hands to its output) and is kept for the next start.
     <Fact>
     Public Sub AusgabespracheGiltSofortUndBleibt()
         Aufruf(GetType(frm_MainMDI), "SpracheAusgabeSetzen", frmMainMDI, frmMainMDI.MenuItem_05010203)
         Assert.Equal("permanente", ListeKLED(1))
+        Dim AltesModul As String = CurCalModul.Key
+        CurCalModul.Key = "Modul08"
+        VM_TreeInitialisieren(New TreeView)
+        CurCalModul.Key = AltesModul
+        Assert.Equal("Testa svasata", SrListe(0).Kopfform)
         Neustart()
         Assert.Equal("I", Sprache.LandesKennungOutput)
         Assert.Equal("D", Sprache.LandesKennungInput)

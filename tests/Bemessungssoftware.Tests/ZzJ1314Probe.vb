@@ -25,7 +25,7 @@ Public Class ZzJ1314Probe
 
     <Fact>
     Public Sub M13()
-        get_ModulProperties("Modul13")
+        get_ModulProperties(If(Environment.GetEnvironmentVariable("J1314M"), "Modul13"))
         CurCalModul = CurModul
         SteuerelementeInitialisieren()
         CurCalModul.CurForm.Show()
@@ -35,7 +35,7 @@ Public Class ZzJ1314Probe
             Dim c = Get_Control(CurCalModul.CurForm, kv.Split("="c)(0))
             If TypeOf c Is RadioButton Then CType(c, RadioButton).Checked = True Else c.Text = kv.Split("="c)(1)
         Next
-        Knopf("btn_P04").PerformClick()
+        Knopf(If(Environment.GetEnvironmentVariable("J1314B"), "btn_P04")).PerformClick()
         For Each s In SrListe
             Console.WriteLine("SR " & s.ArtNr & " " & s.VM_Node.ImageIndex & " " & s.ToolTipText)
         Next
@@ -43,7 +43,7 @@ Public Class ZzJ1314Probe
         If ok.ArtNr IsNot Nothing Then
             CType(Get_Control(CurCalModul.CurForm, "Tree_VM"), TreeView).SelectedNode = ok.VM_Node
             Try
-                Knopf("btn_P05").PerformClick()
+                Knopf(If(Environment.GetEnvironmentVariable("J1314R"), "btn_P05")).PerformClick()
             Catch ex As Exception
                 Console.WriteLine("EX " & ex.Message)
             End Try

@@ -144,10 +144,10 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('optLED4', 'kurz', 'short-term', 'breve durata', 'court terme'),
   ('optLED5', 'sehr kurz', 'very short', 'istantaneo', 'instantanée');
 
--- Input error hints shown beside a text box (ErrorNr of MyTextBox). 0-3 are the general checks; 2 gets the
--- allowed range appended by the program. The others are set by the module forms named.
+-- Input error hints shown beside a text box (ErrorNr of MyTextBox). 1-3 are the general checks (0, no error,
+-- has no row: its hint is empty; frm_Modul_St01 lists TextIndex<=3 behind a leading "|" as the TabCells' hints
+-- 0-3); 2 gets the allowed range appended by the program. The others are set by the module forms named.
 INSERT INTO Tab_ErrProvider (TextIndex, D, GB, I, F) VALUES
-  (0, '', '', '', ''),
   (1, 'Bitte eine Zahl eingeben.', 'Please enter a number.', 'Inserire un numero.', 'Veuillez saisir un nombre.'),
   (2, 'Der Wert liegt außerhalb des zulässigen Bereichs', 'The value is outside the permitted range', 'Il valore è fuori dal campo ammesso', 'La valeur est hors de la plage admise'),
   (3, 'Eingabe erforderlich.', 'Input required.', 'Immissione obbligatoria.', 'Saisie obligatoire.'),

@@ -28,7 +28,7 @@ INSERT INTO Tab_Controls_Modul03 (ControlName, GrpIndex, Format, Type, MustInput
   ('txt_Stahlguete', 2, NULL, 2, 1, 'T10-13', 'opt21', 0, 0, 0, 0),
   ('txt_tSt', 2, '0.0', 0, 1, 'T10-14', '', 2, 20, 1, 1),
   ('txt_ALFA1', 2, '0', 0, 1, 'T10-15', '0', 0, 90, 1, 1),
-  ('txt_V_d', 3, '0.00', 0, 0, 'T10-16', '4', 0, 1000, 1, 1),
+  ('txt_V_d', 3, '0.00', 0, 0, 'T10-16', '1.8', 0, 1000, 1, 1),
   ('txt_N_d', 3, '0.00', 0, 0, 'T10-17', '0', 0, 1000, 1, 1),
   ('txt_ALFA_XY', 3, '0', 0, 1, 'T10-18', '0', 0, 90, 1, 1),
   ('txt_LED', 3, NULL, 2, 1, 'T10-19', 'opt_LED3', 0, 0, 0, 0),
@@ -116,7 +116,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('03lab_t23head', 'Blechdicke', 'Plate thickness', 'Spessore della piastra', 'Épaisseur de la plaque'),
   ('03opt21', 'S 235', 'S 235', 'S 235', 'S 235'),
   ('03opt22', 'S 355', 'S 355', 'S 355', 'S 355'),
-  ('03lab_t24head', 'Winkel zwischen den Bauteilen', 'Angle between the members', 'Angolo tra gli elementi', 'Angle entre les éléments'),
+  ('03lab_t24head', 'Winkel Bauteil 1 - 2', 'Angle member 1 - 2', 'Angolo elemento 1 - 2', 'Angle élément 1 - 2'),
   ('03lab_t31head', 'Scherkraft', 'Shear force', 'Forza di taglio', 'Effort de cisaillement'),
   ('03lab_t32head', 'Winkel Kraft - Faser', 'Angle force - grain', 'Angolo forza - fibratura', 'Angle effort - fil'),
   ('03lab_t33head', 'Axialkraft', 'Axial force', 'Forza assiale', 'Effort axial'),
@@ -141,14 +141,14 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
 INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M03-V-0001', 'Dicke', 'Thickness', 'Spessore', 'Épaisseur'),
   ('M03-V-0002', 'Rohdichte', 'Density', 'Massa volumica', 'Masse volumique'),
-  ('M03-V-0003', 'Winkel Kraft - Faser', 'Angle force - grain', 'Angolo forza - fibratura', 'Angle effort - fil'),
-  ('M03-V-0004', 'Lochleibungsfestigkeit', 'Embedment strength', 'Resistenza al rifollamento', 'Portance locale'),
+  ('M03-V-0003', 'Winkel Kraft - Faser', 'Angle force - grain', 'Angolo forza-fibratura', 'Angle effort - fil'),
+  ('M03-V-0004', 'Lochleibungsfestigkeit', 'Embedment strength', 'Rifollamento', 'Portance locale'),
   ('M03-V-0005', 'Streckgrenze', 'Yield strength', 'Tensione di snervamento', 'Limite d''élasticité'),
   ('M03-V-0006', 'Lochleibung im Blech', 'Bearing in the plate', 'Rifollamento della piastra', 'Pression diamétrale'),
   ('M03-V-0007', 'Scherkraft', 'Shear force', 'Forza di taglio', 'Effort tranchant'),
   ('M03-V-0008', 'Axialkraft', 'Axial force', 'Forza assiale', 'Effort axial'),
-  ('M03-V-0009', 'Nutzungsklasse; KLED', 'Service class; load duration', 'Classe di servizio; durata', 'Classe de service; durée'),
-  ('M03-V-0010', 'Modifikationsbeiwert', 'Modification factor', 'Coefficiente di correzione', 'Coefficient de modification'),
+  ('M03-V-0009', 'Nutzungsklasse; KLED', 'SC; load duration', 'CS; durata carico', 'CS; durée de charge'),
+  ('M03-V-0010', 'Modifikationsbeiwert', 'Modification factor', 'Coeff. di correzione', 'Coeff. de modification'),
   ('M03-V-0011', 'Schraube', 'Screw', 'Vite', 'Vis'),
   ('M03-V-0012', 'Fließmoment', 'Yield moment', 'Momento di snervamento', 'Moment d''écoulement'),
   ('M03-V-0013', 'Ausziehwiderstand', 'Withdrawal capacity', 'Resistenza all''estrazione', 'Résistance à l''arrachement'),
@@ -163,7 +163,7 @@ INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M03-D-DIN1052-08'
 [PARA][TAB][COL]100/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul03[/TXTID] (DIN 1052:2008, 12.2, 12.8)[/LINE]
 [/PARA]
-[PARA][TAB][COL]24/L,9/R,11/R,6/L,24/L,9/R,11/R,6/L[/COL][/TAB]
+[PARA][TAB][COL]22/L,9/R,11/R,8/L,22/L,9/R,11/R,8/L[/COL][/TAB]
 [IF]Mat_BT2[IS]H[THEN][LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][VAR]BT1_HL[/VAR]||[VAR]Mat1[/VAR] [VAR]FKL1[/VAR]||[VAR]BT2_HL[/VAR]||[VAR]Mat2[/VAR] [VAR]FKL2[/VAR]|[/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M03-V-0001[/TXTID]|t[TIEF]1[/TIEF] =|[VAR]t1[/VAR]| cm|[TXTID]M03-V-0001[/TXTID]|t[TIEF]2[/TIEF] =|[VAR]t2[/VAR]| cm[/LINE]
 [LINE][TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]1,k[/TIEF] =|[VAR]roh1[/VAR]| kg/m³|[TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]2,k[/TIEF] =|[VAR]roh2[/VAR]| kg/m³[/LINE]

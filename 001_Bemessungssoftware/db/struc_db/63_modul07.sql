@@ -97,7 +97,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
 -- set_OutputVariablesM07 for the selected screw; the words Modul03 has too are its M03-V rows. The routine
 -- gives the utilisation mue = N_d / R_d, not R_d itself, so the capacity line shows the formula only.
 INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
-  ('M07-V-0001', 'Winkel zwischen den Bauteilen', 'Angle between the members', 'Angolo tra gli elementi', 'Angle entre les éléments'),
+  ('M07-V-0001', 'Winkel Bauteil 1 - 2', 'Angle member 1 - 2', 'Angolo elemento 1 - 2', 'Angle élément 1 - 2'),
   ('M07-V-0002', 'Winkel Schraube - Fuge', 'Angle screw - joint', 'Angolo vite - giunto', 'Angle vis - joint'),
   ('M07-V-0003', 'Kraft in der Fuge', 'Force in the joint', 'Forza nel giunto', 'Effort dans le joint'),
   ('M07-V-0004', 'Setztiefe', 'Countersinking depth', 'Profondità di incasso', 'Profondeur de noyure'),
@@ -112,7 +112,7 @@ INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M07-D-DIN1052-08'
 [PARA][TAB][COL]100/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul07[/TXTID] (DIN 1052:2008, 12.8)[/LINE]
 [/PARA]
-[PARA][TAB][COL]24/L,9/R,11/R,6/L,24/L,9/R,11/R,6/L[/COL][/TAB]
+[PARA][TAB][COL]22/L,9/R,11/R,8/L,22/L,9/R,11/R,8/L[/COL][/TAB]
 [IF]Mat_BT2[IS]H[THEN][LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][VAR]BT1_HL[/VAR]||[VAR]Mat1[/VAR] [VAR]FKL1[/VAR]||[VAR]BT2_HL[/VAR]||[VAR]Mat2[/VAR] [VAR]FKL2[/VAR]|[/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M03-V-0001[/TXTID]|t[TIEF]1[/TIEF] =|[VAR]t1[/VAR]| cm|[TXTID]M03-V-0001[/TXTID]|t[TIEF]2[/TIEF] =|[VAR]t2[/VAR]| cm[/LINE]
 [LINE][TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]1,k[/TIEF] =|[VAR]ROH1[/VAR]| kg/m³|[TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]2,k[/TIEF] =|[VAR]ROH2[/VAR]| kg/m³[/LINE]

@@ -1,0 +1,100 @@
+Imports System.Reflection
+Imports Bemessungssoftware
+
+' Job eks001 from its form with the module's rows, shown as a window of its own. Two systems picked in
+' frm_SelStatSys switch the span cells; the wind pressure (zone 2 inland, h = 12 m: 0,80 kN/m², DIN 1055-4
+' Tab. B.3) and the snow load (zone 2, A = 500 m: 0,25 + 1,91 · (640/760)² = 1,60 kN/m², DIN 1055-5) show as
+' the form writes them; the roof form comes back with the position. Panel 6 builds the system and its stiffness
+' matrix: a flat two-span beam 2 x 4,00 m, C24 10/20 (E = 1100 kN/cm², I = 10 · 20³/12 = 6667 cm⁴), members
+' hinged at the outer supports, so each adds 3 E I / l³ = 3 · 1100 · 6667 / 400³ = 0,34375 kN/cm to the
+' vertical freedoms of its ends, and the axial freedom of node 1 has E A / l = 1100 · 200 / 400 = 550 kN/cm.
+Public Class Eks001Tests
+
+    Public Sub New()
+        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        DecimalChar = "."c : OpositDecimalChar = ","c
+        DBTabModule = "MELLENIA_Tab_Module"
+        DBCom = New MyDBCom.DBCommands
+        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
+        DBCom.ProgrammDatenbankenInitialisieren()
+        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
+        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
+        NormEinstellungenLesen()
+        GlobaleMateriallisteEinlesen()
+        ReDim CurPosition.T10(50) : ReDim CurPosition.T50(25) : ReDim CurPosition.MEMO(4)
+    End Sub
+
+    Private Shared Function Oeffnen() As frm_Modul_St01
+        get_ModulProperties("eks001")
+        CurCalModul = CurModul
+        SteuerelementeInitialisieren()
+        CurCalModul.CurForm.Show()
+        Return CType(CurCalModul.CurForm, frm_Modul_St01)
+    End Function
+
+    ' The picker as btn_StSys_Click uses it, shown without blocking.
+    Private Shared Sub SystemWaehlen(Form As frm_Modul_St01, Knopf As String)
+        Dim Dialog As New frm_SelStatSys
+        Dialog.MyImageList = Form.imgListSys
+        Dialog.MyStaticSystem = Form.txt_StSys.Text
+        Dialog.Show()
+        CType(Dialog.Controls(Knopf), RadioButton).PerformClick()
+        Form.txt_StSys.Text = Dialog.MyStaticSystem
+    End Sub
+
+    Private Shared Function Felder(Form As frm_Modul_St01) As String
+        Return String.Concat(Enumerable.Range(0, 6).Select(
+            Function(i) If(CType(Form.grp11.Controls("Tab_Stab" & i), TabCell.TabCell).FocusEnabled, "1", "0")))
+    End Function
+
+    <Fact>
+    Public Sub SystemLastenUndSteifigkeitsmatrix()
+        Dim Form = Oeffnen()
+        set_MyTextBoxeOnDefault()
+        Assert.Equal("C24", Form.dd_FKLBauteil1.Text)
+
+        SystemWaehlen(Form, "opt_131")
+        Assert.Equal("111101", Felder(Form))
+        SystemWaehlen(Form, "opt_020")
+        Assert.Equal("4", Form.txt_StSys.Text)
+        Assert.Equal("011000", Felder(Form))
+
+        ' A letter in a span cell: the cell's hint is the first general check of Tab_ErrProvider.
+        Dim Feld1 = CType(Form.grp11.Controls("Tab_Stab1"), TabCell.TabCell)
+        Feld1.MyTBox.Text = "x"
+        Dim Hinweis = CType(GetType(TabCell.TabCell).GetProperty("MyToolTip", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Feld1), ToolTip)
+        Assert.Equal("Bitte eine Zahl eingeben.", Hinweis.GetToolTip(Feld1.MyTBox))
+        Feld1.MyText = "4" : CType(Form.grp11.Controls("Tab_Stab2"), TabCell.TabCell).MyText = "4"
+        Form.txt_DN.Text = "0" : Form.txt_bSp.Text = "10"
+
+        Form.opt21c.Checked = True
+        Form.txt_H.Text = "12"
+        Form.opt_WLZ2.Checked = True
+        Assert.Equal("0.80", Form.txt_qWind.Text)
+        Form.txt_HueNN.Text = "500"
+        Form.opt_s3.Checked = True
+        Assert.Equal("1.60", Form.txt_sk.Text)
+
+        Form.btn_P06.PerformClick()
+        Dim K = CType(GetType(frm_Modul_St01).Assembly.GetType("Bemessungssoftware.Mod_Statik_VV").
+            GetField("K_Sys", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Double(,))
+        Assert.Equal(9, UBound(K, 1))
+        Assert.Equal(550.0, K(1, 1), 3)
+        Assert.Equal(0.34375, K(2, 2), 5)
+        Assert.Equal(-0.34375, K(2, 5), 5)
+        Assert.Equal(0.6875, K(5, 5), 5)
+        Assert.Equal(0.34375, K(8, 8), 5)
+
+        GetType(frm_Modul_St01).Assembly.GetType("Bemessungssoftware.Mod_PositionenVerwalten").
+            GetMethod("get_PositionDataSet", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+        Form.Close()
+        Form = Oeffnen()
+        GetType(frm_Modul_St01).Assembly.GetType("Bemessungssoftware.Mod_PositionenVerwalten").
+            GetMethod("set_PositionDataSet", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+        Assert.True(Form.opt21c.Checked)
+        Assert.True(Form.opt_WLZ2.Checked)
+        Assert.Equal("1.60", Form.txt_sk.Text)
+        Form.Close()
+    End Sub
+
+End Class
