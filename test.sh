@@ -9,6 +9,11 @@ bin=bin; [ -n "${BuildSlot:-}" ] && [ "$BuildSlot" != main ] && bin="bin/$BuildS
 export MONO_IOMAP=all
 # the printer stand-in: the main window reads the default printer's page settings at every start
 export CUPS_SERVER=$(stubs/Drucker/drucker.sh)
-# a window manager, as on a desktop: WinForms under Mono sets Form.ActiveForm only when one runs
-xvfb-run -a sh -c 'matchbox-window-manager -use_titlebar no & exec mono "$0" "$@"' \
-  "$runner" "$bin"/tests/Debug/*.Tests.dll -parallel none
+# each test assembly in a process of its own, under a window manager as on a desktop (WinForms under Mono
+# sets Form.ActiveForm only when one runs)
+rc=0
+for dll in "$bin"/tests/Debug/*.Tests.dll; do
+  xvfb-run -a -s '-screen 0 1280x1024x24' sh -c 'openbox & sleep 1; exec mono "$0" "$@"' \
+    "$runner" "$dll" -parallel none || rc=1
+done
+exit $rc

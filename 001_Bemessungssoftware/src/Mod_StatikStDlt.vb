@@ -250,7 +250,9 @@ Module Mod_StatikStDlt
 
                         If Val(Mid(BeamProperties.MyStatSys, i, 1)) = 1 Then
 
-                            iStab = iStab + 1
+                            ' Position i lies on member i - 1 and an overhang on the member beside it, as in
+                            ' EinheitslastfaelleVLastGenerieren: SystemDltGenerieren makes members of the spans only.
+                            iStab = Math.Min(Math.Max(i - 1, 1), BeamProperties.SystemDlt.nStaebe)
 
                             If mx >= x1 And mx + BeamProperties.SystemDlt.vvStaebe(iStab).Laenge >= x1 Then
 
@@ -316,7 +318,7 @@ Module Mod_StatikStDlt
 
                         If Val(Mid(BeamProperties.MyStatSys, i, 1)) = 1 Then
 
-                            iStab = iStab + 1
+                            iStab = Math.Min(Math.Max(i - 1, 1), BeamProperties.SystemDlt.nStaebe)
 
                             If MyPosX >= x1 And MyPosX <= x2 Then
 
@@ -365,7 +367,7 @@ Module Mod_StatikStDlt
 
                         If Val(Mid(BeamProperties.MyStatSys, i, 1)) = 1 Then
 
-                            iStab = iStab + 1
+                            iStab = Math.Min(Math.Max(i - 1, 1), BeamProperties.SystemDlt.nStaebe)
 
                             ' Columns T(1) to T(6) follow positions 1 to 6, and an empty or zero
                             ' cell adds no load. Each load covers the whole member, from 0 to

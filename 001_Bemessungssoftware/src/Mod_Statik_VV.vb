@@ -474,7 +474,7 @@ Module Mod_Statik_VV
         Dim A As Single
         Dim E As Single = Stab.MaterialParameter.charWerte.E_0mean
         A = Stab.Querschnitt.A
-        Dim I As Single = Stab.Querschnitt.I_y
+        Dim I As Single = Stab.Querschnitt.Iy
         Dim lang As Single = CSng(Stab.Laenge)
 
         Select Case Stab.Grundstabtyp

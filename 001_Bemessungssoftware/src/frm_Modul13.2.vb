@@ -435,11 +435,9 @@ Partial Public Class frm_Modul13
                 txt_sSrVar.Text = CurButt.Name
             End If
             Call RadioButtonCheckedChanced(CurButt)
-            ' Any choice other than opt21C clears the stored variant name and disables
-            ' txt_sSr.
+            ' Any choice other than opt21C disables txt_sSr.
             If opt21C.Checked Then
             Else
-                txt_sSrVar.Text = ""
                 txt_sSr.Enabled = False
             End If
             PicSystemImage.Invalidate()

@@ -533,7 +533,7 @@ Partial Public Class frm_Modul_St01
                         picBox_Pult.Visible = False : picBox_Walm.Visible = False : _
                         picBox_Flach.Visible = True
         End Select
-        'XX If CurRadio.Checked And txt_optDachForm.Text <> CurRadio.Name Then txt_optDachForm.Text = CurRadio.Name
+        If CurRadio.Checked And txt_optDachForm.Text <> CurRadio.Name Then txt_optDachForm.Text = CurRadio.Name
         RadioButtonCheckedChanced(CurRadio)
     End Sub
 

@@ -4,7 +4,8 @@ Imports Bemessungssoftware
 ' Job eks001 from its form with the module's rows, shown as a window of its own. Two systems picked in
 ' frm_SelStatSys switch the span cells; the wind pressure (zone 2 inland, h = 12 m: 0,80 kN/m², DIN 1055-4
 ' Tab. B.3) and the snow load (zone 2, A = 500 m: 0,25 + 1,91 · (640/760)² = 1,60 kN/m², DIN 1055-5) show as
-' the form writes them; the roof form comes back with the position. Panel 6 builds the system and its stiffness
+' the form writes them; the roof form comes back with the position. Loads on a system with overhangs go to
+' the members SystemDltGenerieren builds. Panel 6 builds the system and its stiffness
 ' matrix: a flat two-span beam 2 x 4,00 m, C24 10/20 (E = 1100 kN/cm², I = 10 · 20³/12 = 6667 cm⁴), members
 ' hinged at the outer supports, so each adds 3 E I / l³ = 3 · 1100 · 6667 / 400³ = 0,34375 kN/cm to the
 ' vertical freedoms of its ends, and the axial freedom of node 1 has E A / l = 1100 · 200 / 400 = 550 kN/cm.
@@ -55,6 +56,16 @@ Public Class Eks001Tests
 
         SystemWaehlen(Form, "opt_131")
         Assert.Equal("111101", Felder(Form))
+        ' A uniform load in every position: the spans lie on members 1 to 3, each overhang on the member beside it.
+        For Each i In {0, 1, 2, 3, 5}
+            CType(Form.grp11.Controls("Tab_Stab" & i), TabCell.TabCell).MyText = "3"
+        Next
+        Dim Lasten = Form.P04.Controls.OfType(Of LoadConfig.LoadConfigControl)().Single()
+        For i = 1 To 6 : Lasten.MyTabLoadLine(1).Cells(i).MyText = "1" : Next
+        GetType(frm_Modul_St01).GetMethod("get_EingabeParameter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, Nothing)
+        Dim Nachweis = GetType(frm_Modul_St01).GetField("NachweisSt01", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
+        Dim Stablasten = CType(Nachweis.GetType().GetField("BeamLoads").GetValue(Nachweis), StructurenDefinieren.SructurenDefInterface.PrivateStatikStablast())
+        Assert.Equal({1, 1, 2, 3, 3}, Stablasten.Skip(1).Select(Function(l) l.StabNr))
         SystemWaehlen(Form, "opt_020")
         Assert.Equal("4", Form.txt_StSys.Text)
         Assert.Equal("011000", Felder(Form))

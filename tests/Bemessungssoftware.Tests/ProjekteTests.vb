@@ -22,10 +22,11 @@ Friend Module ProjektUmgebung
         ReDim CurPosition.T10(50) : ReDim CurPosition.T50(25) : ReDim CurPosition.MEMO(4)
         CurProject = Nothing : CurCalModul = Nothing : CurPosition.CurPosProperties = Nothing
         ' The windows Sub MAIN finds: new ones where a test before ended the program (Application.Exit
-        ' disposes them) or made them on another thread.
-        If frmMainMDI.IsDisposed OrElse frmMainMDI.InvokeRequired Then frmMainMDI = New frm_MainMDI
-        If frmSTRUCTURE.IsDisposed OrElse frmSTRUCTURE.InvokeRequired Then frmSTRUCTURE = New frm_Structure
-        If frmPosVerwaltung.IsDisposed OrElse frmPosVerwaltung.InvokeRequired Then frmPosVerwaltung = New frm_PositionVerwaltung
+        ' disposes them) or made them on another thread. The main window is made first, as at the start.
+        If {frmMainMDI, frmSTRUCTURE, frmPosVerwaltung}.Any(Function(f) f Is Nothing OrElse f.IsDisposed OrElse f.InvokeRequired) Then
+            frmSTRUCTURE = Nothing : frmPosVerwaltung = Nothing
+            frmMainMDI = New frm_MainMDI : frmSTRUCTURE = New frm_Structure : frmPosVerwaltung = New frm_PositionVerwaltung
+        End If
         ' As the main window's Load: the module tree and the position manager with its tables.
         frmSTRUCTURE.Show() : get_ModulStructureIntoProductTree()
         get_ModulProperties("PosVer01") : SteuerelementeInitialisieren() : frmPosVerwaltung.Show()
@@ -145,6 +146,20 @@ Public Class ProjekteTests
         Assert.True(check_ExistCurrentProject())
         Assert.Equal("Neu", CurProject.ProjectName)
         Assert.Equal(1, DBCommands.getDataTableFromDB("SELECT * FROM Tab_ProjektListe WHERE Flag=TRUE", DBCom.ConProgrDB).Rows.Count)
+    End Sub
+
+    ' Exit (menu 0106, closing the window) asks to save a changed position: Cancel keeps the program,
+    ' Yes saves and lets it end.
+    <Fact>
+    Public Sub BeendenFragtNachDemSpeichern()
+        NeuesProjekt(Ordner & "/Ende.pbdb")
+        NeuePosition("Pos 1", "Modul08")
+        Eingabe("txt_h").Text = "61"
+        Meldung(DialogResult.Cancel)
+        Assert.False(ControledProgramExit())
+        Meldung(DialogResult.Yes)
+        Assert.True(ControledProgramExit())
+        Assert.Equal("61", Tabelle("SELECT [T10-02] FROM Tab_PosDaten").Rows(0)(0))
     End Sub
 
     ' A file that is no project is refused where the project is read (Tab_ProjektEigenschaften); the open

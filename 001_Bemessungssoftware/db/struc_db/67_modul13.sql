@@ -7,8 +7,10 @@
 -- lengths in cm, span in m, loads in kN/m (the form turns them into cm and kN/cm), angle in degrees;
 -- Mat/FKL hold the list index of their combo box (Modul13-1/-2: 0 softwood, 1 glulam; C24 is the sixth
 -- softwood class), the option boxes the name of the checked option. txt_sSr (setting depth) stays locked
--- by the form, so the variant "given depth" is hidden; txt_gRest is read by nothing and hidden. An empty
--- or zero start spacing e lets the check start at L/4.
+-- by the form, so the variant "given depth" is hidden; txt_gRest is read by nothing and hidden. The design
+-- bases "given internal forces" and "capacity of the section" (opt31B/C) are hidden: the check builds its
+-- load cases only for the uniform load (without them it throws) and drops the given forces. An empty or
+-- zero start spacing e lets the check start at L/4.
 CREATE TABLE Tab_Labels_Modul13 (ControlName TEXT, TextIndex TEXT, Visible BOOLEAN NOT NULL DEFAULT 1,
   Enable BOOLEAN NOT NULL DEFAULT 1, Font TEXT DEFAULT 'Microsoft Sans Serif', Size DOUBLE DEFAULT 8.25,
   Bold BOOLEAN NOT NULL DEFAULT 0, Italic BOOLEAN NOT NULL DEFAULT 0);
@@ -67,7 +69,7 @@ INSERT INTO Tab_Labels_Modul13 (ControlName, TextIndex, Visible, Size, Bold) VAL
   ('grp23', 'M13-L-24', 1, 9, 1), ('opt23A', 'M13-L-25', 1, 8.25, 0), ('opt23B', 'M13-L-26', 1, 8.25, 0),
   ('lab_t23head', 'M13-L-27', 1, 8, 0), ('lab_t23symbol', 'M13-L-e', 1, 8.25, 0), ('lab_t23index', 'M13-L-0', 1, 8.25, 0), ('lab_t23unit', 'M13-L-cm', 1, 8.25, 0),
   ('grp24', 'M13-L-28', 1, 9, 1), ('opt24A', 'M13-L-29', 1, 8.25, 0), ('opt24B', 'M13-L-30', 1, 8.25, 0),
-  ('grp31', 'M13-L-31', 1, 9, 1), ('opt31A', 'M13-L-32', 1, 8.25, 0), ('opt31B', 'M13-L-33', 1, 8.25, 0), ('opt31C', 'M13-L-34', 1, 8.25, 0),
+  ('grp31', 'M13-L-31', 1, 9, 1), ('opt31A', 'M13-L-32', 1, 8.25, 0), ('opt31B', 'M13-L-33', 0, 8.25, 0), ('opt31C', 'M13-L-34', 0, 8.25, 0),
   ('lab_t31head', 'M13-L-35', 1, 8, 0), ('lab_t31symbol', 'M13-L-g', 1, 8.25, 0), ('lab_t31index', 'M13-L-k', 1, 8.25, 0), ('lab_t31unit', 'M13-L-kNm', 1, 8.25, 0),
   ('lab_t32head', 'M13-L-36', 1, 8, 0), ('lab_t32symbol', 'M13-L-q', 1, 8.25, 0), ('lab_t32index', 'M13-L-k', 1, 8.25, 0), ('lab_t32unit', 'M13-L-kNm', 1, 8.25, 0),
   ('lab_t33head', 'M13-L-37', 1, 8, 0), ('lab_t33symbol', 'M13-L-L', 1, 8.25, 0), ('lab_t33index', 'M13-L-leer', 1, 8.25, 0), ('lab_t33unit', 'M13-L-m', 1, 8.25, 0),
@@ -117,7 +119,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M13-L-29', 'Von oben (Kopf in Bauteil 2)', 'From above (head in member 2)', 'Dall''alto (testa nell''elemento 2)', 'Par le haut (tête dans l''élément 2)'),
   ('M13-L-30', 'Von unten (Kopf in Bauteil 1)', 'From below (head in member 1)', 'Dal basso (testa nell''elemento 1)', 'Par le bas (tête dans l''élément 1)'),
   ('M13-L-31', 'Bemessung', 'Design basis', 'Base di calcolo', 'Base de calcul'),
-  ('M13-L-32', 'Einfeldträger mit Gleichstreckenlast', 'Single span, uniform load', 'Trave semplice, carico uniforme', 'Poutre simple, charge uniforme'),
+  ('M13-L-32', 'Einfeldträger, Gleichlast', 'Single span, uniform load', 'Trave semplice, carico unif.', 'Poutre simple, charge unif.'),
   ('M13-L-33', 'Schnittgrößen vorgeben', 'Given internal forces', 'Sollecitazioni assegnate', 'Efforts imposés'),
   ('M13-L-34', 'Tragfähigkeit des Querschnitts', 'Capacity of the section', 'Resistenza della sezione', 'Résistance de la section'),
   ('M13-L-35', 'Ständige Last', 'Permanent load', 'Carico permanente', 'Charge permanente'),

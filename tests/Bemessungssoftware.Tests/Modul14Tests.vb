@@ -1,0 +1,61 @@
+Imports Bemessungssoftware
+
+' Job Modul14 from its form with the module's rows, shown as a window of its own. A new position takes the
+' controls table's defaults: beam C24 10/24, a C24 plank 8/24 screwed to one side, single screws at 45°
+' with the head in the plank; g = 1,5 and q = 2,0 kN/m (mittel) on L = 4,5 m, NKL 1. The plank takes
+' EI_1 / (EI_1 + EI_2) = 8 / 18 = 0,44 of the load, q_d = 0,44 · (1,35 · 1,5 + 1,5 · 2,0) = 2,23 kN/m.
+' Screw 8 x 240: l_ef,1 = 8 / cos 45° = 11,31 cm in the plank, R_ax,d = 0,8 · 0,98 · 0,8 · 11,31 / 1,3 =
+' 5,46 kN, R_90,d = R_ax,d · sin 45° = 3,86 kN; spacing e = min(386 / 2,23; 450 / 5) = 90 cm, F_90,d =
+' 0,90 · 2,23 = 2,01 kN = 0,52 R_90,d. It must reach 4d + (8d / cos 45°) into the beam: 8 x 160 is too
+' short (20,4 cm needed), 8 x 300 longer than both members along the screw (25,5 cm).
+Public Class Modul14Tests
+
+    Public Sub New()
+        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        DecimalChar = "."c : OpositDecimalChar = ","c
+        DBTabModule = "MELLENIA_Tab_Module"
+        DBCom = New MyDBCom.DBCommands
+        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
+        DBCom.ProgrammDatenbankenInitialisieren()
+        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
+        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
+        NormEinstellungenLesen()
+        GlobaleMateriallisteEinlesen()
+        get_ListeKLED()
+        UmschluesselungsTabelleSchrauben()
+    End Sub
+
+    <Fact>
+    Public Sub NeuePositionRechnenUndSchraubeWaehlen()
+        get_ModulProperties("Modul14")
+        CurCalModul = CurModul
+        SteuerelementeInitialisieren()
+        Dim Form = CType(CurCalModul.CurForm, frm_Modul14)
+        Form.Show()
+        set_MyTextBoxeOnDefault()
+        Assert.True(Form.opt32B.Checked)
+
+        Form.btn_P05.PerformClick()
+        Dim Passt = Array.FindIndex(SrListe, Function(s) s.ArtNr = "VS-08240")
+        Assert.Equal(0, SrListe(Passt).VM_Node.ImageIndex)
+        Assert.Equal("Schraubenabstand = 90.0cm", SrListe(Passt).ToolTipText)
+        Assert.Equal(1, SrListe.Single(Function(s) s.ArtNr = "VS-08160").VM_Node.ImageIndex)
+        Assert.Equal(1, SrListe.Single(Function(s) s.ArtNr = "VG-08300").VM_Node.ImageIndex)
+
+        Form.Tree_VM.SelectedNode = SrListe(Passt).VM_Node
+        Assert.Equal("L=240mm", Form.txt_lSr.Text)
+        Form.btn_P06.PerformClick()
+        Assert.Equal(0.44.ToString("0.00"), OutputVariables("f_q1"))
+        Assert.Equal(5.46.ToString("0.00"), OutputVariables("R_axd"))
+        Assert.Equal(3.86.ToString("0.00"), OutputVariables("R_90d"))
+        Assert.Equal(90.ToString("0.0"), OutputVariables("eVM"))
+        Assert.Equal(2.01.ToString("0.00"), OutputVariables("F_90d"))
+        Assert.Equal(0.52.ToString("0.00"), OutputVariables("mue_VM"))
+
+        Form.txt_b1.Text = "70"
+        Assert.Equal(2, Form.txt_b1.ErrorNr)
+        Assert.False(Form.btn_P05.Enabled)
+        Form.Close()
+    End Sub
+
+End Class
