@@ -152,8 +152,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('01txt31F1', 'Norddeutsches Tiefland', 'North German Plain', 'Bassopiano della Germania settentrionale',
    'Plaine d''Allemagne du Nord'),
   ('M01-P-0040', 'Windzone', 'Wind zone', 'Zona di vento', 'Zone de vent'),
-  ('M01-P-0040a', 'Windzone: Geschwindigkeitsdruck vorgegeben', 'Wind zone: velocity pressure given',
-   'Zona di vento: pressione cinetica data', 'Zone de vent : pression dynamique donnée'),
+  ('M01-P-0040a', 'Windzone (q eingegeben)', 'Wind zone (q entered)', 'Zona di vento (q inserita)', 'Zone de vent (q saisie)'),
   ('M01-P-0041', 'Standort', 'Site', 'Sito', 'Site'),
   ('M01-P-0041a', 'Geschwindigkeitsdruck', 'Velocity pressure', 'Pressione cinetica', 'Pression dynamique');
 
@@ -200,8 +199,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('01opt_g3', 'g = 0,75 kN/m²: Biberschwanz, Schiefer', 'g = 0.75 kN/m²: plain tiles, slate',
    'g = 0,75 kN/m²: tegole piane, ardesia', 'g = 0,75 kN/m²: tuiles plates, ardoise'),
   ('01opt_g4', 'andere Eindeckung', 'other roofing', 'altra copertura', 'autre couverture'),
-  ('01lab_t31head', 'Eindeckung und ihre Eigenlast', 'Roofing and its dead load', 'Copertura e suo peso proprio',
-   'Couverture et son poids propre'),
+  ('01lab_t31head', 'Eindeckung, Eigenlast', 'Roofing, dead load', 'Copertura, peso proprio', 'Couverture, poids propre'),
   ('01grp32', 'Schneelast (DIN 1055-5)', 'Snow load (DIN 1055-5)', 'Carico neve (DIN 1055-5)', 'Charge de neige (DIN 1055-5)'),
   ('01opt_s1', 'Schneelastzone 1', 'Snow load zone 1', 'Zona di carico neve 1', 'Zone de neige 1'),
   ('01opt_s2', 'Schneelastzone 1a', 'Snow load zone 1a', 'Zona di carico neve 1a', 'Zone de neige 1a'),
@@ -210,7 +208,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('01opt_s5', 'Schneelastzone 3', 'Snow load zone 3', 'Zona di carico neve 3', 'Zone de neige 3'),
   ('01opt_s6', 'Schneelast eingeben', 'Enter the snow load', 'Inserire il carico neve', 'Saisir la charge de neige'),
   ('01lab_t32head', 'Schneelast auf dem Boden', 'Snow load on the ground', 'Carico neve al suolo', 'Charge de neige au sol'),
-  ('01lab_t33head', 'Geländehöhe über NN', 'Altitude above sea level', 'Altitudine sul livello del mare', 'Altitude'),
+  ('01lab_t33head', 'Geländehöhe über NN', 'Altitude above sea level', 'Altitudine s.l.m.', 'Altitude'),
   ('01grp41', 'Aufsparrendämmung', 'On-rafter insulation', 'Isolamento sopra i travetti', 'Isolation sur chevrons'),
   ('01opt41', 'Dämmung nicht druckfest', 'Insulation not pressure-resistant', 'Isolante non resistente a compressione',
    'Isolant non résistant à la compression'),
@@ -267,37 +265,39 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
 -- Words of the result (Tab_TextCodeForOutput M01-D-DIN1052-08) and of the print preview's M01-D-DIN1052-08.xml.
 INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M01-V-0001', 'Schraubenabstand', 'Screw spacing', 'Interasse delle viti', 'Espacement des vis'),
-  ('M01-V-0002', 'Abstände gegen Sog', 'Spacings against suction', 'Interassi contro depressione', 'Espacements dépression'),
+  ('M01-V-0002', 'Abstände gegen Sog', 'Spacings against suction', 'Interassi (depressione)', 'Espacements (dépression)'),
   ('M01-V-0003', 'geneigte Schrauben', 'Inclined screws', 'Viti inclinate', 'Vis inclinées'),
-  ('M01-V-0004', 'Schrauben gegen Sog', 'Screws against suction', 'Viti contro la depressione', 'Vis contre la dépression'),
+  ('M01-V-0004', 'Schrauben gegen Sog', 'Screws against suction', 'Viti (depressione)', 'Vis (dépression)'),
   ('M01-V-0005', 'Schrauben insgesamt', 'Screws in total', 'Viti in totale', 'Vis au total'),
   ('M01-V-0006', 'Eingabewerte', 'Input values', 'Valori di input', 'Données d''entrée'),
   ('M01-V-0007', 'Ergebnisse', 'Results', 'Risultati', 'Résultats');
 INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
-  ('M01-V-0008', 'Schneelastzone', 'Snow load zone', 'Zona di carico neve', 'Zone de neige'),
-  ('M01-V-0009', 'Bearbeiter', 'Engineer', 'Progettista', 'Ingénieur');
+  ('M01-V-0008', 'Schneelastzone', 'Snow load zone', 'Zona di carico neve', 'Zone de neige');
 
 -- The result (screen and print): the values come from set_OutputVariablesM01; TEXT_WLZ, ZusatzSchnee and the
 -- like carry their own [TXTID]. The suction spacings and screws show only where suction screws are needed.
 INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M01-D-DIN1052-08', '
 [PARA][TAB][COL]100/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]1[/LDIS][FIXLH]0[/FIXLH][TXTID]Modul01[/TXTID] (DIN 1052:2008, DIN 1055-4, DIN 1055-5)[/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul01[/TXTID] (DIN 1052:2008, DIN 1055-4, DIN 1055-5)[/LINE]
 [/PARA]
-[PARA][TAB][COL]25/L,9/R,10/R,6/L,25/L,9/R,10/R,6/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]01lab_t21head[/TXTID]|[SYM]a[/SYM] =|[VAR]DN[/VAR]|°|[TXTID]01lab_t22head[/TXTID]|e[TIEF]Sp[/TIEF] =|[VAR]eSp[/VAR]|cm[/LINE]
-[LINE][TXTID]01lab_t23head[/TXTID]|l[TIEF]Sp[/TIEF] =|[VAR]lSp[/VAR]|m|[VAR]DachForm[/VAR]|A =|[VAR]A[/VAR]|m²[/LINE]
-[LINE][VAR]TEXT_WLZ[/VAR]||[VAR]WLZ[/VAR]||[VAR]TEXT_Standortsituation[/VAR]||[VAR]Standortsituation[/VAR][VAR]UNIT_WIND[/VAR]|[/LINE]
-[LINE][TXTID]M01-V-0008[/TXTID]||[VAR]DefSchnee[/VAR][VAR]ZusatzSchnee[/VAR]||[TXTID]01lab_t32head[/TXTID]|s[TIEF]k[/TIEF] =|[VAR]s0[/VAR]|N/m²[/LINE]
-[LINE][TXTID]01lab_t31head[/TXTID]|g =|[VAR]g[/VAR]|N/m²|[TXTID]01lab_t41head[/TXTID]|d =|[VAR]dDae[/VAR]|mm[/LINE]
-[IF]Druckfest[IS]TRUE[THEN][LINE][TXTID]01lab_t42head[/TXTID]|E =|[VAR]EDae[/VAR]|N/mm²|[TXTID]01lab_t43head[/TXTID]|[SYM]s[/SYM][TIEF]10[/TIEF] =|[VAR]Sig10Dae[/VAR]|N/mm²[/LINE][/IF]
-[LINE][TXTID]01grp43[/TXTID]||[VAR]GL_Text[/VAR] mm[VAR]Mat_GL[/VAR]||[TXTID]01lab_t44head[/TXTID]|t =|[VAR]tUK[/VAR]|mm[/LINE]
+[PARA][TAB][COL]24/L,9/R,11/R,6/L,25/L,9/R,11/R,5/L[/COL][/TAB]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M01-V-0006[/TXTID][/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]01lab_t21head[/TXTID]|[SYM]a[/SYM] =|[VAR]DN[/VAR]| °|[TXTID]01lab_t22head[/TXTID]|e[TIEF]Sp[/TIEF] =|[VAR]eSp[/VAR]| cm[/LINE]
+[LINE][TXTID]01lab_t23head[/TXTID]|l[TIEF]Sp[/TIEF] =|[VAR]lSp[/VAR]| m|[VAR]DachForm[/VAR]|A =|[VAR]A[/VAR]| m²[/LINE]
+[LINE][VAR]TEXT_WLZ[/VAR]||[VAR]WLZ[/VAR]||[VAR]TEXT_Standortsituation[/VAR]: [VAR]Standortsituation[/VAR][VAR]UNIT_WIND[/VAR]|||[/LINE]
+[LINE][TXTID]M01-V-0008[/TXTID] [VAR]DefSchnee[/VAR][VAR]ZusatzSchnee[/VAR]||||[TXTID]01lab_t32head[/TXTID]|s[TIEF]k[/TIEF] =|[VAR]s0[/VAR]| N/m²[/LINE]
+[LINE][TXTID]01lab_t31head[/TXTID]|g =|[VAR]g[/VAR]| N/m²|[TXTID]01lab_t41head[/TXTID]|d =|[VAR]dDae[/VAR]| mm[/LINE]
+[IF]Druckfest[IS]TRUE[THEN][LINE][TXTID]01lab_t42head[/TXTID]|E =|[VAR]EDae[/VAR]| N/mm²|[TXTID]01lab_t43head[/TXTID]|[SYM]s[/SYM][TIEF]10[/TIEF] =|[VAR]Sig10Dae[/VAR]| N/mm²[/LINE][/IF]
+[LINE][TXTID]01grp43[/TXTID]||[VAR]GL_Text[/VAR] mm[VAR]Mat_GL[/VAR]||[TXTID]01lab_t44head[/TXTID]|t =|[VAR]tUK[/VAR]| mm[/LINE]
 [/PARA]
-[PARA][TAB][COL]22/L,14/R,14/R,4/L,26/L,8/R,8/R,4/L[/COL][/TAB]
+[PARA][TAB][COL]34/L,40/R,15/R,11/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M01-V-0007[/TXTID]: [VAR]Schraube60[/VAR][/LINE]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M01-V-0001[/TXTID]|e[TIEF]Sr[/TIEF] =|[VAR]eSr[/VAR]|cm|[TXTID]M01-V-0003[/TXTID]|n[TIEF]1[/TIEF] =|[VAR]nSr60[/VAR]|[/LINE]
-[IF]Sogsicherung[IS]TRUE[THEN][LINE][TXTID]M01-V-0002[/TXTID]|e[TIEF]1[/TIEF] ; e[TIEF]2[/TIEF] ; e[TIEF]3[/TIEF] =|[VAR]e1Sr[/VAR] ; [VAR]e2Sr[/VAR] ; [VAR]e3Sr[/VAR]|cm|[TXTID]M01-V-0004[/TXTID]|n[TIEF]2[/TIEF] =|[VAR]nSr90[/VAR]|[/LINE][/IF]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT]||||[TXTID]M01-V-0005[/TXTID]|n =|[VAR]nSr[/VAR]|[/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M01-V-0001[/TXTID]|e[TIEF]Sr[/TIEF] =|[VAR]eSr[/VAR]| cm[/LINE]
+[LINE][TXTID]M01-V-0003[/TXTID]|n[TIEF]1[/TIEF] =|[VAR]nSr60[/VAR]|[/LINE]
+[IF]Sogsicherung[IS]TRUE[THEN][LINE][TXTID]M01-V-0002[/TXTID]|e[TIEF]1[/TIEF]; e[TIEF]2[/TIEF]; e[TIEF]3[/TIEF] =|[VAR]e1Sr[/VAR]; [VAR]e2Sr[/VAR]; [VAR]e3Sr[/VAR]| cm[/LINE]
+[LINE][TXTID]M01-V-0004[/TXTID]|n[TIEF]2[/TIEF] =|[VAR]nSr90[/VAR]|[/LINE][/IF]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M01-V-0005[/TXTID]|n =|[VAR]nSr[/VAR]|[/LINE]
 [/PARA]
 [PARA][TAB][COL]100/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M01-V-0009[/TXTID]: [VAR]NameSB[/VAR][VAR]TelSB[/VAR][VAR]FaxSB[/VAR], [VAR]Datum[/VAR][/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]AUS-0007[/TXTID]: [VAR]NameSB[/VAR][VAR]TelSB[/VAR][VAR]FaxSB[/VAR], [VAR]Datum[/VAR][/LINE]
 [/PARA]');

@@ -142,7 +142,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('M03-V-0001', 'Dicke', 'Thickness', 'Spessore', 'Épaisseur'),
   ('M03-V-0002', 'Rohdichte', 'Density', 'Massa volumica', 'Masse volumique'),
   ('M03-V-0003', 'Winkel Kraft - Faser', 'Angle force - grain', 'Angolo forza-fibratura', 'Angle effort - fil'),
-  ('M03-V-0004', 'Lochleibungsfestigkeit', 'Embedment strength', 'Rifollamento', 'Portance locale'),
+  ('M03-V-0004', 'Lochleibung', 'Embedment strength', 'Rifollamento', 'Portance locale'),
   ('M03-V-0005', 'Streckgrenze', 'Yield strength', 'Tensione di snervamento', 'Limite d''élasticité'),
   ('M03-V-0006', 'Lochleibung im Blech', 'Bearing in the plate', 'Rifollamento della piastra', 'Pression diamétrale'),
   ('M03-V-0007', 'Scherkraft', 'Shear force', 'Forza di taglio', 'Effort tranchant'),
@@ -163,7 +163,7 @@ INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M03-D-DIN1052-08'
 [PARA][TAB][COL]100/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul03[/TXTID] (DIN 1052:2008, 12.2, 12.8)[/LINE]
 [/PARA]
-[PARA][TAB][COL]22/L,9/R,11/R,8/L,22/L,9/R,11/R,8/L[/COL][/TAB]
+[PARA][TAB][COL]23/L,9/R,11/R,8/L,22/L,9/R,11/R,7/L[/COL][/TAB]
 [IF]Mat_BT2[IS]H[THEN][LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][VAR]BT1_HL[/VAR]||[VAR]Mat1[/VAR] [VAR]FKL1[/VAR]||[VAR]BT2_HL[/VAR]||[VAR]Mat2[/VAR] [VAR]FKL2[/VAR]|[/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M03-V-0001[/TXTID]|t[TIEF]1[/TIEF] =|[VAR]t1[/VAR]| cm|[TXTID]M03-V-0001[/TXTID]|t[TIEF]2[/TIEF] =|[VAR]t2[/VAR]| cm[/LINE]
 [LINE][TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]1,k[/TIEF] =|[VAR]roh1[/VAR]| kg/m³|[TXTID]M03-V-0002[/TXTID]|[SYM]r[/SYM][TIEF]2,k[/TIEF] =|[VAR]roh2[/VAR]| kg/m³[/LINE]
@@ -177,7 +177,7 @@ INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M03-D-DIN1052-08'
 [LINE][TXTID]M03-V-0007[/TXTID]|V[TIEF]d[/TIEF] =|[VAR]V_d[/VAR]| kN|[TXTID]M03-V-0008[/TXTID]|N[TIEF]d[/TIEF] =|[VAR]N_d[/VAR]| kN[/LINE]
 [LINE][TXTID]M03-V-0009[/TXTID]||[VAR]NKL[/VAR]; [VAR]LED[/VAR]||[TXTID]M03-V-0010[/TXTID]|k[TIEF]mod[/TIEF] =|[VAR]k_mod1[/VAR]|[/LINE]
 [/PARA]
-[PARA][TAB][COL]30/L,36/R,24/R,10/L[/COL][/TAB]
+[PARA][TAB][COL]28/L,32/R,30/R,10/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M03-V-0011[/TXTID]: [VAR]Schraube[/VAR][/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]M03-V-0012[/TXTID]|M[TIEF]y,k[/TIEF]; M[TIEF]y,d[/TIEF] =|[VAR]M_yk[/VAR]; [VAR]M_yd[/VAR]| kNcm[/LINE]
 [LINE][TXTID]AUS-0003[/TXTID]|l[TIEF]ef,Kopf[/TIEF]; l[TIEF]ef,Spitze[/TIEF] =|[VAR]l_effKopf[/VAR]; [VAR]l_effSpitze[/VAR]| cm[/LINE]
