@@ -207,7 +207,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
   ('01opt_s4', 'Schneelastzone 2a', 'Snow load zone 2a', 'Zona di carico neve 2a', 'Zone de neige 2a'),
   ('01opt_s5', 'Schneelastzone 3', 'Snow load zone 3', 'Zona di carico neve 3', 'Zone de neige 3'),
   ('01opt_s6', 'Schneelast eingeben', 'Enter the snow load', 'Inserire il carico neve', 'Saisir la charge de neige'),
-  ('01lab_t32head', 'Schneelast auf dem Boden', 'Snow load on the ground', 'Carico neve al suolo', 'Charge de neige au sol'),
+  ('01lab_t32head', 'Schneelast am Boden', 'Ground snow load', 'Carico neve al suolo', 'Neige au sol'),
   ('01lab_t33head', 'Geländehöhe über NN', 'Altitude above sea level', 'Altitudine s.l.m.', 'Altitude'),
   ('01grp41', 'Aufsparrendämmung', 'On-rafter insulation', 'Isolamento sopra i travetti', 'Isolation sur chevrons'),
   ('01opt41', 'Dämmung nicht druckfest', 'Insulation not pressure-resistant', 'Isolante non resistente a compressione',
@@ -278,9 +278,9 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
 -- like carry their own [TXTID]. The suction spacings and screws show only where suction screws are needed.
 INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M01-D-DIN1052-08', '
 [PARA][TAB][COL]100/L[/COL][/TAB]
-[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul01[/TXTID] (DIN 1052:2008, DIN 1055-4, DIN 1055-5)[/LINE]
+[LINE][FONT]NAME=Microsoft Sans Serif,SIZE=9,BOLD[/FONT][LDIS]0[/LDIS][FIXLH]1[/FIXLH][TXTID]Modul01[/TXTID] (DIN 1052:2008, DIN 1055-4/-5)[/LINE]
 [/PARA]
-[PARA][TAB][COL]24/L,9/R,11/R,6/L,25/L,9/R,11/R,5/L[/COL][/TAB]
+[PARA][TAB][COL]26/L,7/R,10/R,7/L,26/L,7/R,10/R,7/L[/COL][/TAB]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8,BOLD[/FONT][TXTID]M01-V-0006[/TXTID][/LINE]
 [LINE][FONT]NAME=Microsoft Sans Serif,SIZE=8[/FONT][TXTID]01lab_t21head[/TXTID]|[SYM]a[/SYM] =|[VAR]DN[/VAR]| °|[TXTID]01lab_t22head[/TXTID]|e[TIEF]Sp[/TIEF] =|[VAR]eSp[/VAR]| cm[/LINE]
 [LINE][TXTID]01lab_t23head[/TXTID]|l[TIEF]Sp[/TIEF] =|[VAR]lSp[/VAR]| m|[VAR]DachForm[/VAR]|A =|[VAR]A[/VAR]| m²[/LINE]
