@@ -287,7 +287,10 @@ Module Mod_FormInitialisierung
 
         ' Run without a form: closing the main window does not end the loop by itself. The program
         ' ends through Application.Exit, ExitThread or End.
-        Application.Run()
+        ' "Programm beenden" on the start-up dialog has already ended it (Application.Exit disposes every
+        ' window): Windows hands the quit message of a modal loop on to the next loop, Mono's modal loop
+        ' keeps it, so Run is not entered then.
+        If Not frmMainMDI.IsDisposed Then Application.Run()
 
     End Sub
 

@@ -10,18 +10,7 @@ Imports TextDarstellungMitTXTextControl
 ' NKL 1, LED mittel, V_d = 12 kN: alpha = 0,67, f_v,d = 0,8 · 0,20 / 1,3 = 0,123 kN/cm²,
 ' R_d = 0,123 · 12 · 16 / 1,5 = 15,75 kN, F_t,90,d = 1,3 · 12 · (3 · (1/3)² - 2 · (1/3)³) = 4,04 kN.
 Public Class AusgabeTests
-
-    Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath
-        DBCom.Struc_DB = "struc_db"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-    End Sub
+    Inherits ProgrammUmgebung
 
     ' The screen draws the module's template (ShowSolutions), the preview renders its <PrintKey>.xml and saves
     ' it as RTF; the words follow the language, the values are the calculated ones.
@@ -40,7 +29,7 @@ Public Class AusgabeTests
         Dim TextCode As String = CStr(MyDBCom.DBCommands.getDataTableFromDB(
             "SELECT TextCode FROM Tab_TextCodeForOutput WHERE TextKey='M08-D-DIN1052-08';", DBCom.ConProgrDB).Rows(0)("TextCode"))
         Using Skizze As New Bitmap(60, 30)
-            Skizze.Save(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "pic0.bmp"))
+            Skizze.Save(Path.Combine(DatenbankenKopieren(), "pic0.bmp"))
         End Using
 
         Dim Bildschirm As New List(Of Byte())
@@ -74,8 +63,6 @@ Public Class AusgabeTests
     <Fact>
     Public Sub DruckenOhneBerechnungZeigtNurDenHinweis()
         CurCalModul = Nothing
-        MBox.DBCon = DBCom.ConProgrDB
-        MBox.LandesKennungInput = "D"
         Dim Titel As String = Nothing
         Dim Fehler As Exception = Nothing
         Dim Leer As Boolean

@@ -3,18 +3,7 @@ Imports Bemessungssoftware
 ' The material layer every calculation module reads: k_mod, the characteristic values of the norm
 ' database and the service and load-duration classes the forms pass as option button names.
 Public Class DIN1052AnhangFTests
-
-    Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath
-        DBCom.Struc_DB = "struc_db"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-    End Sub
+    Inherits ProgrammUmgebung
 
     ' Tab. F.1 for softwood (group 0), service classes 1 to 3, load-duration classes ständig to sehr kurz.
     <Fact>

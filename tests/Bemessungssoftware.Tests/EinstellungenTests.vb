@@ -5,23 +5,12 @@ Imports Bemessungssoftware
 ' The settings jobs (16, 19-22) on copies of the program's databases in a folder of their own, so that
 ' the languages, the norm, the country and the engineer's file the program keeps stay as they were.
 Public Class EinstellungenTests
-    Implements IDisposable
+    Inherits ProgrammUmgebung
 
-    Private ReadOnly Ordner As String = Path.Combine(Path.GetTempPath(), "Einstellungen" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly AlterPfad As String = MyPath
-    Private ReadOnly AlteDB As MyDBCom.DBCommands = DBCom
-    Private ReadOnly AlteSprache As MyDBCom.Spracheinstellungen = Sprache
-    Private ReadOnly AlteNorm As NormEinstellungen = CurrentNorm
-    Private ReadOnly AlterBearbeiter As StructurenDefinieren.SructurenDefInterface.PrivatePropertiesSachbearbeiter = CurSachbearbeiter
+    Private ReadOnly Ordner As String = DatenbankenKopieren()
 
     Public Sub New()
-        Directory.CreateDirectory(Ordner)
-        For Each Datei As String In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.pbdb")
-            File.Copy(Datei, Path.Combine(Ordner, Path.GetFileName(Datei)))
-        Next
-        MyPath = Ordner & "\"
         Neustart()
-        DBTabModule = "MELLENIA_Tab_Module" : TabNameDistribution = "MELLENIA_Tab_Distribution"
     End Sub
 
     ' What Sub MAIN reads at the start: the databases and both languages.
@@ -38,12 +27,6 @@ Public Class EinstellungenTests
     Private Function Aufruf(ByVal Ziel As Type, ByVal Name As String, ByVal Objekt As Object, ParamArray Werte() As Object) As Object
         Return Ziel.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).Invoke(Objekt, Werte)
     End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        MyPath = AlterPfad : DBCom = AlteDB : Sprache = AlteSprache
-        CurrentNorm = AlteNorm : CurSachbearbeiter = AlterBearbeiter
-        Directory.Delete(Ordner, True)
-    End Sub
 
     ' Job 19: SpracheEingabeSetzen sets the code and checks the item, writes both settings and ends the
     ' program; at the next start tree, menus, dialog titles and messages come in that language.

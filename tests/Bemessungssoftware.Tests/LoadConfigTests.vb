@@ -1,16 +1,11 @@
 Imports Bemessungssoftware
 
 Public Class LoadConfigTests
+    Inherits ProgrammUmgebung
+
     ' Loads entered in the control as frm_Modul_St01 sets it up become member loads and load cases.
     <Fact>
     Public Sub LastzeilenWerdenStablastenUndLastfaelle()
-        Dim DBCom As New MyDBCom.DBCommands
-        DBCom.MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DBCom.Struc_DB = "struc_db"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Dim Sprache As New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.SpracheinstellungenLesenKennungFuerEingabe()
-
         Dim Lasten As New LoadConfig.LoadConfigControl
         Lasten.MyMaxL = 5 : Lasten.DBCom = DBCom : Lasten.Sprache = Sprache
         ' Two spans, no cantilevers: positions 2 and 3 of the static system.

@@ -7,20 +7,7 @@ Imports Bemessungssoftware
 ' f_v,d = 0,8 · 2,0 / 1,3 = 1,231 N/mm², R_d = k_v · 1,231 · 120 · 300 / 1,5 = 12,13 kN < 25 kN,
 ' F_t,90,d = 1,3 · 25 · (3 · 0,25² - 2 · 0,25³) = 5,08 kN.
 Public Class Modul08Tests
-
-    Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DecimalChar = "."c : OpositDecimalChar = ","c
-        DBTabModule = "MELLENIA_Tab_Module"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-        UmschluesselungsTabelleSchrauben()
-    End Sub
+    Inherits ProgrammUmgebung
 
     ' The 200 mm screw is centred on the notch depth: l_ef = 10 cm on each side of the crack,
     ' R_ax,k = 0,98 · 0,8 · 10 = 7,84 kN, R_ax,d = 0,8 / 1,3 · 7,84 = 4,82 kN, two of them carry 5,08 kN
@@ -47,11 +34,7 @@ Public Class Modul08Tests
     ' screw panel stays closed.
     <Fact>
     Public Sub ZuTiefeAusklinkungWirdAbgewiesen()
-        get_ModulProperties("Modul08")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        Dim Form = CType(CurCalModul.CurForm, frm_Modul08)
-        Form.Show()
+        Dim Form = ModulOeffnen(Of frm_Modul08)("Modul08")
         set_MyTextBoxeOnDefault()
         Assert.True(Form.btn_P04.Enabled)
         Form.txt_h_e.Text = "10"

@@ -6,31 +6,13 @@ Imports Bemessungssoftware
 ' checks by hand), P04 checks the catalogue, the tree selects a screw, P05 shows its result; rows that
 ' reach past the beam are refused.
 Public Class Modul10Tests
-
-    Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DecimalChar = "."c : OpositDecimalChar = ","c
-        DBTabModule = "MELLENIA_Tab_Module"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-        get_ListeKLED()
-        UmschluesselungsTabelleSchrauben()
-    End Sub
+    Inherits ProgrammUmgebung
 
     ' VG 8x200 from the loaded edge: 2 per side of R_ax,d = 3,86 kN carry F_t,90,d = 10 kN; VG 8x300 is
     ' longer than h = 24 cm.
     <Fact>
     Public Sub NeuePositionRechnenUndSchraubeWaehlen()
-        get_ModulProperties("Modul10")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        Dim Form = CType(CurCalModul.CurForm, frm_Modul10)
-        Form.Show()
+        Dim Form = ModulOeffnen(Of frm_Modul10)("Modul10")
         set_MyTextBoxeOnDefault()
         Assert.Equal("C24", Form.dd_FKLTraeger.Text)
         Assert.Equal("Stabdübel", Form.dd_VM.Text)

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Bemessungssoftware
 
 ' Job Modul12 from its form with the module's rows, shown as a window of its own (inside the main window's
@@ -8,41 +7,11 @@ Imports Bemessungssoftware
 ' VG 8x300 is longer than the beam is high. The tree selects a screw, P05 shows its result; the position's
 ' columns bring the same screw back in a new form; a support wider than the beam is refused.
 Public Class Modul12Tests
-
-    Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DecimalChar = "."c : OpositDecimalChar = ","c
-        DBTabModule = "MELLENIA_Tab_Module"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-        get_ListeKLED()
-        UmschluesselungsTabelleSchrauben()
-        ReDim CurPosition.T10(50) : ReDim CurPosition.T50(25) : ReDim CurPosition.MEMO(4)
-    End Sub
-
-    ' ModulInitialisieren without placing the form in the main window.
-    Private Shared Function Oeffnen() As frm_Modul12
-        get_ModulProperties("Modul12")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        CurCalModul.CurForm.Show()
-        Return CType(CurCalModul.CurForm, frm_Modul12)
-    End Function
-
-    ' SavePosition's and PositionOeffnen's transfer between the text boxes and the project columns.
-    Private Shared Sub Position(Name As String)
-        GetType(frm_Modul12).Assembly.GetType("Bemessungssoftware.Mod_PositionenVerwalten").
-            GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
-    End Sub
+    Inherits ProgrammUmgebung
 
     <Fact>
     Public Sub NeuePositionRechnenUndWiederOeffnen()
-        Dim Form = Oeffnen()
+        Dim Form = ModulOeffnen(Of frm_Modul12)("Modul12")
         set_MyTextBoxeOnDefault()
         Assert.Equal("C24", Form.dd_FKLBauteil1.Text)
         Assert.True(Form.opt21A.Checked)
@@ -57,10 +26,10 @@ Public Class Modul12Tests
         Assert.Equal("2", OutputVariables("n_Sr"))
         Assert.Equal("68.18", OutputVariables("R_90d"))
 
-        Position("get_PositionDataSet")
+        PositionUebertragen("get_PositionDataSet")
         Form.Close()
-        Form = Oeffnen()
-        Position("set_PositionDataSet")
+        Form = ModulOeffnen(Of frm_Modul12)("Modul12")
+        PositionUebertragen("set_PositionDataSet")
         Assert.Equal("65", Form.txt_V_d.Text)
         Assert.Same(SrListe(Passt).VM_Node, Form.Tree_VM.SelectedNode)
 

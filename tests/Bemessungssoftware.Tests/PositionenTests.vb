@@ -4,7 +4,8 @@ Imports Bemessungssoftware
 ' opens with its defaults), save as (Dialog05), close, rename through the menu item and the check box of
 ' the position manager, delete after its question; and the code's checks of an empty position name.
 Public Class PositionenTests
-    Private ReadOnly Ordner As String = ProgrammdatenLaden("Positionen")
+    Inherits ProgrammUmgebung
+    Private ReadOnly Ordner As String = HauptfensterLaden(DatenbankenKopieren())
 
     Private Shared Function Zeilen(Name As String) As Integer
         Return Tabelle("SELECT * FROM Tab_ProjektVerwaltung WHERE PositionName='" & Name & "'").Rows.Count +

@@ -3,23 +3,12 @@ Imports Bemessungssoftware
 Imports MyDBCom
 
 ' Issue 14: the project jobs as the menu and the start-up dialog run them (ProjektNeu, ProjektOeffnen,
-' SavePosition, the "last project" flag read at the next start), on project files in a folder of their own.
-' The modal windows (file dialogs, Dialog03, message boxes) are answered as a user would.
+' SavePosition, the "last project" flag read at the next start), on copies of the program's databases with
+' the project files beside them in a folder of their own. The modal windows (file dialogs, Dialog03,
+' message boxes) are answered as a user would.
 Friend Module ProjektUmgebung
-    ' The globals Sub MAIN sets for the MELLENIA edition before its main window opens.
-    Function ProgrammdatenLaden(Name As String) As String
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DecimalChar = "."c : OpositDecimalChar = ","c
-        DBTabModule = "MELLENIA_Tab_Module" : TabName_StandardDialog = "Tab_StandarddialogMELLENIA"
-        DBCom = New DBCommands
-        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New Spracheinstellungen(DBCom)
-        Sprache.SpracheinstellungenLesenKennungFuerEingabe()
-        Sprache.SpracheinstellungenLesenKennungFuerAusgabe()
-        MBox.DBCon = DBCom.ConProgrDB : MBox.LandesKennungInput = Sprache.LandesKennungInput
-        NormEinstellungenLesen() : GlobaleMateriallisteEinlesen() : UmschluesselungsTabelleSchrauben()
-        ReDim CurPosition.T10(50) : ReDim CurPosition.T50(25) : ReDim CurPosition.MEMO(4)
+    ' The main windows as Sub MAIN opens them, with no project open; Ordner (the test's databases) is handed on.
+    Function HauptfensterLaden(Ordner As String) As String
         CurProject = Nothing : CurCalModul = Nothing : CurPosition.CurPosProperties = Nothing
         ' The windows Sub MAIN finds: new ones where a test before ended the program (Application.Exit
         ' disposes them) or made them on another thread. The main window is made first, as at the start.
@@ -31,33 +20,18 @@ Friend Module ProjektUmgebung
         frmSTRUCTURE.Show() : get_ModulStructureIntoProductTree()
         get_ModulProperties("PosVer01") : SteuerelementeInitialisieren() : frmPosVerwaltung.Show()
         CurModul = Nothing
-        Dim Ordner As String = Path.Combine(Path.GetTempPath(), Name)
-        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
-        Directory.CreateDirectory(Ordner)
         Return Ordner
     End Function
 
-    ' Answers the next window that Passt picks, once it shows.
-    Sub Beantworte(Passt As Func(Of Form, Boolean), Antwort As Action(Of Form))
-        Dim H As EventHandler = Nothing
-        H = Sub(s, e)
-                Dim F As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso Passt(x))
-                If F Is Nothing Then Return
-                RemoveHandler Application.Idle, H
-                Antwort(F)
-            End Sub
-        AddHandler Application.Idle, H
-    End Sub
-
     Sub Meldung(Antwort As DialogResult)
         ' A message box already answered is left to the next answer in a row.
-        Beantworte(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None, Sub(f) f.DialogResult = Antwort)
+        ProgrammUmgebung.Beantworte(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None, Sub(f) f.DialogResult = Antwort)
     End Sub
 
     ' The file dialog gets the file typed in and its Save/Open button pressed.
     Sub Dateiwahl(Dialog As FileDialog, Datei As String)
         Dialog.FileName = Datei
-        Beantworte(Function(f) f.GetType().Name = "DialogForm", Sub(f) CType(f.AcceptButton, Button).PerformClick())
+        ProgrammUmgebung.Beantworte(Function(f) f.GetType().Name = "DialogForm", Sub(f) CType(f.AcceptButton, Button).PerformClick())
     End Sub
 
     Function NeuesProjekt(Datei As String) As Boolean
@@ -73,7 +47,7 @@ Friend Module ProjektUmgebung
     ' New position: the module is chosen in the tree, name and description in Dialog03.
     Sub NeuePosition(Name As String, ModulIndex As String)
         frmSTRUCTURE.tree_Module.SelectedNode = get_NodeFromTreeView(frmSTRUCTURE.tree_Module, ModulIndex)
-        Beantworte(Function(f) TypeOf f Is frm_Dialog03,
+        ProgrammUmgebung.Beantworte(Function(f) TypeOf f Is frm_Dialog03,
                    Sub(f)
                        Dim D As frm_Dialog03 = CType(f, frm_Dialog03)
                        D.txt_PositionBezeichnung.Text = Name
@@ -93,13 +67,8 @@ Friend Module ProjektUmgebung
 End Module
 
 Public Class ProjekteTests
-    Implements IDisposable
-    Private ReadOnly Ordner As String = ProgrammdatenLaden("Projekte")
-
-    ' Opening a project flags it in the program database; the next test and the start test begin without.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        DBCom.ProjektFlagEntfernen()
-    End Sub
+    Inherits ProgrammUmgebung
+    Private ReadOnly Ordner As String = HauptfensterLaden(DatenbankenKopieren())
 
     <Fact>
     Public Sub NeuesProjektIstDieVorlageMitSeinemNamen()

@@ -1,21 +1,10 @@
-Imports System.IO
 Imports Bemessungssoftware
 
 ' Issue 18: the screw catalogue of a module (Tree_VM, SrListe) from VM_B1_0_0, and the fastener database
-' editor frm_EditVM_DB (job 24). Both run on the program's globals as MAIN sets them, against a copy of
-' the fastener database so the editor's writes stay in this test.
+' editor frm_EditVM_DB (job 24). Both run on the program's globals as MAIN sets them, the editor against a
+' copy of the databases so its writes stay in this test.
 Public Class SchraubenKatalogTests
-
-    Private Shared Sub ProgrammDatenbankenOeffnen(VM_DB As String)
-        Dim Ordner As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        File.Copy(Ordner & "VM_B1_0_0.pbdb", Ordner & VM_DB & ".pbdb", True)
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = Ordner : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = VM_DB
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.SpracheinstellungenLesenKennungFuerEingabe()
-        Sprache.SpracheinstellungenLesenKennungFuerAusgabe()
-    End Sub
+    Inherits ProgrammUmgebung
 
     Private Shared Function Katalog(ModulIndex As String) As TreeView
         CurCalModul.Key = ModulIndex
@@ -26,7 +15,6 @@ Public Class SchraubenKatalogTests
 
     <Fact>
     Public Sub KatalogbaumEinesModulsHaeltDieSchraubenSeinerKombinationstabelle()
-        ProgrammDatenbankenOeffnen("VM_Katalogtest")
         Dim Erwartet As DataTable = MyDBCom.DBCommands.getDataTableFromDB(
             "SELECT Tab_Schrauben.SrTyp, Tab_Schrauben.ArtNr, Tab_Kombi_ModulTypDurchmesser.M_yk FROM Tab_Kombi_ModulTypDurchmesser " &
             "INNER JOIN Tab_Schrauben ON Tab_Kombi_ModulTypDurchmesser.SrTyp = Tab_Schrauben.SrTyp AND " &
@@ -53,7 +41,7 @@ Public Class SchraubenKatalogTests
 
     <Fact>
     Public Sub EditorAendertFuegtHinzuUndLoeschtSchraubenImKatalog()
-        ProgrammDatenbankenOeffnen("VM_Editortest")
+        DatenbankenKopieren()
         CurCalModul.Key = "Modul14"
         Dim Editor As New frm_EditVM_DB
         Editor.Show()
@@ -66,20 +54,20 @@ Public Class SchraubenKatalogTests
         Baum.SelectedNode = get_TreeNodeByFullPath(Baum, "DoTec\Senkkopf\d=8mm\L=120mm")
         Assert.Equal("TG-08120", Feld("txt_ArtNr").Text)
         Feld("txt_b").Text = "90"
-        Dim Antwort As New Timer With {.Interval = 200}
-        AddHandler Antwort.Tick, Sub()
-                                     For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                         If Dialog IsNot Editor AndAlso Dialog.Modal Then Dialog.DialogResult = DialogResult.Yes
-                                     Next
-                                 End Sub
-        Antwort.Start()
-        Klick("btn_11")
-        ' Add: a new length under the same diameter. Delete: the shortest one.
-        Feld("txt_ArtNr").Text = "TG-08130" : Feld("txt_ls").Text = "130"
-        Klick("btn_11")
-        Baum.SelectedNode = get_TreeNodeByFullPath(Baum, "DoTec\Senkkopf\d=8mm\L=80mm")
-        Klick("btn_12")
-        Antwort.Stop()
+        Using Antwort As New Timer With {.Interval = 200}
+            AddHandler Antwort.Tick, Sub()
+                                         For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                             If Dialog IsNot Editor AndAlso Dialog.Modal Then Dialog.DialogResult = DialogResult.Yes
+                                         Next
+                                     End Sub
+            Antwort.Start()
+            Klick("btn_11")
+            ' Add: a new length under the same diameter. Delete: the shortest one.
+            Feld("txt_ArtNr").Text = "TG-08130" : Feld("txt_ls").Text = "130"
+            Klick("btn_11")
+            Baum.SelectedNode = get_TreeNodeByFullPath(Baum, "DoTec\Senkkopf\d=8mm\L=80mm")
+            Klick("btn_12")
+        End Using
         Editor.Close()
 
         ' The module's catalogue, read anew, shows all three changes.

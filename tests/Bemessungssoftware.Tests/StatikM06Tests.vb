@@ -7,17 +7,9 @@ Imports Bemessungssoftware
 ' 12 cm NT takes 2 pairs (a2c 2,4, a2 2,0). NT transverse tension: rows 7,76 and 16,24 cm above its
 ' bottom, a/h = 0,677, k_r = 1,629, t_ef = 6·0,8 = 4,8: R_90,d = 10,49 kN.
 Public Class StatikM06Tests
+    Inherits ProgrammUmgebung
 
     Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath
-        DBCom.Struc_DB = "struc_db"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
         SrListe = {Schraube(24), Schraube(36)}
     End Sub
 

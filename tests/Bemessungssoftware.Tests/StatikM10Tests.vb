@@ -6,17 +6,9 @@ Imports Bemessungssoftware
 ' h_1 = 12 cm below the unloaded edge, a_1 = 4 cm, a_r = 6 cm: a = 12 cm, alpha = 0,5,
 ' k_s = 0,7 + 1,4 · 6 / 24 = 1,05, k_r = 2 / (1 + (12/16)²) = 1,28.
 Public Class StatikM10Tests
+    Inherits ProgrammUmgebung
 
     Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath
-        DBCom.Struc_DB = "struc_db"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
         ' Sample fully threaded screws d = 8 mm, 200 and 300 mm long, f_1,k = 80 · 10^-6 · rho_k² N/mm².
         SrListe = {Schraube(20), Schraube(30)}
     End Sub

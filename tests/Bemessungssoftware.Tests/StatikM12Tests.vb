@@ -5,17 +5,9 @@ Imports Bemessungssoftware
 ' / 1,3 = 1,538 N/mm², k_c,90 = 1,5 (softwood), l_ef,1 = 120 + 30 + 30 mm. Without screws
 ' R_90,d = 1,5 · 120 · 180 · 1,538 = 49,85 kN.
 Public Class StatikM12Tests
+    Inherits ProgrammUmgebung
 
     Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath
-        DBCom.Struc_DB = "struc_db"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
         SrListe = {StatikM10Tests.Schraube(20), StatikM10Tests.Schraube(30)}
     End Sub
 

@@ -1,10 +1,11 @@
 Imports Bemessungssoftware
 
 Public Class TextBoxVerwaltungTests
+    Inherits ProgrammUmgebung
+
     ' A number box as TextBoxInitialisieren sets it up from its controls-table row, typed into.
     Private Function Feld(ByVal Text As String) As MyControls.MyTextBox
         Dim TBox As New MyControls.MyTextBox
-        DecimalChar = "."c
         TBox.InputTyp = EINGABE_ZAHL : TBox.Format = "0.00" : TBox.MustInput = True
         TBox.MinDef = 0 : TBox.MinDefInclude = True : TBox.MaxDef = 10 : TBox.MaxDefInclude = False
         TBox.Text = Text
