@@ -13,13 +13,9 @@ Public Class EinstellungenTests
         Neustart()
     End Sub
 
-    ' What Sub MAIN reads at the start: the databases and both languages.
+    ' What Sub MAIN reads at the start, with both languages checked in their menus.
     Private Sub Neustart()
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath
-        DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
+        ProgrammdatenOeffnen(MyPath)
         Sprache.SpracheinstellungenLesenKennungFuerEingabe(frmMainMDI.MenuItem_050101.MenuItems)
         Sprache.SpracheinstellungenLesenKennungFuerAusgabe(frmMainMDI.MenuItem_050102.MenuItems)
     End Sub

@@ -10,28 +10,7 @@ Imports Bemessungssoftware
 ' hinged at the outer supports, so each adds 3 E I / l³ = 3 · 1100 · 6667 / 400³ = 0,34375 kN/cm to the
 ' vertical freedoms of its ends, and the axial freedom of node 1 has E A / l = 1100 · 200 / 400 = 550 kN/cm.
 Public Class Eks001Tests
-
-    Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DecimalChar = "."c : OpositDecimalChar = ","c
-        DBTabModule = "MELLENIA_Tab_Module"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-        ReDim CurPosition.T10(50) : ReDim CurPosition.T50(25) : ReDim CurPosition.MEMO(4)
-    End Sub
-
-    Private Shared Function Oeffnen() As frm_Modul_St01
-        get_ModulProperties("eks001")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        CurCalModul.CurForm.Show()
-        Return CType(CurCalModul.CurForm, frm_Modul_St01)
-    End Function
+    Inherits ProgrammUmgebung
 
     ' The picker as btn_StSys_Click uses it, shown without blocking.
     Private Shared Sub SystemWaehlen(Form As frm_Modul_St01, Knopf As String)
@@ -50,7 +29,7 @@ Public Class Eks001Tests
 
     <Fact>
     Public Sub SystemLastenUndSteifigkeitsmatrix()
-        Dim Form = Oeffnen()
+        Dim Form = ModulOeffnen(Of frm_Modul_St01)("eks001")
         set_MyTextBoxeOnDefault()
         Assert.Equal("C24", Form.dd_FKLBauteil1.Text)
 
@@ -96,12 +75,10 @@ Public Class Eks001Tests
         Assert.Equal(0.6875, K(5, 5), 5)
         Assert.Equal(0.34375, K(8, 8), 5)
 
-        GetType(frm_Modul_St01).Assembly.GetType("Bemessungssoftware.Mod_PositionenVerwalten").
-            GetMethod("get_PositionDataSet", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+        PositionUebertragen("get_PositionDataSet")
         Form.Close()
-        Form = Oeffnen()
-        GetType(frm_Modul_St01).Assembly.GetType("Bemessungssoftware.Mod_PositionenVerwalten").
-            GetMethod("set_PositionDataSet", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+        Form = ModulOeffnen(Of frm_Modul_St01)("eks001")
+        PositionUebertragen("set_PositionDataSet")
         Assert.True(Form.opt21c.Checked)
         Assert.True(Form.opt_WLZ2.Checked)
         Assert.Equal("1.60", Form.txt_sk.Text)

@@ -12,28 +12,11 @@ Imports Bemessungssoftware
 ' Suction 0,9 g + 1,5 c_pe q with c_pe -1,2 / -2,0 / -1,5 (area, edge, corner; 35° interpolated) and
 ' R_ax,d = 0,9 · 1,225 / 1,3 = 0,848 kN: e = 160 / 75 / 75 cm on 22,8 / 67,2 / 30,0 m², 22 + 137 + 62 = 221.
 Public Class Modul01Tests
-
-    Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DecimalChar = "."c : OpositDecimalChar = ","c
-        DBTabModule = "MELLENIA_Tab_Module"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-        UmschluesselungsTabelleSchrauben()
-    End Sub
+    Inherits ProgrammUmgebung
 
     <Fact>
     Public Sub DaemmungAufSparrenBefestigen()
-        get_ModulProperties("Modul01")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        Dim Form = CType(CurCalModul.CurForm, frm_Modul01)
-        Form.Show()
+        Dim Form = ModulOeffnen(Of frm_Modul01)("Modul01")
         set_MyTextBoxeOnDefault()
         Form.txt_lSp.Text = "6" : Form.txt_lTraufe.Text = "10" : Form.txt_HueNN.Text = "300"
         Form.opt_g2.Checked = True : Form.opt_s3.Checked = True : Form.opt42.Checked = True

@@ -11,41 +11,13 @@ Imports Bemessungssoftware
 ' TG-08160 (l = 16, b = 8): the whole thread sits in member 2 and a countersunk head above 6 mm carries no
 ' pull-through, so R_ax,d = 0: R_d = 1,66 kN < 1,8.
 Public Class Modul03Tests
-
-    Public Sub New()
-        ProgrammDatenOeffnen()
-        get_ModulProperties("Modul03")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        CurCalModul.CurForm.Show()
-        set_MyTextBoxeOnDefault()
-    End Sub
-
-    ' The program's databases, languages, materials and head forms, as MAIN sets them.
-    Friend Shared Sub ProgrammDatenOeffnen()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DecimalChar = "."c : OpositDecimalChar = ","c
-        DBTabModule = "MELLENIA_Tab_Module"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-        get_ListeKLED()
-        UmschluesselungsTabelleSchrauben()
-    End Sub
-
-    Private Shared ReadOnly Property Form As frm_Modul03
-        Get
-            Return CType(CurCalModul.CurForm, frm_Modul03)
-        End Get
-    End Property
+    Inherits ProgrammUmgebung
 
     ' With V_d and N_d both zero the form marks both boxes (Tab_ErrProvider 301) and locks the screw panel.
     <Fact>
     Public Sub SchraubenAufAbscherenHolzHolz()
+        Dim Form = ModulOeffnen(Of frm_Modul03)("Modul03")
+        set_MyTextBoxeOnDefault()
         Assert.Equal("C24", Form.dd_FKLBauteil2.Text)
         Assert.Equal("Bauteil 2 (Spitze)", Form.grp22.Text)
         Form.txt_V_d.Text = "0"
@@ -64,6 +36,7 @@ Public Class Modul03Tests
         Form.btn_P05.PerformClick()
         Assert.Equal({"0.95", "1.82", "1.66", "0.96", "0.24", "1.90"},
                      {"f_h1d", "M_yd", "R_0d", "R_axd", "dR_d", "R_d"}.Select(Function(k) OutputVariables(k)).ToArray())
+        Form.Close()
     End Sub
 
 End Class

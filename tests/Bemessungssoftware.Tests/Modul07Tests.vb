@@ -9,25 +9,13 @@ Imports Bemessungssoftware
 ' 7,34 = 4,52 kN, R_d = 4,52 · (cos 60° + sin 60° / 4) = 3,24 kN: N_d / R_d = 0,93.
 ' VG-08200 reaches only 6,14 cm into member 2, VG-08300 is longer than 27,71 cm.
 Public Class Modul07Tests
-
-    Public Sub New()
-        Modul03Tests.ProgrammDatenOeffnen()
-        get_ModulProperties("Modul07")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        CurCalModul.CurForm.Show()
-        set_MyTextBoxeOnDefault()
-    End Sub
-
-    Private Shared ReadOnly Property Form As frm_Modul07
-        Get
-            Return CType(CurCalModul.CurForm, frm_Modul07)
-        End Get
-    End Property
+    Inherits ProgrammUmgebung
 
     ' A screw angle below the table's 30° is refused and locks the screw panel.
     <Fact>
     Public Sub GeneigteSchraubenAufZugUndAbscheren()
+        Dim Form = ModulOeffnen(Of frm_Modul07)("Modul07")
+        set_MyTextBoxeOnDefault()
         Form.txt_BetaSr.Text = "20"
         Assert.Equal(2, Form.txt_BetaSr.ErrorNr)
         Assert.False(Form.btn_P05.Enabled)
@@ -44,6 +32,7 @@ Public Class Modul07Tests
         Form.btn_P06.PerformClick()
         Assert.Equal({"10.1", "7.34", "4.52", "0.93"},
                      {"l_efSpitze", "R_axk", "R_axd", "mue"}.Select(Function(k) OutputVariables(k)).ToArray())
+        Form.Close()
     End Sub
 
 End Class

@@ -11,29 +11,11 @@ Imports Bemessungssoftware
 ' a_1 · 5 · V_d / (EI)_ef = 2,15 kN = 0,92 R_d. 8 x 360 is longer than both layers along the screw; the
 ' partially threaded 8 x 160 has no thread under the head for the inclined screw.
 Public Class Modul13Tests
-
-    Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DecimalChar = "."c : OpositDecimalChar = ","c
-        DBTabModule = "MELLENIA_Tab_Module"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-        get_ListeKLED()
-        UmschluesselungsTabelleSchrauben()
-    End Sub
+    Inherits ProgrammUmgebung
 
     <Fact>
     Public Sub NeuePositionRechnenUndSchraubeWaehlen()
-        get_ModulProperties("Modul13")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        Dim Form = CType(CurCalModul.CurForm, frm_Modul13)
-        Form.Show()
+        Dim Form = ModulOeffnen(Of frm_Modul13)("Modul13")
         set_MyTextBoxeOnDefault()
 
         Form.btn_P04.PerformClick()

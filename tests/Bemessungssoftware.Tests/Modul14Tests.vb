@@ -9,29 +9,11 @@ Imports Bemessungssoftware
 ' 0,90 · 2,23 = 2,01 kN = 0,52 R_90,d. It must reach 4d + (8d / cos 45°) into the beam: 8 x 160 is too
 ' short (20,4 cm needed), 8 x 300 longer than both members along the screw (25,5 cm).
 Public Class Modul14Tests
-
-    Public Sub New()
-        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        DecimalChar = "."c : OpositDecimalChar = ","c
-        DBTabModule = "MELLENIA_Tab_Module"
-        DBCom = New MyDBCom.DBCommands
-        DBCom.MyPath = MyPath : DBCom.Struc_DB = "struc_db" : DBCom.VM_DB = "VM_B1_0_0"
-        DBCom.ProgrammDatenbankenInitialisieren()
-        Sprache = New MyDBCom.Spracheinstellungen(DBCom)
-        Sprache.LandesKennungInput = "D" : Sprache.LandesKennungOutput = "D"
-        NormEinstellungenLesen()
-        GlobaleMateriallisteEinlesen()
-        get_ListeKLED()
-        UmschluesselungsTabelleSchrauben()
-    End Sub
+    Inherits ProgrammUmgebung
 
     <Fact>
     Public Sub NeuePositionRechnenUndSchraubeWaehlen()
-        get_ModulProperties("Modul14")
-        CurCalModul = CurModul
-        SteuerelementeInitialisieren()
-        Dim Form = CType(CurCalModul.CurForm, frm_Modul14)
-        Form.Show()
+        Dim Form = ModulOeffnen(Of frm_Modul14)("Modul14")
         set_MyTextBoxeOnDefault()
         Assert.True(Form.opt32B.Checked)
 

@@ -43,7 +43,7 @@ Public MustInherit Class ProgrammUmgebung
     End Sub
 
     ' What Sub MAIN reads before its main window opens.
-    Private Shared Sub ProgrammdatenOeffnen(Ordner As String)
+    Protected Shared Sub ProgrammdatenOeffnen(Ordner As String)
         MyPath = Ordner.TrimEnd("/"c, "\"c) & "\"
         DecimalChar = "."c : OpositDecimalChar = ","c
         DBTabModule = "MELLENIA_Tab_Module" : TabName_StandardDialog = "Tab_StandarddialogMELLENIA"
