@@ -251,6 +251,8 @@ End Sub
 Public Sub AktuellesBerechnungsModulSchliessen()
     If Not CurCalModul.CurForm Is Nothing Then
         CurCalModul.CurForm.Close()
+        ' Mono leaves a form closed inside a modal dialog undisposed, and it would paint on.
+        CurCalModul.CurForm.Dispose()
     End If
     CurCalModul.CurForm = Nothing
 

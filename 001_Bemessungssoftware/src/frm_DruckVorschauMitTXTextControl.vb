@@ -82,7 +82,7 @@ Public Class frm_DruckVorschauMitTXTextControl
             Next
         Next
 
-        Dim XMlPath As String = MyPath & CurModul.PrintKey & ".xml"
+        Dim XMlPath As String = MyPath & CurCalModul.PrintKey & ".xml"
         ' All properties must be set before behandleRoot builds the document from the XML named by
         ' the module's PrintKey.
         Dim XmlZuTextControl As New TextDarstellungMitTXTextControl.XmlZuTextControl(xTextControl_Ausgabe, XMlPath, DBCom, Sprache)

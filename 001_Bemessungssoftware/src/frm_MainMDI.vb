@@ -415,11 +415,9 @@ Public Class frm_MainMDI
     Private Sub PROJEKT_SPEICHERN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         ' Without a project name, Save As runs first. The position is saved only if a name was
-        ' actually chosen.
-        If CurProject.ProjectName = "" Then
-            ProjektSpeichernUnter()
-            If CurProject.ProjectName <> "" Then SavePosition(CurPosition)
-        Else
+        ' actually chosen and a position is open, as in Save As.
+        If CurProject.ProjectName = "" Then ProjektSpeichernUnter()
+        If CurProject.ProjectName <> "" And Not (IsNothing(CurPosition.CurPosProperties.PositionName) Or CurPosition.CurPosProperties.PositionName = "") Then
             SavePosition(CurPosition)
         End If
     End Sub

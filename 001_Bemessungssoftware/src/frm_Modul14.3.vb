@@ -85,6 +85,7 @@ Partial Public Class frm_Modul14
                     NachweisM14.Para.Stahl.Querschnittswerte.Sy = CSng(TBtmp.Rows(0).Item("Sy"))
                     NachweisM14.Para.Stahl.Querschnittswerte.b = TBtmp.Rows(0).Item("b") / 10   'statische Flanschbreite
                     NachweisM14.Para.Stahl.Querschnittswerte.h = TBtmp.Rows(0).Item("h") / 10   'Gesamthöhe (= niedrigster Querschnitt)
+                    NachweisM14.Para.Stahl.h = NachweisM14.Para.Stahl.Querschnittswerte.h
                     NachweisM14.Para.Stahl.t = TBtmp.Rows(0).Item("s") / 10   'Steghöhe
                 End If
             End If

@@ -79,15 +79,20 @@ namespace TXTextControl
         /// <summary>Draws the page at 192 dpi and hands it to a printer graphics in 1/100 inch.</summary>
         public void Print(Graphics g, int page)
         {
-            using (var bmp = new Bitmap((int)(PageW * 2), (int)(PageH * 2)))
-            {
-                using (var b = Graphics.FromImage(bmp))
-                {
-                    b.ScaleTransform(2, 2);
-                    Draw(b, page);
-                }
+            using (var bmp = Render(page))
                 g.DrawImage(bmp, 0, 0, PageW / Hundredth, PageH / Hundredth);
+        }
+
+        /// <summary>The page as a picture at 192 dpi.</summary>
+        public Bitmap Render(int page)
+        {
+            var bmp = new Bitmap((int)(PageW * 2), (int)(PageH * 2));
+            using (var b = Graphics.FromImage(bmp))
+            {
+                b.ScaleTransform(2, 2);
+                Draw(b, page);
             }
+            return bmp;
         }
 
         private void NewPage()

@@ -1,12 +1,17 @@
 // Stand-in for TX Text Control, a commercial word-processing control that cannot be had here:
 // the control itself. It holds the text, tables, images, headers and footers that the program
 // puts in and shows them as pages (a plain rendering; it has no editing). Load reads a
-// WordprocessingML (.docx) document, Save writes RTF and refuses every other format, Print
-// prints the pages through a PrintDocument. Written from the calls in the program only.
+// WordprocessingML (.docx) document; Save writes RTF, writes MSWord (.doc) as RTF too (no served
+// package writes the binary Word format) and AdobePDF as the laid-out pages drawn as pictures through
+// PDFsharp; Print prints the pages through a PrintDocument. Written from the calls in the program only.
 using System;
 using System.Drawing;
+using System.Drawing.Imaging;
 using System.Drawing.Printing;
+using System.IO;
 using System.Windows.Forms;
+using PdfSharp.Drawing;
+using PdfSharp.Pdf;
 
 namespace TXTextControl
 {
@@ -73,11 +78,39 @@ namespace TXTextControl
             Changed();
         }
 
+        /// <summary>AdobePDF: the laid-out pages as pictures (PDFsharp). MSWord: no served package writes the
+        /// binary .doc format, so the document is written as RTF under the chosen name.</summary>
         public void Save(string path, StreamType type)
         {
-            if (type != StreamType.RichTextFormat)
-                throw new NotSupportedException("The TX Text Control stand-in cannot write " + type + "; it saves RichTextFormat (.rtf) only.");
-            RtfWriter.Write(path, body, Sections[1]);
+            if (type == StreamType.AdobePDF)
+                SavePdf(path, new PageLayout(body, Sections[1], false));
+            else if (type == StreamType.RichTextFormat || type == StreamType.MSWord)
+                RtfWriter.Write(path, body, Sections[1]);
+            else
+                throw new NotSupportedException("The TX Text Control stand-in cannot write " + type + ".");
+        }
+
+        private static void SavePdf(string path, PageLayout pages)
+        {
+            using (var pdf = new PdfDocument())
+            {
+                for (int i = 0; i < pages.Count; i++)
+                {
+                    var page = pdf.AddPage();
+                    page.Width = XUnit.FromPoint(pages.PageW * 0.75);
+                    page.Height = XUnit.FromPoint(pages.PageH * 0.75);
+                    using (var bmp = pages.Render(i))
+                    using (var png = new MemoryStream())
+                    {
+                        bmp.Save(png, ImageFormat.Png);
+                        png.Position = 0;
+                        using (var g = XGraphics.FromPdfPage(page))
+                        using (var image = XImage.FromStream(png))
+                            g.DrawImage(image, 0, 0, page.Width.Point, page.Height.Point);
+                    }
+                }
+                pdf.Save(path);
+            }
         }
 
         public void Print(string docName)
