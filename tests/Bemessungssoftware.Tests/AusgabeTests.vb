@@ -33,6 +33,7 @@ Public Class AusgabeTests
         End Using
 
         Dim Bildschirm As New List(Of Byte())
+        Dim tc As TextControl = Nothing
         For Each Sprachwort In {({"D", "Querzugkraft"}), ({"GB", "Tension force perpendicular to the grain"})}
             Sprache.LandesKennungInput = Sprachwort(0)
             Sprache.LandesKennungOutput = Sprachwort(0)
@@ -43,20 +44,55 @@ Public Class AusgabeTests
                 Bildschirm.Add(Puffer.ToArray())
             End Using
 
-            Dim tc As New TextControl()
+            tc = New TextControl()
             Dim Vorschau As New XmlZuTextControl(tc, MyPath & "M08-D-DIN1052-08.xml", DBCom, Sprache)
             Vorschau.OutputVariables = OutputVariables
             Vorschau.MyPath = MyPath
             Vorschau.behandleRoot()
-            Dim Datei As String = Path.GetTempFileName()
-            tc.Save(Datei, StreamType.RichTextFormat)
-            Dim Rtf As String = File.ReadAllText(Datei)
-            File.Delete(Datei)
+            Dim Rtf As String = Gespeichert(tc, StreamType.RichTextFormat)
             Assert.Contains(Sprachwort(1), Rtf)
             Assert.Contains(OutputVariables("R_d"), Rtf)
             Assert.Contains(OutputVariables("F_t90d"), Rtf)
         Next
         Assert.NotEqual(Bildschirm(0), Bildschirm(1))
+        ' The export's other types: PDF holds the one page the preview shows, Word the document as RTF.
+        Dim Pdf As String = Gespeichert(tc, StreamType.AdobePDF)
+        Assert.StartsWith("%PDF", Pdf)
+        Assert.Equal(1, System.Text.RegularExpressions.Regex.Matches(Pdf, "/Type\s*/Page\b").Count)
+        Assert.Contains(OutputVariables("F_t90d"), Gespeichert(tc, StreamType.MSWord))
+    End Sub
+
+    Private Shared Function Gespeichert(tc As TextControl, Typ As StreamType) As String
+        Dim Datei As String = Path.GetTempFileName()
+        tc.Save(Datei, Typ)
+        Gespeichert = File.ReadAllText(Datei)
+        File.Delete(Datei)
+    End Function
+
+    ' A dialog such as the engineer's (menu 0301) loads its own module rows into CurModul; the preview (menu
+    ' 0402) still renders the open calculation's output description (CurCalModul.PrintKey).
+    <Fact>
+    Public Sub VorschauNachEinemDialogZeigtDieOffeneBerechnung()
+        get_ModulProperties("Modul08")
+        CurCalModul = CurModul
+        OutputVariables = New Specialized.StringDictionary()
+        OutputVariables.Add("R_d", "15.75")
+        Beantworte(Function(f) TypeOf f Is frm_Sachbearbeiter, Sub(f) CType(f, frm_Sachbearbeiter).btn_Cancel.PerformClick())
+        GetType(frm_MainMDI).GetMethod("SACHBEARBEITER_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+        Dim Rtf As String = Nothing
+        Beantworte(Function(f) TypeOf f Is frm_DruckVorschauMitTXTextControl,
+                   Sub(f)
+                       Rtf = Gespeichert(CType(f, frm_DruckVorschauMitTXTextControl).xTextControl_Ausgabe, StreamType.RichTextFormat)
+                       f.Close()
+                   End Sub)
+        ' The preview takes its size from the active window, as the main window is in the program.
+        Using Hauptfenster As New Form()
+            Hauptfenster.Show()
+            Dim Bis As Date = Now.AddSeconds(10)
+            Do While Form.ActiveForm Is Nothing AndAlso Now < Bis : Hauptfenster.Activate() : Application.DoEvents() : Loop
+            GetType(frm_MainMDI).GetMethod("MenuItem6_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+        End Using
+        Assert.Contains("15.75", Rtf)
     End Sub
 
     ' Printing with no calculation open (no position, or one closed) stops at message 1008 and draws nothing.

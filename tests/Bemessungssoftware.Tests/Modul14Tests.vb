@@ -34,6 +34,17 @@ Public Class Modul14Tests
         Assert.Equal(2.01.ToString("0.00"), OutputVariables("F_90d"))
         Assert.Equal(0.52.ToString("0.00"), OutputVariables("mue_VM"))
 
+        ' Steel instead of the plank, the first profile U 80 (S 235): its height h = 80 mm goes into the
+        ' calculation. The screw is set at 90° with its head in the steel (l_ef,1 = 0), the TG 8 x 100 takes
+        ' l_ef,2 = min(10 - 0,6; 6,0) = 6,0 cm in the beam.
+        Form.opt22B.PerformClick()
+        Assert.True(Form.opt23A.Checked)
+        Form.btn_P05.PerformClick()
+        Form.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "TG-08100").VM_Node
+        Form.btn_P06.PerformClick()
+        Assert.Equal(8.ToString("0.0"), OutputVariables("h1"))
+        Assert.Equal(6.ToString("0.0"), OutputVariables("l_effSpitze"))
+
         Form.txt_b1.Text = "70"
         Assert.Equal(2, Form.txt_b1.ErrorNr)
         Assert.False(Form.btn_P05.Enabled)

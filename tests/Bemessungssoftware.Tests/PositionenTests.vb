@@ -81,4 +81,24 @@ Public Class PositionenTests
         Assert.Equal("Stütze", Tabelle("SELECT PosBeschreibung FROM Tab_ProjektVerwaltung WHERE PositionName='Pos 1'").Rows(0)(0))
         Assert.Equal("Pos 1", frmPosVerwaltung.txt_CurPosName.Text)
     End Sub
+
+    ' A new position in another module disposes the open module's form (Dialog03 closes it from its modal
+    ' loop; left undisposed under Mono, it went on painting with the next module's lists). With no position
+    ' open, Projekt -> Speichern (menu 0103) leaves the project's positions as they are.
+    <Fact>
+    Public Sub ModulWechselnUndProjektOhneOffenePositionSpeichern()
+        NeuesProjekt(Ordner & "/Scheune.pbdb")
+        NeuePosition("A1", "Modul12")
+        Dim Modul12 As Form = CurCalModul.CurForm
+        Dim Fenster As IntPtr = Modul12.Handle ' as shown in the main window, which no test shows
+        NeuePosition("B9", "Modul08")
+        Assert.True(Modul12.IsDisposed)
+        Assert.IsType(Of frm_Modul08)(CurCalModul.CurForm)
+
+        PositionSchliessen(False)
+        Dim Vorher As Integer = Zeilen("A1") + Zeilen("B9")
+        GetType(frm_MainMDI).GetMethod("PROJEKT_SPEICHERN_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+        Assert.Equal(Vorher, Zeilen("A1") + Zeilen("B9"))
+    End Sub
 End Class
