@@ -78,8 +78,6 @@ namespace TXTextControl
             Changed();
         }
 
-        /// <summary>AdobePDF: the laid-out pages as pictures (PDFsharp). MSWord: no served package writes the
-        /// binary .doc format, so the document is written as RTF under the chosen name.</summary>
         public void Save(string path, StreamType type)
         {
             if (type == StreamType.AdobePDF)
