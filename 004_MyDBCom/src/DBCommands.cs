@@ -211,8 +211,8 @@ namespace MyDBCom
         }
 
         /// <summary>
-        /// The new row is added only to the in-memory table and no adapter update follows, so
-        /// nothing here reaches the database.
+        /// The new row is added to the in-memory table and then written to the database with an
+        /// INSERT.
         /// </summary>
         public void AddNewLastzusammenstellung(PrivateLastzusammenstellungProperties CurLastData)
         {
@@ -229,6 +229,11 @@ namespace MyDBCom
             CurDataRow["PositionName"] = CurLastData.PostionName;
             CurDataRow["Beschreibung"] = CurLastData.Inhalt;
             CurDataTable.Rows.Add(CurDataRow);
+            var com = new OleDb.OleDbCommand("INSERT INTO Tab_LastZusammenstellung (ModulIndex, PositionName, Beschreibung) VALUES (?, ?, ?);", ConProgrDB);
+            com.Parameters.AddWithValue("@ModulIndex", CurLastData.ModulIndex);
+            com.Parameters.AddWithValue("@PositionName", CurLastData.PostionName);
+            com.Parameters.AddWithValue("@Beschreibung", CurLastData.Inhalt);
+            com.ExecuteNonQuery();
             ConProgrDB.Close();
         }
 
