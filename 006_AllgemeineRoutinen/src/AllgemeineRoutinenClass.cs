@@ -87,10 +87,9 @@ namespace AllgemeineRoutinen
         // -----------------------------------------------------------------------
         public static double StrToDbl(string CurText)
         {
-            // The text is parsed with the current culture after every '.' becomes ','. Under a
-            // culture with a comma separator "3.5" gives 3.5; under one with a point separator it
-            // reads "3,5" with ',' as a group separator, so the value comes out differently.
-            return double.Parse(PunktInKomma(CurText));
+            // The text is parsed with the current culture after every '.' becomes the separator
+            // that culture reads as the decimal point, so "3.5" gives 3.5 under either culture.
+            return double.Parse(PunktInKommaOrPunkt(CurText));
         }
 
         // -----------------------------------------------------------------------
@@ -267,13 +266,13 @@ namespace AllgemeineRoutinen
         // ****************************************
         public static void Delay(long zeit)
         {
-            long tzeit = Environment.TickCount;
+            int tzeit = Environment.TickCount;
             // DoEvents keeps the UI handling messages while waiting, so other event handlers can
             // run during the delay. The difference of TickCount values is taken as an int before
             // it widens to long, so it stays correct when the counter wraps.
             do
                 System.Windows.Forms.Application.DoEvents();
-            while (Environment.TickCount - tzeit <= zeit);
+            while (unchecked(Environment.TickCount - tzeit) <= zeit);
         }
     }
 }
