@@ -1,6 +1,5 @@
 using System.IO;
 using System.Windows.Forms;
-using System.Reflection;
 
 namespace AllgemeineRoutinen
 {
@@ -38,9 +37,9 @@ namespace AllgemeineRoutinen
         // *********************************
         public static string getExeName()
         {
-            // This is the path of this library's assembly, not of the started program, when called
+            // This is the path of the started program's executable file, also when called
             // from another assembly.
-            return Assembly.GetExecutingAssembly().Location;
+            return Application.ExecutablePath;
         }// end function
     }
 }
