@@ -151,6 +151,11 @@ Module Mod_DB_Commands
         CurDatarow("PositionName") = CurLastData.PostionName
         CurDatarow("Beschreibung") = CurLastData.Inhalt
         CurDatatable.Rows.Add(CurDatarow)
+        Dim CurCommand As New OleDb.OleDbCommand("INSERT INTO Tab_LastZusammenstellung (ModulIndex, PositionName, Beschreibung) VALUES (?, ?, ?);", ConProgrDB)
+        CurCommand.Parameters.AddWithValue("?", CurLastData.ModulIndex)
+        CurCommand.Parameters.AddWithValue("?", CurLastData.PostionName)
+        CurCommand.Parameters.AddWithValue("?", CurLastData.Inhalt)
+        CurCommand.ExecuteNonQuery()
         ConProgrDB.Close()
     End Sub
 
