@@ -13,12 +13,12 @@ Module Mod_AllgemeineRoutinen
     End Function
 
     ''' <summary>
-    ''' CDbl parses with the current culture, so this relies on comma being the decimal separator.
-    ''' For example, "2.5" becomes "2,5" and then 2.5.
+    ''' CDbl parses with the current culture, so every "." first becomes the separator that culture
+    ''' reads as the decimal point. For example, "2.5" gives 2.5 under either culture.
     ''' </summary>
     Function DblStr(ByVal CurText As String) As Double
         ' Ersetzt alle "." durch "," und gibt zurück
-        DblStr = CDbl(PunktInKomma((CurText)))
+        DblStr = CDbl(AllgemeineRoutinen.AllgemeineRoutinenClass.PunktInKommaOrPunkt(CurText))
     End Function
 
     ''' <summary>
