@@ -1,7 +1,7 @@
 Imports Bemessungssoftware
 
-' Issue 18: the screw catalogue of a module (Tree_VM, SrListe) from VM_B1_0_0, and the fastener database
-' editor frm_EditVM_DB (job 24). Both run on the program's globals as MAIN sets them, the editor against a
+' The screw catalogue of a module (Tree_VM, SrListe) from VM_B1_0_0, and the fastener database
+' editor frm_EditVM_DB. Both run on the program's globals as MAIN sets them, the editor against a
 ' copy of the databases so its writes stay in this test.
 Public Class SchraubenKatalogTests
     Inherits ProgrammUmgebung
