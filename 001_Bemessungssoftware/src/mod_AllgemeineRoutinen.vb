@@ -17,7 +17,7 @@ Module Mod_AllgemeineRoutinen
     ''' reads as the decimal point. For example, "2.5" gives 2.5 under either culture.
     ''' </summary>
     Function DblStr(ByVal CurText As String) As Double
-        ' Ersetzt alle "." durch "," und gibt zurück
+        ' Ersetzt alle "." durch das Dezimaltrennzeichen und gibt zurück
         DblStr = CDbl(AllgemeineRoutinen.AllgemeineRoutinenClass.PunktInKommaOrPunkt(CurText))
     End Function
 
