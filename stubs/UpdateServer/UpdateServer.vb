@@ -68,8 +68,9 @@ Public Class UpdateServer
             Inhalt = Encoding.UTF8.GetBytes(Name & " not found")
         End If
 
+        ' A client that asks through a proxy reads Proxy-Connection: without it, it keeps the closed connection.
         Dim Kopf As String = "HTTP/1.1 " & Status & vbCrLf & "Content-Type: application/octet-stream" & vbCrLf &
-            "Content-Length: " & Inhalt.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf
+            "Content-Length: " & Inhalt.Length & vbCrLf & "Connection: close" & vbCrLf & "Proxy-Connection: close" & vbCrLf & vbCrLf
         Strom.Write(Encoding.ASCII.GetBytes(Kopf), 0, Kopf.Length)
         Strom.Write(Inhalt, 0, Inhalt.Length)
     End Sub
