@@ -1246,7 +1246,7 @@ Public Class TextControlAllgemeineRoutinen
 
             textCode = textCode.Replace("[VAR]" + VariablenAufrufstring + "[/VAR]", VariablenwertString)
             'neue Länge des Strings ermitteln, um einen Durchgang zu realisieren
-            length = length - 11
+            length = textCode.Length
             S = FindenVariablenPosition(textCode)
         End While
     End Sub
