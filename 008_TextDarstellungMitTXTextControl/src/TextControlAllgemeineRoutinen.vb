@@ -504,13 +504,13 @@ Public Class TextControlAllgemeineRoutinen
         End If
     End Sub
     ''' <summary>
-    ''' Loads a text element in the input language and resolves [SYM], [VAR] and [TIEF]. The branch
+    ''' Loads a text element in the output language and resolves [SYM], [VAR] and [TIEF]. The branch
     ''' is chosen from tags in the stored text before any replacement. Symbols are always replaced
     ''' before variables, so a [SYM] inside a variable value reaches the output as it stands. [TIEF]
     ''' runs after variables, so its indexes count the inserted values.
     ''' </summary>
     Public Sub TextElementEinfuegen(ByVal textElement As String, ByRef tc As TXTextControl.TextControl)
-        Dim textCode As String = Me.DBCom.get_TextByTextID(textElement, Me.Sprache.LandesKennungInput)
+        Dim textCode As String = Me.DBCom.get_TextByTextID_Output(textElement, Me.Sprache.LandesKennungOutput)
         Dim TextLenght As Integer = textCode.Length
 
         Dim A, T, V As Integer
@@ -595,7 +595,7 @@ Public Class TextControlAllgemeineRoutinen
     ''' Handles only [SYM] and [TIEF]; any [VAR] tag stays in the cell text as written.
     ''' </summary>
     Public Sub TextElementInTabellenZelleEinfuegen(ByVal textElement As String, ByVal row As Integer, ByVal col As Integer, ByRef curTable As TXTextControl.Table, ByRef tc As TXTextControl.TextControl)
-        Dim textCode As String = Me.DBCom.get_TextByTextID(textElement, Me.Sprache.LandesKennungInput)
+        Dim textCode As String = Me.DBCom.get_TextByTextID_Output(textElement, Me.Sprache.LandesKennungOutput)
         Dim TextLenght As Integer = textCode.Length
         Dim A, T As Integer
         A = FindenSymbolPosition(textCode)
@@ -1255,7 +1255,7 @@ Public Class TextControlAllgemeineRoutinen
     End Function
     ''' <summary>
     ''' Replaces only the first [TXTID]id[/TXTID], using the text the database returns for that id
-    ''' in the input language. Callers check FindenTextElementPosition first: without a tag, T is -1
+    ''' in the output language. Callers check FindenTextElementPosition first: without a tag, T is -1
     ''' and Substring(0, -1) throws.
     ''' </summary>
     Private Sub TextElementSuchenUndErsetzen(ByRef textCode As String)
@@ -1270,7 +1270,7 @@ Public Class TextControlAllgemeineRoutinen
         A = textCode.IndexOf("[/TXTID]")
         ' [TXTID] is 7 characters long and [/TXTID] is 8.
         Tiefaufruf = textCode.Substring(T + 7, A - T - 7)
-        TiefstringInText = Me.DBCom.get_TextByTextID(Tiefaufruf, Me.Sprache.LandesKennungInput)
+        TiefstringInText = Me.DBCom.get_TextByTextID_Output(Tiefaufruf, Me.Sprache.LandesKennungOutput)
         NachText = textCode.Substring(A + 8, textCode.Length - A - 8)
 
         textCode = PreText & TiefstringInText & NachText
