@@ -732,7 +732,7 @@ Public Class XmlZuTextControl
         Dim width As Single
         Dim einheit As String = "MM"
 
-        width = Single.Parse(node.Attributes.GetNamedItem("WIDTH").Value)
+        width = Single.Parse(AllgemeineRoutinen.AllgemeineRoutinenClass.PunktInKommaOrPunkt(node.Attributes.GetNamedItem("WIDTH").Value))
         ' SB gives the width as a percentage of SeitenBreite: WIDTH="25" with SeitenBreite 160
         ' passes 40. MM or a missing EINHEIT passes WIDTH unchanged. Any other EINHEIT sets no
         ' width.
@@ -1233,9 +1233,8 @@ Public Class XmlZuTextControl
 
             End If
             If node.Attributes.Item(2).Name.Equals("SCALE") Then
-                ' SCALE is a percentage divided by 100: SCALE="50" passes 0.5. CDbl parses with
-                ' the current culture.
-                scale = CSng(CDbl(node.Attributes.Item(2).Value) / 100)
+                ' SCALE is a percentage divided by 100: SCALE="50" passes 0.5.
+                scale = CSng(CDbl(AllgemeineRoutinen.AllgemeineRoutinenClass.PunktInKommaOrPunkt(node.Attributes.Item(2).Value)) / 100)
             End If
             If node.Attributes.Item(3).Name.Equals("ALIGN") Then
                 al = node.Attributes.Item(3).Value.ToString
