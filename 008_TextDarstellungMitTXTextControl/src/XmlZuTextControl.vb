@@ -454,7 +454,7 @@ Public Class XmlZuTextControl
             ElseIf node.ChildNodes.Item(i).Name.Equals("SYM") Then
                 Me.behandleSYM(node.ChildNodes.Item(i))
             Else
-                TextControlAllgemeineRoutinen.TextEinfuegen(node.InnerText, TextControlObj)
+                TextControlAllgemeineRoutinen.TextEinfuegen(node.ChildNodes.Item(i).InnerText, TextControlObj)
             End If
 
 
@@ -506,7 +506,7 @@ Public Class XmlZuTextControl
             Else
                 ' Unlike the first-child case, this always inserts into the cell, whatever the
                 ' position of the child.
-                TextControlAllgemeineRoutinen.TextInTabellenZelleEinfuegen(node.InnerText, row, col, curTable, TextControlObj)
+                TextControlAllgemeineRoutinen.TextInTabellenZelleEinfuegen(node.ChildNodes.Item(i).InnerText, row, col, curTable, TextControlObj)
 
             End If
 
@@ -537,9 +537,7 @@ Public Class XmlZuTextControl
             ElseIf node.ChildNodes.Item(i).Name.Equals("SYM") Then
                 Me.behandleSYM(node.ChildNodes.Item(i))
             Else
-                ' As in behandleTIEF, the whole element's InnerText is inserted once for each
-                ' child that is not TXTID, VAR, TEXT or SYM.
-                TextControlAllgemeineRoutinen.TextEinfuegen(node.InnerText, TextControlObj)
+                TextControlAllgemeineRoutinen.TextEinfuegen(node.ChildNodes.Item(i).InnerText, TextControlObj)
             End If
 
 
@@ -588,7 +586,7 @@ Public Class XmlZuTextControl
                     Me.behandleSYM(node.ChildNodes.Item(i))
                 End If
             Else
-                TextControlAllgemeineRoutinen.TextInTabellenZelleEinfuegen(node.InnerText, row, col, curTable, TextControlObj)
+                TextControlAllgemeineRoutinen.TextInTabellenZelleEinfuegen(node.ChildNodes.Item(i).InnerText, row, col, curTable, TextControlObj)
 
             End If
 
