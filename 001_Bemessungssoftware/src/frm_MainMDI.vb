@@ -582,10 +582,10 @@ Public Class frm_MainMDI
                     ' and [THEN]. On a mismatch the scan jumps to the [/IF] tag; otherwise it
                     ' continues in the content after [THEN].
                     If CurCheckValue <> checkValues Then
-                        loopInput = LenghtFormula + 5
+                        loopInput = LenghtFormula + 4
 
                     Else
-                        loopInput = curPos_2 + 6
+                        loopInput = curPos_2 + 5
                     End If
 
                 End If
