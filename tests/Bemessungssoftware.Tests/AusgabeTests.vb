@@ -134,4 +134,33 @@ Public Class AusgabeTests
         Assert.True(Leer)
     End Sub
 
+    ' The paper print's scan of [IF] blocks: a paragraph right after [THEN] (value matches) and one right after
+    ' [/IF] (value differs) print as on a page without the blocks.
+    <Fact>
+    Public Sub DruckseiteMitBedingtenAbsaetzen()
+        DatenbankenKopieren()
+        get_ModulProperties("Modul08")
+        CurCalModul = CurModul
+        OutputVariables = New Specialized.StringDictionary()
+        OutputVariables.Add("Paare", "True")
+        Dim Logo As New Bitmap(40, 20) : Logo.SetResolution(96, 96) : LogoBMP = Logo
+        Dim A As String = "[PARA][TAB][COL]100/L[/COL][/TAB][LINE][FONT]NAME=Microsoft Sans Serif,SIZE=10[/FONT]Absatz A[/LINE][/PARA]"
+        Dim B As String = A.Replace("Absatz A", "Absatz B")
+        Dim Seiten As New List(Of Byte())
+        For Each TextCode In {"[IF]Paare[IS]True[THEN]" & A & "[/IF][IF]Paare[IS]False[THEN]" & A & "[/IF]" & B, A & B}
+            Dim Aendern As New OleDb.OleDbCommand("UPDATE Tab_TextCodeForOutput SET TextCode=? WHERE TextKey='M08-D-DIN1052-08';", DBCom.ConProgrDB)
+            Aendern.Parameters.AddWithValue("@TextCode", TextCode)
+            DBCom.ConProgrDB.Open() : Aendern.ExecuteNonQuery() : DBCom.ConProgrDB.Close()
+            Using Seite As New Bitmap(800, 1130), Grafik As Graphics = Graphics.FromImage(Seite), Puffer As New MemoryStream()
+                Grafik.Clear(Color.White)
+                Dim e As New Printing.PrintPageEventArgs(Grafik, New Rectangle(0, 0, 800, 1130), New Rectangle(0, 0, 800, 1130), Nothing)
+                GetType(frm_MainMDI).GetMethod("PrintDoc_PrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).
+                    Invoke(frmMainMDI, New Object() {frmMainMDI.PrintDoc, e})
+                Seite.Save(Puffer, Imaging.ImageFormat.Png)
+                Seiten.Add(Puffer.ToArray())
+            End Using
+        Next
+        Assert.Equal(Seiten(1), Seiten(0))
+    End Sub
+
 End Class
