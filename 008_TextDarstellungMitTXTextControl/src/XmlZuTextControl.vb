@@ -454,7 +454,7 @@ Public Class XmlZuTextControl
             ElseIf node.ChildNodes.Item(i).Name.Equals("SYM") Then
                 Me.behandleSYM(node.ChildNodes.Item(i))
             Else
-                TextControlAllgemeineRoutinen.TextEinfuegen(node.InnerText, TextControlObj)
+                TextControlAllgemeineRoutinen.TextEinfuegen(node.ChildNodes.Item(i).InnerText, TextControlObj)
             End If
 
 
@@ -506,7 +506,7 @@ Public Class XmlZuTextControl
             Else
                 ' Unlike the first-child case, this always inserts into the cell, whatever the
                 ' position of the child.
-                TextControlAllgemeineRoutinen.TextInTabellenZelleEinfuegen(node.InnerText, row, col, curTable, TextControlObj)
+                TextControlAllgemeineRoutinen.TextInTabellenZelleEinfuegen(node.ChildNodes.Item(i).InnerText, row, col, curTable, TextControlObj)
 
             End If
 
@@ -537,9 +537,7 @@ Public Class XmlZuTextControl
             ElseIf node.ChildNodes.Item(i).Name.Equals("SYM") Then
                 Me.behandleSYM(node.ChildNodes.Item(i))
             Else
-                ' As in behandleTIEF, the whole element's InnerText is inserted once for each
-                ' child that is not TXTID, VAR, TEXT or SYM.
-                TextControlAllgemeineRoutinen.TextEinfuegen(node.InnerText, TextControlObj)
+                TextControlAllgemeineRoutinen.TextEinfuegen(node.ChildNodes.Item(i).InnerText, TextControlObj)
             End If
 
 
@@ -588,7 +586,7 @@ Public Class XmlZuTextControl
                     Me.behandleSYM(node.ChildNodes.Item(i))
                 End If
             Else
-                TextControlAllgemeineRoutinen.TextInTabellenZelleEinfuegen(node.InnerText, row, col, curTable, TextControlObj)
+                TextControlAllgemeineRoutinen.TextInTabellenZelleEinfuegen(node.ChildNodes.Item(i).InnerText, row, col, curTable, TextControlObj)
 
             End If
 
@@ -732,7 +730,7 @@ Public Class XmlZuTextControl
         Dim width As Single
         Dim einheit As String = "MM"
 
-        width = Single.Parse(node.Attributes.GetNamedItem("WIDTH").Value)
+        width = Single.Parse(AllgemeineRoutinen.AllgemeineRoutinenClass.PunktInKommaOrPunkt(node.Attributes.GetNamedItem("WIDTH").Value))
         ' SB gives the width as a percentage of SeitenBreite: WIDTH="25" with SeitenBreite 160
         ' passes 40. MM or a missing EINHEIT passes WIDTH unchanged. Any other EINHEIT sets no
         ' width.
@@ -1233,9 +1231,8 @@ Public Class XmlZuTextControl
 
             End If
             If node.Attributes.Item(2).Name.Equals("SCALE") Then
-                ' SCALE is a percentage divided by 100: SCALE="50" passes 0.5. CDbl parses with
-                ' the current culture.
-                scale = CSng(CDbl(node.Attributes.Item(2).Value) / 100)
+                ' SCALE is a percentage divided by 100: SCALE="50" passes 0.5.
+                scale = CSng(CDbl(AllgemeineRoutinen.AllgemeineRoutinenClass.PunktInKommaOrPunkt(node.Attributes.Item(2).Value)) / 100)
             End If
             If node.Attributes.Item(3).Name.Equals("ALIGN") Then
                 al = node.Attributes.Item(3).Value.ToString
