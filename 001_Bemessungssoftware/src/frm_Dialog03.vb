@@ -55,7 +55,7 @@ Public Class frm_Dialog03
         ' Falls back to the first module when none matches CurMarketModulKey.
         If dd_ModulName.SelectedIndex = -1 Then dd_ModulName.SelectedIndex = 0
 
-        If CurModul.Key = "Dialog05" Then dd_ModulName.Visible = False
+        If CurModul.Key = "Dialog05" Then dd_ModulName.Visible = False : dd_ModulName.Enabled = False
 
 
         For Each ctl In Me.Controls
