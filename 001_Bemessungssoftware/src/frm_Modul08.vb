@@ -425,18 +425,18 @@ Partial Public Class frm_Modul08
                 If ((tmpTBox.Name = "txt_h") Or (tmpTBox.Name = "txt_h_e")) Then                           'Checke, ob beide Höhen gültig sind
                     ' Error 801 marks a height h_e below 0.3·h, and error 802 marks an h_e that is
                     ' not smaller than h. Example: h = 40 needs h_e of at least 12 and below 40. A
-                    ' number is only written when the box has no error yet, so an earlier error on
-                    ' txt_h_e is kept.
+                    ' number is only written when the box has no other error (801 takes the place
+                    ' of a stale 802), and each branch clears only its own number.
                     If Val(txt_h_e.Text) < 0.3 * Val(txt_h.Text) Then
-                        If (txt_h_e.ErrorNr = 0) Then txt_h_e.ErrorNr = 801
+                        If (txt_h_e.ErrorNr = 0 Or txt_h_e.ErrorNr = 802) Then txt_h_e.ErrorNr = 801
                     Else
-                        If (txt_h_e.ErrorNr > 801) Then txt_h_e.ErrorNr = 0
+                        If (txt_h_e.ErrorNr = 801) Then txt_h_e.ErrorNr = 0
                     End If
 
                     If Not (Val(txt_h_e.Text) < Val(txt_h.Text)) Then
                         If (txt_h_e.ErrorNr = 0) Then txt_h_e.ErrorNr = 802
                     Else
-                        If (txt_h_e.ErrorNr > 802) Then txt_h_e.ErrorNr = 0
+                        If (txt_h_e.ErrorNr = 802) Then txt_h_e.ErrorNr = 0
                     End If
 
                     SET_ErrorProvider(txt_h_e, txt_h_e.ErrorNr)

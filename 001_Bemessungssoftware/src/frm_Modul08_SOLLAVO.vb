@@ -341,15 +341,15 @@ Public Class frm_Modul08_SOLLAVO
                 If curTextBox.Name = "txt_h" Or curTextBox.Name = "txt_h_e" Then
                     'Konsistenzprüfung  0.3 * h <= h_e < h 
                     If Val(txt_h_e.Text) < 0.3 * Val(txt_h.Text) Then
-                        If txt_h_e.ErrorNr = 0 Then txt_h_e.ErrorNr = 801
+                        If txt_h_e.ErrorNr = 0 Or txt_h_e.ErrorNr = 802 Then txt_h_e.ErrorNr = 801
                     Else
-                        If txt_h_e.ErrorNr > 801 Then txt_h_e.ErrorNr = 0
+                        If txt_h_e.ErrorNr = 801 Then txt_h_e.ErrorNr = 0
                     End If
 
                     If Not (Val(txt_h_e.Text) < Val(txt_h.Text)) Then
                         If txt_h_e.ErrorNr = 0 Then txt_h_e.ErrorNr = 802
                     Else
-                        If txt_h_e.ErrorNr > 802 Then txt_h_e.ErrorNr = 0
+                        If txt_h_e.ErrorNr = 802 Then txt_h_e.ErrorNr = 0
                     End If
                     'Die Prozedur Set_ErrorProvider aus der Mod_ErrorProvider ordnet der TextBox den verursachten Fehler
                     'zu, der zur Anlage eines Indexes führt, der ausgewertet werden kann.

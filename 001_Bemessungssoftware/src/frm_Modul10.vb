@@ -451,7 +451,7 @@ Public Class frm_Modul10
                             txt_a1.ErrorNr = 1002
                         End If
                     ElseIf Val(txt_h.Text) - Val(txt_h1.Text) >= 0.7 * Val(txt_h.Text) Then
-                        If txt_h1.ErrorNr = 0 Then
+                        If txt_a1.ErrorNr = 0 Then
                             txt_a1.ErrorNr = 1004
                         End If
                     Else

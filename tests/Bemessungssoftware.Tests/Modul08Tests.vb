@@ -43,4 +43,33 @@ Public Class Modul08Tests
         Form.Close()
     End Sub
 
+    ' The cross checks of two heights clear their own mark once it no longer holds: h_e = 10 is right again
+    ' when h goes from 40 to 30, and h_e = 45 (802 under h = 40) is too low (801) under h = 200. In
+    ' Modul10, a1's own mark (empty) stays while the check h1 > 0,3 · h, which marks a1, comes and goes.
+    <Fact>
+    Public Sub QuerpruefungenRaeumenIhreFehler()
+        Dim M08 = ModulOeffnen(Of frm_Modul08)("Modul08")
+        set_MyTextBoxeOnDefault()
+        M08.txt_h_e.Text = "10"
+        Assert.Equal(801, M08.txt_h_e.ErrorNr)
+        M08.txt_h.Text = "30"
+        Assert.Equal(0, M08.txt_h_e.ErrorNr)
+        Assert.True(M08.btn_P04.Enabled)
+        M08.txt_h.Text = "40" : M08.txt_h_e.Text = "45"
+        Assert.Equal(802, M08.txt_h_e.ErrorNr)
+        M08.txt_h.Text = "200"
+        Assert.Equal(801, M08.txt_h_e.ErrorNr)
+        M08.Close()
+
+        Dim M10 = ModulOeffnen(Of frm_Modul10)("Modul10")
+        set_MyTextBoxeOnDefault()
+        M10.txt_h1.Text = "6"
+        Assert.Equal(1004, M10.txt_a1.ErrorNr)
+        M10.txt_a1.Text = ""
+        M10.txt_h1.Text = "12"
+        Assert.Equal(3, M10.txt_a1.ErrorNr)
+        Assert.False(M10.btn_P04.Enabled)
+        M10.Close()
+    End Sub
+
 End Class
