@@ -436,7 +436,7 @@ Public Class frm_MainMDI
         DialogInitialisieren("Dialog01")
     End Sub
     Private Sub PROJEKT_PROGRAMMBEENDEN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If ControledProgramExit() = True Then Application.Exit()
+        If ControledProgramExit() = True Then schliesseProgramm()
     End Sub
 #End Region
 
