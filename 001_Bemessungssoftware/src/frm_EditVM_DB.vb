@@ -282,7 +282,7 @@ Public Class frm_EditVM_DB
 
             'Begrenzen der oberen Gewindelänge (bKopf) in Abhängigkeit der Schraubenlänge
             txt_bKopf.MaxDef = Val(txt_ls.Text)
-            TextBoxesChange(txt_ls)
+            TextBoxesChange(txt_bKopf)
             SET_ErrorProvider(txt_bKopf, txt_bKopf.ErrorNr)
         End If
     End Sub
