@@ -85,7 +85,7 @@ Partial Public Class frm_Modul03
             End If
         Next Curcontrol
         Me.opt16A.Checked = True
-        Me.txt_Schichtfolge.Text = "opt16A"
+        Me.txt_Vorgebohrt.Text = "opt16A"
 
         For Each Curcontrol In Me.grp23.Controls
             If TypeOf Curcontrol Is RadioButton Then

@@ -96,8 +96,8 @@ Partial Public Class frm_Modul03_PRIROTO
                 AddHandler RDBtn.CheckedChanged, AddressOf optScherfugen_CheckedChanged
             End If
         Next
-        Me.opt11A.Checked = True
-        Me.txt_Schnittigkeit.Text = "opt11A"
+        Me.opt12A.Checked = True
+        Me.txt_Scherfugen.Text = "opt12A"
 
 
         '12 Schichtfolge
@@ -120,7 +120,7 @@ Partial Public Class frm_Modul03_PRIROTO
             End If
         Next
         Me.opt16A.Checked = True
-        Me.txt_Schichtfolge.Text = "opt16A"
+        Me.txt_Vorgebohrt.Text = "opt16A"
 
 
         '15 Zwischenschicht

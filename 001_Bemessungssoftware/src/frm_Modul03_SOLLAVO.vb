@@ -74,8 +74,8 @@ Partial Public Class frm_Modul03_SOLLAVO
                 AddHandler CurOpt.CheckedChanged, AddressOf optScherfugen_CheckedChanged
             End If
         Next
-        opt11A.Checked = True
-        CType(txt_Schnittigkeit, TextBox).Text = "opt11A"
+        opt12A.Checked = True
+        CType(txt_Scherfugen, TextBox).Text = "opt12A"
 
         For Each RadioCtrl As Control In grp12.Controls
             If TypeOf RadioCtrl Is RadioButton Then
