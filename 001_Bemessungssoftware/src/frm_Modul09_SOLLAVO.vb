@@ -71,8 +71,8 @@ Public Class frm_Modul09_SOLLAVO
                 AddHandler CurRadioButton.CheckedChanged, AddressOf optForm_Changed
             End If
         Next
-        opt_LED1.Checked = True
-        txt_LED.Text = "opt_LED1"
+        opt_Rec.Checked = True
+        txt_Form.Text = "opt_Rec"
 
         '*****************************************
         ' Initialisierung der Materialwerte für die RCMaterialverwaltung
