@@ -494,6 +494,8 @@ Partial Public Class frm_Modul01_GALDETRA
             NachweisM01.Berechnung.Schnee.sk = Val(txt_s.Text) / 10000000
         End If
 
+        ' Starts from the texts get_TextEingabeParameter has just read.
+        get_EingabeParameter = NachweisM01.Eingabe
         With get_EingabeParameter
 
             .hFirst = Val(txt_optHoehe.Text)

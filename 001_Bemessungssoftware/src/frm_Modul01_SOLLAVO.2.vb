@@ -353,7 +353,7 @@ Partial Public Class frm_Modul01_SOLLAVO
 
             '### Initialisierung der lokalen Variablen für Eingabe
             If NachweisM01.Berechnung.Schnee.Zone = "0" Then NachweisM01.Berechnung.Schnee.sk = Val(txt_s.Text) / 10000000
-            Dim Eingabe As Mod_StatikM01_Berechnung.StatikEingabeM01
+            Dim Eingabe As Mod_StatikM01_Berechnung.StatikEingabeM01 = NachweisM01.Eingabe
             Eingabe.hFirst = Val(txt_optHoehe.Text)
 
             Dim MatIndexGL As String
