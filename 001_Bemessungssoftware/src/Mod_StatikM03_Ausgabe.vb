@@ -169,7 +169,7 @@ Module Mod_StatikM03_Ausgabe
                     .Add("Schraube", "1 x " & SrListe(SchraubenIndex).VM_Typ & " " & (SrListe(SchraubenIndex).d_1 * 10).ToString("0.0") & _
                     "x" & (SrListe(SchraubenIndex).l_s * 10).ToString("0") & " (" & SrListe(SchraubenIndex).ZulNr & ")")
                 Case "PRIROTO"
-                    .Add("Schraube", SrListe(SchraubenIndex).Kopfform & " " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 1) & " - " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 2) & " - " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 4) & " (" & CurVar.Connection.VM.MainParas.ArtNr & ")")
+                    .Add("Schraube", KopfFormUmschluesseln(SrListe(SchraubenIndex).Kopfform, Sprache.LandesKennungOutput) & " " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 1) & " - " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 2) & " - " & AllgemeineRoutinen.AllgemeineRoutinenClass.get_xTeilKette(SrListe(SchraubenIndex).VM_Node.FullPath, "\"c, 4) & " (" & CurVar.Connection.VM.MainParas.ArtNr & ")")
             End Select
 
             .Add("l_effKopf", CStr((CurVar.Connection.VM.VMKopf.L_ef * LaengeFactor_1mm).ToString("0.0")))

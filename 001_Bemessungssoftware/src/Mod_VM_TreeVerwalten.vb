@@ -20,7 +20,7 @@ Module Mod_VM_TreeVerwalten
     Private CurID As Integer
     Private CurSrName As String
     Private CurZulNr As String
-    Private KopfformOutput As String
+    Private KopfformDeutsch As String
     ''' <summary>
     ''' Filled by UmschluesselungsTabelleSchrauben. Row x is one language, column 0 is its code, and
     ''' columns 1..n hold head-form names.
@@ -204,8 +204,8 @@ Module Mod_VM_TreeVerwalten
             If CurLev = 2 Then
                 CurNewTNode = ParentNode.Nodes.Add(Prefix & CurRow(Sprache.LandesKennungInput) & Suffix)
                 ' This is read before the recursion for this head form, so every leaf below it
-                ' copies the output-language name into Kopfform.
-                KopfformOutput = CurRow(Sprache.LandesKennungOutput)
+                ' copies the German name, which the calculations and drawings compare, into Kopfform.
+                KopfformDeutsch = KopfFormUmschluesseln(CurRow(Sprache.LandesKennungInput), "D")
             ElseIf CurLev = 3 Then
                 If Val(CurRow(ColumnName)) < 10 Then
                     CurNewTNode = ParentNode.Nodes.Add(Prefix & CurRow(ColumnName) & Suffix)
@@ -228,7 +228,7 @@ Module Mod_VM_TreeVerwalten
                     .ArtNr = IIf(IsDBNull(CurRow("ArtNr")), "", CurRow("ArtNr"))
                     .VM_Typ = IIf(IsDBNull(CurRow("SrTyp")), "", CurRow("SrTyp"))
                     .VM_ID = CurID
-                    .Kopfform = KopfformOutput
+                    .Kopfform = KopfformDeutsch
                     ' Geometry values are divided by 10 on load. A stored 80 becomes 8.
                     .d_s = IIf(IsDBNull(CurRow("d_s")), 0, CurRow("d_s")) / 10
                     .d_1 = IIf(IsDBNull(CurRow("d_1")), 0, CurRow("d_1")) / 10
@@ -637,17 +637,18 @@ Module Mod_VM_TreeVerwalten
     End Sub
     ''' <summary>
     ''' Searches every language row for SrKopf and returns the name in the same column of the
-    ''' input-language row. Without a match, SrKopf comes back unchanged.
+    ''' input-language row (or of the row of Kennung, where given). Without a match, SrKopf comes
+    ''' back unchanged.
     ''' UmschluesselungsTabelleSchrauben must have filled SchraubenKopfMatrix first, or UBound
     ''' fails.
     ''' </summary>
-    Public Function KopfFormUmschluesseln(ByVal SrKopf As String) As String
+    Public Function KopfFormUmschluesseln(ByVal SrKopf As String, Optional ByVal Kennung As String = "") As String
         Dim x As Integer, y As Integer, i As Integer
         For x = 0 To UBound(SchraubenKopfMatrix, 1)
             For y = 1 To UBound(SchraubenKopfMatrix, 2)
                 If SrKopf = SchraubenKopfMatrix(x, y) Then
                     For i = 0 To UBound(SchraubenKopfMatrix, 1)
-                        If SchraubenKopfMatrix(i, 0) = Sprache.LandesKennungInput Then Return SchraubenKopfMatrix(i, y)
+                        If SchraubenKopfMatrix(i, 0) = IIf(Kennung = "", Sprache.LandesKennungInput, Kennung) Then Return SchraubenKopfMatrix(i, y)
                     Next
                 End If
             Next

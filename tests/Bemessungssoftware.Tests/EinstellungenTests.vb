@@ -48,8 +48,8 @@ Public Class EinstellungenTests
         Assert.StartsWith("The language setting", Meldung.get_MsgText("", Nothing, Nothing, 1031))
     End Sub
 
-    ' Job 20: the output language applies at once (load-duration texts, the head form a module's screw
-    ' catalogue hands to its output) and is kept for the next start.
+    ' Job 20: the output language applies at once (load-duration texts; the head form a module's screw
+    ' catalogue hands to its checks stays the German name) and is kept for the next start.
     <Fact>
     Public Sub AusgabespracheGiltSofortUndBleibt()
         Aufruf(GetType(frm_MainMDI), "SpracheAusgabeSetzen", frmMainMDI, frmMainMDI.MenuItem_05010203)
@@ -58,7 +58,7 @@ Public Class EinstellungenTests
         CurCalModul.Key = "Modul08"
         VM_TreeInitialisieren(New TreeView)
         CurCalModul.Key = AltesModul
-        Assert.Equal("Testa svasata", SrListe(0).Kopfform)
+        Assert.Equal("Senkkopf", SrListe(0).Kopfform)
         Neustart()
         Assert.Equal("I", Sprache.LandesKennungOutput)
         Assert.Equal("D", Sprache.LandesKennungInput)
