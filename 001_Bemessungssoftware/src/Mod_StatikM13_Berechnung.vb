@@ -78,9 +78,9 @@ Module Mod_StatikM13_Berechnung
 
         For SrIndex = 0 To UBound(SrListe)
 
-            ' RowOkay still holds the previous fastener's result at this point, so this branch
-            ' depends on the entry before it in SrListe.
-            If RowOkay = False And SrListe(SrIndex).VM_Grp = 5 And M13.Eingabe.sVM <> 0 And SrListe(SrIndex).Kopfform <> "Zylinderkopf" Then
+            ' Group 5 screws with a head other than a cylinder head are rejected when a setting
+            ' depth is given.
+            If SrListe(SrIndex).VM_Grp = 5 And M13.Eingabe.sVM <> 0 And SrListe(SrIndex).Kopfform <> "Zylinderkopf" Then
                 RowOkay = False
             Else
                 RowOkay = True

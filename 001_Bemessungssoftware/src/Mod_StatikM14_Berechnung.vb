@@ -138,7 +138,7 @@ Module Mod_StatikM14_Berechnung
         get_MaterialParameterM14(M14)
         SchnittkraefteM14(M14)
         For i = LBound(SrListe) To UBound(SrListe)
-            If Temp And SrListe(i).VM_Grp = 5 And M14.Para.VM.Setztiefe <> 0 And SrListe(i).Kopfform <> "Zylinderkopf" Then
+            If SrListe(i).VM_Grp = 5 And M14.Para.VM.Setztiefe <> 0 And SrListe(i).Kopfform <> "Zylinderkopf" Then
                 Temp = False
             Else
                 Temp = True
