@@ -239,9 +239,9 @@ Module Mod_StatikM13_Ausgabe
             If t = 4 Then
                 'spitze mit individueller Einrueckung
                 lx = lx + CurVar.ScherVerbindung.Connection.VM.VMSpitze.L_ef * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI)
-                n_End = Math.Floor(t / 8 * CurVar.Eingabe.L_Sys - lx) / (n_Reihen * (t * e_0))
+                n_End = Math.Floor((t / 8 * CurVar.Eingabe.L_Sys - lx) / (n_Reihen * (t * e_0)))
             Else
-                n_End = Math.Ceiling(t / 8 * CurVar.Eingabe.L_Sys - lx) / (n_Reihen * (t * e_0))
+                n_End = Math.Ceiling((t / 8 * CurVar.Eingabe.L_Sys - lx) / (n_Reihen * (t * e_0)))
                 If t = 1 Then
                     ' The first segment gets one more group, for the screw that sits at lx_Start
                     ' itself.
@@ -266,14 +266,14 @@ Module Mod_StatikM13_Ausgabe
             ' span, after the start distance and the screw length projected by the screw angle.
             ' With L_Sys = 400, lx_Start = 10, a 90° angle, n90 = 1 and eVM = 5, this gives 1 +
             ' 190 / 5 = 39, which is 78 in total.
-            n_Gesamt_neu = CurVar.n90 * (1 + CInt(Math.Floor(CurVar.Eingabe.L_Sys / 2 - (lx_Start + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM)))
+            n_Gesamt_neu = CurVar.n90 * (1 + CInt(Math.Floor((CurVar.Eingabe.L_Sys / 2 - (lx_Start + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM))))
             OutputVariables.Add("nVM_Stk", (n_Gesamt_neu * 2).ToString("0"))
             OutputVariables.Add("Staffelung", "FALSE")
         End If
 
         ' This is the same formula as the fallback, computed whatever passt is, so nVM_StkConst is
         ' always present next to the staggered count.
-        Dim nVM_Const As Integer = CurVar.n90 * (1 + CInt(Math.Floor(CurVar.Eingabe.L_Sys / 2 - (lx_Start + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM)))
+        Dim nVM_Const As Integer = CurVar.n90 * (1 + CInt(Math.Floor((CurVar.Eingabe.L_Sys / 2 - (lx_Start + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM))))
         OutputVariables.Add("nVM_StkConst", (2 * nVM_Const).ToString("0"))
 
         'Info zu den Beanspruchungen, Festigkeiten, Auslastungsgraden

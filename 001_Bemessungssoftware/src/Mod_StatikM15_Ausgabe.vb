@@ -246,12 +246,11 @@ Module Mod_StatikM15_Ausgabe
                     ' In the last zone, the tip length projected by cos(alpha) is added to x
                     ' first. Floor keeps the count inside half the span.
                     x = x + CurVar.QuerschnittsWerte_t0.TQS(0).VM.VM_ParaM03.VMSpitze.L_ef * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI)
-                    ' Floor or Ceiling acts only on the remaining distance. The quotient is then
-                    ' rounded to nearest when stored as Integer. Example: L_Sys 500, x 5, spacing
-                    ' 12 gives ceiling(62.5 - 5) / 12 = 4.83, stored as 5.
-                    Staffander_Present = Math.Floor(VM_Index / 8 * CurVar.Eingabe.L_Sys - x) / vm_abstand
+                    ' Floor or Ceiling acts on the number of spacings. Example: L_Sys 500, x 5,
+                    ' spacing 12 gives (62.5 - 5) / 12 = 4.79, Floor 4 and Ceiling 5.
+                    Staffander_Present = Math.Floor((VM_Index / 8 * CurVar.Eingabe.L_Sys - x) / vm_abstand)
                 Else
-                    Staffander_Present = Math.Ceiling(VM_Index / 8 * CurVar.Eingabe.L_Sys - x) / vm_abstand
+                    Staffander_Present = Math.Ceiling((VM_Index / 8 * CurVar.Eingabe.L_Sys - x) / vm_abstand)
 
                     If VM_Index = 1 Then
                         ' The first zone counts one screw more than its number of spacings.
@@ -276,13 +275,13 @@ Module Mod_StatikM15_Ausgabe
                 ' cos(alpha)) / (n90 · eVM))). Example: L_Sys 500, start 5, alpha 90, n90 1, eVM
                 ' 10 gives 1 + 24 = 25, printed as 50. Any value summed in the loop is replaced
                 ' here.
-                Staffander_Total = CurVar.n90 * (1 + CInt(Math.Floor(CurVar.Eingabe.L_Sys / 2 - (VmAusgangsposition + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM)))
+                Staffander_Total = CurVar.n90 * (1 + CInt(Math.Floor((CurVar.Eingabe.L_Sys / 2 - (VmAusgangsposition + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM))))
                 OutputVariables.Add("nVM_Stk", (2 * Staffander_Total).ToString("0"))
                 OutputVariables.Add("Staffelung", "FALSE")
             End If
             ' The constant-spacing count is always written, so the report can show it next to the
             ' staggered count.
-            Dim CT As Integer = CurVar.n90 * (1 + CInt(Math.Floor(CurVar.Eingabe.L_Sys / 2 - (VmAusgangsposition + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM)))
+            Dim CT As Integer = CurVar.n90 * (1 + CInt(Math.Floor((CurVar.Eingabe.L_Sys / 2 - (VmAusgangsposition + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM))))
             OutputVariables.Add("nVM_StkConst", (2 * CT).ToString("0"))
 
             ' Example: L_Sys 450 is printed as "4.50".
