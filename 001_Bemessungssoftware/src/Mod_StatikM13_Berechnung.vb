@@ -195,16 +195,17 @@ Module Mod_StatikM13_Berechnung
                 M13.Spannungen_t0(tQs).Vd = StdGrp.SG.Q_Stab
                 M13.Spannungen_t0(tQs).k_mod_V = StdGrp.k_mod
                 M13.Spannungen_t0(tQs).LF_Kombi_V = StdGrp.Kombination
-                ' No axial force is applied, so k_mod for it is 1.
+                ' No axial force is applied; the parts' axial stresses come from Md, so they take
+                ' k_mod of the moment.
                 M13.Spannungen_t0(tQs).Nd = 0
-                M13.Spannungen_t0(tQs).k_mod_n = 1
+                M13.Spannungen_t0(tQs).k_mod_n = M13.Spannungen_t0(tQs).k_mod_M
                 If CurCalModul.Key = "Modul15" Then
                     StdGrp = get_ExtremalSchnittgroessen(0, "Q"c, 1, 5, 0, UBound(LastfallKombination), 1, 1, 0, AnzIntervalle, kModTemp)
                     M13.Spannungen_tX(tQs).Vd = StdGrp.SG.Q_Stab
                     M13.Spannungen_tX(tQs).k_mod_V = StdGrp.k_mod
                     M13.Spannungen_tX(tQs).LF_Kombi_V = StdGrp.Kombination
                     M13.Spannungen_tX(tQs).Nd = 0
-                    M13.Spannungen_tX(tQs).k_mod_n = 1
+                    M13.Spannungen_tX(tQs).k_mod_n = M13.Spannungen_tX(tQs).k_mod_M
                 End If
             End If
         Next tQs
