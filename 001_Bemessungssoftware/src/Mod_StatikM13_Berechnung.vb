@@ -599,7 +599,7 @@ Module Mod_StatikM13_Berechnung
                                             Math.Min(0.2 * M13.Eingabe.L_Sys, delta_b))
                 M13.b_eff = Math.Min(M13.b_eff, b_gesamt)
                 ' The slab width is replaced by b_eff before the section values are computed.
-                ' b_gesamt keeps the full width.
+                ' b_gesamt keeps the full width, which the slab gets back after the loop.
                 M13.QuerschnittsWerte_t0.TQS(0).QGeo.b = M13.b_eff
                 M13.QuerschnittsWerte_tX.TQS(0).QGeo.b = M13.b_eff
 
@@ -646,10 +646,8 @@ Module Mod_StatikM13_Berechnung
         get_QuerschnittsParameterVerbundquerschnitt(M13.QuerschnittsWerte_t0)
         If CurCalModul.Key = "Modul15" Then
             get_QuerschnittsParameterVerbundquerschnitt(M13.QuerschnittsWerte_tX)
-            If tQs = 0 Then
-                M13.QuerschnittsWerte_t0.TQS(0).QGeo.b = b_gesamt
-                M13.QuerschnittsWerte_tX.TQS(0).QGeo.b = b_gesamt
-            End If
+            M13.QuerschnittsWerte_t0.TQS(0).QGeo.b = b_gesamt
+            M13.QuerschnittsWerte_tX.TQS(0).QGeo.b = b_gesamt
         End If
 
     End Sub
