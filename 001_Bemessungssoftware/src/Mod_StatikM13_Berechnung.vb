@@ -466,8 +466,9 @@ Module Mod_StatikM13_Berechnung
                     End If
 
                     ' The g terms give the growth of the permanent-load deflection from t0 to tX
-                    ' stiffness. q1 adds its short-term share at t0 stiffness.
-                    M13.Verformungen.w_charakt_2 = 0.013020833333333334 * Math.Pow(M13.Eingabe.L_Sys, 4) * (M13.Eingabe.g / M13.QuerschnittsWerte_tX.EI_ef_GTK + M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK + EinzelLastfall(2).PSI_2 * (M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK - M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK) - M13.Eingabe.g / M13.QuerschnittsWerte_t0.EI_ef_GTK)
+                    ' stiffness. q1 adds its short-term share at t0 stiffness, and its
+                    ' quasi-permanent part PSI_2 * q1 grows the same way as g.
+                    M13.Verformungen.w_charakt_2 = 0.013020833333333334 * Math.Pow(M13.Eingabe.L_Sys, 4) * (M13.Eingabe.g / M13.QuerschnittsWerte_tX.EI_ef_GTK + M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK + EinzelLastfall(2).PSI_2 * (M13.Eingabe.q1 / M13.QuerschnittsWerte_tX.EI_ef_GTK - M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK) - M13.Eingabe.g / M13.QuerschnittsWerte_t0.EI_ef_GTK)
                     If M13.Verformungen.w_charakt_2 > (M13.Eingabe.L_Sys / 200) Then
                         check_VerbindungsmittelOkayM13 = False
                     End If
