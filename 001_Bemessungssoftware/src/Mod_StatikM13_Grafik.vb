@@ -183,8 +183,8 @@ Module Mod_StatikM13_Grafik
             e1cDav = 5 * tiefe
             e1tDav = h(0) / 2
 
-            ' Only height and width chains. The higher indices are written only when SelSr is set.
-            ReDim BemKetten(0 To 2 * (GesamtB + 1) - 1)
+            ' Height and width chains, and the last entry for the joint chain tS.
+            ReDim BemKetten(0 To 2 * (GesamtB + 1))
         End If
 
 
