@@ -296,8 +296,9 @@ Module Mod_StatikM15_Ausgabe
             .Add("gLast", (CurVar.Eingabe.g * 100).ToString("0.00"))
             .Add("p1Last", (CurVar.Eingabe.q1 * 100).ToString("0.00"))
             .Add("p2Last", (CurVar.Eingabe.q2 * 100).ToString("0.00"))
-            ' Design load = 1.35 · g + 1.5 · q1, e.g. g 2 and q1 3 give "7.20".
-            .Add("qLast", (1.35 * CurVar.Eingabe.g + 1.5 * CurVar.Eingabe.q1).ToString("0.00"))
+            ' Design load = 1.35 · g + 1.5 · q1, scaled by 100 like gLast, e.g. g 0.02 and q1 0.03
+            ' give "7.20".
+            .Add("qLast", (100 * (1.35 * CurVar.Eingabe.g + 1.5 * CurVar.Eingabe.q1)).ToString("0.00"))
 
             ' EinzelLastfall must have index 2. LED_2 is written only when index 3 exists, so the
             ' report has to allow for it being absent.
@@ -381,12 +382,12 @@ Module Mod_StatikM15_Ausgabe
             If CurVar.Spannungen_t0(1).NUE_VM > CurVar.Spannungen_tX(1).NUE_VM Then
                 'stat. Bestimmtheit  t0
                 maxF_ld = CurVar.Spannungen_t0(1).F_VM
-                R_hord = CurVar.Spannungen_t0(1).F_VM
+                R_hord = CurVar.QuerschnittsWerte_t0.TQS(1).VM.R_horVMd.ToString("0.00")
                 NUE_VM = CurVar.Spannungen_t0(1).NUE_VM
             Else
                 'tX
                 maxF_ld = CurVar.Spannungen_tX(1).F_VM
-                R_hord = CurVar.Spannungen_tX(1).F_VM
+                R_hord = CurVar.QuerschnittsWerte_tX.TQS(1).VM.R_horVMd.ToString("0.00")
                 NUE_VM = CurVar.Spannungen_tX(1).NUE_VM
             End If
 
