@@ -435,8 +435,9 @@ Partial Public Class frm_Modul13
                 txt_sSrVar.Text = CurButt.Name
             End If
             Call RadioButtonCheckedChanced(CurButt)
-            ' Any choice other than opt21C disables txt_sSr.
+            ' opt21C opens txt_sSr for the given depth. Any other choice disables it.
             If opt21C.Checked Then
+                txt_sSr.Enabled = True
             Else
                 txt_sSr.Enabled = False
             End If

@@ -497,11 +497,9 @@ Partial Public Class frm_Modul13_SOLLAVO
                 txt_sSrVar.Text = CurOpt.Name
             End If
             RadioButtonCheckedChanced(CurOpt)
-            ' Only opt21C keeps the stored name and the depth box; any other choice clears the
-            ' name and locks txt_sSr.
+            ' Only opt21C keeps the depth box; any other choice locks txt_sSr.
             If Me.opt21C.Checked Then
             Else
-                txt_sSrVar.Text = ""
                 'Textbox sperren
                 txt_sSr.Enabled = False
             End If

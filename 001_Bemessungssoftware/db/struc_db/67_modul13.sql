@@ -6,8 +6,8 @@
 -- input panel P01..P04. Bauteil 1 (txt_bT1/hT1) is the beam, Bauteil 2 (txt_bT2/hT2) the layer on top;
 -- lengths in cm, span in m, loads in kN/m (the form turns them into cm and kN/cm), angle in degrees;
 -- Mat/FKL hold the list index of their combo box (Modul13-1/-2: 0 softwood, 1 glulam; C24 is the sixth
--- softwood class), the option boxes the name of the checked option. txt_sSr (setting depth) stays locked
--- by the form, so the variant "given depth" is hidden; txt_gRest is read by nothing and hidden. The design
+-- softwood class), the option boxes the name of the checked option. txt_sSr (setting depth) is opened by
+-- the form only for the variant "given depth" (opt21C); txt_gRest is read by nothing and hidden. The design
 -- bases "given internal forces" and "capacity of the section" (opt31B/C) are hidden: the check builds its
 -- load cases only for the uniform load (without them it throws) and drops the given forces. An empty or
 -- zero start spacing e lets the check start at L/4.
@@ -61,9 +61,9 @@ INSERT INTO Tab_Labels_Modul13 (ControlName, TextIndex, Visible, Size, Bold) VAL
   ('lab_t13head', 'M13-L-11', 1, 8, 0), ('lab_t13symbol', 'M13-L-b', 1, 8.25, 0), ('lab_t13index', 'M13-L-2', 1, 8.25, 0), ('lab_t13unit', 'M13-L-cm', 1, 8.25, 0),
   ('lab_t14head', 'M13-L-12', 1, 8, 0), ('lab_t14symbol', 'M13-L-h', 1, 8.25, 0), ('lab_t14index', 'M13-L-2', 1, 8.25, 0), ('lab_t14unit', 'M13-L-cm', 1, 8.25, 0),
   ('lab_t15head', 'M13-L-13', 1, 8, 0), ('lab_t15symbol', 'M13-L-t', 1, 8.25, 0), ('lab_t15index', 'M13-L-S', 1, 8.25, 0), ('lab_t15unit', 'M13-L-cm', 1, 8.25, 0),
-  ('grp21', 'M13-L-14', 1, 9, 1), ('opt21A', 'M13-L-15', 1, 8.25, 0), ('opt21B', 'M13-L-16', 1, 8.25, 0), ('opt21C', 'M13-L-17', 0, 8.25, 0),
-  ('lab_t21head', 'M13-L-18', 0, 8, 0), ('lab_t21symbol', 'M13-L-s', 0, 8.25, 0), ('lab_t21index', 'M13-L-Sr', 0, 8.25, 0), ('lab_t21unit', 'M13-L-cm', 0, 8.25, 0),
-  ('txt_sSr', 'M13-L-leer', 0, 8.25, 0),
+  ('grp21', 'M13-L-14', 1, 9, 1), ('opt21A', 'M13-L-15', 1, 8.25, 0), ('opt21B', 'M13-L-16', 1, 8.25, 0), ('opt21C', 'M13-L-17', 1, 8.25, 0),
+  ('lab_t21head', 'M13-L-18', 1, 8, 0), ('lab_t21symbol', 'M13-L-s', 1, 8.25, 0), ('lab_t21index', 'M13-L-Sr', 1, 8.25, 0), ('lab_t21unit', 'M13-L-cm', 1, 8.25, 0),
+  ('txt_sSr', 'M13-L-leer', 1, 8.25, 0),
   ('grp22', 'M13-L-19', 1, 9, 1), ('opt22A', 'M13-L-20', 1, 8.25, 0), ('opt22B', 'M13-L-21', 1, 8.25, 0), ('opt22C', 'M13-L-22', 1, 8.25, 0),
   ('lab_t22head', 'M13-L-23', 1, 8, 0), ('lab_t22symbol', 'M13-L-alfa', 1, 8.25, 0), ('lab_t22index', 'M13-L-Sr', 1, 8.25, 0), ('lab_t22unit', 'M13-L-grad', 1, 8.25, 0),
   ('grp23', 'M13-L-24', 1, 9, 1), ('opt23A', 'M13-L-25', 1, 8.25, 0), ('opt23B', 'M13-L-26', 1, 8.25, 0),
