@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Bemessungssoftware
 
 ' Job Modul13 from its form with the module's rows, shown as a window of its own. A new position takes the
@@ -41,6 +42,54 @@ Public Class Modul13Tests
         Assert.Equal(3, Form.txt_LSys.ErrorNr)
         Assert.False(Form.btn_P04.Enabled)
         Form.Close()
+    End Sub
+
+    ' The rules of Modul13 and of Modul15, which the TORDETRO edition runs through the same routines (no form
+    ' of its own here: the Modul13 position is handed on to them). Without a screw the drawing keeps the
+    ' width of the beam (txt_bT1) beside the joint chain. Given depth 3 cm: the VG 8 x 240 sits 12 / sin 45°
+    ' - 3 = 13,97 cm in the layer and 10,03 cm in the beam; 2 rows at 6,25 cm. Constant spacing per half:
+    ' 2 · (1 + floor((225 - 11,31 - 24 · cos 45°) / 12,5)) = 2 · 16, 64 in all. The axial stresses take k_mod
+    ' 0,8 of the moment: 0,335 / (0,8 · 2,1 / 1,3) = 0,26 in the layer, 0,201 / (0,8 · 1,4 / 1,3) = 0,23
+    ' in the beam. Modul15: concrete slab 200/10 on a web 20/20, L = 5 m, g = 2 and q = 3 kN/m, PSI_2 0,3,
+    ' the screw as its VM_ID 648 (none in the sample catalogue): b_eff = 20 + 2 · 68 = 156 every time,
+    ' R_d = 56 · 19 / 100 · 0,8 / 1,3 = 6,55 kN, q_d = 1,35 · 2 + 1,5 · 3 = 7,20 kN/m; with EI_t0 = 1,057 and
+    ' EI_tX = 0,526 · 10^8 kNcm² w_2 = 5/384 · 500^4 · (0,02 (1/EI_tX - 1/EI_t0) + 0,03 / EI_t0 + 0,3 · 0,03
+    ' (1/EI_tX - 1/EI_t0)) = 0,46 cm.
+    ' Spacing 10 cm, one row: constant 1 + floor((250 - 7 - 16,97) / 10) = 23, 46 in all; staggered zones at
+    ' 12, 12, 18 and 24 cm: ceil(60,5 / 18) = 4 groups in the third, floor(37,56 / 24) = 1 in the last.
+    <Fact>
+    Public Sub RegelnModul13Und15()
+        Dim Form = ModulOeffnen(Of frm_Modul13)("Modul13")
+        set_MyTextBoxeOnDefault()
+        Form.PicSystemImage.Refresh()
+        Assert.Contains(BemKetten, Function(b) b.NameOfTextBox = "txt_bT1")
+
+        Form.btn_P02.PerformClick()
+        Form.opt21C.PerformClick()
+        Assert.True(Form.opt21C.Visible And Form.txt_sSr.Enabled)
+        Form.txt_sSr.Text = "3"
+        Form.btn_P04.PerformClick()
+        Dim Index = Array.FindIndex(SrListe, Function(s) s.ArtNr = "VG-08240")
+        Form.Tree_VM.SelectedNode = SrListe(Index).VM_Node
+        Form.btn_P05.PerformClick()
+        Assert.Equal({"14.0", "10.0", "64", "0.26", "0.23"}, {"l_effKopf", "l_effSpitze", "nVM_StkConst", "mue_N1", "mue_N2"}.Select(Function(k) OutputVariables(k)))
+
+        Dim M15 As StatikM13 = GetType(frm_Modul13).GetField("NachweisM13", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
+        Form.Close()
+        CurCalModul.Key = "Modul15"
+        With M15
+            .Eingabe.L_Sys = 500 : .Eingabe.g = 0.02 : .Eingabe.q1 = 0.03 : .QuerschnittsWerte_t0.L_ef = 500
+            .QuerschnittsWerte_t0.TQS(0).QGeo.b = 200 : .QuerschnittsWerte_t0.TQS(0).QGeo.h = 10 : .QuerschnittsWerte_t0.TQS(0).z0i = 25
+            .QuerschnittsWerte_t0.TQS(1).QGeo.b = 20
+            .QuerschnittsWerte_tX = .QuerschnittsWerte_t0
+            .QuerschnittsWerte_tX.TQS = .QuerschnittsWerte_t0.TQS.Clone()
+            ReDim .Spannungen_tX(1)
+        End With
+        EinzelLastfall(2).PSI_2 = 0.3
+        SrListe(Index).VM_ID = 648
+        set_OutputVariablesM15(M15, Index)
+        set_OutputVariablesM15(M15, Index)
+        Assert.Equal({"200.0", "1560.0", "6.55", "7.20", "0.46", "46", "4", "1"}, {"b1", "A1", "R_hord", "qLast", "w_Qinst_2", "nVM_StkConst", "nVM_Stk3", "nVM_Stk4"}.Select(Function(k) OutputVariables(k)))
     End Sub
 
 End Class
