@@ -195,16 +195,17 @@ Module Mod_StatikM13_Berechnung
                 M13.Spannungen_t0(tQs).Vd = StdGrp.SG.Q_Stab
                 M13.Spannungen_t0(tQs).k_mod_V = StdGrp.k_mod
                 M13.Spannungen_t0(tQs).LF_Kombi_V = StdGrp.Kombination
-                ' No axial force is applied, so k_mod for it is 1.
+                ' No axial force is applied; the parts' axial stresses come from Md, so they take
+                ' k_mod of the moment.
                 M13.Spannungen_t0(tQs).Nd = 0
-                M13.Spannungen_t0(tQs).k_mod_n = 1
+                M13.Spannungen_t0(tQs).k_mod_n = M13.Spannungen_t0(tQs).k_mod_M
                 If CurCalModul.Key = "Modul15" Then
                     StdGrp = get_ExtremalSchnittgroessen(0, "Q"c, 1, 5, 0, UBound(LastfallKombination), 1, 1, 0, AnzIntervalle, kModTemp)
                     M13.Spannungen_tX(tQs).Vd = StdGrp.SG.Q_Stab
                     M13.Spannungen_tX(tQs).k_mod_V = StdGrp.k_mod
                     M13.Spannungen_tX(tQs).LF_Kombi_V = StdGrp.Kombination
                     M13.Spannungen_tX(tQs).Nd = 0
-                    M13.Spannungen_tX(tQs).k_mod_n = 1
+                    M13.Spannungen_tX(tQs).k_mod_n = M13.Spannungen_tX(tQs).k_mod_M
                 End If
             End If
         Next tQs
@@ -465,8 +466,9 @@ Module Mod_StatikM13_Berechnung
                     End If
 
                     ' The g terms give the growth of the permanent-load deflection from t0 to tX
-                    ' stiffness. q1 adds its short-term share at t0 stiffness.
-                    M13.Verformungen.w_charakt_2 = 0.013020833333333334 * Math.Pow(M13.Eingabe.L_Sys, 4) * (M13.Eingabe.g / M13.QuerschnittsWerte_tX.EI_ef_GTK + M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK + EinzelLastfall(2).PSI_2 * (M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK - M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK) - M13.Eingabe.g / M13.QuerschnittsWerte_t0.EI_ef_GTK)
+                    ' stiffness. q1 adds its short-term share at t0 stiffness, and its
+                    ' quasi-permanent part PSI_2 * q1 grows the same way as g.
+                    M13.Verformungen.w_charakt_2 = 0.013020833333333334 * Math.Pow(M13.Eingabe.L_Sys, 4) * (M13.Eingabe.g / M13.QuerschnittsWerte_tX.EI_ef_GTK + M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK + EinzelLastfall(2).PSI_2 * (M13.Eingabe.q1 / M13.QuerschnittsWerte_tX.EI_ef_GTK - M13.Eingabe.q1 / M13.QuerschnittsWerte_t0.EI_ef_GTK) - M13.Eingabe.g / M13.QuerschnittsWerte_t0.EI_ef_GTK)
                     If M13.Verformungen.w_charakt_2 > (M13.Eingabe.L_Sys / 200) Then
                         check_VerbindungsmittelOkayM13 = False
                     End If
@@ -598,7 +600,7 @@ Module Mod_StatikM13_Berechnung
                                             Math.Min(0.2 * M13.Eingabe.L_Sys, delta_b))
                 M13.b_eff = Math.Min(M13.b_eff, b_gesamt)
                 ' The slab width is replaced by b_eff before the section values are computed.
-                ' b_gesamt keeps the full width.
+                ' b_gesamt keeps the full width, which the slab gets back after the loop.
                 M13.QuerschnittsWerte_t0.TQS(0).QGeo.b = M13.b_eff
                 M13.QuerschnittsWerte_tX.TQS(0).QGeo.b = M13.b_eff
 
@@ -645,10 +647,8 @@ Module Mod_StatikM13_Berechnung
         get_QuerschnittsParameterVerbundquerschnitt(M13.QuerschnittsWerte_t0)
         If CurCalModul.Key = "Modul15" Then
             get_QuerschnittsParameterVerbundquerschnitt(M13.QuerschnittsWerte_tX)
-            If tQs = 0 Then
-                M13.QuerschnittsWerte_t0.TQS(0).QGeo.b = b_gesamt
-                M13.QuerschnittsWerte_tX.TQS(0).QGeo.b = b_gesamt
-            End If
+            M13.QuerschnittsWerte_t0.TQS(0).QGeo.b = b_gesamt
+            M13.QuerschnittsWerte_tX.TQS(0).QGeo.b = b_gesamt
         End If
 
     End Sub

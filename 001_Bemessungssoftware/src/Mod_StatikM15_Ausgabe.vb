@@ -246,12 +246,11 @@ Module Mod_StatikM15_Ausgabe
                     ' In the last zone, the tip length projected by cos(alpha) is added to x
                     ' first. Floor keeps the count inside half the span.
                     x = x + CurVar.QuerschnittsWerte_t0.TQS(0).VM.VM_ParaM03.VMSpitze.L_ef * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI)
-                    ' Floor or Ceiling acts only on the remaining distance. The quotient is then
-                    ' rounded to nearest when stored as Integer. Example: L_Sys 500, x 5, spacing
-                    ' 12 gives ceiling(62.5 - 5) / 12 = 4.83, stored as 5.
-                    Staffander_Present = Math.Floor(VM_Index / 8 * CurVar.Eingabe.L_Sys - x) / vm_abstand
+                    ' Floor or Ceiling acts on the number of spacings. Example: L_Sys 500, x 5,
+                    ' spacing 12 gives (62.5 - 5) / 12 = 4.79, Floor 4 and Ceiling 5.
+                    Staffander_Present = Math.Floor((VM_Index / 8 * CurVar.Eingabe.L_Sys - x) / vm_abstand)
                 Else
-                    Staffander_Present = Math.Ceiling(VM_Index / 8 * CurVar.Eingabe.L_Sys - x) / vm_abstand
+                    Staffander_Present = Math.Ceiling((VM_Index / 8 * CurVar.Eingabe.L_Sys - x) / vm_abstand)
 
                     If VM_Index = 1 Then
                         ' The first zone counts one screw more than its number of spacings.
@@ -276,13 +275,13 @@ Module Mod_StatikM15_Ausgabe
                 ' cos(alpha)) / (n90 · eVM))). Example: L_Sys 500, start 5, alpha 90, n90 1, eVM
                 ' 10 gives 1 + 24 = 25, printed as 50. Any value summed in the loop is replaced
                 ' here.
-                Staffander_Total = CurVar.n90 * (1 + CInt(Math.Floor(CurVar.Eingabe.L_Sys / 2 - (VmAusgangsposition + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM)))
+                Staffander_Total = CurVar.n90 * (1 + CInt(Math.Floor((CurVar.Eingabe.L_Sys / 2 - (VmAusgangsposition + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM))))
                 OutputVariables.Add("nVM_Stk", (2 * Staffander_Total).ToString("0"))
                 OutputVariables.Add("Staffelung", "FALSE")
             End If
             ' The constant-spacing count is always written, so the report can show it next to the
             ' staggered count.
-            Dim CT As Integer = CurVar.n90 * (1 + CInt(Math.Floor(CurVar.Eingabe.L_Sys / 2 - (VmAusgangsposition + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM)))
+            Dim CT As Integer = CurVar.n90 * (1 + CInt(Math.Floor((CurVar.Eingabe.L_Sys / 2 - (VmAusgangsposition + SrListe(SchraubenIndex).l_s * Math.Cos(CurVar.Eingabe.Var_AlfaVM / 180 * Math.PI))) / (CurVar.n90 * CurVar.QuerschnittsWerte_t0.TQS(0).VM.eVM))))
             OutputVariables.Add("nVM_StkConst", (2 * CT).ToString("0"))
 
             ' Example: L_Sys 450 is printed as "4.50".
@@ -297,8 +296,9 @@ Module Mod_StatikM15_Ausgabe
             .Add("gLast", (CurVar.Eingabe.g * 100).ToString("0.00"))
             .Add("p1Last", (CurVar.Eingabe.q1 * 100).ToString("0.00"))
             .Add("p2Last", (CurVar.Eingabe.q2 * 100).ToString("0.00"))
-            ' Design load = 1.35 · g + 1.5 · q1, e.g. g 2 and q1 3 give "7.20".
-            .Add("qLast", (1.35 * CurVar.Eingabe.g + 1.5 * CurVar.Eingabe.q1).ToString("0.00"))
+            ' Design load = 1.35 · g + 1.5 · q1, scaled by 100 like gLast, e.g. g 0.02 and q1 0.03
+            ' give "7.20".
+            .Add("qLast", (100 * (1.35 * CurVar.Eingabe.g + 1.5 * CurVar.Eingabe.q1)).ToString("0.00"))
 
             ' EinzelLastfall must have index 2. LED_2 is written only when index 3 exists, so the
             ' report has to allow for it being absent.
@@ -382,12 +382,12 @@ Module Mod_StatikM15_Ausgabe
             If CurVar.Spannungen_t0(1).NUE_VM > CurVar.Spannungen_tX(1).NUE_VM Then
                 'stat. Bestimmtheit  t0
                 maxF_ld = CurVar.Spannungen_t0(1).F_VM
-                R_hord = CurVar.Spannungen_t0(1).F_VM
+                R_hord = CurVar.QuerschnittsWerte_t0.TQS(1).VM.R_horVMd.ToString("0.00")
                 NUE_VM = CurVar.Spannungen_t0(1).NUE_VM
             Else
                 'tX
                 maxF_ld = CurVar.Spannungen_tX(1).F_VM
-                R_hord = CurVar.Spannungen_tX(1).F_VM
+                R_hord = CurVar.QuerschnittsWerte_tX.TQS(1).VM.R_horVMd.ToString("0.00")
                 NUE_VM = CurVar.Spannungen_tX(1).NUE_VM
             End If
 
