@@ -89,8 +89,8 @@ Module Mod_Statik_StandardQuerschnittswerte
                                 B = CurVM.d_1 / Math.Cos(ALFA_VM_Grad / 180 * Math.PI)
                             End If
 
-                            y_dueb = z_S * B * H / (Querschnitt.A_n - B * H)
-                            z_dueb = y_S * B * H / (Querschnitt.A_n - B * H)
+                            y_dueb = z_S * B * H / (Querschnitt.A - B * H)
+                            z_dueb = y_S * B * H / (Querschnitt.A - B * H)
                             Querschnitt.A_n = Querschnitt.A - B * H
                             Querschnitt.Iy_n = Querschnitt.Iy + Querschnitt.A * y_dueb ^ 2 - (B * H ^ 3 / 12 + B * H * (z_S + y_dueb) ^ 2)
                             Querschnitt.Iz_n = Querschnitt.Iz + Querschnitt.A * z_dueb ^ 2 - (B ^ 3 * H / 12 + B * H * (y_S + z_dueb) ^ 2)
