@@ -163,7 +163,7 @@ Module Mod_StatikM14_Ausgabe
             .Add("f_md" & i, (CurVar.Ergebnisse.SG_2.k_mod_M * CurVar.Para.Holz2.MatProp.charWerte.f_mk / 1.3).ToString("0.00"))
             .Add("f_cd" & i, (k_mod_q * CurVar.Para.Holz2.MatProp.charWerte.f_c0k / 1.3).ToString("0.00"))
             .Add("f_td" & i, (k_mod_q * CurVar.Para.Holz2.MatProp.charWerte.f_t0k / 1.3).ToString("0.00"))
-            .Add("f_vd" & i, (CurVar.Ergebnisse.SG_1.k_mod_Q * CurVar.Para.Holz2.MatProp.charWerte.f_vk / 1.3).ToString("0.00"))
+            .Add("f_vd" & i, (CurVar.Ergebnisse.SG_2.k_mod_Q * CurVar.Para.Holz2.MatProp.charWerte.f_vk / 1.3).ToString("0.00"))
             .Add("f_h1d" & i, (CurVar.Ergebnisse.k_mod2_q * CurVar.Para.Holz2.MatProp.Lockleibung.f_hALFAk / 1.3).ToString("0.00"))
             .Add("kmod" & i, k_mod_q.ToString("0.00"))
             .Add("kmodM" & i, CurVar.Ergebnisse.SG_2.k_mod_M.ToString("0.00"))
@@ -180,7 +180,7 @@ Module Mod_StatikM14_Ausgabe
 
             .Add("mue_M" & i, (CurVar.Ergebnisse.SIG_2.SigBy / (CurVar.Ergebnisse.SG_2.k_mod_M * CurVar.Para.Holz2.MatProp.charWerte.f_mk / 1.3)).ToString("0.00"))
             .Add("Tau_V" & i, CurVar.Ergebnisse.SIG_2.TauZ.ToString("0.00"))
-            .Add("mue_V" & i, (CurVar.Ergebnisse.SIG_2.TauZ / (CurVar.Ergebnisse.SG_1.k_mod_Q * CurVar.Para.Holz2.MatProp.charWerte.f_vk / 1.3)).ToString("0.00"))
+            .Add("mue_V" & i, (CurVar.Ergebnisse.SIG_2.TauZ / (CurVar.Ergebnisse.SG_2.k_mod_Q * CurVar.Para.Holz2.MatProp.charWerte.f_vk / 1.3)).ToString("0.00"))
 
             'Beam 1&2 etc. General
             .Add("LSys", (CurVar.Eingabe.LSys / 100.0F).ToString("0.00"))

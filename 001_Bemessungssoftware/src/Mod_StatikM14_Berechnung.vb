@@ -227,7 +227,7 @@ Module Mod_StatikM14_Berechnung
 
         'Schnittkraefte ermitteln 
         get_LastfallKombinationen()
-        ' With steel, kMod = 1, so both members get the same governing forces.
+        ' With steel, the reinforcement takes kMod = 1; the beam Holz2 below always takes its own.
         For i = 1 To 5
             If M14.Eingabe.VerstaerkungHolz Then
                 kMod(i) = get_kMod(M14.Para.Holz1.MatProp.Material.Index, M14.Eingabe.Nutzung.NKL, i)
@@ -252,11 +252,7 @@ Module Mod_StatikM14_Berechnung
         M14.Ergebnisse.SG_1.Kombi_V = MaxSG.Kombination
 
         For i = 1 To 5
-            If M14.Eingabe.VerstaerkungHolz Then
-                kMod(i) = get_kMod(M14.Para.Holz2.MatProp.Material.Index, M14.Eingabe.Nutzung.NKL, i)
-            Else
-                kMod(i) = 1
-            End If
+            kMod(i) = get_kMod(M14.Para.Holz2.MatProp.Material.Index, M14.Eingabe.Nutzung.NKL, i)
         Next
         MaxSG = get_ExtremalSchnittgroessen(0, "M"c, 1, 5, 0, UBound(LastfallKombination) _
         , 1, 1, 0, AnzIntervalle, kMod)
