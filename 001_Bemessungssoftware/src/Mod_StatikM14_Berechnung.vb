@@ -349,13 +349,13 @@ Module Mod_StatikM14_Berechnung
         If M14.Eingabe.RichtungVH Then
             'i_rand ist Überstand auf Seite Verstärkungsholz, lEnde_Holz ist Abstand des Auflagerrandes auf Hauptholz
             If M14.Eingabe.VerstaerkungHolz Then
-                i_rand2 = M14.Para.Holz1.Querschnittswerte.b / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
+                i_rand2 = M14.Para.Holz1.t / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
             Else
                 i_rand2 = M14.Para.Stahl.t / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
             End If
             lEnde_Holz2 = CurVM.l_s - i_rand2
         Else
-            lEnde_Holz2 = M14.Para.Holz2.Querschnittswerte.b / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
+            lEnde_Holz2 = M14.Para.Holz2.t / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
             i_rand2 = CurVM.l_s - lEnde_Holz2
         End If
 
@@ -370,8 +370,6 @@ Module Mod_StatikM14_Berechnung
         'Biegenachweis
         If M14.Eingabe.aVerstaerkung = 0 Then
             If M14.Eingabe.VerstaerkungHolz Then
-                ' The overhang above read b before this reset. From the second call on it
-                ' therefore sees t.
                 M14.Para.Holz1.Querschnittswerte.b = M14.Para.Holz1.t
                 M14.Para.Holz1.Querschnittswerte.h = M14.Para.Holz1.h
                 get_StandardQuerschnittsParameter(M14.Para.Holz1.Querschnittswerte)
