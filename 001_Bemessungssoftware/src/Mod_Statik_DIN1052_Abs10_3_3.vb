@@ -65,9 +65,8 @@ Module Mod_Statik_DIN1052_Abs10_3_3
         End If
         Para.nueVz = g_M / Schnittkraefte.k_mod_Q * Abs(Spannungen.TauZ) / CharWerte.f_vk
         Para.nueVy = g_M / Schnittkraefte.k_mod_Q * Abs(Spannungen.TauY) / CharWerte.f_vk
-        ' Squared stresses over f_vk squared, e.g. ratios 0.6 and 0.8 give 0.36 + 0.64 = 1.0
-        ' before the factor g_M/k_mod_Q.
-        Para.nueV = g_M / Schnittkraefte.k_mod_Q * (Spannungen.TauZ ^ 2 + Spannungen.TauY ^ 2) / (CharWerte.f_vk ^ 2)
+        ' The squared ratios of both shear directions, e.g. 0.6 and 0.8 give 0.36 + 0.64 = 1.0.
+        Para.nueV = Para.nueVz ^ 2 + Para.nueVy ^ 2
         ' The largest of the five utilisation ratios decides the check.
         Return AllgemeineRoutinenClass.Max(Para.nueMy, Para.nueMz, Para.nueVz, Para.nueVy, Para.nueV)
     End Function
