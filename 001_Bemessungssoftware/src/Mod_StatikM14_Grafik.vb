@@ -128,17 +128,17 @@ Module Mod_StatikM14_Grafik
             ' 14 take the stagger and repetition.
             ReDim BemKetten(7 + M14.Eingabe.nBauteile + M14.Eingabe.nVM + 1 + (M14.Eingabe.nVM - 1) + 1)
 
-            ' Any VM_Typ not listed leaves d_sr and e_sr at 0. d_sr is replaced below, and e_sr is
+            ' Any VM_ID not listed leaves d_sr and e_sr at 0. d_sr is replaced below, and e_sr is
             ' raised by the Max below.
             If M14.Eingabe.ALFA_Sr_GRAD = 90 Then
-                Select Case Mod_VM_TreeVerwalten.SrListe(SrIndex).VM_Typ
-                    Case "472"
+                Select Case Mod_VM_TreeVerwalten.SrListe(SrIndex).VM_ID
+                    Case 472
                         d_sr = 10 * Mod_VM_TreeVerwalten.SrListe(SrIndex).d_1
                         e_sr = 5 * Mod_VM_TreeVerwalten.SrListe(SrIndex).d_1
-                    Case "514", "600", "670", "695"
+                    Case 514, 600, 670, 695
                         d_sr = 10 * Mod_VM_TreeVerwalten.SrListe(SrIndex).d_1
                         e_sr = 5 * Mod_VM_TreeVerwalten.SrListe(SrIndex).d_1
-                    Case "614"
+                    Case 614
                         d_sr = 7 * Mod_VM_TreeVerwalten.SrListe(SrIndex).d_1
                         e_sr = 3 * Mod_VM_TreeVerwalten.SrListe(SrIndex).d_1
                 End Select
