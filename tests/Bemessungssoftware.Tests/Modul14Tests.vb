@@ -51,4 +51,38 @@ Public Class Modul14Tests
         Form.Close()
     End Sub
 
+    ' Screws of d_1 > 0,8. Steel U 240 with g = 3 and q = 4 kN/m and a TG 10 x 100 at 90°: the beam keeps
+    ' its own k_mod 0,8, f_m,d = 0,8 · 2,4 / 1,3 = 1,48 and f_v,d = 0,8 · 0,2 / 1,3 = 0,12 kN/cm²; e = 48 cm
+    ' is drawn as 10 screws with the end distances raised to 10 d = 10 cm and spacings (450 - 20) / 9 =
+    ' 47,8 cm. The net section of the 10/24 beam with a 10 mm screw at 45° through the 8 cm plank: hole
+    ' length 24 - 8 / sin 45° = 12,69, 4,49 off the centroid, which moves by 4,49 · 12,69 / (240 - 12,69)
+    ' = 0,25: W_n = 911. Shear in both directions at 0,8 f_v,d each: 0,8² + 0,8² = 1,28.
+    <Fact>
+    Public Sub SchraubenUeber8mmStahlNettoquerschnittUndQuerkraft()
+        Dim Form = ModulOeffnen(Of frm_Modul14)("Modul14")
+        set_MyTextBoxeOnDefault()
+        Form.opt22B.PerformClick()
+        Form.dd_ProfilStahl.SelectedItem = "U 240"
+        Form.txt_g.Text = "3" : Form.txt_q.Text = "4"
+        Form.btn_P05.PerformClick()
+        Form.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "TG-10100").VM_Node
+        Form.btn_P06.PerformClick()
+        Assert.Equal(1.48.ToString("0.00"), OutputVariables("f_md2"))
+        Assert.Equal(0.12.ToString("0.00"), OutputVariables("f_vd2"))
+        Assert.Equal(48.ToString("0.0"), OutputVariables("eVM"))
+        Assert.Equal({10.ToString("0.0"), 47.8.ToString("0.0")}, {BemKetten(5).BemText, BemKetten(6).BemText})
+        Form.Close()
+
+        Dim Q As StatikParameterQuerschnitttswerte
+        Q.QuerschnittsID = 1 : Q.b = 10 : Q.h = 24
+        get_StandardQuerschnittsParameter(Q)
+        Dim l_ef = 24 - 8 / Math.Sin(Math.PI / 4)
+        get_NettoQuerschnittsParameter(Q, SrListe.Single(Function(s) s.ArtNr = "TG-10240"), 45, 0.5 * l_ef * Math.Cos(Math.PI / 4), 0.5 * l_ef * Math.Sin(Math.PI / 4), l_ef)
+        Assert.Equal(911, Q.minWy_n, 0)
+        ' τ = Q / 160 in both directions of a 10/24 section.
+        Dim SG As StatikParameterSchnittgroessen
+        SG.k_mod_M = 0.8 : SG.k_mod_Q = 0.8 : SG.Qz = 0.8F * 0.8F * 0.2F / 1.3F * 160 : SG.Qy = SG.Qz
+        Assert.Equal(1.28, StatikNachweis_DIN1052_BiegeKnicken(SG, Q, get_charFestigkeiten(5, 0), 1.3F, Nothing, Nothing), 2)
+    End Sub
+
 End Class
