@@ -227,7 +227,7 @@ Module Mod_StatikM14_Berechnung
 
         'Schnittkraefte ermitteln 
         get_LastfallKombinationen()
-        ' With steel, kMod = 1, so both members get the same governing forces.
+        ' With steel, the reinforcement takes kMod = 1; the beam Holz2 below always takes its own.
         For i = 1 To 5
             If M14.Eingabe.VerstaerkungHolz Then
                 kMod(i) = get_kMod(M14.Para.Holz1.MatProp.Material.Index, M14.Eingabe.Nutzung.NKL, i)
@@ -252,11 +252,7 @@ Module Mod_StatikM14_Berechnung
         M14.Ergebnisse.SG_1.Kombi_V = MaxSG.Kombination
 
         For i = 1 To 5
-            If M14.Eingabe.VerstaerkungHolz Then
-                kMod(i) = get_kMod(M14.Para.Holz2.MatProp.Material.Index, M14.Eingabe.Nutzung.NKL, i)
-            Else
-                kMod(i) = 1
-            End If
+            kMod(i) = get_kMod(M14.Para.Holz2.MatProp.Material.Index, M14.Eingabe.Nutzung.NKL, i)
         Next
         MaxSG = get_ExtremalSchnittgroessen(0, "M"c, 1, 5, 0, UBound(LastfallKombination) _
         , 1, 1, 0, AnzIntervalle, kMod)
@@ -353,13 +349,13 @@ Module Mod_StatikM14_Berechnung
         If M14.Eingabe.RichtungVH Then
             'i_rand ist Überstand auf Seite Verstärkungsholz, lEnde_Holz ist Abstand des Auflagerrandes auf Hauptholz
             If M14.Eingabe.VerstaerkungHolz Then
-                i_rand2 = M14.Para.Holz1.Querschnittswerte.b / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
+                i_rand2 = M14.Para.Holz1.t / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
             Else
                 i_rand2 = M14.Para.Stahl.t / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
             End If
             lEnde_Holz2 = CurVM.l_s - i_rand2
         Else
-            lEnde_Holz2 = M14.Para.Holz2.Querschnittswerte.b / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
+            lEnde_Holz2 = M14.Para.Holz2.t / System.Math.Sin(M14.Eingabe.ALFA_Sr_RAD)
             i_rand2 = CurVM.l_s - lEnde_Holz2
         End If
 
@@ -374,8 +370,6 @@ Module Mod_StatikM14_Berechnung
         'Biegenachweis
         If M14.Eingabe.aVerstaerkung = 0 Then
             If M14.Eingabe.VerstaerkungHolz Then
-                ' The overhang above read b before this reset. From the second call on it
-                ' therefore sees t.
                 M14.Para.Holz1.Querschnittswerte.b = M14.Para.Holz1.t
                 M14.Para.Holz1.Querschnittswerte.h = M14.Para.Holz1.h
                 get_StandardQuerschnittsParameter(M14.Para.Holz1.Querschnittswerte)
