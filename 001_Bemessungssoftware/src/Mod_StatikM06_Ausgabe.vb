@@ -184,10 +184,10 @@ Module Mod_StatikM06_Ausgabe
                     ' The edge distance is the beam width across the angle minus the spacings,
                     ' split over both sides. For example, t = 16, Alfa_H = 90°, nGrp = 2 and a90 =
                     ' 5 give (16 − 3·5) / 2 = 0.5 with pairs. Without pairs, the same values give
-                    ' 16 − 5 = 11.
+                    ' (16 − 5) / 2 = 5.5.
                     a2c = ((CurVar.Eingabe.MatNt.t / Math.Sin(CurVar.Geo.Alfa_H) - (2 * CurVar.nGrp - 1) * CurVar.Geo.a90) / 2.0).ToString("0.0")
                 Else
-                    a2c = (CurVar.Eingabe.MatNt.t / Math.Sin(CurVar.Geo.Alfa_H) - (CurVar.nGrp - 1) * CurVar.Geo.a90).ToString("0.0")
+                    a2c = ((CurVar.Eingabe.MatNt.t / Math.Sin(CurVar.Geo.Alfa_H) - (CurVar.nGrp - 1) * CurVar.Geo.a90) / 2.0).ToString("0.0")
                 End If
             Else
                 a2c = CurVar.Geo.aNt.a2c.ToString("0.0")
