@@ -258,9 +258,8 @@ Module Mod_StatikM03_Ausgabe
             .Add("NKL", Right(CurVar.NKL_Text, 1))
             .Add("LED", CurVar.LED_Text)
 
-            ' Printed as stored, without the ·180/π conversion used for the KF_Winkel fields.
-            .Add("ALFA1", CStr(CurVar.Connection.ALFA_RAD.ToString("0.0")))
-            .Add("ALFA2", CStr(CurVar.Connection.ALFA_XY_RAD.ToString("0.0")))
+            .Add("ALFA1", CStr((CurVar.Connection.ALFA_RAD * 180 / Math.PI).ToString("0.0")))
+            .Add("ALFA2", CStr((CurVar.Connection.ALFA_XY_RAD * 180 / Math.PI).ToString("0.0")))
 
             .Add("k_mod_ges", CStr(CurVar.Connection.kModGes.ToString("0.00")))
 
