@@ -173,7 +173,7 @@ Module Mod_Statik_DIN1052_Abs12_8
             .VMSpitze.R_axk = .MainParas.f_1k * .MainParas.d_1 * .VMSpitze.L_ef
             .VMSpitze.R_axd = .MainParas.f_1k * .MainParas.d_1 * .VMSpitze.L_ef * .VMSpitze.k_mod / (1.3)
 
-            .MainParas.R_axk = System.Math.Min(.VMKopf.R_axk, .VMSpitze.R_axk)
+            .MainParas.R_axk = .VMSpitze.R_axk
             R_axd_Kopf = .VMSpitze.R_axd
 
             .VMKopf.R_axk = .VMSpitze.R_axk
@@ -576,8 +576,8 @@ Module Mod_Statik_DIN1052_Abs12_8
               get_R_ax_MELLENIA(VM_Spitze_TEMP, System.Math.Min(.VMKopf.L_ef - VM_Spitze_TEMP.k, 1150 * ((10 * VM_Spitze_TEMP.d_1 / .VMKopf.ROH_Mat) ^ 1.1)), .VMKopf.ParaWT.BETA_Grad, .VMKopf.k_mod, 1)
               .VMSchaft.R_cd = System.Math.Min(TempSr.R_axd, VM_Spitze_TEMP.R_axd)
 
-              get_R_ax_MELLENIA(.MainParas, System.Math.Min(.VMKopf.L_ef, System.Math.Min(.VMKopf.L_ef - .MainParas.k, 1150 * ((10 * .MainParas.d_1 / .VMKopf.ROH_Mat) ^ 1.1))), .VMKopf.ParaWT.BETA_Grad, .VMKopf.k_mod, 1)
-              .VMKopf.R_cd = .MainParas.R_axd
+              get_R_ax_MELLENIA(TempSr, System.Math.Min(.VMKopf.L_ef, System.Math.Min(.VMKopf.L_ef - .MainParas.k, 1150 * ((10 * .MainParas.d_1 / .VMKopf.ROH_Mat) ^ 1.1))), .VMKopf.ParaWT.BETA_Grad, .VMKopf.k_mod, 1)
+              .VMKopf.R_cd = TempSr.R_axd
               .VMKopf.R_axd = System.Math.Min(.VMKopf.R_td, .VMKopf.R_cd)
             Else
               .VMKopf.R_cd = 0
