@@ -873,7 +873,7 @@ Module Mod_Statik_DIN1052_AnhangG
             CurCon.BemWerte(10) = get_R_FormelV5Fuge2()
             CurCon.BemWerte(11) = get_R_FormelV6Fuge2()
 
-            TrWert_Dick05d = get_MinBemWert(CurCon.BemWerte, 7, 11)
+            TrWert_Dick05d = get_MinBemWert(CurCon.BemWerte, 6, 11)
 
             Call get_R_VMduennSaH_frei(CurCon.BemWerte)
             CurCon.BemWerte(3) = get_R_FormelV12Fuge1()
