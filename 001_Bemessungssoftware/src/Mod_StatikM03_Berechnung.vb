@@ -271,7 +271,7 @@ Module Mod_StatikM03_Berechnung
 					End Select
 
 					If M03.Connection.VerstaerkungVorh Or M03.Connection.ZwischenSchichtVorh Then
-						Select Case M03.Connection.Holz2.MatProp.Material.Index
+						Select Case M03.Connection.Verstaerkung.MatProp.Material.Index
 							Case 5, 7, 9, 11, 14, 20, 21, 22
 								M03.aVM_V = get_NagelAbstaendeDIN1052(M03.Connection.Verstaerkung.KF_Winkel, M03.Connection.Verstaerkung.MatProp.charWerte.ROH, M03.Connection.Verstaerkung.MatProp.Material.Index, M03.Connection.VM.MainParas.VM_Grp, M03.Connection.VM.MainParas.d_1, M03.Connection.VM.MainParas.d_k, M03.Connection.VM.Vorgebohrt, MitStahl)
 							Case Else
