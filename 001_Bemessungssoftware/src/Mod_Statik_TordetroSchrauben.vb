@@ -274,9 +274,7 @@ Module Mod_Statik_TordetroSchrauben
         ' n = 14 returns the final 0.0 entry, so from freeL 36 upward the result is 0.
         If n = 14 Then Return RdDruck(14)
         If n > 14 Then Return 0
-        ' The weight counts from freeL - 6 while n counts from freeL - 8. For freeL = 8 this gives
-        ' 4.19 - (4.19 - 3.09) / 2 · 2 = 3.09.
-        Return RdDruck(n) - (RdDruck(n) - RdDruck(n + 1)) / 2 * (freeL - 6 - n * 2)
+        Return RdDruck(n) - (RdDruck(n) - RdDruck(n + 1)) / 2 * (freeL - 8 - n * 2)
     End Function
     Public Function get_TORDETRO_VG_Randabstaende(ByVal AbstandVar As Single, ByVal dSr As Single, Optional ByVal AlfaK_GRAD As Single = 0, Optional ByVal Eindrehwinkel_GRAD As Single = 90) As PrivateVM_Abstaende
         ' a1, a1t and a2t stay 0. For example, dSr = 0.8 gives a1c = 4 here and 5.6 in the other
