@@ -65,7 +65,7 @@ Module Mod_Statik_SchraubenSOLLAVO
         Dim EtaS_H As Single
         Dim L_sbw As Single
 
-        If dSr = 6.5 Then
+        If dSr = 0.65F Then
             dk = 4
         Else
             dk = 5.4
