@@ -61,9 +61,9 @@ Module Mod_StatikM09_Ausgabe
                 ' The reported resistance is for all screws together, e.g. 2 screws × 5.00 gives
                 ' "10.00".
                 .Add("R_axd", (Bemessungssoftware.SrListe(SchraubenIndex).Anzahl * Bemessungssoftware.SrListe(SchraubenIndex).R_axd).ToString("0.00"))
-                ' d_1 and b are scaled by 10 for the screw label, so d_1 0.8 appears as "8.0".
+                ' d_1 and l_s are scaled by 10 for the screw label, so d_1 0.8 appears as "8.0".
                 .Add("Schraube", Bemessungssoftware.SrListe(SchraubenIndex).Anzahl.ToString("0") & "x" & Bemessungssoftware.SrListe(SchraubenIndex).VM_Typ & " " & _
-                                                    (Bemessungssoftware.SrListe(SchraubenIndex).d_1 * 10).ToString("0.0") & "x" & (Bemessungssoftware.SrListe(SchraubenIndex).b * 10).ToString("0") & " (" & Bemessungssoftware.SrListe(SchraubenIndex).ZulNr & ")")
+                                                    (Bemessungssoftware.SrListe(SchraubenIndex).d_1 * 10).ToString("0.0") & "x" & (Bemessungssoftware.SrListe(SchraubenIndex).l_s * 10).ToString("0") & " (" & Bemessungssoftware.SrListe(SchraubenIndex).ZulNr & ")")
                 .Add("Formel_F1k", get_FormelText_f1k(Bemessungssoftware.SrListe(SchraubenIndex).VM_Typ))
 
                 ' If the required length exceeds half the screw length, the offset falls back to

@@ -240,7 +240,7 @@ Module Mod_StatikM09_Berechnung
                             bs = M09.Einwirkung.k_Mod * R_ax_k / SrListe(SchraubenReihe).g_M
                             SrListe(j).R_axd = bs
                     End Select
-                If SrListe(SchraubenReihe).VM_Typ = "WT-T" And SrListe(SchraubenReihe).d_1 = 0.65 Then
+                If SrListe(SchraubenReihe).VM_Typ = "WT-T" And SrListe(SchraubenReihe).d_1 = 0.65F Then
                     If M09.Eingabe.b - 3.0 < 0 Then
                         nReihen = 0
                     Else

@@ -360,7 +360,7 @@ Module Mod_StatikM09_Grafik
                 ' unbroken across the width.
                 BemKetten(10 + n).BasePnt1 = BemKetten(9 + n).BasePnt2
                 BemKetten(10 + n).BasePnt2.X = connectionPoint.X
-                BemKetten(10 + n).BasePnt2.Y = BemKetten(4 + n).BasePnt2.Y
+                BemKetten(10 + n).BasePnt2.Y = BemKetten(9 + n).BasePnt2.Y
                 BemKetten(10 + n).BemText = a_2.ToString("0.0")
                 BemKetten(10 + n).Angle = 0
                 BemKetten(10 + n).Distance = -24 * Mod_GrafikGrundeinstellungen.PicScale
