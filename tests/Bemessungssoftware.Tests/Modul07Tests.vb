@@ -35,4 +35,58 @@ Public Class Modul07Tests
         Form.Close()
     End Sub
 
+    ' The screw rules and outputs Modul06, Modul03 and Modul07 share, each on a position of its form.
+    ' Modul06, single VG 8x240 at V_d = 6 kN: two screws 2,0 apart, a_2,c = (12 - 2,0) / 2 = 5,0 cm.
+    ' Modul03, steel plate 4 mm on C24, alpha = 30°, force-grain 10°: printed in degrees. A head in steel
+    ' (MatID 1000, as Modul03 sets it) takes the tip's R_ax,k = 0,98 · 0,8 · 5 = 3,92 kN for TG-08080, also
+    ' on a first screw, whose head has no value yet.
+    ' Modul07, crossed VG 8x200 at 60°, head in C24 t1 = 10 (l_ef 11,55), tip in GL28h: the head's
+    ' compression check takes the head's f_1k = 8·10^-6 · 350² = 0,98 over 11,55 - 0,5 cm:
+    ' R_c,d = 0,8 / 1,3 · 0,98 · 0,8 · 11,05 / (sin² 60° + 4/3 cos² 60°) = 4,92 < R_t,d = 5,14 kN.
+    <Fact>
+    Public Sub SchraubenregelnUndAusgabenDerAnschluesse()
+        Dim Form6 = ModulOeffnen(Of frm_Modul06)("Modul06")
+        set_MyTextBoxeOnDefault()
+        Form6.opt21A.Checked = True
+        Form6.txt_V_d.Text = "6"
+        Form6.btn_P04.PerformClick()
+        Form6.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "VG-08240").VM_Node
+        Form6.btn_P05.PerformClick()
+        Assert.Equal({"2", "5.0"}, {"n_Sr", "a2c"}.Select(Function(k) OutputVariables(k)).ToArray())
+        Form6.Close()
+
+        Dim Form3 = ModulOeffnen(Of frm_Modul03)("Modul03")
+        set_MyTextBoxeOnDefault()
+        Form3.opt14.Checked = True
+        Form3.txt_tSt.Text = "4"
+        Form3.txt_ALFA1.Text = "30"
+        Form3.txt_ALFA_XY.Text = "10"
+        Form3.btn_P04.PerformClick()
+        Form3.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "TG-08080").VM_Node
+        Form3.btn_P05.PerformClick()
+        Assert.Equal({"30.0", "10.0"}, {"ALFA1", "ALFA2"}.Select(Function(k) OutputVariables(k)).ToArray())
+        Form3.Close()
+        Dim Sr As StatikParameterVerbindungsmittelDimensionierung
+        Sr.MainParas = SrListe.Single(Function(s) s.ArtNr = "TG-08080")
+        Sr.VMKopf.MatID = 1000
+        Sr.VMSpitze.ROH_Mat = 350 : Sr.VMSpitze.k_mod = 0.8 : Sr.VMSpitze.L_ef = 5 : Sr.VMSpitze.ParaWT.BETA_Grad = 90
+        get_R_ax_Schraube(Sr)
+        Assert.Equal("3.92", Sr.MainParas.R_axk.ToString("0.00"))
+
+        Dim Form7 = ModulOeffnen(Of frm_Modul07)("Modul07")
+        set_MyTextBoxeOnDefault()
+        Form7.txt_t1.Text = "10"
+        Form7.dd_MatBauteil2.SelectedIndex = 1
+        Form7.dd_FKLBauteil2.SelectedIndex = 1
+        Form7.opt31B.Checked = True
+        Form7.txt_N_d.Text = "1"
+        Form7.btn_P05.PerformClick()
+        Form7.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "VG-08200").VM_Node
+        Application.DoEvents()
+        Form7.btn_P06.PerformClick()
+        Assert.Equal({"GL28h", "4.92", "4.92", "4.92"},
+                     {Form7.dd_FKLBauteil2.Text, OutputVariables("R_cd_Kopf"), OutputVariables("R_axd_Kopf"), OutputVariables("R_axd")})
+        Form7.Close()
+    End Sub
+
 End Class
