@@ -367,7 +367,7 @@ Partial Public Class frm_Modul_St01
         Next
 
         ' Only panel 6 triggers the calculation. Once CalculationDone is set, returning to it does
-        ' not recalculate.
+        ' not recalculate until an input changes.
         If CurPanelNr = 6 AndAlso Not CalculationDone Then
             BauteilRechnen()
         End If
@@ -443,6 +443,9 @@ Partial Public Class frm_Modul_St01
             StabFelderSchalten()
         End If
 
+        If CurTBox.Name = "txt_H" And Not opt_WLZ0.Checked Then qWind_schreiben()
+        If CurTBox.Name = "txt_HueNN" And Not opt_s6.Checked Then optSchneelast_Changed(get_SelectedRadioButton(grp31), e)
+        CalculationDone = False
 
         SET_ErrorProvider(CType(CurTBox, MyControls.MyTextBox), _
                           CType(CurTBox, MyControls.MyTextBox).ErrorNr)
@@ -590,6 +593,11 @@ Partial Public Class frm_Modul_St01
                         Val(get_SelectedRadioButton(grp22).Tag), dd_Standort.SelectedIndex + 1, _
                         AlfaInt).ToString("0.00"))
 
+    End Sub
+
+    Private Sub dd_Standort_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles dd_Standort.SelectedIndexChanged
+        txt_ddOrt.Text = dd_Standort.SelectedIndex
+        If Not opt_WLZ0.Checked Then qWind_schreiben()
     End Sub
 
     Private Sub optSchneeAnsammlung_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
