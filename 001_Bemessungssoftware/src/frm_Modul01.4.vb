@@ -494,6 +494,8 @@ Partial Public Class frm_Modul01
                     End If
                 End If
 
+                If CurMyTextBox.Name = "txt_optHoehe" And opt_WLZ0.Checked = False Then qWind_schreiben()
+
             Else
 
                 ' Inputs that are not number boxes (EINGABE_ZAHL) are all read through
@@ -747,6 +749,7 @@ Partial Public Class frm_Modul01
     Private Sub dd_Standort_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dd_Standort.SelectedIndexChanged
         ' The selected index is stored as text. With no selection it is -1.
         txt_ddOrt.Text = dd_Standort.SelectedIndex
+        If opt_WLZ0.Checked = False Then qWind_schreiben()
     End Sub
 #End Region
 
