@@ -85,4 +85,41 @@ Public Class Eks001Tests
         Form.Close()
     End Sub
 
+    ' Wind pressure and snow load follow the location, the building height and the altitude typed after the
+    ' zone (wind zone 2: inland 0,65, coast 0,85 / 1,00 kN/m² up to 8 / 18 m; snow zone 1 at 500 m: 0,19 + 0,91 ·
+    ' (640/760)² = 0,84 kN/m²), the location comes back with the position, and panel 6 rebuilds the matrix
+    ' after the spans and the width changed: 2 x 5,00 m, b = 12 cm, 3 · 1100 · 13824 / 500³ = 0,365 kN/cm.
+    <Fact>
+    Public Sub WindSchneeUndSteifigkeitFolgenDerEingabe()
+        Dim Form = ModulOeffnen(Of frm_Modul_St01)("eks001")
+        set_MyTextBoxeOnDefault()
+        Form.opt_WLZ2.Checked = True
+        Form.dd_Standort.SelectedIndex = 1
+        Assert.Equal("0.85", Form.txt_qWind.Text)
+        Form.txt_H.Text = "12"
+        Assert.Equal("1.00", Form.txt_qWind.Text)
+        Form.txt_HueNN.Text = "500"
+        Assert.Equal("0.84", Form.txt_sk.Text)
+
+        SystemWaehlen(Form, "opt_020")
+        Form.txt_DN.Text = "0" : Form.txt_bSp.Text = "10"
+        Dim K = Function() CType(GetType(frm_Modul_St01).Assembly.GetType("Bemessungssoftware.Mod_Statik_VV").
+            GetField("K_Sys", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Double(,))(2, 2)
+        For Each Feld In {"Tab_Stab1", "Tab_Stab2"} : CType(Form.grp11.Controls(Feld), TabCell.TabCell).MyText = "4" : Next
+        Form.btn_P06.PerformClick()
+        Assert.Equal(0.34375, K(), 5)
+        For Each Feld In {"Tab_Stab1", "Tab_Stab2"} : CType(Form.grp11.Controls(Feld), TabCell.TabCell).MyText = "5" : Next
+        Form.txt_bSp.Text = "12"
+        Form.btn_P06.PerformClick()
+        Assert.Equal(0.365, K(), 3)
+
+        PositionUebertragen("get_PositionDataSet")
+        Form.Close()
+        Form = ModulOeffnen(Of frm_Modul_St01)("eks001")
+        PositionUebertragen("set_PositionDataSet")
+        Assert.Equal(1, Form.dd_Standort.SelectedIndex)
+        Assert.Equal({"1.00", "0.84"}, {Form.txt_qWind.Text, Form.txt_sk.Text})
+        Form.Close()
+    End Sub
+
 End Class

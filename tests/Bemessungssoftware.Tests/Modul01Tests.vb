@@ -52,4 +52,26 @@ Public Class Modul01Tests
         Form.Close()
     End Sub
 
+    ' The shown and saved wind pressure follows the location and the height (zone 2, h = 10 m: inland 0,80,
+    ' Baltic coast 1,00; h = 5 m: coast 0,85 kN/m²) and comes back with the position.
+    <Fact>
+    Public Sub WinddruckFolgtStandortUndHoehe()
+        Dim Form = ModulOeffnen(Of frm_Modul01)("Modul01")
+        set_MyTextBoxeOnDefault()
+        Form.opt_WLZ2.Checked = True
+        Assert.Equal("0.80", Form.txt_qWind.Text)
+        Form.dd_Standort.SelectedIndex = 1
+        Assert.Equal("1.00", Form.txt_qWind.Text)
+        Form.txt_optHoehe.Text = "5"
+        Assert.Equal("0.85", Form.txt_qWind.Text)
+
+        PositionUebertragen("get_PositionDataSet")
+        Form.Close()
+        Form = ModulOeffnen(Of frm_Modul01)("Modul01")
+        PositionUebertragen("set_PositionDataSet")
+        Assert.Equal(1, Form.dd_Standort.SelectedIndex)
+        Assert.Equal("0.85", Form.txt_qWind.Text)
+        Form.Close()
+    End Sub
+
 End Class
