@@ -121,11 +121,11 @@ Module Mod_VektorAlgebra
         'Matrix, Vektor und übergeordnete Vektor SV übergeben
         GleichungssystemBerechnen(a, b, rueckgabe)
 
-        ' GleichungssystemBerechnen leaves all three values at 0 when the determinant is 0, for
-        ' example when the line is parallel to the plane or RV1 and RV2 are parallel.
-        If VektorenBetrag(rueckgabe) = 0 Then
+        ' The determinant is 0 when the line is parallel to the plane or RV1 and RV2 are parallel;
+        ' SP is then set to zero.
+        If VektorenDeterminate(a) = 0 Then
             'Gleichungssystem ist nicht lösbar oder Gerade x Ebene ist parallel
-            SP = rueckgabe
+            Array.Clear(SP, 0, 3)
         Else
             'aus r, s und t den SP berechnen
             For i = 0 To 2

@@ -337,11 +337,10 @@ Public Class VektorenRechnung
 
         Call GleichungssystemBerechnen(Ma, Va, Xf)
 
-        ' An all-zero Xf means the determinant was zero, so the line is parallel to the plane or
-        ' RV1 and RV2 are dependent. It also occurs when G.SV equals F.SV, because Va is then
-        ' zero. No element of SP is written in this branch.
-        If VektorenBetrag(Xf) = 0 Then
-            SP = Xf
+        ' A zero determinant means the line is parallel to the plane or RV1 and RV2 are
+        ' dependent; SP is then set to zero.
+        If VektorenDeterminate(Ma) = 0 Then
+            Array.Clear(SP, 0, 3)
             Exit Sub
 
         Else
@@ -356,8 +355,8 @@ Public Class VektorenRechnung
     End Sub
 
     ''' <summary>
-    ''' Double counterpart with the same system, the same zero-Xf branch and the same need for a
-    ''' preallocated SP.
+    ''' Double counterpart with the same system, the same zero-determinant branch and the same need
+    ''' for a preallocated SP.
     ''' </summary>
     Public Shared Sub VektorSchnittpunktGeradeDurchEbene(ByVal G As VektorenRechnung.VektorGeradeDbl, ByVal F As VektorenRechnung.VektorFlaecheDbl, ByVal SP() As Double)
         Dim I As Integer
@@ -373,8 +372,8 @@ Public Class VektorenRechnung
         Next I
 
         Call GleichungssystemBerechnen(Ma, Va, Xf)
-        If VektorenBetrag(Xf) = 0 Then
-            SP = Xf
+        If VektorenDeterminate(Ma) = 0 Then
+            Array.Clear(SP, 0, 3)
         Else
             For I = 0 To 2
                 SP(I) = G.SV(I) + G.RV(I) * Xf(2)        ' Einsetzen des Parameters in die Geradengleichung

@@ -39,4 +39,25 @@ Public Class MatrizenRechnungTests
         VektorenRechnung.GleichungssystemBerechnen(S, V, X)
         Assert.Equal(0.0, X(0))
     End Sub
+
+    <Fact>
+    Public Sub SchnittpunktGeradeDurchEbene()
+        ' Plane through (1,1,0) along x and y; the line from (1,1,0) along z meets it at t = 0.
+        Dim F As VektorenRechnung.VektorFlaeche, G As VektorenRechnung.VektorGerade, SP(2) As Single
+        F.SV = {1, 1, 0} : F.RV1 = {1, 0, 0} : F.RV2 = {0, 1, 0} : G.SV = {1, 1, 0} : G.RV = {0, 0, 1}
+        VektorenRechnung.VektorSchnittpunktGeradeDurchEbene(G, F, SP)
+        Assert.Equal({1.0F, 1.0F, 0.0F}, SP)
+        ' A line parallel to the plane has no single point: SP is set to zero.
+        G.RV = {1, 1, 0}
+        VektorenRechnung.VektorSchnittpunktGeradeDurchEbene(G, F, SP)
+        Assert.Equal({0.0F, 0.0F, 0.0F}, SP)
+
+        Dim FD As VektorenRechnung.VektorFlaecheDbl, GD As VektorenRechnung.VektorGeradeDbl, SPD() As Double = {9, 9, 9}
+        FD.SV = {1, 1, 0} : FD.RV1 = {1, 0, 0} : FD.RV2 = {0, 1, 0} : GD.SV = {1, 1, 0} : GD.RV = {0, 0, 1}
+        VektorenRechnung.VektorSchnittpunktGeradeDurchEbene(GD, FD, SPD)
+        Assert.Equal({1.0, 1.0, 0.0}, SPD)
+        GD.RV = {1, 1, 0}
+        VektorenRechnung.VektorSchnittpunktGeradeDurchEbene(GD, FD, SPD)
+        Assert.Equal({0.0, 0.0, 0.0}, SPD)
+    End Sub
 End Class
