@@ -271,11 +271,11 @@ Module Mod_DB_Commands
 
 
         ' LastID is written into the SQL text. The three parameters fill ModulIndex, PositionName
-        ' and Inhalt in that order.
+        ' and Beschreibung in that order.
         SelStr = "UPDATE Tab_LastZusammenstellung SET " &
            "ModulIndex=?" &
            ", PositionName=?" &
-           ", Inhalt=?" &
+           ", Beschreibung=?" &
            " WHERE LastID=" & CurLastData.LastID & ";"
         ' Erzeugen einer Kopplung über Command-Objekt zur Connection
         Dim CurCommand As OleDb.OleDbCommand

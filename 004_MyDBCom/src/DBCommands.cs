@@ -232,7 +232,7 @@ namespace MyDBCom
             var com = new OleDb.OleDbCommand("INSERT INTO Tab_LastZusammenstellung (ModulIndex, PositionName, Beschreibung) VALUES (?, ?, ?);", ConProgrDB);
             com.Parameters.AddWithValue("@ModulIndex", CurLastData.ModulIndex);
             com.Parameters.AddWithValue("@PositionName", CurLastData.PostionName);
-            com.Parameters.AddWithValue("@Beschreibung", CurLastData.Inhalt);
+            com.Parameters.AddWithValue("@Inhalt", CurLastData.Inhalt);
             com.ExecuteNonQuery();
             ConProgrDB.Close();
         }
@@ -332,7 +332,7 @@ namespace MyDBCom
 
             // LastID is inserted as text while the other values are bound as parameters, so the
             // three Add calls must stay in SET order.
-            UpdStr = "UPDATE Tab_LastZusammenstellung SET ModulIndex=?, PositionName=?, Inhalt=? WHERE LastID=" + Conversions.ToString(CurLastData.LastID) + ";";
+            UpdStr = "UPDATE Tab_LastZusammenstellung SET ModulIndex=?, PositionName=?, Beschreibung=? WHERE LastID=" + Conversions.ToString(CurLastData.LastID) + ";";
             var com = new OleDb.OleDbCommand(UpdStr, ConDB);
             com.Parameters.AddWithValue("@ModulIndex", CurLastData.ModulIndex ?? "");
             com.Parameters.AddWithValue("@PositionName", CurLastData.PostionName ?? "");

@@ -1,6 +1,7 @@
 Imports System.IO
 Imports MyDBCom
 Imports PrivatePositionDataSet = StructurenDefinieren.SructurenDefInterface.PrivatePositionDataSet
+Imports PrivateLastzusammenstellungProperties = StructurenDefinieren.SructurenDefInterface.PrivateLastzusammenstellungProperties
 
 ' 004's database jobs (DBCommands, Spracheinstellungen) on copies of the .pbdb files the build makes
 ' from 001_Bemessungssoftware/db, opened through the OleDb stand-in.
@@ -116,5 +117,22 @@ Public Class DBCommandsTests
         DBCom.ProjektDatenbankenInitialisieren(Projekt)
         Assert.ThrowsAny(Of Exception)(Function() DBCommands.getDataTableFromDB("SELECT * FROM Tab_PosDaten;", DBCom.ConProjectDB))
         Assert.False(File.Exists(Projekt))
+    End Sub
+
+    ' Mod_DatenAustausch's load compilation: a row is added, then renamed with its description. The
+    ' shipped databases hold no Tab_LastZusammenstellung, so it is made here with the columns the code uses.
+    <Fact>
+    Public Sub LastzusammenstellungUmbenennen()
+        Dim Tabelle As New OleDb.OleDbCommand("CREATE TABLE Tab_LastZusammenstellung (LastID INTEGER PRIMARY KEY, ModulIndex TEXT, PositionName TEXT, Beschreibung TEXT);", DBCom.ConProgrDB)
+        DBCom.ConProgrDB.Open() : Tabelle.ExecuteNonQuery() : DBCom.ConProgrDB.Close()
+        Dim Last As New PrivateLastzusammenstellungProperties With {.ModulIndex = "rensavik901", .PostionName = "Dach", .Inhalt = "Sparren"}
+        DBCom.AddNewLastzusammenstellung(Last)
+
+        Last.LastID = DBCommands.getDataTableFromDB("SELECT LastID FROM Tab_LastZusammenstellung;", DBCom.ConProgrDB).Rows(0)(0)
+        Last.PostionName = "Dach-01" : Last.Inhalt = "Pfette"
+        DBCom.change_PosNameInLastzusammenstellung(Last, DBCom.ConProgrDB)
+        Dim Zeile = DBCommands.getDataTableFromDB("SELECT * FROM Tab_LastZusammenstellung;", DBCom.ConProgrDB).Rows(0)
+        Assert.Equal("Dach-01", Zeile("PositionName"))
+        Assert.Equal("Pfette", Zeile("Beschreibung"))
     End Sub
 End Class
