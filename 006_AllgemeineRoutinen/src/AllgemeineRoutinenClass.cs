@@ -16,10 +16,9 @@ namespace AllgemeineRoutinen
         public static string TextWithDecimalPoint(string TXT)
         {
             char Zeichen;
-            // Information.IsNumeric parses with the current culture, so "9.9" counts as numeric
-            // only where '.' is the decimal separator; the result picks which character gets
-            // replaced.
-            if (Information.IsNumeric("9.9"))
+            // "9.9" is numeric where '.' is a group separator too (99), so, as in
+            // PunktInKommaOrPunkt, it must also parse as 9.9 for '.' to be the decimal separator.
+            if (Information.IsNumeric("9.9") && double.Parse("9.9") == 9.9)
             {
                 Zeichen = '.';
             }

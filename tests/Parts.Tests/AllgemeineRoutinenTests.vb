@@ -4,7 +4,8 @@ Imports AllgemeineRoutinen
 
 Public Class AllgemeineRoutinenTests
 
-    ' The forms accept a number typed with a comma or a point; KommaInPunkt turns it into what Val() reads.
+    ' The forms accept a number typed with a comma or a point; KommaInPunkt and TextWithDecimalPoint turn it
+    ' into what Val() reads.
     <Fact>
     Public Sub KommaInPunktGibtWasValLiest()
         Dim alt = Thread.CurrentThread.CurrentCulture
@@ -12,6 +13,7 @@ Public Class AllgemeineRoutinenTests
         Try
             Assert.Equal(3.5, Val(AllgemeineRoutinenClass.KommaInPunkt("3,5")))
             Assert.Equal(3.5, Val(AllgemeineRoutinenClass.KommaInPunkt("3.5")))
+            Assert.Equal(3.5, Val(AllgemeineRoutinenClass.TextWithDecimalPoint("3,5")))
         Finally
             Thread.CurrentThread.CurrentCulture = alt
         End Try
