@@ -70,7 +70,7 @@ Module Mod_MainMenu
                     Exit Function
                 End If
             Else
-                If singleItem.Text = CurrentNorm.NormKennung Then
+                If singleItem.Text = CurMenuText Then
                     Return singleItem
                 End If
             End If
@@ -86,7 +86,7 @@ Module Mod_MainMenu
                 End If
 
             Else
-                If singleItem.Text = CurrentNorm.NormKennung Then
+                If singleItem.Text = CurMenuText Then
                     Return singleItem
                 End If
             End If

@@ -80,6 +80,20 @@ Public Class EinstellungenTests
         Assert.NotEmpty(MaterialListe)
     End Sub
 
+    ' The start checks the current norm's item, found by its text in the norm menu as MenuInitialisieren
+    ' fills it; any other item text finds its own item, in the norm menu and in the whole main menu. A main
+    ' window of its own, without the structure and position windows (they are put back at the end).
+    <Fact>
+    Public Sub NormeintragWirdNachSeinemTextGefunden()
+        frmSTRUCTURE = Nothing : frmPosVerwaltung = Nothing
+        Dim Haupt As New frm_MainMDI
+        MenuInitialisieren(Haupt.MDIMenu)
+        Assert.Same(Haupt.MenuItem_050201, get_MenuItemFromItemByText(Haupt.MenuItem_0502, CurrentNorm.NormKennung))
+        Assert.Same(Haupt.MenuItem_050202, get_MenuItemFromItemByText(Haupt.MenuItem_0502, "DIN 1052:2004"))
+        Assert.Same(Haupt.MenuItem_050202, get_MenuItemFromMenuByText(Haupt.MDIMenu, "DIN 1052:2004"))
+        Haupt.Dispose()
+    End Sub
+
     ' Job 22: a country button makes that country's distributor row active and shows its links; the
     ' languages of D are already set, so the program goes on.
     <Fact>
