@@ -329,7 +329,7 @@ Module Mod_ProjekteVerwalten
         Dim SearchString As String
 
         ' Single quotes in the name are doubled so the SQL literal stays closed.
-        SearchString = "SELECT * FROM Tab_ProjektListe WHERE ProjektName='" + Replace(ProjectName, "'", "''") + " ';"
+        SearchString = "SELECT * FROM Tab_ProjektListe WHERE ProjektName='" + Replace(ProjectName, "'", "''") + "';"
 
         'Tabelle Entwurfsliste erstellen 
         ProjektListe = DBCommands.getDataTableFromDB(SearchString, DBCom.ConProgrDB)

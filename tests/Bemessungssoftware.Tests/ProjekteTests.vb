@@ -117,6 +117,15 @@ Public Class ProjekteTests
         Assert.Equal(1, DBCommands.getDataTableFromDB("SELECT * FROM Tab_ProjektListe WHERE Flag=TRUE", DBCom.ConProgrDB).Rows.Count)
     End Sub
 
+    ' An opened project stands in the project list under its name, which check_ExistProject finds.
+    <Fact>
+    Public Sub GeoeffnetesProjektIstInDerProjektliste()
+        NeuesProjekt(Ordner & "/Haus.pbdb")
+        ProjektOeffnenAus(Ordner & "/Haus.pbdb")
+        Assert.True(check_ExistProject("Haus"))
+        Assert.False(check_ExistProject("Halle"))
+    End Sub
+
     ' Exit (menu 0106, closing the window) asks to save a changed position: Cancel keeps the program,
     ' Yes saves and lets it end.
     <Fact>
