@@ -15,17 +15,19 @@ Public Class UpdateVerwaltenTests
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & Server.Port)
     End Sub
 
-    ' Mono keeps the service point of the test's proxy, and timers of its requests, for the idle time after the
-    ' last request (100 s); a timer still pending when the runner unloads the test domain can keep the runner
-    ' from ending. So the service point ends at once, and the test waits until the manager has let it go.
+    ' Mono keeps a service point for each host asked through the proxy, and timers of its requests, for the
+    ' idle time after the last request (100 s); a timer still pending when the runner unloads the test domain
+    ' can keep the runner from ending. So the service points of both hosts the update code asks end at once,
+    ' and the test waits until the manager has let them go.
     Public Sub Dispose() Implements IDisposable.Dispose
         Server.Beenden()
-        Dim Ziel As New Uri("http://updates.example/")
-        Dim Sp As ServicePoint = ServicePointManager.FindServicePoint(Ziel, WebRequest.DefaultWebProxy)
-        Sp.MaxIdleTime = 1
-        Do While ServicePointManager.FindServicePoint(Ziel, WebRequest.DefaultWebProxy) Is Sp
-            Threading.Thread.Sleep(1)
-        Loop
+        For Each Ziel As Uri In {New Uri("http://updates.example/"), New Uri("http://www.w3.org/")}
+            Dim Sp As ServicePoint = ServicePointManager.FindServicePoint(Ziel, WebRequest.DefaultWebProxy)
+            Sp.MaxIdleTime = 1
+            Do While ServicePointManager.FindServicePoint(Ziel, WebRequest.DefaultWebProxy) Is Sp
+                Threading.Thread.Sleep(1)
+            Loop
+        Next
         Directory.Delete(Ordner, True)
     End Sub
 
