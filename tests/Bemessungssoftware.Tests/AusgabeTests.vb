@@ -70,11 +70,11 @@ Public Class AusgabeTests
     End Function
 
     ' A dialog such as the engineer's (menu 0301) loads its own module rows into CurModul; the preview (menu
-    ' 0402) still renders the open calculation's output description (CurCalModul.PrintKey).
+    ' 0402) still renders the open calculation's output description (CurCalModul.PrintKey). The calculation's
+    ' form is open, as in the program: its Load puts the sketch the preview saves as pic0.bmp into BMPCollection.
     <Fact>
     Public Sub VorschauNachEinemDialogZeigtDieOffeneBerechnung()
-        get_ModulProperties("Modul08")
-        CurCalModul = CurModul
+        ModulOeffnen(Of frm_Modul08)("Modul08")
         OutputVariables = New Specialized.StringDictionary()
         OutputVariables.Add("R_d", "15.75")
         Beantworte(Function(f) TypeOf f Is frm_Sachbearbeiter, Sub(f) CType(f, frm_Sachbearbeiter).btn_Cancel.PerformClick())
@@ -85,11 +85,12 @@ Public Class AusgabeTests
                        Rtf = Gespeichert(CType(f, frm_DruckVorschauMitTXTextControl).xTextControl_Ausgabe, StreamType.RichTextFormat)
                        f.Close()
                    End Sub)
-        ' The preview takes its size from the active window, as the main window is in the program.
+        ' The preview takes its size from the active window, as the main window is in the program: once it is
+        ' this one, the window manager has no focus change left that could take it away during the preview's start.
         Using Hauptfenster As New Form()
             Hauptfenster.Show()
             Dim Bis As Date = Now.AddSeconds(10)
-            Do While Form.ActiveForm Is Nothing AndAlso Now < Bis : Hauptfenster.Activate() : Application.DoEvents() : Loop
+            Do While Form.ActiveForm IsNot Hauptfenster AndAlso Now < Bis : Hauptfenster.Activate() : Application.DoEvents() : Loop
             GetType(frm_MainMDI).GetMethod("MenuItem6_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
         End Using
         Assert.Contains("15.75", Rtf)
