@@ -169,10 +169,11 @@ Public Class frm_DruckVorschauMitTXTextControl
 
     Private Sub frm_DruckVorschauMitTXTextControl_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' ActiveForm is Nothing while the application is not in the foreground. The last known
-        ' size is then reused.
-        If Not Form.ActiveForm Is Nothing Then
-            _width = Form.ActiveForm.Width - 24
-            _height = Form.ActiveForm.Height - 88
+        ' size is then reused. It is read once, as it can change between two reads.
+        Dim AktivesFenster As Form = Form.ActiveForm
+        If Not AktivesFenster Is Nothing Then
+            _width = AktivesFenster.Width - 24
+            _height = AktivesFenster.Height - 88
         End If
 
         xTextControl_Ausgabe.Width = _width
@@ -181,9 +182,10 @@ Public Class frm_DruckVorschauMitTXTextControl
     End Sub
 
     Private Sub frm_DruckVorschauMitTXTextControl_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        If Not Form.ActiveForm Is Nothing Then
-            _width = Form.ActiveForm.Width - 24
-            _height = Form.ActiveForm.Height - 88
+        Dim AktivesFenster As Form = Form.ActiveForm
+        If Not AktivesFenster Is Nothing Then
+            _width = AktivesFenster.Width - 24
+            _height = AktivesFenster.Height - 88
         End If
         xTextControl_Ausgabe.Width = _width
         xTextControl_Ausgabe.Height = _height
