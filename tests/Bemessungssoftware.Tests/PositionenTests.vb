@@ -23,13 +23,17 @@ Public Class PositionenTests
         Assert.Equal("40", Eingabe("txt_h").Text)
         Assert.Equal("Modul08", Tabelle("SELECT ModulIndex FROM Tab_ProjektVerwaltung WHERE PositionName='Pos 1'").Rows(0)(0))
 
+        ' Save As after a click on another module's node: the open Modul08 form stays with its edited h.
+        Dim Modul08 As Form = CurCalModul.CurForm
         Eingabe("txt_h").Text = "45"
+        frmSTRUCTURE.tree_Module.SelectedNode = get_NodeFromTreeView(frmSTRUCTURE.tree_Module, "Modul12")
         Beantworte(Function(f) TypeOf f Is frm_Dialog03,
                    Sub(f)
                        CType(f, frm_Dialog03).txt_PositionBezeichnung.Text = "Pos 2"
                        CType(f, frm_Dialog03).btn_OK.PerformClick()
                    End Sub)
         PositionSpeichernUnter()
+        Assert.Same(Modul08, CurCalModul.CurForm)
         Assert.Equal("45", Tabelle("SELECT [T10-02] FROM Tab_PosDaten WHERE PositionName='Pos 2'").Rows(0)(0))
         Assert.Equal("Modul08", get_PositionByName("Pos 2").ModulIndex)
         PositionSchliessen()
@@ -52,25 +56,6 @@ Public Class PositionenTests
         Assert.Equal(0, Zeilen("Pos 3"))
         Assert.Null(get_NodeFromTreeViewByPositionName(frmSTRUCTURE.tree_Module, "Pos 3"))
         Assert.Null(get_PositionByName("Pos 3"))
-    End Sub
-
-    ' Save As after a click on another module's node in the tree: the open Modul08 form stays, and the new
-    ' position holds its edited h.
-    <Fact>
-    Public Sub SpeichernUnterNachKlickAufAnderesModul()
-        NeuesProjekt(Ordner & "/Halle.pbdb")
-        NeuePosition("Pos 1", "Modul08")
-        Dim Modul08 As Form = CurCalModul.CurForm
-        Eingabe("txt_h").Text = "45"
-        frmSTRUCTURE.tree_Module.SelectedNode = get_NodeFromTreeView(frmSTRUCTURE.tree_Module, "Modul12")
-        Beantworte(Function(f) TypeOf f Is frm_Dialog03,
-                   Sub(f)
-                       CType(f, frm_Dialog03).txt_PositionBezeichnung.Text = "Pos 2"
-                       CType(f, frm_Dialog03).btn_OK.PerformClick()
-                   End Sub)
-        PositionSpeichernUnter()
-        Assert.Same(Modul08, CurCalModul.CurForm)
-        Assert.Equal("45", Tabelle("SELECT [T10-02] FROM Tab_PosDaten WHERE PositionName='Pos 2'").Rows(0)(0))
     End Sub
 
     ' An empty name keeps the OK button of Dialog03 off; in the position manager it is refused with
