@@ -73,14 +73,16 @@ Module Mod_StatikM13_Berechnung
         Dim SrIndex As Integer
 
         Dim UText = DBCom.get_TextByTextID("M13-D-0010", Sprache.LandesKennungInput)
+        ' The depth the form gave: check_VerbindungsmittelOkayM13 writes each screw's own depth into sVM.
+        Dim sVM_Eingabe As Single = M13.Eingabe.sVM
 
         get_MaterialParameterM13(M13)
 
         For SrIndex = 0 To UBound(SrListe)
 
-            ' Group 5 screws with a head other than a cylinder head are rejected when a setting
-            ' depth is given.
-            If SrListe(SrIndex).VM_Grp = 5 And M13.Eingabe.sVM <> 0 And SrListe(SrIndex).Kopfform <> "Zylinderkopf" Then
+            ' Group 5 screws with a head other than a cylinder head are rejected when the form
+            ' gives a setting depth.
+            If SrListe(SrIndex).VM_Grp = 5 And sVM_Eingabe <> 0 And SrListe(SrIndex).Kopfform <> "Zylinderkopf" Then
                 RowOkay = False
             Else
                 RowOkay = True

@@ -435,10 +435,11 @@ Partial Public Class frm_Modul13
                 txt_sSrVar.Text = CurButt.Name
             End If
             Call RadioButtonCheckedChanced(CurButt)
-            ' opt21C opens txt_sSr for the given depth. Any other choice disables it.
+            ' opt21C opens txt_sSr for the given depth. Any other choice clears and disables it.
             If opt21C.Checked Then
                 txt_sSr.Enabled = True
             Else
+                txt_sSr.Text = ""
                 txt_sSr.Enabled = False
             End If
             PicSystemImage.Invalidate()

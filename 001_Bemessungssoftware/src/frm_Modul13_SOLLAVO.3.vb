@@ -497,9 +497,10 @@ Partial Public Class frm_Modul13_SOLLAVO
                 txt_sSrVar.Text = CurOpt.Name
             End If
             RadioButtonCheckedChanced(CurOpt)
-            ' Only opt21C keeps the depth box; any other choice locks txt_sSr.
+            ' Only opt21C keeps the depth box; any other choice clears and locks txt_sSr.
             If Me.opt21C.Checked Then
             Else
+                txt_sSr.Text = ""
                 'Textbox sperren
                 txt_sSr.Enabled = False
             End If

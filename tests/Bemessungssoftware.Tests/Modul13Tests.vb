@@ -64,15 +64,25 @@ Public Class Modul13Tests
         Form.PicSystemImage.Refresh()
         Assert.Contains(BemKetten, Function(b) b.NameOfTextBox = "txt_bT1")
 
+        ' Centred on the joint, the countersunk 8 x 240 is placed by its own depth, not by the 8 x 160's before it.
+        Form.btn_P04.PerformClick()
+        Assert.Equal(0, SrListe.Single(Function(s) s.ArtNr = "VS-08240").VM_Node.ImageIndex)
         Form.btn_P02.PerformClick()
         Form.opt21C.PerformClick()
         Assert.True(Form.opt21C.Visible And Form.txt_sSr.Enabled)
         Form.txt_sSr.Text = "3"
         Form.btn_P04.PerformClick()
+        Assert.All(SrListe.Where(Function(s) s.Kopfform = "Senkkopf"), Sub(s) Assert.Equal(1, s.VM_Node.ImageIndex))
         Dim Index = Array.FindIndex(SrListe, Function(s) s.ArtNr = "VG-08240")
         Form.Tree_VM.SelectedNode = SrListe(Index).VM_Node
         Form.btn_P05.PerformClick()
         Assert.Equal({"14.0", "10.0", "64", "0.26", "0.23"}, {"l_effKopf", "l_effSpitze", "nVM_StkConst", "mue_N1", "mue_N2"}.Select(Function(k) OutputVariables(k)))
+        ' Head flush after a given depth: the depth box is emptied and the 8 x 240 fits again.
+        Form.btn_P02.PerformClick()
+        Form.opt21B.PerformClick()
+        Assert.Equal("", Form.txt_sSr.Text)
+        Form.btn_P04.PerformClick()
+        Assert.Equal(0, SrListe.Single(Function(s) s.ArtNr = "VS-08240").VM_Node.ImageIndex)
 
         Dim M15 As StatikM13 = GetType(frm_Modul13).GetField("NachweisM13", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
         Form.Close()
