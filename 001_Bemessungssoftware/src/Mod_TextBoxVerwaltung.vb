@@ -97,7 +97,7 @@ Module Mod_TextBoxVerwaltung
 
         TBox.BackColor = Color.FromArgb(255, 255, 255)
         CurEvent = TBOX_LEAVE
-        Check_InputTextBox(TBox)
+        Check_InputTextBox(TBox, True)
     End Sub
 
     ''' <summary>
@@ -119,7 +119,7 @@ Module Mod_TextBoxVerwaltung
         Return True
     End Function
 
-    Public Sub Check_InputTextBox(ByVal TBox As MyTextBox)
+    Public Sub Check_InputTextBox(ByVal TBox As MyTextBox, Optional ByVal BoxLeft As Boolean = False)
         Dim TBoxValue As Double
 
         With TBox
@@ -172,7 +172,9 @@ Module Mod_TextBoxVerwaltung
                         ERR_TBox = ERR_TBOX_NONE
                 End Select
             End If
-            TBox.ErrorNr = ERR_TBox
+            ' A box that is left and passes its own check keeps the code of the form's cross-check, which
+            ' the last change (or the rewrite above) wrote after the same own check.
+            If Not BoxLeft Or ERR_TBox <> ERR_TBOX_NONE Then TBox.ErrorNr = ERR_TBox
         End With
 
     End Sub

@@ -44,8 +44,9 @@ Public Class Modul08Tests
     End Sub
 
     ' The cross checks of two heights clear their own mark once it no longer holds: h_e = 10 is right again
-    ' when h goes from 40 to 30, and h_e = 45 (802 under h = 40) is too low (801) under h = 200. In
-    ' Modul10, a1's own mark (empty) stays while the check h1 > 0,3 · h, which marks a1, comes and goes.
+    ' when h goes from 40 to 30, and h_e = 45 (802 under h = 40) is too low (801) under h = 200. Leaving a
+    ' box (its text rewritten) keeps the mark while it holds. In Modul10, a1's own mark (empty) stays while
+    ' the check h1 > 0,3 · h, which marks a1, comes and goes.
     <Fact>
     Public Sub QuerpruefungenRaeumenIhreFehler()
         Dim M08 = ModulOeffnen(Of frm_Modul08)("Modul08")
@@ -59,11 +60,15 @@ Public Class Modul08Tests
         Assert.Equal(802, M08.txt_h_e.ErrorNr)
         M08.txt_h.Text = "200"
         Assert.Equal(801, M08.txt_h_e.ErrorNr)
+        TextBoxesLeave(M08.txt_h_e) : TextBoxesLeave(M08.txt_c)
+        Assert.Equal(801, M08.txt_h_e.ErrorNr)
+        Assert.False(M08.btn_P04.Enabled)
         M08.Close()
 
         Dim M10 = ModulOeffnen(Of frm_Modul10)("Modul10")
         set_MyTextBoxeOnDefault()
         M10.txt_h1.Text = "6"
+        TextBoxesLeave(M10.txt_a1)
         Assert.Equal(1004, M10.txt_a1.ErrorNr)
         M10.txt_a1.Text = ""
         M10.txt_h1.Text = "12"
