@@ -5,7 +5,7 @@ Module Mod_AllgemeineFormFunktionen
             .StartPosition = FormStartPosition.Manual
             .MdiParent = frmMainMDI
             .Left = frmSTRUCTURE.Width
-            .Height = frmMainMDI.MainMDI_Panel1.Height - .Top
+            .Height = frmMainMDI.MainMDI_Panel1.Height
             ' Fills the panel width left beside frmSTRUCTURE, e.g. panel 1000 minus structure 250
             ' gives 750.
             .Width = frmMainMDI.MainMDI_Panel1.Width - frmSTRUCTURE.Width
