@@ -287,6 +287,7 @@ Module Mod_AusgabeFormel
                 TmpTextCode = Left(TmpTextCode, Pos2 - 1)
                 ' Module state: this font and its height stay in force after the call returns, for
                 ' later text and later calls, until the next [FONT].
+                If fnt IsNot Nothing Then fnt.Dispose()
                 fnt = set_FontProperties(TmpTextCode)
                 Pos1 = Pos1 + 5 + Pos2 + 6
                 CurTextHight = get_TextHight(Display, fnt)
@@ -477,6 +478,7 @@ Module Mod_AusgabeFormel
                 CurPnt.Y = CurPnt.Y + 0.35 * CurTextHight
                 Call AusgabeFormel(Display, CurText, CurPnt, OutPut, Box)
                 ' Restores the caller's font, so text after the closing tag is full size again.
+                fnt.Dispose()
                 fnt = NewFont : NewFont = Nothing
                 CurPnt.Y = BasePnt.Y
             ElseIf Mid(TextCode, Pos1, 6) = "[HOCH]" Then
@@ -496,6 +498,7 @@ Module Mod_AusgabeFormel
                 BasePnt = CurPnt
                 CurPnt.Y = CurPnt.Y - 0.35 * CurTextHight
                 Call AusgabeFormel(Display, CurText, CurPnt, OutPut, Box)
+                fnt.Dispose()
                 fnt = NewFont : NewFont = Nothing
                 CurPnt.Y = BasePnt.Y
             ElseIf Mid(TextCode, Pos1, 5) = "[SYM]" Then
@@ -514,6 +517,7 @@ Module Mod_AusgabeFormel
                 fnt = set_FontProperties(CurFontProperties)
                 BasePnt = CurPnt
                 Call AusgabeFormel(Display, CurText, CurPnt, OutPut, Box)
+                fnt.Dispose()
                 fnt = NewFont : NewFont = Nothing
                 CurPnt.Y = BasePnt.Y
             ElseIf Mid(TextCode, Pos1, 6) = "[KLAM]" Then
@@ -521,6 +525,7 @@ Module Mod_AusgabeFormel
                 'Ausgabe der Klammern
                 KlammBox.Left = CurPnt.X : KlammBox.Right = CurPnt.X : KlammBox.Top = CurPnt.Y : KlammBox.Bottom = CurPnt.Y
                 Dim KlammExpo, CurXYText As String
+                KlammExpo = ""
                 TmpTextCode = Right(TextCode, Len(TextCode) - Pos1 + 1)
                 CurXYText = get_StringToCurTAG("KLAM", TmpTextCode)
                 Pos1 = Pos1 + 6 + Len(CurXYText) + 7 - 1
@@ -562,8 +567,9 @@ Module Mod_AusgabeFormel
                     Call AusgabeFormel(Display, "[HOCH]" & KlammExpo & "[/HOCH]", CurPnt, OutPut, Box)
                 End If
 
-                ' Total advance is the content width plus 4 per bracket.
-                CurPnt.X = BasePnt.X + 4 + WidthAbsatz + 4
+                ' Total advance is the content width plus 4 per bracket, or the exponent's end if
+                ' that lies further right.
+                CurPnt.X = Math.Max(CurPnt.X, BasePnt.X + 4 + WidthAbsatz + 4)
                 CurPnt.Y = BasePnt.Y
                 'erweitern des umschliessenden Rechteckes
                 If CurPnt.X > Box.Right Then : Box.Right = CurPnt.X : End If
@@ -803,6 +809,7 @@ Module Mod_AusgabeFormel
                 If CurDH > MaxDH Then
                     MaxDH = CurDH
                 End If
+                CurText = Mid(CurText, Pos2 + Len(TagElement(SmallestPosIdx).TAG) + 3)
             End If
         Loop Until SmallestPos = 0
         Return MaxDH
