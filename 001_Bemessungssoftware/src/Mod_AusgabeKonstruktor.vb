@@ -61,6 +61,7 @@ Module Mod_AusgabeKonstruktor
             PrinterArea.DrawImage(Metafile, BasePnt)
         End If
         BasePnt.Y = BasePnt.Y + Metafile.Height
+        Metafile.Dispose()
     End Sub
 #End Region
 
@@ -106,6 +107,7 @@ Module Mod_AusgabeKonstruktor
             CurPosition = InStr(CurText, "SCALE=")
             If CurPosition = 0 Then
                 ' For example, 432 points remaining at a natural width of 144 gives a ratio of 3.
+                Isotrop = False
                 CurWith = PageProperties.BruttoWidth - BasePnt.X
                 CurScale = CurWith / CurScale
             Else
