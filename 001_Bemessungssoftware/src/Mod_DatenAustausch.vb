@@ -38,7 +38,7 @@ Module Mod_DatenAustausch
             CurLast.Inhalt = IIf(IsDBNull(CurDataRow.Item("Beschreibung")), "", CurDataRow.Item("Beschreibung"))
             For Each CurRow In DB_TableProgr.Rows
                 If CurDataRow.Item("ModulIndex") = CurRow.Item("ModulIndex") And CurDataRow.Item("PositionName") = CurRow.Item("PositionName") Then
-                    If CurDataRow.Item("Beschreibung") = CurRow.Item("Beschreibung") Then
+                    If CurLast.Inhalt = IIf(IsDBNull(CurRow.Item("Beschreibung")), "", CurRow.Item("Beschreibung")) Then
                         CurValid = True
                         Exit For
                     Else
