@@ -78,6 +78,8 @@ Module Mod_FormInitialisierung
         DefaultDataPath = MyPath
         ' Probes the current culture. If "9.9" is accepted as a number, the point is the decimal
         ' separator, otherwise the comma. The choice also picks the startup template further down.
+        ' Where the point groups digits (de-DE reads 99) the point is chosen too, as the text boxes
+        ' hold what Val reads and KommaInPunkt writes there.
         If IsNumeric("9.9") = True Then
             DecimalChar = "."c
             OpositDecimalChar = ","c
@@ -128,9 +130,9 @@ Module Mod_FormInitialisierung
                 DBCom.VM_PW = "<VM_DB_PASSWORD>"               'Password der VM_Datenbank
                 DBCom.Struc_DB = "struc_db"      'RENSAVIK-Datenbank-Struktur
                 MenuItem0402Visible = False
-            ' Case FIRM always matches, so any edition not named above this line gets these
+            ' Only the MELLENIA edition gets these
             ' MELLENIA settings.
-            Case FIRM
+            Case "MELLENIA"
                 GlobalBackroundColor = Color.FromKnownColor(KnownColor.Control)
                 TabName_StandardDialog = "Tab_StandarddialogMELLENIA"
                 DBTabModule = "MELLENIA_Tab_Module"         'Tabellenname für Modulzuordnung aus db_struktur
