@@ -10,7 +10,7 @@ Module Mod_GrafikGrundelementeBauteileTeil1
             ' restored after drawing.
             .ResetTransform()
             .TranslateTransform(InsPnt.X, InsPnt.Y)
-            .RotateTransform(CSng(Angle / 180 * Math.PI))                    'Zeichnung um angegebenenwinkle rote
+            .RotateTransform(CSng(Angle))                    'Zeichnung um angegebenenwinkle rote
             .FillPolygon(CurBrush, Pnts)                                               'Polygonausgabe (Darstellung)
         End With
         For I = 1 To Len(Border)
@@ -74,6 +74,9 @@ Module Mod_GrafikGrundelementeBauteileTeil1
 
             .Transform = TransformOriginal
         End With
+
+        CurBrush.Dispose()                                          'Löschen Schreibstift
+        BackRoundColor.Dispose()
     End Sub
 
 End Module
