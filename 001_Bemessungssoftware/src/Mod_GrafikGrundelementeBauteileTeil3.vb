@@ -69,7 +69,11 @@ Module Mod_GrafikGrundelementeBauteileTeil3
 
         'Darstellungsbedingung von Maßkette
         '###################################
-        If VektorLaenge = 0 Then Exit Sub
+        If VektorLaenge = 0 Then
+            myPen.Dispose()
+            CurrentMatrix.Dispose()
+            Exit Sub
+        End If
 
         'Normierter Richtungsvektor
         '##########################
@@ -214,6 +218,7 @@ Module Mod_GrafikGrundelementeBauteileTeil3
         '###############################
         Call myPen.Dispose()
         Display.Transform = CurrentMatrix
+        CurrentMatrix.Dispose()
 
     End Sub
 
