@@ -47,6 +47,10 @@ Module Mod_GrafikGrundelementeBauteileTeil4
 
         End With
 
+        myPen.Dispose()
+        myBrush.Dispose()
+        CurrentMatrix.Dispose()
+
     End Sub
 
 
@@ -116,6 +120,10 @@ Module Mod_GrafikGrundelementeBauteileTeil4
 
         End With
 
+        myPen.Dispose()
+        myBrush.Dispose()
+        CurrentMatrix.Dispose()
+
 
     End Sub
 
@@ -142,7 +150,7 @@ Module Mod_GrafikGrundelementeBauteileTeil4
         '########################
         dX = CType(Sqrt(((Pnt_R.X - Pnt_L.X) ^ 2) + ((Pnt_R.Y - Pnt_L.Y) ^ 2)), Single)
         dY = Size
-        SX = CType(Atan((Pnt_R.Y - Pnt_L.Y) / (Pnt_R.X - Pnt_L.X)), Single)
+        SX = CType(Atan((Pnt_R.Y - Pnt_L.Y) / (Pnt_R.X - Pnt_L.X)) * 180.0# / PI, Single)
 
         'Darstellung mit Verschiebung und Drehung
         '########################################
