@@ -199,7 +199,7 @@ Module Mod_KopfFussZeilen
         ' CellRect is still the column 0 cell here, so the cursor goes back to the plain row 1
         ' text position after the logo offset.
         CurCursorPos.Y = CellRect.Y
-        CellRect = set_KopfFussZeilenZellen(1, 1, Pages)
+        CellRect = set_KopfFussZeilenZellen(1, 1, PROGRAMM_NAME)
         PrintCell(CurOutputArea, 1, CurCursorPos, CellRect, False)
         DirektausgabeFormel(CurOutputArea, PROGRAMM_NAME, CurCursorPos, True, PrivateProp)
 
@@ -242,6 +242,7 @@ Module Mod_KopfFussZeilen
             ' height of 20, row 1 gets Y=1014.
             CellRect.Y = PageProperties.BorderBottom + (ZeilenIndex * DeltaLineFaktor - 0.3) * CurTextHeight
         End If
+        myStringFormat.Dispose()
         Return CellRect
     End Function
 
