@@ -86,17 +86,16 @@ Module Mod_LastfallKombination
             If i_Lastfall_Ausserg = 0 Then
                 i_StdKomb = 8
             Else
-                i_StdKomb = 1 + 2 ^ i_Lastfall_Ausserg
+                i_StdKomb = 1 + 8 * i_Lastfall_Ausserg
             End If
         Else
             If i_Lastfall_Ausserg = 0 Then
                 i_StdKomb = 1 + 8 * _
                             (i_Lastfall_Standard * 2 ^ (i_Lastfall_Standard - 1))
             Else
-                i_StdKomb = 1 + 6 * _
-                            (i_Lastfall_Standard * 2 ^ (i_Lastfall_Standard - 1)) + _
-                            2 ^ i_Lastfall_Ausserg + _
-                            1
+                i_StdKomb = 1 + 8 * _
+                            (i_Lastfall_Standard * 2 ^ (i_Lastfall_Standard - 1) + _
+                             i_Lastfall_Ausserg * 2 ^ i_Lastfall_Standard)
             End If
         End If
         ' ReDim Preserve keeps row 0 with its arrays; new rows get their arrays only in
