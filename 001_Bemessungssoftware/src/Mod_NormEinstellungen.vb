@@ -30,8 +30,11 @@ Module Mod_NormEinstellungen
         Command = New OleDbCommand(StrSQL, DBCom.ConProgrDB)
         DBCom.ConProgrDB.Open()
         ' wenn er rausgeht im Menue brcuht man bei Load ein Connection open!!!
-        Command.ExecuteNonQuery()
-        DBCom.ConProgrDB.Close()
+        Try
+            Command.ExecuteNonQuery()
+        Finally
+            DBCom.ConProgrDB.Close()
+        End Try
 
         StrSQL = "UPDATE Tab_Code SET Code=True WHERE Kennung=?;"
         Command = New OleDbCommand(StrSQL, DBCom.ConProgrDB)
