@@ -63,7 +63,7 @@ Module Mod_ProgrammUpdateVerwalten
     End Function
 
     Public Function get_DateUpdateSearch() As Date
-        Dim ReadTextFile As StreamReader
+        Dim ReadTextFile As StreamReader = Nothing
 
         ' A missing or unreadable file falls back to a fixed past date, so the 30-day check then
         ' fires.
@@ -81,6 +81,8 @@ Module Mod_ProgrammUpdateVerwalten
             'Datum 14.03.2008 zur Initialisierung setzen
             get_DateUpdateSearch = #3/14/2008#
 
+        Finally
+            If Not ReadTextFile Is Nothing Then ReadTextFile.Close()
         End Try
 
     End Function
