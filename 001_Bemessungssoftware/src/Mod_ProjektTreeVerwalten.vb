@@ -9,11 +9,16 @@ Module Mod_ProjektTreeVerwalten
     Public Sub get_ModulStructureIntoProductTree()
         Dim tableStructure As New DataTable
         Dim tablePositions As New DataTable
-        Dim FontActiv As New Drawing.Font(frmSTRUCTURE.tree_Module.Font.FontFamily, 9, FontStyle.Regular)
-        Dim FontInactiv As New Drawing.Font(frmSTRUCTURE.tree_Module.Font.FontFamily, 9, FontStyle.Regular)
+        Dim FontActiv As Drawing.Font
+        Dim FontInactiv As Drawing.Font
         FontActiv = New Drawing.Font(frmSTRUCTURE.tree_Module.Font.FontFamily, 9, FontStyle.Regular)
         FontInactiv = New Drawing.Font(frmSTRUCTURE.tree_Module.Font.FontFamily, 9, FontStyle.Regular)
+        Dim OldFonts As New System.Collections.Generic.List(Of Drawing.Font)
+        CollectNodeFonts(frmSTRUCTURE.tree_Module.Nodes, OldFonts)
         frmSTRUCTURE.tree_Module.Nodes.Clear()
+        For Each OldFont As Drawing.Font In OldFonts
+            OldFont.Dispose()
+        Next
         ' Each position's Remove runs before the collection is cleared, while the items are still
         ' reachable.
         For Each TempPosition As PrivateClassPositionenVerwalten In PositionenCol
@@ -77,6 +82,15 @@ Module Mod_ProjektTreeVerwalten
                     End If
                 Next
             End If
+        Next
+    End Sub
+
+    Private Sub CollectNodeFonts(ByVal Nodes As TreeNodeCollection, ByVal Fonts As System.Collections.Generic.List(Of Drawing.Font))
+        For Each Node As TreeNode In Nodes
+            If Node.NodeFont IsNot Nothing AndAlso Node.NodeFont IsNot Node.TreeView.Font Then
+                Fonts.Add(Node.NodeFont)
+            End If
+            CollectNodeFonts(Node.Nodes, Fonts)
         Next
     End Sub
 
