@@ -300,6 +300,11 @@ Module Mod_StatikAllg_ElastBettung
 
     If ParaBettung.ZweiLagig = True Then
       'Widerstand OK Lage
+      E_D = (ParaBettung.Daemmstoff1.d / (ParaBettung.Daemmstoff1.d + ParaBettung.Daemmstoff2.d) * ParaBettung.Daemmstoff1.E_Modul + _
+                  ParaBettung.Daemmstoff2.d / (ParaBettung.Daemmstoff1.d + ParaBettung.Daemmstoff2.d) * ParaBettung.Daemmstoff2.E_Modul) * 10 'Umrechnung in N/cm^2 
+      h_D = (ParaBettung.Daemmstoff1.d + ParaBettung.Daemmstoff2.d) / 100  'Umrechnung in m
+      ' K_ges in the units of the single layer: E_Modul / d.
+      K_ges = E_D / 10 / (h_D * 100)
     Else
       'Widerstand LK Lage
       E_D = ParaBettung.Daemmstoff1.E_Modul * 10 'Umrechnung in N/cm^2 
