@@ -257,7 +257,7 @@ Module Mod_StatikAusklinkung
             Mod_VM_TreeVerwalten.SrListe(i).f_1k = get_SOLLAVO_WT_f1k(System.Math.Max(380, AK.NW_Querschnitt.charWerte.ROH), Mod_VM_TreeVerwalten.SrListe(i).xf1k)
 
             ' The density passed in is at least 380.
-            Mod_VM_TreeVerwalten.SrListe(i).R_axk = Mod_VM_TreeVerwalten.SrListe(i).f_1k * Mod_VM_TreeVerwalten.SrListe(i).d_1 * Math.Min(AK.SchraubenVerstaerkung.l_ef_u, AK.SchraubenVerstaerkung.l_ef_o)
+            Mod_VM_TreeVerwalten.SrListe(i).R_axk = Mod_VM_TreeVerwalten.SrListe(i).f_1k * Mod_VM_TreeVerwalten.SrListe(i).d_1 * AK.SchraubenVerstaerkung.l_ef
 
             R_axk = Mod_VM_TreeVerwalten.SrListe(i).R_axk
             R_axd = AK.NW_Querschnitt.k_Mod * R_axk / Mod_VM_TreeVerwalten.SrListe(i).g_M
