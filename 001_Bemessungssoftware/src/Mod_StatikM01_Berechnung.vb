@@ -289,8 +289,9 @@ Module Mod_StatikM01_Berechnung
 
         Select Case CurSr.VM_Typ
             Case "TWIN UD"
-                ' Returns False without setting a cause.
+                ' Insulation thinner than 6 fails with the thickness cause.
                 If M01.Eingabe.d_Dae < 6 Then
+                    M01.Berechnung.VersagensUrsache = URSACHE_DAEM_DICKE
                     Return False
                 End If
                 ' Insulation stress may reach 1.1 × Sima10. Types not listed here keep whatever
