@@ -28,6 +28,7 @@ Module Mod_StatikM01_Grafik
         Dim PinselDunkelGrau, PinselHellGrau As Brush
         PinselDunkelGrau = New SolidBrush(Color.FromArgb(150, 150, 150))
         PinselHellGrau = New SolidBrush(Color.FromArgb(220, 220, 220))
+        Try
         Dim Laenge_MasskettenArray As Single
 
         ' A gable roof is shown as two pitches stacked vertically. The drawn length is therefore
@@ -424,6 +425,12 @@ Module Mod_StatikM01_Grafik
 
         ' Massketten zeichnen
         draw_Bemassung(CurDisplay, "")
+
+        Finally
+            PinselSchwarz.Dispose()
+            PinselDunkelGrau.Dispose()
+            PinselHellGrau.Dispose()
+        End Try
 
     End Sub
 End Module
