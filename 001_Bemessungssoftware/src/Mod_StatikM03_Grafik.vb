@@ -16,7 +16,8 @@ Sub PaintGraphikM03(ByVal Display As Drawing.Graphics, ByVal CurCon As Statik_M0
     Dim IsHSH As Boolean = False
     Dim m_vm As Integer                                       'Multiplikator von Anzahl der Verbindungsmittel und Scherflaechen ' 1= 1Scherfuge;  2= 2Scherfugen
     Dim PosNrUp As Integer
-    Dim SrBemZeichnen As Boolean                              ' Schraubenbemassung zeichnen
+    Dim SrBemZeichnen As Boolean = PrintSrBem                 ' Schraubenbemassung zeichnen
+    If SelSr And SrBemZeichnen Then PosNrUp = 2               ' Platz fuer die Schrauben Massketten
 
     ' Variablen der Geometrie
     Dim s_erf, d_k, l_k As Single                             ' Gesamtdicke, Durchmesser und Laenge des Verbindungsmittels
@@ -676,14 +677,16 @@ Sub PaintGraphikM03(ByVal Display As Drawing.Graphics, ByVal CurCon As Statik_M0
     ' winkel alfa und alfaxy einzeichnen und bemassen
     If (alfa <> 0) Or (NameOfCurTBox = "txt_ALFA1") Then
         ' The arc radius lies 24 points beyond the longer of the head part lengths.
-        WinkelBemassung(Display, p2S1, 0, alfa / Math.PI * 180, AllgemeineRoutinenClass.Max(l_y_kst, l_yst) * persp_skal + 24, (alfa / Math.PI * 180).ToString(0.0), IIf(NameOfCurTBox = "txt_ALFA1", MyColorHighlight, MyColorBlack))
+        WinkelBemassung(Display, p2S1, 0, alfa / Math.PI * 180, AllgemeineRoutinenClass.Max(l_y_kst, l_yst) * persp_skal + 24, (alfa / Math.PI * 180).ToString("0.0"), IIf(NameOfCurTBox = "txt_ALFA1", MyColorHighlight, MyColorBlack))
     End If
     If (alfa_xy <> 0) Or (NameOfCurTBox = "txt_ALFA_XY") Then
-        WinkelBemassung(Display, p2S1, alfa / Math.PI * 180, alfa_xy / Math.PI * 180, AllgemeineRoutinenClass.Max(l_y_kst, l_yst) * persp_skal + 24, (alfa_xy / Math.PI * 180).ToString(0.0), IIf(NameOfCurTBox = "txt_ALFA_XY", MyColorHighlight, MyColorBlack))
+        WinkelBemassung(Display, p2S1, alfa / Math.PI * 180, alfa_xy / Math.PI * 180, AllgemeineRoutinenClass.Max(l_y_kst, l_yst) * persp_skal + 24, (alfa_xy / Math.PI * 180).ToString("0.0"), IIf(NameOfCurTBox = "txt_ALFA_XY", MyColorHighlight, MyColorBlack))
     End If
 
     ' Verfuegbare Bemassungen an das Bild anpassen
     draw_Bemassung(Display, NameOfCurTBox)
+
+    myPen.Dispose()
 
 End Sub
 
