@@ -159,7 +159,7 @@ Module Mod_StatikM05_Berechnung
 
     M05.Berechnungen.a_0 = (CurVM.bKopf + M05.Berechnungen.L_Frei) / (2 * Math.Tan(M05.Berechnungen.DN_Rad))
     M05.Berechnungen.a_xu = Math.Max(2 * Math.Max(M05.Berechnungen.a2c_Kb_ver / Math.Cos(M05.Berechnungen.DN_Rad), _
-                                                   M05.Berechnungen.a1c_N_Kb * Math.Sin(M05.Berechnungen.DN_Rad) - M05.Berechnungen.L_Frei / 2), _
+                                                   M05.Berechnungen.a1c_N_Kb / Math.Sin(M05.Berechnungen.DN_Rad) - M05.Berechnungen.L_Frei / 2), _
                                       CurVM.b) + M05.Berechnungen.L_Frei / 2
     M05.Berechnungen.a_xo = 0.5 * M05.Eingabe.h_Kb / Math.Sin(M05.Berechnungen.DN_Rad) - M05.Berechnungen.a_0
     M05.Berechnungen.a_x = 0.5 * M05.Eingabe.h_Kb / Math.Sin(M05.Berechnungen.DN_Rad) - M05.Berechnungen.a_xu + M05.Berechnungen.a_0
