@@ -199,7 +199,7 @@ Module Mod_StatikM05_Grafik
         Next p
 
         ' Without the closing "-", the pattern always has nN_li90_U + nN_re90_U characters, one
-        ' per screw position. Example: 2 and 2 give "-XXX-", while 3 and 1 give "-X0X-".
+        ' per screw position. Example: 2 and 2 give "-XXX-", while 3 and 1 give "-XX0-".
         StrDistance_Re = "-"
 
         If nN_li90_U = nN_re90_U Then
@@ -207,7 +207,7 @@ Module Mod_StatikM05_Grafik
                 StrDistance_Re += "X"
             Next
         Else
-            For p = 1 To System.Math.Min(nN_li90_U, nN_re90_U)
+            For p = 1 To 2 * System.Math.Min(nN_li90_U, nN_re90_U)
                 StrDistance_Re += "X"
             Next
 
@@ -228,7 +228,7 @@ Module Mod_StatikM05_Grafik
             ScrewPntBoO(i_ob).X = PicScale * 38 + Picture_Scale_Fact * (PointStBo(1, 0).X + 0.5 * HoheDeck / Math.Tan(DnGrad) + M05.Berechnungen.a_0 * Math.Cos(DnGrad) - s_a1_N_Bo * Math.Sin(DnGrad) + (-0.5 * (nN_re0_U - 1) + (p - 1)) * M05.Berechnungen.a1_N * Math.Cos(DnGrad))
             ScrewPntBoO(i_ob).Y = PageProperties.BruttoHeight - PicScale * 48 - Picture_Scale_Fact * (PointStBo(1, 0).Y + 0.5 * HoheDeck + M05.Berechnungen.a_0 * Math.Sin(DnGrad) + s_a1_N_Bo * Math.Cos(DnGrad) + (-0.5 * (nN_re0_U - 1) + (p - 1)) * M05.Berechnungen.a1_N * Math.Sin(DnGrad))
 
-            draw_SchraubenAnsicht(Display, ScrewPntBoO(i_ob), 90 - M05.Eingabe.DN_GRAD, Picture_Scale_Fact * l_Schraube_N, Taenge90Bo * Picture_Scale_Fact, 1, -1, 1)
+            draw_SchraubenAnsicht(Display, ScrewPntBoO(i_ob), 90 - DnHalbLinks, Picture_Scale_Fact * l_Schraube_N, Taenge90Bo * Picture_Scale_Fact, 1, -1, 1)
             ' This shifts the stored point back by the s_a1_N_Bo offset subtracted above. The
             ' dimension chains measure from these unshifted points.
             ScrewPntBoO(i_ob).X = ScrewPntBoO(i_ob).X + Picture_Scale_Fact * s_a1_N_Bo * System.Math.Sin(DnGrad)
@@ -264,7 +264,7 @@ Module Mod_StatikM05_Grafik
                 ScrewPntBoU(i_unt).X = PicScale * 38 + Picture_Scale_Fact * (PointStBo(2, 3).X + t * Math.Cos(DnGrad) - s_a1_N_Bo * Math.Sin(DnGrad))
                 ScrewPntBoU(i_unt).Y = PageProperties.BruttoHeight - PicScale * 48 - Picture_Scale_Fact * (PointStBo(2, 3).Y + t * Math.Sin(DnGrad) + s_a1_N_Bo * Math.Cos(DnGrad))
                 ' Both branches above set the two halves equal, so this ratio is 0.5.
-                draw_SchraubenAnsicht(Display, ScrewPntBoU(i_unt), 90 - M05.Eingabe.DN_GRAD, Picture_Scale_Fact * l_Schraube_N, Taenge90Bo * Picture_Scale_Fact, s_a1_N_Bo / (s_a1_N_Bo + e_a1_N_Bo), -1, 1)
+                draw_SchraubenAnsicht(Display, ScrewPntBoU(i_unt), 90 - DnHalbLinks, Picture_Scale_Fact * l_Schraube_N, Taenge90Bo * Picture_Scale_Fact, s_a1_N_Bo / (s_a1_N_Bo + e_a1_N_Bo), -1, 1)
 
                 ScrewPntBoU(i_unt).X = ScrewPntBoU(i_unt).X + Picture_Scale_Fact * s_a1_N_Bo * System.Math.Sin(DnGrad)
                 ScrewPntBoU(i_unt).Y = ScrewPntBoU(i_unt).Y + Picture_Scale_Fact * s_a1_N_Bo * System.Math.Cos(DnGrad)
@@ -276,7 +276,7 @@ Module Mod_StatikM05_Grafik
         For p = 1 To nN_li0_U
             ' The factor -(n - 1) + (p - 1) ends the row at the reference point. For three screws
             ' it gives -2, -1 and 0 times a1_V, so the row extends to the left.
-            ScrewPntBoO(i_ob).X = (PicScale * 38 + Picture_Scale_Fact * (PointStBo(1, 0).X + System.Math.Min(M05.Eingabe.h_Kb, e_a1_V_Bo / 0.7) / Math.Tan(DnGrad) + (-(nN_li0_U - 1) + (p - 1)) * M05.Berechnungen.a1_V))
+            ScrewPntBoO(i_ob).X = (PicScale * 38 + Picture_Scale_Fact * (PointStBo(1, 0).X + System.Math.Min(HoheDeck, e_a1_V_Bo / 0.7) / Math.Tan(DnGrad) + (-(nN_li0_U - 1) + (p - 1)) * M05.Berechnungen.a1_V))
             ' Y lies on the line through corner (1,0) at the member angle, lowered by e_a1_V_Bo in
             ' model units.
             ScrewPntBoO(i_ob).Y = (PageProperties.BruttoHeight - PicScale * 48 - Picture_Scale_Fact * (PointStBo(1, 0).Y)) - (ScrewPntBoO(i_ob).X - (PicScale * 38 + Picture_Scale_Fact * PointStBo(1, 0).X)) * Math.Tan(DnGrad) + Picture_Scale_Fact * (e_a1_V_Bo)
@@ -343,7 +343,7 @@ Module Mod_StatikM05_Grafik
             .BasePnt2 = PointStBo(3, 2)
             .BemText = M05.Eingabe.h_Kb.ToString("0.0")
             .Angle = 90
-            .Distance = 19.2
+            .Distance = 0.8 * PicScale * 24
             .AltPos = "L"c
         End With
 
@@ -482,7 +482,7 @@ Module Mod_StatikM05_Grafik
 
         ' Marks the angle at corner (1,1), from the horizontal up to DnHalbLinks, with radius
         ' MaxBreite.
-        WinkelBemassung(Display, PointStBo(1, 1), 0, DnHalbLinks, Picture_Scale_Fact * MaxBreite, M05.Eingabe.DN_GRAD.ToString(0.0#) & "°", IIf(NameOfCurTBox = "txt_DN", MyColorHighlight, MyColorBlack))
+        WinkelBemassung(Display, PointStBo(1, 1), 0, DnHalbLinks, Picture_Scale_Fact * MaxBreite, M05.Eingabe.DN_GRAD.ToString("0.0") & "°", IIf(NameOfCurTBox = "txt_DN", MyColorHighlight, MyColorBlack))
 
         'Kräfte
         PntKraft.X = (PointStBo(1, 0).X + PointStBo(1, 1).X) / 2
