@@ -127,7 +127,7 @@ Module Mod_StatikM06_Grafik
 
         ' Places the boundary between the two views in proportion to the side view's share of the
         ' total width.
-        XVersatz = PicScale * 54 + (2 * bn + ht) / (2 * bn * Math.Cos(AlfaVi) + ht + Max(0.5 * bt, 2 * bn * Math.Cos(phir)) + bt / Math.Sin(phir) + 0.5 * bt) * vZ_x
+        XVersatz = PicScale * 54 + (2 * bn + ht) / (2 * bn + ht + Max(0.5 * bt, 2 * bn * Math.Cos(phir)) + bt / Math.Sin(phir) + 0.5 * bt) * vZ_x
         ReDim P2Liste(3)
 
         P2Liste(0).X = XVersatz - PicScale * 16
@@ -430,7 +430,7 @@ Module Mod_StatikM06_Grafik
 
                 P2.X = P4.X + MstabHorizontal * (XStart + (pZger - LsO * Math.Cos(M06.Geo.AlfaV1Ht)) * Math.Cos(BV))
                 P2.Y = P4.Y - mstabunten * (pZger - LsO * Math.Cos(M06.Geo.AlfaV1Ht)) * Math.Sin(BV)
-                draw_SchraubenAnsicht(Display, P2, 180 - WinkelSr, L_s / Math.Sqrt(2) * MstabVertikal, d_1 * MstabVertikal, 1, -1, 1)
+                draw_SchraubenAnsicht(Display, P2, 180 - WinkelSr, L_sGraf, d_1 * MstabVertikal, 1, -1, 1)
             Next
         End If
 
