@@ -283,6 +283,23 @@ Module Mod_StatikM07_Berechnung
           'spitze
           M07.Sr.VMSpitze.ROH_Mat = M07.Holz1.MatProp.charWerte.ROH
           M07.Sr.VMSpitze.k_mod = M07.Holz1.MatProp.k_mod
+        Else
+          M07.Sr.Max_L = (M07.Holz1.t + M07.Holz2.t / 2) / Math.Sin(M07.Sr.ALFA_VM_RAD) - M07.Sr.Setztiefe
+          M07.Sr.Min_L = M07.Holz1.t / Math.Sin(M07.Sr.ALFA_VM_RAD) - M07.Sr.Setztiefe + 4 * M07.Sr.MainParas.d_1
+
+          M07.Sr.Min_tMH = 2 * M07.Sr.aVM.a2c + M07.Sr.aVM.a2
+
+          If (M07.Sr.Min_tSH > M07.Holz1.t) Or (M07.Sr.Min_tMH > M07.Holz2.t) Then NichterFuellbareLaenge = False
+
+          'kopf
+          M07.Sr.VMKopf.ROH_Mat = M07.Holz1.MatProp.charWerte.ROH
+          M07.Sr.VMKopf.k_mod = M07.Holz1.MatProp.k_mod
+          'schaft
+          M07.Sr.VMSchaft.ROH_Mat = 0
+          M07.Sr.VMSchaft.k_mod = 0
+          'spitze
+          M07.Sr.VMSpitze.ROH_Mat = M07.Holz2.MatProp.charWerte.ROH
+          M07.Sr.VMSpitze.k_mod = M07.Holz2.MatProp.k_mod
         End If
 
       Case "HSH"    'Fall-04-Holz-Stahl-Holz
