@@ -265,7 +265,7 @@ Module Mod_StatikM09_Berechnung
                 If nReihen <= 0 Then
                     ok = False
                 Else
-                    nReihen = Fix(nReihen / 1) + 1
+                    nReihen = Fix(nReihen / 1)
                 End If
 
                 If ok Then
