@@ -239,7 +239,7 @@ Module Mod_StatikM10_Grafik
         '-------------------------------------------------------
         BemKetten(1).NameOfTextBox = "txt_ar"
         BemKetten(1).BasePnt1.X = Pkt(3).X + e * PicScale1
-        BemKetten(1).BasePnt1.Y = PageProperties.BruttoHeight - (36 + 12)
+        BemKetten(1).BasePnt1.Y = PageProperties.BruttoHeight - PicScale * (36 + 12)
         BemKetten(1).BasePnt2.X = Pkt(2).X - e * PicScale1
         BemKetten(1).BasePnt2.Y = BemKetten(1).BasePnt1.Y
         BemKetten(1).BemText = Geo.a_r.ToString("0.0")
@@ -407,7 +407,7 @@ Module Mod_StatikM10_Grafik
         ' Screws across width h with a2c*d_1 edge distance on both sides and a2*d_1 spacing.
         ' Example: h=12, d_1=0.6, a2c=4, a2=5 gives floor(7.2/3)+1 = 3. The result must stay at
         ' least 1, or the division below has no finite value.
-        Dim n_Spalten1 As Integer = Math.Floor((h - 2 * Statik_VM_akt.a2c * d_1) / (Statik_VM_akt.a2 * d_1)) + 1
+        Dim n_Spalten1 As Integer = Math.Max(1, Math.Floor((h - 2 * Statik_VM_akt.a2c * d_1) / (Statik_VM_akt.a2 * d_1)) + 1)
         ' Columns along the length. Example: 4 screws and 3 per column give 2 columns, then
         ' n_Reihen2 = 2.
         Dim n_Spalten2 As Integer = Math.Ceiling(n_Sr / n_Spalten1)
@@ -448,7 +448,7 @@ Module Mod_StatikM10_Grafik
                     BemKetten(ii).BasePnt1.X = KPt2.X - Statik_VM_akt.a1 * d_1 * PicScale1
                     BemKetten(ii).BasePnt1.Y = PageProperties.BruttoHeight - PicScale * (36 + 12) - 1.5 * b * PicScale2
                     BemKetten(ii).BasePnt2 = KPt2
-                    BemKetten(ii).BemText = Statik_VM_akt.a2c.ToString("0.0")
+                    BemKetten(ii).BemText = Statik_VM_akt.a1.ToString("0.0")
                     BemKetten(ii).Angle = 0
                     BemKetten(ii).Distance = -PicScale * 24
                     BemKetten(ii).AltPos = "C"c
@@ -463,7 +463,7 @@ Module Mod_StatikM10_Grafik
             If a_r = 0 Then
                 n_Reihen3 = 0
             Else
-                n_Reihen3 = Math.Floor((a_r - d_VM - d_1) / (Statik_VM_akt.a1 * d_VM)) + 1
+                n_Reihen3 = Math.Floor((a_r - d_VM - d_1) / (Statik_VM_akt.a1 * d_1)) + 1
             End If
 
             'Schnittpunkt zwischen Schraubenlinie und Vorholzlinie ermitteln 
@@ -508,7 +508,7 @@ Module Mod_StatikM10_Grafik
                     BemKetten(ii).BasePnt1.X = KPt3.X + (i - 1) * (Statik_VM_akt.a1 * d_1) * PicScale1
                     BemKetten(ii).BasePnt1.Y = PageProperties.BruttoHeight - PicScale * (36 + 12) - 1.5 * b * PicScale2
                     BemKetten(ii).BasePnt2 = KPt2
-                    BemKetten(ii).BemText = Statik_VM_akt.a2c.ToString("0.0")
+                    BemKetten(ii).BemText = Statik_VM_akt.a1.ToString("0.0")
                     BemKetten(ii).Angle = 0
                     BemKetten(ii).Distance = -PicScale * 24
                     BemKetten(ii).AltPos = "C"c
@@ -612,6 +612,8 @@ Module Mod_StatikM10_Grafik
 
         ' Drawn last, after every chain is filled.
         Call draw_Bemassung(Display, NameOfCurTBox)
+
+        myPen.Dispose()
 
     End Sub
 
