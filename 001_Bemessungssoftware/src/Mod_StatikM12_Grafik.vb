@@ -248,9 +248,9 @@ Module Mod_StatikM12_Grafik
                 ' Type 1 places the first screw a1c from the block edge and the others every a1.
                 LcBasePoint.X = BalkenPoints(0).X - yTot_y * (aSymSr.a1c + (j - 1) * aSymSr.a1)
             Else
-                ' Type 2 centres the screw row in lLager. With lLager=12, n0=3 and a1=4 the first
-                ' offset is (12-8)/2=2, giving screws at 2, 6 and 10.
-                LcBasePoint.X = BalkenPoints(0).X - yTot_y * ((M12.Input.lLager - (a1_index0 - 1) * aSymSr.a1) * 0.5 + (j - 1) * aSymSr.a1)
+                ' Type 2 centres the screw row in the drawn block length. With lLager=12, n0=3 and
+                ' a1=4 the first offset is (12-8)/2=2, giving screws at 2, 6 and 10.
+                LcBasePoint.X = BalkenPoints(0).X - yTot_y * ((l_Auflager - (a1_index0 - 1) * aSymSr.a1) * 0.5 + (j - 1) * aSymSr.a1)
             End If
             draw_SchraubenAnsicht(Display, LcBasePoint, -90.0, l_S * lTot_x, d_S * yTot_y, 1.0!, -1, 1.0!)
 
