@@ -405,6 +405,7 @@ Module Mod_StatikM14_Grafik
             Mod_GrafikGrundelementeBauteileTeil1.draw_Balkenabschnitt(Display, Achsenpunkt, 0, PointArray1F, "22222222", MyColorTimberHH, MyColorBlack)
             ' Outer corners of the profile are copied so the h2 and b2 chains below measure the
             ' whole section.
+            PointArrayF(0) = PointArray1F(0)
             PointArrayF(1) = PointArray1F(1)
             PointArrayF(2) = PointArray1F(6)
             PointArrayF(3) = PointArray1F(7)
@@ -638,6 +639,8 @@ Module Mod_StatikM14_Grafik
             PointArrayF(R).X = PntX1 - PicScale * 16 - 2.05 * (1.5 * d_sr + e_sr) * DxSr
 
         Next
+
+        MyPen1.Dispose()
 
         If SelSr Then
 
