@@ -141,7 +141,7 @@ Module Mod_StatikSt01_Grafik
                         .BasePnt2.Y = .BasePnt1.Y
                     Else
                         .BasePnt1 = BemKetten(iQuerschn - 1).BasePnt2
-                        .BasePnt2.X = (.BasePnt1.X + L_Draw * ((dL) * Math.Cos(MyLb) + (bLager - Math.Min((bLager / 2.0F), (sVM_Draw / Math.Sin(MyLb)))) - bLager / 2.0F))
+                        .BasePnt2.X = (.BasePnt1.X + L_Draw * ((dL) * Math.Cos(MyLb)))
                         .BasePnt2.Y = .BasePnt1.Y
                     End If
                     ' The label shows the entered length, so a span drawn with Min_dL still reads
