@@ -245,6 +245,8 @@ Module Mod_StatikStDlt
 
                     'QZ, MY
                     x1 = Val(CurLoadConfig.MyTabLoadLine(k).T(1))
+                    ' mx is where position i starts on the beam: the positions follow one another with their lengths LxStab.
+                    mx = 0
 
                     For i = 1 To 6
 
@@ -254,7 +256,7 @@ Module Mod_StatikStDlt
                             ' EinheitslastfaelleVLastGenerieren: SystemDltGenerieren makes members of the spans only.
                             iStab = Math.Min(Math.Max(i - 1, 1), BeamProperties.SystemDlt.nStaebe)
 
-                            If mx >= x1 And mx + BeamProperties.SystemDlt.vvStaebe(iStab).Laenge >= x1 Then
+                            If mx <= x1 And mx + BeamProperties.LxStab(i - 1) >= x1 Then
 
                                 ReDim Preserve MyLoads(UBound(MyLoads) + 1)
 
@@ -296,6 +298,8 @@ Module Mod_StatikStDlt
 
                             End If
 
+                            mx = mx + BeamProperties.LxStab(i - 1)
+
                         End If
 
                     Next
@@ -314,13 +318,15 @@ Module Mod_StatikStDlt
 
                     dy = y2 - y1
 
+                    MyPosX = 0
+
                     For i = 1 To 6
 
                         If Val(Mid(BeamProperties.MyStatSys, i, 1)) = 1 Then
 
                             iStab = Math.Min(Math.Max(i - 1, 1), BeamProperties.SystemDlt.nStaebe)
 
-                            If MyPosX >= x1 And MyPosX <= x2 Then
+                            If MyPosX < x2 And MyPosX + BeamProperties.LxStab(i - 1) > x1 Then
 
                                 ReDim Preserve MyLoads(UBound(MyLoads) + 1)
 
@@ -339,7 +345,7 @@ Module Mod_StatikStDlt
                                 MyLoads(k2).LastKoordinateLinks = Math.Max(0, x1 - MyPosX)
                                 MyLoads(k2).LastOrdinateLinks = y1 + (MyLoads(k2).LastKoordinateLinks - x1) * dy / dx
 
-                                MyLoads(k2).LastKoordinateRechts = Math.Min(BeamProperties.SystemDlt.vvStaebe(iStab).Laenge, x2 - MyLoads(k2).LastKoordinateLinks)
+                                MyLoads(k2).LastKoordinateRechts = Math.Min(BeamProperties.LxStab(i - 1), x2 - MyPosX)
                                 MyLoads(k2).LastOrdinateRechts = y1 + (MyLoads(k2).LastKoordinateRechts - x1) * dy / dx
 
                                 If MyLoads(k2).LastOrdinateLinks = Val(CurLoadConfig.MyTabLoadLine(k).T(7)) Then
@@ -350,9 +356,9 @@ Module Mod_StatikStDlt
 
                                 MyLoads(k2).LastTyp = CurLoadConfig.MyTabLoadLine(k).LoadTyp
 
-                                MyPosX = MyPosX + BeamProperties.SystemDlt.vvStaebe(iStab).Laenge
-
                             End If
+
+                            MyPosX = MyPosX + BeamProperties.LxStab(i - 1)
 
                         End If
 
@@ -623,18 +629,23 @@ Module Mod_StatikStDlt
             ' after it.
             If TempSingle > BeamProperties.LxGes Then Exit For
 
+            sumX = 0
+
 
             For j = 0 To 5
 
                 sumX = sumX + BeamProperties.LxStab(j)
 
-                If TempSingle > sumX Then Exit For
+                If TempSingle <= sumX Then Exit For
 
             Next
 
             ReDim Preserve BeamLoads(UBound(BeamLoads) + 1)
 
             Dim p As Integer = UBound(BeamLoads)
+
+            ' The last digit of the load type is its direction: 1 vertical (case HN), 2 normal to the member (case MG).
+            BeamLoads(p).Direction = If(CurLoadConfig.MyTabLoadLine(k).LoadTyp Mod 10 = 2, 2, 0)
 
             Select Case BeamLoads(p).Direction
 
@@ -712,6 +723,8 @@ Module Mod_StatikStDlt
             ' after it.
             If TempSingle2 > BeamProperties.LxGes Then Exit For
 
+            sumX = 0
+
             For j = 0 To 5
 
                 sumX = sumX + BeamProperties.LxStab(j)
@@ -723,9 +736,13 @@ Module Mod_StatikStDlt
                 End If
             Next
 
+            sumX = 0
+
             For j = 0 To 5
 
-                If TempSingle <= sumX Then
+                sumX = sumX + BeamProperties.LxStab(j)
+
+                If TempSingle2 <= sumX Then
                     j_2 = j
                     Exit For
                 End If
@@ -738,6 +755,8 @@ Module Mod_StatikStDlt
                 ReDim Preserve BeamLoads(UBound(BeamLoads) + 1)
 
                 Dim p As Integer = UBound(BeamLoads)
+
+                BeamLoads(p).Direction = If(CurLoadConfig.MyTabLoadLine(k).LoadTyp Mod 10 = 2, 2, 0)
 
                 Select Case BeamLoads(p).Direction
                     Case 0
