@@ -50,6 +50,8 @@ Module Mod_Statik_DIN1045_kd
         Daten.k_d = Daten.d / Math.Sqrt(Daten.M_Eds / Daten.b)
         'Definieren von k_s nach Seite 74: pkt. 17.10.1
         Dim i As Integer
+        ' Above the last k_d entry the last k_s applies.
+        Daten.k_s = k_s(UBound(k_s))
         For i = 0 To UBound(k_s)
             ' A k_d at or below the first entry takes the first k_s without interpolation.
             If i = 0 And (Daten.k_d <= k_d(i)) Then
@@ -62,8 +64,8 @@ Module Mod_Statik_DIN1045_kd
                 Exit For
             End If
         Next i
-        ' k_s is set only inside the loop; above the last k_d entry it keeps its incoming value, 0
-        ' for a fresh structure.
+        ' k_s is preset to the last table entry and refined inside the loop; above the last k_d
+        ' entry it keeps that last value.
         If Daten.k_s = 0 Then : Daten.A_s1 = 0
         Else
             'Berechnung der erforderlichen Zugbewehrung A_s1 nach Literatur Seite 73: pkt. 17.7
