@@ -318,10 +318,10 @@ Module Mod_Statik_DIN1052_Abs12
 
     Public Function ScherVerbindungSpaltgefaehrdet(ByRef CurCon As StatikParameterScherVerbindung, ByRef Holz1_a2c As Single, ByRef Holz1_a2t As Single, ByRef Holz2_a2c As Single, ByRef Holz2_a2t As Single) As Boolean
 
-        ' VB And binds tighter than Or, so this reads ((group 4, or group 5 with d_1 <= 8) and not
+        ' VB And binds tighter than Or, so this reads ((group 4, or group 5 with 10 * d_1 <= 8) and not
         ' pre-drilled) or group 6. Group 6 is checked even when pre-drilled, and all operands are
         ' evaluated because And/Or do not short-circuit.
-        If (CurCon.VM.VM_Grp = 4 Or CurCon.VM.VM_Grp = 5 And (CurCon.VM.MainParas.d_1 <= 8)) And CurCon.VM.Vorgebohrt = False Or CurCon.VM.VM_Grp = 6 Then
+        If (CurCon.VM.VM_Grp = 4 Or CurCon.VM.VM_Grp = 5 And (CurCon.VM.MainParas.d_1 * 10 <= 8)) And CurCon.VM.Vorgebohrt = False Or CurCon.VM.VM_Grp = 6 Then
             Dim nAus As Integer
 
             Dim Holz1_Spaltg As Boolean = check_SpaltgefahrNachDIN1052Abs12_5(CurCon.VM.VM_Grp, CurCon.VM.MainParas.VM_ID, CurCon.VM.MainParas.d_1, CurCon.Holz1.t, CurCon.Holz1.MatProp.charWerte.ROH, CurCon.Holz1.HolzSpalten, Holz1_a2c, Holz1_a2t)
