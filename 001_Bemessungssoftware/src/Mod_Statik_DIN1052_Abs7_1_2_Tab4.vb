@@ -127,7 +127,7 @@ Module Mod_Statik_DIN1052_Abs7_1_2_Tab4
         For ListNr2 = 0 To UBound(PropertiesEinwirkungen)
             ' Everything is hidden first so items allowed for a previously selected control do not
             ' stay visible.
-            PropertiesEinwirkungen(ListNr2).MyMenuItem.Visible = False
+            If PropertiesEinwirkungen(ListNr2).MyMenuItem IsNot Nothing Then PropertiesEinwirkungen(ListNr2).MyMenuItem.Visible = False
         Next
 
         'Durchgehen der EinwirkungenIDs
