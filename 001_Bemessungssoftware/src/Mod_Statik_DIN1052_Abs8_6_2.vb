@@ -201,7 +201,7 @@ Module Mod_Statik_DIN1052_Abs8_6_2
                 End If
 
                 'Gammawerte berechnen
-                If CurQS.TQS(ListNr).VM.K = 0 Then
+                If tmp = 0 Then
                     Ai(ListNr).gamma = 1
                 Else
                     ' gamma = 1 / (1 + π²·E·A·s / (K·L_ef²)). Example: E 11000, A 20000, s 100, K
