@@ -78,10 +78,10 @@ Module Mod_Statik_VM_MELLENIA
 
 
             Case 600, 670
-                ' Screws set below 45° get R_axk 0. R_axd is not written in this branch and keeps
-                ' its value going into the caps below.
+                ' Screws set below 45° get R_axk 0 and R_axd 0 going into the caps below.
                 If alfa_v < 45 / 180 * Math.PI Then
                     CurSr.R_axk = 0
+                    CurSr.R_axd = 0
                 Else
                     ' f_2k = 0 selects the formula without angle and head term.
                     If CurSr.f_2k = 0 Then 'Alte Werte gemäß ETA D9 aus 2006
@@ -151,6 +151,7 @@ Module Mod_Statik_VM_MELLENIA
             Case 695
                 If alfa_v < 45 / 180 * Math.PI Then
                     CurSr.R_axk = 0
+                    CurSr.R_axd = 0
                 Else
 
                     ' Only d_1 of 0.8F and 1 are set here. Any other diameter keeps the incoming
