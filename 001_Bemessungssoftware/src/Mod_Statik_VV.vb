@@ -415,11 +415,11 @@ Module Mod_Statik_VV
         'Verträglichkeitsmatrix A                   
         For i3 = 1 To AnzStaebe
             With vvStaebe(i3)
-                A_Matrix((i3 - 1) * 6 + 1, (.KnotenI.ID - 1) * 3 + 1) = .KnotenI.FG.V * System.Math.Sin(.Neigung) + .KnotenI.FG.H * System.Math.Cos(.Neigung)
-                A_Matrix((i3 - 1) * 6 + 2, (.KnotenI.ID - 1) * 3 + 2) = -.KnotenI.FG.V * System.Math.Cos(.Neigung) - .KnotenI.FG.H * System.Math.Sin(.Neigung)
+                A_Matrix((i3 - 1) * 6 + 1, (.KnotenI.ID - 1) * 3 + 1) = .KnotenI.FG.H
+                A_Matrix((i3 - 1) * 6 + 2, (.KnotenI.ID - 1) * 3 + 2) = -.KnotenI.FG.V
                 A_Matrix((i3 - 1) * 6 + 3, (.KnotenI.ID - 1) * 3 + 3) = .KnotenI.FG.M
-                A_Matrix((i3 - 1) * 6 + 4, (.KnotenK.ID - 1) * 3 + 1) = .KnotenK.FG.V * System.Math.Sin(.Neigung) + .KnotenK.FG.H * System.Math.Cos(.Neigung)
-                A_Matrix((i3 - 1) * 6 + 5, (.KnotenK.ID - 1) * 3 + 2) = -.KnotenK.FG.V * System.Math.Cos(.Neigung) - .KnotenK.FG.H * System.Math.Sin(.Neigung)
+                A_Matrix((i3 - 1) * 6 + 4, (.KnotenK.ID - 1) * 3 + 1) = .KnotenK.FG.H
+                A_Matrix((i3 - 1) * 6 + 5, (.KnotenK.ID - 1) * 3 + 2) = -.KnotenK.FG.V
                 A_Matrix((i3 - 1) * 6 + 6, (.KnotenK.ID - 1) * 3 + 3) = .KnotenK.FG.M
             End With
         Next i3
@@ -437,11 +437,11 @@ Module Mod_Statik_VV
         'Transponierte Verträglichkeitsmatrix A
         For i3 = 1 To AnzStaebe
             With vvStaebe(i3)
-                NA_Matrix_T((.KnotenI.ID - 1) * 3 + 1, (i3 - 1) * 6 + 1) = .KnotenI.FG.V * System.Math.Sin(.Neigung) + .KnotenI.FG.H * System.Math.Cos(.Neigung)
-                NA_Matrix_T((.KnotenI.ID - 1) * 3 + 2, (i3 - 1) * 6 + 2) = -.KnotenI.FG.V * System.Math.Cos(.Neigung) - .KnotenI.FG.H * System.Math.Sin(.Neigung)
+                NA_Matrix_T((.KnotenI.ID - 1) * 3 + 1, (i3 - 1) * 6 + 1) = .KnotenI.FG.H
+                NA_Matrix_T((.KnotenI.ID - 1) * 3 + 2, (i3 - 1) * 6 + 2) = -.KnotenI.FG.V
                 NA_Matrix_T((.KnotenI.ID - 1) * 3 + 3, (i3 - 1) * 6 + 3) = .KnotenI.FG.M
-                NA_Matrix_T((.KnotenK.ID - 1) * 3 + 1, (i3 - 1) * 6 + 1 + 3) = .KnotenK.FG.V * System.Math.Sin(.Neigung) + .KnotenK.FG.H * System.Math.Cos(.Neigung)
-                NA_Matrix_T((.KnotenK.ID - 1) * 3 + 2, (i3 - 1) * 6 + 2 + 3) = -.KnotenK.FG.V * System.Math.Cos(.Neigung) - .KnotenK.FG.H * System.Math.Sin(.Neigung)
+                NA_Matrix_T((.KnotenK.ID - 1) * 3 + 1, (i3 - 1) * 6 + 1 + 3) = .KnotenK.FG.H
+                NA_Matrix_T((.KnotenK.ID - 1) * 3 + 2, (i3 - 1) * 6 + 2 + 3) = -.KnotenK.FG.V
                 NA_Matrix_T((.KnotenK.ID - 1) * 3 + 3, (i3 - 1) * 6 + 3 + 3) = .KnotenK.FG.M
             End With
         Next i3
@@ -597,14 +597,28 @@ Module Mod_Statik_VV
             a_p = CSng(.ap_i)
             c_p = CSng(.cp)
             b_p = CSng(.bp_k)
+            ' A zero load length means the distributed load spans the whole bar.
+            If c_p = 0 Then
+                c_p = CSng(vvStab.Laenge)
+            End If
+            Dim k_p As Double = (p_k - p_i) / c_p
 
             For i = 0 To i3
                 x = i / i3 * vvStab.Laenge
 
-                y_Rest = -RS_ES.Qi - p_i * x
-                M_Rest = -RS_ES.Mi - RS_ES.Qi * x - p_i * (x ^ 2) / 2
-                f_Rest = -RS_ES.Mi * x - RS_ES.Qi * (x ^ 2) / 2 - p_i * (x ^ 3) / 6 + RS_ES.wi
-                y_ges = -RS_ES.Mi * (x ^ 2) / 2 - RS_ES.Qi * (x ^ 3) / 6 - p_i * (x ^ 4) / 24 + RS_ES.wi * x + RS_ES.fi
+                y_Rest = -RS_ES.Qi - Lastintegral(x - a_p, p_i, k_p, 1) + Lastintegral(x - a_p - c_p, p_k, k_p, 1)
+                M_Rest = -RS_ES.Mi - RS_ES.Qi * x - Lastintegral(x - a_p, p_i, k_p, 2) + Lastintegral(x - a_p - c_p, p_k, k_p, 2)
+                f_Rest = -RS_ES.Mi * x - RS_ES.Qi * (x ^ 2) / 2 - Lastintegral(x - a_p, p_i, k_p, 3) + Lastintegral(x - a_p - c_p, p_k, k_p, 3) + RS_ES.wi
+                y_ges = -RS_ES.Mi * (x ^ 2) / 2 - RS_ES.Qi * (x ^ 3) / 6 - Lastintegral(x - a_p, p_i, k_p, 4) + Lastintegral(x - a_p - c_p, p_k, k_p, 4) + RS_ES.wi * x + RS_ES.fi
+
+                If F <> 0 Then
+                    If x >= .aF_i Then
+                        y_Rest -= F
+                        M_Rest -= F * (x - .aF_i)
+                        f_Rest -= F * (x - .aF_i) ^ 2 / 2
+                        y_ges -= F * (x - .aF_i) ^ 3 / 6
+                    End If
+                End If
 
 
                 ' The point moment acts from aM_i on but is not applied at x = Laenge.
@@ -620,10 +634,10 @@ Module Mod_Statik_VV
                 If x < a_n Then
                     f_ges = CSng(-RS_ES.Ni)
                 ElseIf x < c_n Then
-                    n_c = CSng(RS_ES.Nk * (x - a_n) / (c_n - a_n))
+                    n_c = CSng(.n__i + (.n__k - .n__i) * (x - a_n) / (c_n - a_n))
                     f_ges = CSng(-RS_ES.Ni - 0.5 * (x - .an__i) * (.n__i + n_c))
                 Else
-                    f_ges = CSng(-RS_ES.Ni - .n__i * (c_n - a_n))
+                    f_ges = CSng(-RS_ES.Ni - 0.5 * (.n__i + .n__k) * (c_n - a_n))
                 End If
 
                 a_n = CSng(.aN_i)
@@ -643,6 +657,19 @@ Module Mod_Statik_VV
             Next i
         End With
     End Sub
+
+    ''' <summary>
+    ''' n-th integral of a linear load q0 + k·s starting at s = 0, taken at distance d; 0 for d &lt;= 0.
+    ''' </summary>
+    Private Function Lastintegral(ByVal d As Double, ByVal q0 As Double, ByVal k As Double, ByVal n As Integer) As Double
+        If d <= 0 Then Return 0
+        Dim fak As Double = 1
+        Dim j As Integer
+        For j = 2 To n
+            fak *= j
+        Next j
+        Return q0 * d ^ n / fak + k * d ^ (n + 1) / (fak * (n + 1))
+    End Function
 
     ''' <summary>
     ''' StabLasten is a structure passed ByVal, so zeroing fields here changes only this copy. It
@@ -741,10 +768,10 @@ Module Mod_Statik_VV
             Select Case Stab.Grundstabtyp
                 Case 0
                     'statisches System:   Fachwerkstab
-                    S0_e_L(1, 1) = -(-(.n__i + .n__k) / 2 * Stab.Laenge - L_n__l)
+                    S0_e_L(1, 1) = -(2 * .n__i + .n__k) / 6 * Stab.Laenge - .bN_i * L_n__l / Stab.Laenge
                     S0_e_L(2, 1) = -(-Stab.Laenge / 6 * (2 * .p_i + .p_k) + (-L_F * .bF_i / Stab.Laenge))
                     S0_e_L(3, 1) = 0
-                    S0_e_L(4, 1) = 0
+                    S0_e_L(4, 1) = -(.n__i + 2 * .n__k) / 6 * Stab.Laenge - .aN_i * L_n__l / Stab.Laenge
                     S0_e_L(5, 1) = -(-Stab.Laenge / 6 * (.p_i + 2 * .p_k) + (-L_F * .aF_i) / Stab.Laenge)
                     S0_e_L(6, 1) = 0
                 Case 1
@@ -752,7 +779,7 @@ Module Mod_Statik_VV
                     'statisches System:   ein Ende gelenkig, ein Ende eingespannt
 
                     S0_e_L(1, 1) = 0
-                    S0_e_L(2, 1) = -(-Stab.Laenge / 120 * (12 * .p_i + 33 * .p_k) + (-L_F / 2 * (2 - 3 * .aF_i / Stab.Laenge + .aF_i ^ 3 / Stab.Laenge ^ 3)))
+                    S0_e_L(2, 1) = -(-Stab.Laenge / 120 * (33 * .p_i + 12 * .p_k) + (-L_F / 2 * (2 - 3 * .aF_i / Stab.Laenge + .aF_i ^ 3 / Stab.Laenge ^ 3)))
                     S0_e_L(3, 1) = 0
 
                     S0_e_L(4, 1) = -(-(.n__i + .n__k) / 2 * Stab.Laenge - L_n__l)
@@ -771,9 +798,9 @@ Module Mod_Statik_VV
                     c = .cp
                     S0_e_L(1, 1) = -(2 * .n__i + .n__k) / 6 * Stab.Laenge - .bN_i * L_n__l / Stab.Laenge
                     S0_e_L(2, 1) = -(L_F * (.bF_i ^ 2) / Stab.Laenge ^ 3 * (Stab.Laenge + 2 * .aF_i)) - 6 * L_N / Stab.Laenge ^ 3 * .aM_i * .bM_i
-                    S0_e_L(3, 1) = -(L_F * .aF_i * (.bF_i ^ 2) / Stab.Laenge ^ 2) + L_N * .bM_i / Stab.Laenge * (3 * .aM_i / Stab.Laenge - 1)
+                    S0_e_L(3, 1) = (L_F * .aF_i * (.bF_i ^ 2) / Stab.Laenge ^ 2) + L_N * .bM_i / Stab.Laenge * (3 * .aM_i / Stab.Laenge - 1)
                     S0_e_L(4, 1) = -(.n__i + 2 * .n__k) / 6 * Stab.Laenge - .aN_i * L_n__l / Stab.Laenge
-                    S0_e_L(5, 1) = -(L_F * (.aF_i ^ 2) / Stab.Laenge ^ 3 * (Stab.Laenge + 2 * .bF_i)) - 6 * L_N / Stab.Laenge ^ 3 * .aM_i * .bM_i
+                    S0_e_L(5, 1) = -(L_F * (.aF_i ^ 2) / Stab.Laenge ^ 3 * (Stab.Laenge + 2 * .bF_i)) + 6 * L_N / Stab.Laenge ^ 3 * .aM_i * .bM_i
                     S0_e_L(6, 1) = -(L_F * (.aF_i ^ 2) * .bF_i / Stab.Laenge ^ 2) + L_N * .aM_i / Stab.Laenge * (3 * .bM_i / Stab.Laenge - 1)
 
                     If .p_i - .p_k = 0 Then
@@ -915,7 +942,7 @@ Module Mod_Statik_VV
 
     ''' <summary>
     ''' Fixed-end forces for a triangular load over length A from end 1. For A = L: M1 = -qL²/20, M2
-    ''' = -qL²/30, V1 = 0.35qL, V2 = 0.15qL. V1 + V2 always equals the resultant qA/2.
+    ''' = -qL²/30, V1 = -0.35qL, V2 = -0.15qL. V1 + V2 always equals minus the resultant qA/2.
     ''' </summary>
     Private Sub AllgDreiecksLastLinks(ByVal ELaPara As StatikVVElementLastPara, ByRef RandSS As StatikVVElementRandSchnittgroessen)
         'statisches System:   Dreieckslast links
@@ -923,12 +950,12 @@ Module Mod_Statik_VV
         x = ELaPara.A / ELaPara.L
         RandSS.M1 = -ELaPara.q * (ELaPara.A ^ 2) / 6 * (1 - x + 0.3 * x ^ 2)
         RandSS.M2 = -ELaPara.q * (ELaPara.A ^ 2) / 12 * x * (1 - 0.6 * x)
-        RandSS.V2 = (RandSS.M1 - RandSS.M2 + 0.5 * ELaPara.q * (ELaPara.A ^ 2) / 3) / ELaPara.L
-        RandSS.V1 = 0.5 * ELaPara.q * ELaPara.A - RandSS.V2
+        RandSS.V2 = -(RandSS.M1 - RandSS.M2 + 0.5 * ELaPara.q * (ELaPara.A ^ 2) / 3) / ELaPara.L
+        RandSS.V1 = -0.5 * ELaPara.q * ELaPara.A - RandSS.V2
     End Sub
 
     ''' <summary>
-    ''' Mirror case over length b; V1 + V2 equals the resultant q·b/2.
+    ''' Mirror case over length b; V1 + V2 equals minus the resultant q·b/2.
     ''' </summary>
     Private Sub AllgDreiecksLastRechts(ByVal ELaPara As StatikVVElementLastPara, ByRef RandSS As StatikVVElementRandSchnittgroessen)
         'statisches System:   Dreieckslast rechts
@@ -936,8 +963,8 @@ Module Mod_Statik_VV
         x = ELaPara.b / ELaPara.L
         RandSS.M1 = -ELaPara.q * (ELaPara.b ^ 2) / 4 * x * (1 - 0.8 * x)
         RandSS.M2 = -ELaPara.q * (ELaPara.b ^ 2) / 3 * (1 - 1.5 * x + 0.6 * x ^ 2)
-        RandSS.V2 = (RandSS.M1 - RandSS.M2 + 0.5 * ELaPara.q * ELaPara.b * (ELaPara.A + ELaPara.c + ELaPara.b / 3)) / ELaPara.L
-        RandSS.V1 = 0.5 * ELaPara.q * ELaPara.b - RandSS.V2
+        RandSS.V2 = -(RandSS.M1 - RandSS.M2 + 0.5 * ELaPara.q * ELaPara.b * (ELaPara.A + ELaPara.c + ELaPara.b / 3)) / ELaPara.L
+        RandSS.V1 = -0.5 * ELaPara.q * ELaPara.b - RandSS.V2
     End Sub
 
     ''' <summary>
