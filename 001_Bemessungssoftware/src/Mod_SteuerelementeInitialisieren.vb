@@ -55,6 +55,8 @@ Module Mod_SteuerelementeInitialisieren
 
         For Each CurDBData In DB_Table_ControlInfo.Rows
             CurControl = Get_Control(CurModul.CurForm, CStr(CurDBData.Item("ControlName")))
+            ' Rows naming a control that is not on the form are passed over.
+            If CurControl Is Nothing Then Continue For
 
             ' A null translation gives an empty caption.
             CurControl.Text = CStr(IIf(IsDBNull(CurDBData.Item(Sprache.LandesKennungInput)), "", CurDBData.Item(Sprache.LandesKennungInput)))
