@@ -146,8 +146,11 @@ Module Mod_VersionsKonverter
                 ' The connection must be closed when this is reached, since it is opened and
                 ' closed for each inserted row.
                 DBCom.ConProjectDB.Open()
-                ConvOleCommand_.ExecuteNonQuery()
-                DBCom.ConProjectDB.Close()
+                Try
+                    ConvOleCommand_.ExecuteNonQuery()
+                Finally
+                    DBCom.ConProjectDB.Close()
+                End Try
             Next
         Next
 #End Region
