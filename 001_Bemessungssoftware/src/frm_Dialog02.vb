@@ -121,12 +121,11 @@ Public Class frm_Dialog02
 
     Private Sub ContinueCheck()
         Dim Ctrl As System.Windows.Forms.Control
+        Me.btn_OK.Enabled = True
         For Each Ctrl In Me.Controls
             If TypeOf Ctrl Is MyControls.MyTextBox Then
                 Dim TBox As MyControls.MyTextBox = DirectCast(Ctrl, MyControls.MyTextBox)
-                If TBox.ErrorNr = 0 Then
-                    Me.btn_OK.Enabled = True
-                Else
+                If TBox.ErrorNr <> 0 Then
                     Me.btn_OK.Enabled = False
                 End If
             End If
