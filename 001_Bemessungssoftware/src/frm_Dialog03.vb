@@ -140,13 +140,14 @@ Public Class frm_Dialog03
         For Each ctl In Me.Controls
             If TypeOf (ctl) Is MyTextBox Then
                 With DirectCast(ctl, MyTextBox)
-                    ' Each text box in turn sets the OK button, so with several boxes the last
-                    ' MyTextBox in the Controls order decides its state.
+                    ' Each text box in turn sets the OK button; the first MyTextBox with an error
+                    ' disables it and ends the check.
                     If .ErrorNr = 0 Then
                         btn_OK.Enabled = True
 
                     Else
                         btn_OK.Enabled = False
+                        Exit For
                     End If
 
                 End With
