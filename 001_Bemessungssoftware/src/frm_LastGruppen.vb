@@ -122,6 +122,7 @@ Public Class frm_LastGruppen
     Private Sub frm_LastGruppen_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If Not LeavingDone Then
             Call LeaveDialog()
+            e.Cancel = Not LeavingDone
         End If
     End Sub
 
@@ -195,9 +196,12 @@ Public Class frm_LastGruppen
             ' the SQL text.
             sqlBefehl.Parameters.AddWithValue("?", TBoxCol(n).MyText & "")
             sqlBefehl.Parameters.AddWithValue("?", CurStr)
-            DBCom.ConProgrDB.Open()
-            sqlBefehl.ExecuteNonQuery()
-            DBCom.ConProgrDB.Close()
+            Try
+                DBCom.ConProgrDB.Open()
+                sqlBefehl.ExecuteNonQuery()
+            Finally
+                DBCom.ConProgrDB.Close()
+            End Try
         Next
     End Sub
 
@@ -241,6 +245,7 @@ Public Class frm_LastGruppen
             End If
         Next n
 
+        LeavingDone = True
         Me.Close()
     End Sub
 
