@@ -137,7 +137,8 @@ Public Class frm_LastZusammenstellung
 
         Dim ClsPos As PrivateClassPositionenVerwalten
 
-        ClsPos = get_PositionByName(frmSTRUCTURE.tree_Module.SelectedNode.Text)
+        If IsNothing(Tree_LagerStruktur.SelectedNode) Then Exit Sub
+        ClsPos = get_PositionByName(Tree_LagerStruktur.SelectedNode.Text)
         PositionOeffnen(ClsPos, True)
 
     End Sub
