@@ -62,7 +62,7 @@ Partial Public Class frm_Modul01
         lab_t28unit.Top = lab_t24unit.Top
         lab_t24unit.Top = temp
 
-        temp = lab_t24index.Top
+        temp = lab_t28index.Top
         lab_t28index.Top = lab_t24index.Top
         lab_t24index.Top = temp
 
