@@ -174,7 +174,9 @@ Partial Public Class frm_Modul01
 
         ' While Optimieren is set, the system image is not rebuilt.
         If Not NachweisM01.Optimieren Then
+            Dim OldSystemImage As Drawing.Image = PicSystemImage.Image
             PicSystemImage.Image = New Bitmap(PictureToShow, dummy_sizef)
+            If OldSystemImage IsNot Nothing AndAlso OldSystemImage IsNot picbox_V1B.Image AndAlso OldSystemImage IsNot picbox_V2B.Image Then OldSystemImage.Dispose()
             PicSystemImage.Refresh()
         End If
     End Sub
@@ -658,6 +660,7 @@ Partial Public Class frm_Modul01
         ' The bitmap is cleared to the result background before the text is drawn over it.
         GetS.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(GetS, textbaustein)
+        GetS.Dispose()
 
 
         PicErgebnis.Refresh()
@@ -773,6 +776,7 @@ Partial Public Class frm_Modul01
         InitialisizeDisplay(picbox_Projektion)
         Me.PrintArea.Clear(Color.White)
         Call ProjektionZeichnen(Me.PrintArea, Me.picbox_Projektion, NachweisM01)
+        p1.Dispose()
 
     End Sub
 
@@ -782,6 +786,7 @@ Partial Public Class frm_Modul01
         InitialisizeDisplay(picbox_Projektion)
         ' Painting uses the event's Graphics, so the projection is redrawn on every repaint.
         Call ProjektionZeichnen(g3, Me.picbox_Projektion, NachweisM01)
+        p1.Dispose()
 
     End Sub
 
