@@ -580,6 +580,7 @@ Partial Public Class frm_Modul01_GALDETRA
 
             sg.Clear(PicErgebnis.BackColor)
             SendOutputToDisplay(sg, s)
+            sg.Dispose()
 
             PicErgebnis.Refresh()
             Cursor = Cursors.Default
@@ -619,7 +620,9 @@ Partial Public Class frm_Modul01_GALDETRA
         newBMPSize.Height = CType(ProportRatioH * bmp.Height, Int32) '  New Height of Picture
 
         If newBMPSize.Width = 0 Or newBMPSize.Height = 0 Then Exit Sub
+        Dim oldImage As Image = PicSystemImage.Image
         PicSystemImage.Image = New Bitmap(bmp, newBMPSize)
+        If oldImage IsNot picbox_V0.Image AndAlso oldImage IsNot picbox_V2.Image Then oldImage.Dispose()
 
     End Sub
 
