@@ -150,6 +150,8 @@ Partial Public Class frm_Modul01_SOLLAVO
             DummySize.Width = CInt(Faktor_X * curBMP.Width)
             DummySize.Height = CInt(Faktor_Y * curBMP.Height)
 
+            Call SetSystemImage(curBMP, DummySize)
+
         End If
 
     End Sub
@@ -690,6 +692,7 @@ Partial Public Class frm_Modul01_SOLLAVO
 
         Grafik.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(Grafik, DGdaten)
+        Grafik.Dispose()
 
         PicErgebnis.Refresh()
         Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -737,7 +740,15 @@ Partial Public Class frm_Modul01_SOLLAVO
             DummySize.Width = CInt(Faktor_X * curBMP.Width)
             DummySize.Height = CInt(Faktor_Y * curBMP.Height)
 
-            PicSystemImage.Image = New Bitmap(curBMP, DummySize)
+            Call SetSystemImage(curBMP, DummySize)
+        End If
+    End Sub
+
+    Private Sub SetSystemImage(ByVal curBMP As Bitmap, ByVal DummySize As Size)
+        Dim oldImage As Image = PicSystemImage.Image
+        PicSystemImage.Image = New Bitmap(curBMP, DummySize)
+        If oldImage IsNot Nothing AndAlso oldImage IsNot picbox_V1B.Image AndAlso oldImage IsNot picbox_V2B.Image Then
+            oldImage.Dispose()
         End If
     End Sub
 
