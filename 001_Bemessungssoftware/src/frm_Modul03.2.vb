@@ -414,6 +414,7 @@ Partial Public Class frm_Modul03
         G2.Clear(PicErgebnis.BackColor)
 
         SendOutputToDisplay(G2, TextCode)
+        G2.Dispose()
         PicErgebnis.Refresh()
         Me.Cursor = Cursors.Default
     End Sub
