@@ -429,6 +429,7 @@ Partial Public Class frm_Modul03_PRIROTO
         Dim MyString As String = CType(row2.Item("TextCode"), String)
         g.Clear(PicErgebnis.BackColor)
         Mod_AusgabeFormel.SendOutputToDisplay(g, MyString)
+        g.Dispose()
 
         PicErgebnis.Refresh()
         Cursor = Cursors.Default
@@ -513,9 +514,9 @@ Partial Public Class frm_Modul03_PRIROTO
         Mod_GrafikGrundeinstellungen.ModulGrafikInitialisieren(g)
         Mod_AusgabeTabulator.InitialisizeDisplay(PicSystemImage)
 
-        ' Without a screw length only the input system is drawn. With a screw length a selected
-        ' node is required, because its Tag is the result index.
-        If CType(txt_lSr, System.Windows.Forms.TextBox).Text = "" Then
+        ' Without a screw length or a selected node only the input system is drawn. Otherwise the
+        ' selected node's Tag is the result index.
+        If CType(txt_lSr, System.Windows.Forms.TextBox).Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             NachweisM03 = get_EingabeParameter()
             ShowSolutions = False
         Else
