@@ -455,6 +455,7 @@ Partial Public Class frm_Modul03_SOLLAVO
 
     SoluGrafik.Clear(PicErgebnis.BackColor)
     SendOutputToDisplay(SoluGrafik, TextToBeReturned)
+    SoluGrafik.Dispose()
     PicErgebnis.Refresh()
 
     Me.Cursor = Cursors.Default
