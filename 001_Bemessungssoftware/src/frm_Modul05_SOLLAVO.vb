@@ -469,6 +469,7 @@ Public Class frm_Modul05_SOLLAVO
         'Senden der Ausgabe an den Bildschirm
         PrinterPort.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(PrinterPort, TextCode)
+        PrinterPort.Dispose()
         ' Senden des Bitmap zur pictureBox
         PicErgebnis.Refresh()
         Me.Cursor = Cursors.Default
