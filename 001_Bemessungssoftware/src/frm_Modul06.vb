@@ -715,6 +715,7 @@ Public Class frm_Modul06
         PrintArea.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(PrintArea, tmpTextFormula)
         PicErgebnis.Refresh()
+        PrintArea.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
