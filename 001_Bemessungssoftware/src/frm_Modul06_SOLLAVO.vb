@@ -692,6 +692,7 @@ Public Class frm_Modul06_SOLLAVO
         SolutionGrafik.Clear(PicErgebnis.BackColor)
 
         SendOutputToDisplay(SolutionGrafik, TextCode)
+        SolutionGrafik.Dispose()
 
         PicErgebnis.Refresh()
 
@@ -705,8 +706,8 @@ Public Class frm_Modul06_SOLLAVO
         Dim Index As Integer
         Dim Is_AlleEingabenAbgeschlossen As Boolean
 
-        ' A filled length means a screw is chosen; only then is the selected node's Tag read.
-        If txt_lSr.Text = "" Then
+        ' A filled length and a selected node mean a screw is chosen; only then is the node's Tag read.
+        If txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             Is_AlleEingabenAbgeschlossen = False
         Else
             Is_AlleEingabenAbgeschlossen = True
