@@ -434,8 +434,11 @@ Partial Public Class frm_Modul07
             ElseIf CurPanelNr = 6 Then
                 If Not CalculationDone Then
                     Me.Cursor = Cursors.WaitCursor
+                    Call get_EingabeParameter()
+                    Call Nachweis_M07_ForAllScrews(NachweisM07)
 
                     CalculationDone = True
+                    CheckMainNodes(Tree_VM) 'Untersuchen, ob die Eingabedaten ausreichen
                     Me.Cursor = Cursors.Default
                 End If
 
