@@ -483,6 +483,7 @@ Partial Public Class frm_Modul07
         Dim TextCode As String = CStr(DR("TextCode"))
         LO.Clear(Me.PicErgebnis.BackColor)
         Call SendOutputToDisplay(LO, TextCode)
+        LO.Dispose()
 
         Me.PicErgebnis.Refresh() 'Neu zeichnen Panel
 
@@ -542,12 +543,12 @@ Partial Public Class frm_Modul07
         Dim OutPutOfObjectNr As Integer
         Dim IsOutPutShowing As Boolean
 
-        If txt_lSr.Text = "" Then
+        If txt_lSr.Text = "" OrElse Me.Tree_VM.SelectedNode Is Nothing Then
             IsOutPutShowing = False
         Else
             IsOutPutShowing = True
-            ' The screw output is drawn only when the length box is filled. That box is only
-            ' filled from a selected catalogue node.
+            ' The screw output is drawn only when the length box is filled and a catalogue node
+            ' is selected.
             OutPutOfObjectNr = CInt(Me.Tree_VM.SelectedNode.Tag)
         End If
 
