@@ -68,7 +68,7 @@ Public Class frm_Modul10_SOLLAVO
 
         'Optionsfeld für die Anzahl der Bauteile
         For Each CurControl In Me.grp_AnzahlBauteil.Controls
-            If TypeOf CurControl Is RadioButton Then
+            If TypeOf CurControl Is RadioButton AndAlso CurControl IsNot Me.opt_1s Then
                 AddHandler CType(CurControl, RadioButton).CheckedChanged, AddressOf optAnzahlBauteil_CheckedChanged
             End If
         Next
@@ -443,10 +443,12 @@ Public Class frm_Modul10_SOLLAVO
                     If txt_h1.ErrorNr = 0 Then txt_h1.ErrorNr = 1001
 
                 ElseIf (Val(txt_h1.Text) + Val(txt_n.Text) * Val(txt_a1.Text)) >= Val(txt_h.Text) Then
+                    If txt_h1.ErrorNr = 1001 Or txt_h1.ErrorNr = 1004 Then txt_h1.ErrorNr = 0
                     If txt_a1.ErrorNr = 0 Then txt_a1.ErrorNr = 1002
 
                 ElseIf Val(txt_h1.Text) >= 0.7 * Val(txt_h.Text) Then
-                    If txt_h1.ErrorNr = 0 Then txt_h1.ErrorNr = 1004
+                    If txt_a1.ErrorNr = 1002 Then txt_a1.ErrorNr = 0
+                    If txt_h1.ErrorNr = 0 Or txt_h1.ErrorNr = 1001 Then txt_h1.ErrorNr = 1004
 
                 Else
                     ' Only the codes this block can set are cleared, so errors that MyTextBox set
@@ -750,6 +752,7 @@ Public Class frm_Modul10_SOLLAVO
 
         'Ausgeben der Ergebnisse
         Call SendOutputToDisplay(CurBeschriftung, CurFText)
+        CurBeschriftung.Dispose()
 
         'Erstellen der Grafik
         PicErgebnis.Refresh()
