@@ -632,6 +632,7 @@ Public Class frm_Modul12
 
         Solugfx.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(Solugfx, TextCode)
+        Solugfx.Dispose()
         PicErgebnis.Refresh()
 
         Me.Cursor = System.Windows.Forms.Cursors.Default
