@@ -611,6 +611,7 @@ Public Class frm_Modul12_SOLLAVO
 
         PrintArea.Clear(Me.PicErgebnis.BackColor)
         SendOutputToDisplay(PrintArea, CurText)
+        PrintArea.Dispose()
 
         Me.PicErgebnis.Refresh()
 
