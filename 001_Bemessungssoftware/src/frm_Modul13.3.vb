@@ -331,26 +331,27 @@ Partial Public Class frm_Modul13
             Exit Sub
         End If
         Cursor = Cursors.WaitCursor
-        Dim grafik As Graphics = Graphics.FromImage(SoluBMP)
-        InitialisizeBITMAP(SoluBMP)
-        'Ausgabegrößen einstellen:
-        '-------------------------
-        set_OutputVariablesM13(NachweisM13, CInt(Tree_VM.SelectedNode.Tag))
+        Using grafik As Graphics = Graphics.FromImage(SoluBMP)
+            InitialisizeBITMAP(SoluBMP)
+            'Ausgabegrößen einstellen:
+            '-------------------------
+            set_OutputVariablesM13(NachweisM13, CInt(Tree_VM.SelectedNode.Tag))
 
-        Dim textCodeQuery As String
-        Dim PrevItem As DataRow
-        Dim table As DataTable
-        Dim textCode As String
+            Dim textCodeQuery As String
+            Dim PrevItem As DataRow
+            Dim table As DataTable
+            Dim textCode As String
 
-        textCodeQuery = "SELECT TextCode FROM Tab_TextCodeForOutput WHERE TextKey='M13-D-DIN1052-08';"
+            textCodeQuery = "SELECT TextCode FROM Tab_TextCodeForOutput WHERE TextKey='M13-D-DIN1052-08';"
 
-        table = DBCommands.getDataTableFromDB(textCodeQuery, DBCom.ConProgrDB)
-        ' Rows(0) requires the text key to exist; an empty result throws.
-        PrevItem = table.Rows(0)
-        textCode = CStr(PrevItem("TextCode"))
+            table = DBCommands.getDataTableFromDB(textCodeQuery, DBCom.ConProgrDB)
+            ' Rows(0) requires the text key to exist; an empty result throws.
+            PrevItem = table.Rows(0)
+            textCode = CStr(PrevItem("TextCode"))
 
-        grafik.Clear(PicErgebnis.BackColor)
-        SendOutputToDisplay(grafik, textCode)
+            grafik.Clear(PicErgebnis.BackColor)
+            SendOutputToDisplay(grafik, textCode)
+        End Using
 
         PicErgebnis.Refresh()
         Cursor = Cursors.Default
