@@ -230,6 +230,7 @@ Partial Public Class frm_Modul13_SOLLAVO
         grafik.Clear(Me.PicErgebnis.BackColor)
         'Routine zum aufgliedern des Textes und und senden an SubProceduren zur Ausgabe am Bildschirm und an den Drucker
         SendOutputToDisplay(grafik, AusgabeString)
+        grafik.Dispose()
         PicErgebnis.Refresh()
         Cursor = Cursors.Default
 
