@@ -340,23 +340,32 @@ Partial Public Class frm_Modul14
             ElseIf CurPanelNr = 6 Then
                 If Not (CalculationDone) Then
                     Me.Cursor = Cursors.WaitCursor
+                    'Eingabe in das statische System aufnehmen
+                    Call get_EingabeParameter()
+                    'Nachweis durchführen
+                    Call Nachweis_M14_ForAllScrews(NachweisM14)
                     CalculationDone = True
+                    'Checken welche Knoten selektiert sind
+                    Call CheckMainNodes(Tree_VM)
                     Me.Cursor = Cursors.Default
                 End If
 
                 ' This needs a selected node in Tree_VM whose Tag converts to an integer. Without
-                ' a selected node, SelectedNode is Nothing and this line throws.
-                VMNr = CInt(Tree_VM.SelectedNode.Tag)
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CurSysBMP)
-                ' The drawing is cleared after the graphics setup, so each visit to panel 6
-                ' redraws the system from scratch.
-                PrintArea.Clear(Color.White)
-                Call PaintGraphikM14(PrintArea, NachweisM14, NameOfCurTBox, _
-                True, True, VMNr, True)
+                ' a selected node, SelectedNode is Nothing and the system drawing and the results are
+                ' skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    VMNr = CInt(Tree_VM.SelectedNode.Tag)
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CurSysBMP)
+                    ' The drawing is cleared after the graphics setup, so each visit to panel 6
+                    ' redraws the system from scratch.
+                    PrintArea.Clear(Color.White)
+                    Call PaintGraphikM14(PrintArea, NachweisM14, NameOfCurTBox, _
+                    True, True, VMNr, True)
 
-                'Zeichnen der Ergebnise
-                Call ShowSolutions()
+                    'Zeichnen der Ergebnise
+                    Call ShowSolutions()
+                End If
             End If
             '-------------------------------------------------------------------------------------------------
             ' Set Print option
