@@ -233,6 +233,7 @@ Partial Public Class frm_Modul14
 
         AusgabeBild.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(AusgabeBild, Formeln)
+        AusgabeBild.Dispose()
         PicErgebnis.Refresh()
         Me.Cursor = Cursors.Default
     End Sub
@@ -248,9 +249,9 @@ Partial Public Class frm_Modul14
         Dim IsSelectedSrGood As Boolean
 
 
-        ' An empty length means no screw is chosen. Otherwise the tree must have a selected node,
-        ' because its Tag is read.
-        If txt_lSr.Text = "" Then
+        ' An empty length or no selected node in the tree means no screw is chosen. Otherwise the
+        ' Tag of the selected node is read.
+        If txt_lSr.Text = "" OrElse IsNothing(Tree_VM.SelectedNode) Then
             IsSelectedSrGood = False
         Else
             IsSelectedSrGood = True
