@@ -170,22 +170,27 @@ Partial Public Class frm_Modul14_SOLLAVO
                 Case 5
                     If Not CalculationDone Then
                         Me.Cursor = Cursors.WaitCursor
+                        get_EingabeParameter()
+                        Nachweis_M14_ForAllScrews(NachweisM14)
                         CalculationDone = True
+                        CheckMainNodes(Tree_VM)
                         Me.Cursor = Cursors.Default
                     End If
 
-                    ' This needs a selected node in Tree_VM. Its Tag holds the index of the screw
-                    ' to draw.
-                    Dim CurSr As Integer = CInt(Tree_VM.SelectedNode.Tag)
+                    ' The system and the results need a selected screw node in Tree_VM. Its Tag holds
+                    ' the index of the screw to draw.
+                    If Tree_VM.SelectedNode IsNot Nothing AndAlso IsNumeric(Tree_VM.SelectedNode.Tag) Then
+                        Dim CurSr As Integer = CInt(Tree_VM.SelectedNode.Tag)
 
-                    ModulGrafikInitialisieren(PrintArea)
-                    InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
+                        ModulGrafikInitialisieren(PrintArea)
+                        InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
 
-                    ' The drawing setup runs before Clear, and Clear runs before painting, so no
-                    ' earlier drawing shows through.
-                    PrintArea.Clear(Color.White)
-                    PaintGraphikM14(PrintArea, NachweisM14, NameOfCurTBox, True, True, CurSr, True)
-                    ShowSolutions()
+                        ' The drawing setup runs before Clear, and Clear runs before painting, so no
+                        ' earlier drawing shows through.
+                        PrintArea.Clear(Color.White)
+                        PaintGraphikM14(PrintArea, NachweisM14, NameOfCurTBox, True, True, CurSr, True)
+                        ShowSolutions()
+                    End If
 
             End Select
 
