@@ -355,7 +355,7 @@ Partial Public Class frm_Modul14_SOLLAVO
         'prüft ob für das AufruDBfeld noch eine Berechnung notwendig ist
         'wird auch in Tab-Node-Selection benötigt
 
-        If txt_lSr.Text = "" Then
+        If txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
 
             drawDC = False
 
@@ -363,8 +363,8 @@ Partial Public Class frm_Modul14_SOLLAVO
 
             drawDC = True
 
-            ' The length box is non-empty here, so a node must be selected and its Tag must hold
-            ' an integer screw index. A missing selection would fail at this point.
+            ' The length box is non-empty and a node is selected here, so its Tag must hold
+            ' an integer screw index.
             SrNr = CType(Tree_VM.SelectedNode.Tag, Integer)
 
         End If
@@ -455,6 +455,7 @@ Partial Public Class frm_Modul14_SOLLAVO
 
         ' Ausgabe des Statikertextes
         Call SendOutputToDisplay(gr, TextCode)
+        gr.Dispose()
         ' Refresh paints immediately instead of waiting for the next idle paint, so the text shows
         ' while the wait cursor is still up.
         PicErgebnis.Refresh()
