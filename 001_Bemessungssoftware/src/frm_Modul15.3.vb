@@ -62,7 +62,7 @@ Partial Public Class frm_Modul15
         Next
 
         Me.opt22A.Checked = True
-        txt_sSrVar.Text = "opt22A"
+        txt_AlfaSrVar.Text = "opt22A"
 
 #End Region
 
@@ -226,7 +226,11 @@ Partial Public Class frm_Modul15
                 Case 5
                     If Not CalculationDone Then
                         Me.Cursor = Cursors.WaitCursor
+                        get_EingabeParameter()
+
+                        Nachweis_M13_ForAllScrews(NachweisM15)
                         CalculationDone = True
+                        CheckMainNodes(Tree_VM)
                         Me.Cursor = Cursors.Default
                     End If
 
