@@ -40,6 +40,7 @@ Partial Public Class frm_Modul15
                 NodeAlt = aktNode
             Else
                 frmMainMDI.ToolTip.RemoveAll()
+                NodeAlt = aktNode
             End If
 
         End If
@@ -231,6 +232,7 @@ Partial Public Class frm_Modul15
 
         g.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(g, aText)
+        g.Dispose()
 
         PicErgebnis.Refresh()
         Me.Cursor = Cursors.Default
