@@ -514,6 +514,7 @@ Partial Public Class frm_Modul_St01
         Dialog.ShowDialog()
         ' Assigning the text raises TextChanged, which applies the new static system.
         txt_StSys.Text = Dialog.MyStaticSystem
+        Dialog.Dispose()
     End Sub
 
 #Region "Panel03 - Dachform, Schneeeinstellllung und Schneekante"
