@@ -60,6 +60,7 @@ Public Class frm_Structure
       ' -----------------------------------
       Dim BMPGraphic As New Bitmap(Me.pic_distribution.Width, Me.pic_distribution.Height)
       ' The image is assigned before drawing, so G draws straight into the displayed bitmap.
+      If Me.pic_distribution.Image IsNot Nothing Then Me.pic_distribution.Image.Dispose()
       Me.pic_distribution.Image = BMPGraphic
       Dim G As Graphics = Graphics.FromImage(BMPGraphic)
       InitialisizeBITMAP(BMPGraphic)
@@ -78,6 +79,7 @@ Public Class frm_Structure
       Dim tmpPoint As Point
 
       PrintParagraph(G, CStr(TmpRow.Item("MainText")), tmpPoint, True)
+      G.Dispose()
       ' Shrink the picture to the drawn text plus half a link height. For example, text ending at
       ' Y = 120 with 16 px links gives a height of 128.
       Me.pic_distribution.Height = CInt(tmpPoint.Y + 0.5 * linklab1.Height)
