@@ -34,6 +34,7 @@ Partial Public Class ProgrammUpdateVerwalten
     Private _Downloader As MyHttpDownloader
     Private _localeUpdatePath As String
     Private _SaveAbgebrochen As Boolean
+    Private _updateServiceGestartet As Boolean
 #End Region
 #Region "Properties"
     Public Property FIRM() As String
@@ -275,11 +276,12 @@ Partial Public Class ProgrammUpdateVerwalten
         Dim tmpStr As String = ""
 
         Try
-            Dim fs As New System.IO.FileStream(sFile, System.IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, 8192)
-            oMD5.ComputeHash(fs)
-            fs.Close()
+            Using fs As New System.IO.FileStream(sFile, System.IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, 8192)
+                oMD5.ComputeHash(fs)
+                fs.Close()
+            End Using
         Catch ex As Exception
-
+            Return ""
         End Try
 
         hashByte = oMD5.Hash
@@ -484,16 +486,18 @@ Partial Public Class ProgrammUpdateVerwalten
             Dim wRequest As System.Net.WebRequest = System.Net.WebRequest.Create(url) 'Sende Anfrage an URL
 
             wRequest.Method = "GET"
-            Dim wResponse As System.Net.WebResponse = wRequest.GetResponse()
+            Using wResponse As System.Net.WebResponse = wRequest.GetResponse()
 
-            Dim sr As New System.IO.StreamReader(wResponse.GetResponseStream()) 'Schreibe Antwort in einen Stream
-            For i As Integer = 1 To zeilenIndex - 1
-                sr.ReadLine()
-            Next
-            rtn = sr.ReadLine() 'Lies eine Zeile aus dem Stream
+                Using sr As New System.IO.StreamReader(wResponse.GetResponseStream()) 'Schreibe Antwort in einen Stream
+                    For i As Integer = 1 To zeilenIndex - 1
+                        sr.ReadLine()
+                    Next
+                    rtn = sr.ReadLine() 'Lies eine Zeile aus dem Stream
 
-            sr.Close()
-            wResponse.Close()
+                    sr.Close()
+                End Using
+                wResponse.Close()
+            End Using
 
         Catch ex As Exception
         End Try
@@ -785,7 +789,7 @@ Partial Public Class ProgrammUpdateVerwalten
                     DiaResult = ShowMyMessage(1026)
                     If DiaResult = Windows.Forms.DialogResult.Yes Then
                         UpdateServiceStarten(LocaleUpdatePath)
-                        RaiseEvent DownloadIsComplete(Me)
+                        If _updateServiceGestartet Then RaiseEvent DownloadIsComplete(Me)
                     Else
                         If schliesse Then
                             RaiseEvent SchliesseProgramm(Me)
@@ -809,8 +813,10 @@ Partial Public Class ProgrammUpdateVerwalten
     Public Sub UpdateServiceStarten(ByVal UpdatePath As String)
         Dim Path As String = UpdatePath
         Path = Path.Replace(" ", "!")
+        _updateServiceGestartet = False
         Try
             Shell(MyPath + "UpdateService.exe " + Path, AppWinStyle.NormalFocus, False, -1)
+            _updateServiceGestartet = True
         Catch ex As Exception
         End Try
     End Sub
@@ -834,7 +840,7 @@ Partial Public Class ProgrammUpdateVerwalten
                     DiaResult = ShowMyMessage(1026) 'Update ist da
                     If DiaResult = Windows.Forms.DialogResult.Yes Then
                         UpdateServiceStarten(LocaleUpdatePath)
-                        RaiseEvent DownloadIsComplete(Me)
+                        If _updateServiceGestartet Then RaiseEvent DownloadIsComplete(Me)
                     Else
                         SaveAbgebrochen = False
                     End If
