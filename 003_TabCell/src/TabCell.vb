@@ -116,9 +116,9 @@ Public Class TabCell
         Set(ByVal Value As Boolean)
             Dim C As Color
             If Value Then
-                C = Color.FromArgb(255, 255, 225)
+                If _FocusEnabled Then C = Color.FromArgb(255, 255, 225) Else C = Color.FromArgb(255, 255, 192)
             Else
-                C = Color.FromArgb(236, 233, 216)
+                If _FocusEnabled Then C = Color.FromArgb(236, 233, 216) Else C = Color.FromArgb(212, 208, 200)
             End If
             lab_Cell.BackColor = C
             _Highlight = Value
