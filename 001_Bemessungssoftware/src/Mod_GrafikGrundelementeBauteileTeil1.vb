@@ -27,6 +27,7 @@ Module Mod_GrafikGrundelementeBauteileTeil1
         Next
 
         Graph.Transform = TransformHold
+        TransformHold.Dispose()
 
         CurBrush.Dispose()                                          'Löschen Schreibstift
         BackRoundColor.Dispose()
@@ -74,6 +75,7 @@ Module Mod_GrafikGrundelementeBauteileTeil1
 
             .Transform = TransformOriginal
         End With
+        TransformOriginal.Dispose()
 
         CurBrush.Dispose()                                          'Löschen Schreibstift
         BackRoundColor.Dispose()

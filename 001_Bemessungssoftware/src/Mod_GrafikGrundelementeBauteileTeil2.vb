@@ -238,6 +238,7 @@ Module Mod_GrafikGrundelementeBauteileTeil2
         Graph.ResetTransform()
 
         myPen.Dispose()
+        CurrentMatrix.Dispose()
 
     End Sub
 
@@ -381,6 +382,7 @@ Module Mod_GrafikGrundelementeBauteileTeil2
         End With
 
         myPen.Dispose()
+        CurrentMatrix.Dispose()
 
     End Sub
 

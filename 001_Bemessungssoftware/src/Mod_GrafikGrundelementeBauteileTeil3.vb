@@ -333,6 +333,7 @@ Module Mod_GrafikGrundelementeBauteileTeil3
         Brushes.Dispose()
         Call myPen.Dispose()
         Display.Transform = CurrentMatrix
+        CurrentMatrix.Dispose()
 
 
     End Sub

@@ -194,6 +194,7 @@ Module Mod_GrafikGrundelementeBauteileTeil4
         '########
         Brushes.Dispose()
         myPen.Dispose()
+        CurrentMatrix.Dispose()
 
     End Sub
 
