@@ -643,9 +643,10 @@ Module Mod_AusgabeFormel
                 If CurPnt.Y + 0.5 * CurTextHight > Box.Bottom Then : Box.Bottom = CurPnt.Y + 0.5 * CurTextHight : End If
             End If
         Next
-        ' Each call, recursive ones included, creates and frees its own pen and brush.
+        ' Each call, recursive ones included, creates and frees its own pen, brush and string format.
         fPen.Dispose()
         AusgabeFont.Dispose()
+        StrngFormat.Dispose()
     End Sub
 #Region "zweite Ebene"
     Private Sub get_StringToCurBRUCH(ByVal TextCode As String, ByRef ZaehlerText As String, ByRef NennerText As String)

@@ -213,6 +213,7 @@ Module Mod_GrafikGrundelementeBauteileTeil3
 
         DrawFont.Dispose()
         Brushes.Dispose()
+        QueryString.Dispose()
 
         'Alle Attribute wieder freigeben
         '###############################
@@ -323,6 +324,7 @@ Module Mod_GrafikGrundelementeBauteileTeil3
                     .TranslateTransform(0.0#, CType(-R, Single))
                     .DrawString(BemText, DrawFont, Brushes, CType(-TextWidth / 2, Single), CType(-1.3 * TextHeight, Single))
                 End If
+                QueryString.Dispose()
 
             End If
         End With
