@@ -180,7 +180,9 @@ Partial Public Class frm_Modul01_GALDETRA
             ' A collapsed picture box gives a zero size, and new Bitmap with a zero dimension
             ' throws.
             If newBMPSize.Width = 0 Or newBMPSize.Height = 0 Then Exit Sub
+            Dim oldImage As Image = PicSystemImage.Image
             PicSystemImage.Image = New Bitmap(bmp, newBMPSize)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             PicSystemImage.Refresh()
         End If
 
