@@ -458,9 +458,9 @@ Partial Public Class frm_Modul03
         ' The sketch is rebuilt from the current inputs on every repaint.
         NachweisM03 = get_EingabeParameter()
 
-        ' An empty length means no fastener is chosen. CurScrew then keeps its default of 0, and
-        ' the tree is not read.
-        If txt_lSr.Text = "" Then
+        ' An empty length or no selected node means no fastener is chosen. CurScrew then keeps its
+        ' default of 0, and the tree is not read.
+        If txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             shwAllInd = False
         Else
             shwAllInd = True

@@ -480,9 +480,9 @@ Partial Public Class frm_Modul03_SOLLAVO
 
     Dim DrawVM As Boolean
 
-    ' The screw is drawn only once a screw length has been filled in from the tree. The node's Tag
-    ' is read only in that case.
-    If Me.txt_lSr.Text = "" Then
+    ' The screw is drawn only once a screw length has been filled in and a tree node is selected.
+    ' The node's Tag is read only in that case.
+    If Me.txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
       DrawVM = False
     Else
       DrawVM = True
