@@ -659,9 +659,9 @@ Partial Public Class frm_Modul07
         End If
         NachweisM07.Stahl.t = Val(txt_tSt.Text)
 
-        ' A single screw is checked only when a screw length is present. This also needs a
-        ' selected node in Tree_VM.
-        If txt_lSr.Text <> "" Then
+        ' A single screw is checked only when a screw length is present and a node in Tree_VM is
+        ' selected.
+        If txt_lSr.Text <> "" AndAlso Tree_VM.SelectedNode IsNot Nothing Then
             NachweisM07.Sr.MainParas = SrListe(CType(Tree_VM.SelectedNode.Tag, Integer))
             Call Nachweis_M07_SelectedScrew(NachweisM07)
         End If
