@@ -737,9 +737,9 @@ Public Class frm_Modul06
         'Bei Textgrafik wird immer der jeweilige Text in der Textbox gezeigt
         Dim isPosGrafic As Boolean
         Dim SrNr As Integer
-        ' An empty txt_lSr means no screw is chosen. SrNr then stays 0 and the drawing omits the
-        ' position text.
-        If txt_lSr.Text = "" Then
+        ' An empty txt_lSr or no selected node means no screw is chosen. SrNr then stays 0 and the
+        ' drawing omits the position text.
+        If txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             isPosGrafic = False
         Else
             isPosGrafic = True

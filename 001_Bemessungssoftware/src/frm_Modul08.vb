@@ -628,9 +628,9 @@ Partial Public Class frm_Modul08
         '*******************************************************************
         NachweisM08.Eingabe = get_EingabeParameter()                            'Hole die Eingabeparameter
 
-        ' A fastener can only be drawn once the length box is filled. CurTreeNodeTag is read from
-        ' the selected node only then and stays 0 otherwise.
-        If txt_lSr.Text = "" Then
+        ' A fastener can only be drawn once the length box is filled and a node is selected.
+        ' CurTreeNodeTag is read from the selected node only then and stays 0 otherwise.
+        If txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             TypePossible = False
         Else
             TypePossible = True

@@ -515,8 +515,8 @@ Public Class frm_Modul08_SOLLAVO
         Dim SrBool As Boolean
 
 
-        ' A screw is drawn only once txt_lSr is filled, and then a tree node must be selected.
-        If txt_lSr.Text = "" Then
+        ' A screw is drawn only once txt_lSr is filled and a tree node is selected.
+        If txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             SrBool = False
         Else
             SrBool = True

@@ -660,7 +660,7 @@ Public Class frm_Modul09
         Dim CurTreeID As Integer
         Dim HasPreview As Boolean '  Boolean anzeigt ob Tree schon initialisiert wurde
         ' An empty txt_lSr means no screw is chosen, so the preview is off and CurTreeID stays 0.
-        If txt_lSr.Text = "" Then
+        If txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             HasPreview = False
         Else
             HasPreview = True

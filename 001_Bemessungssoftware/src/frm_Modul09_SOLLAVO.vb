@@ -748,7 +748,7 @@ Public Class frm_Modul09_SOLLAVO
 
         '************************
         'Wird geplottet ? 
-        If (txt_lSr.Text = "") Then
+        If (txt_lSr.Text = "") OrElse Tree_VM.SelectedNode Is Nothing Then
             Plotten = False
         Else
             Plotten = True

@@ -740,7 +740,7 @@ Public Class frm_Modul10
         NachweisM10.Eingabe = get_EingabeParameter()
 
         ' The name and node ID are only passed once a screw length is set. Otherwise ID stays 0.
-        If txt_lSr.Text = "" Then
+        If txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             WithName = False
         Else
             WithName = True

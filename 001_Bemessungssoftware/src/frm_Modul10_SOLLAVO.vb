@@ -787,7 +787,7 @@ Public Class frm_Modul10_SOLLAVO
         '-> wenn ja, wird das UcImaPic-File dort 
         Dim CorrectGrafik As Boolean
         ' An empty screw length means no screw is selected, so the tree node Tag is not read.
-        If txt_lSr.Text = "" Then
+        If txt_lSr.Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             CorrectGrafik = False
         Else
             CorrectGrafik = True

@@ -657,9 +657,8 @@ Public Class frm_Modul12
         '-----------------------------
         get_EingabeParameter()
 
-        ' txt_lSr is filled only once a screw is chosen. Only then is a tree node selected and
-        ' the check result shown.
-        If Not Me.txt_lSr.Text = "" Then
+        ' The check result is shown only once txt_lSr is filled and a tree node is selected.
+        If Not Me.txt_lSr.Text = "" AndAlso Me.Tree_VM.SelectedNode IsNot Nothing Then
             Show_Nachweis = True
             IndexOfCurSr = Me.Tree_VM.SelectedNode.Tag
         Else

@@ -635,7 +635,7 @@ Public Class frm_Modul12_SOLLAVO
         Dim ShowHints As Boolean
         ' Screw hints are drawn only once a screw length is filled in. Only then is the selected
         ' node read.
-        If Me.txt_lSr.Text = "" Then
+        If Me.txt_lSr.Text = "" OrElse Me.Tree_VM.SelectedNode Is Nothing Then
             ShowHints = False
         Else
             ShowHints = True
