@@ -689,6 +689,7 @@ Partial Public Class frm_Modul08
         Dim TextCode As String = LocalRow("TextCode")
         BoxGraphic.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(BoxGraphic, TextCode)
+        BoxGraphic.Dispose()
         PicErgebnis.Refresh()
         Me.Cursor = Cursors.Default
     End Sub

@@ -565,6 +565,7 @@ Public Class frm_Modul08_SOLLAVO
         Dim Textcode As String = CurDataRow.Item("TextCode")
         MyGrafic.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(MyGrafic, Textcode)
+        MyGrafic.Dispose()
         PicErgebnis.Refresh()
 
         Cursor = Cursors.Default

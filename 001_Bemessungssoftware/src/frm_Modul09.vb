@@ -730,6 +730,7 @@ Public Class frm_Modul09
 
         GrafArea.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(GrafArea, FKTextCode)
+        GrafArea.Dispose()
         PicErgebnis.Refresh()
 
 

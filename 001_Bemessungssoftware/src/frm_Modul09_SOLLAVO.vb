@@ -825,6 +825,7 @@ Public Class frm_Modul09_SOLLAVO
         ' Plotten -----------------------------------------------------------------
         TempPrintArea.Clear(PicErgebnis.BackColor)
         SendOutputToDisplay(TempPrintArea, CheckText)
+        TempPrintArea.Dispose()
 
         '**************************************************************************
         ' Ausgabe -----------------------------------------------------------------

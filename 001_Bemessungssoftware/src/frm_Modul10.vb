@@ -721,6 +721,7 @@ Public Class frm_Modul10
         SolutionGraphicObj.Clear(CType(PicErgebnis, PictureBox).BackColor)
 
         Call SendOutputToDisplay(SolutionGraphicObj, SequenzFormelText)
+        SolutionGraphicObj.Dispose()
 
         PicErgebnis.Refresh()
         Me.Cursor = Cursors.Default
