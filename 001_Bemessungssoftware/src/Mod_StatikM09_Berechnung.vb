@@ -235,7 +235,7 @@ Module Mod_StatikM09_Berechnung
                         Case "SOLLAVO"
                             SrListe(SchraubenReihe).f_1k = get_SOLLAVO_WT_f1k(Max(380, M09.Einwirkung.charWerte.ROH), SrListe(SchraubenReihe).xf1k)
 
-                            SrListe(SchraubenReihe).R_axk = SrListe(SchraubenReihe).f_1k * SrListe(SchraubenReihe).d_1 * Min(M09.SchraubenVerstaerkung.l_ef_u, M09.SchraubenVerstaerkung.l_ef_o)
+                            SrListe(SchraubenReihe).R_axk = SrListe(SchraubenReihe).f_1k * SrListe(SchraubenReihe).d_1 * SrListe(j).l_ef
                             R_ax_k = SrListe(j).R_axk
                             bs = M09.Einwirkung.k_Mod * R_ax_k / SrListe(SchraubenReihe).g_M
                             SrListe(j).R_axd = bs
