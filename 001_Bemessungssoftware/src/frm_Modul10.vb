@@ -71,7 +71,7 @@ Public Class frm_Modul10
 
         '// Festlegen der Werte der Radio - Buttons
         For Each item In grp_AnzahlBauteil.Controls
-            If TypeOf item Is RadioButton Then
+            If TypeOf item Is RadioButton AndAlso item IsNot opt_1s Then
                 RB_button = CType(item, RadioButton)
                 AddHandler RB_button.CheckedChanged, AddressOf optAnzahlBauteil_CheckedChanged
             End If
