@@ -447,10 +447,12 @@ Public Class frm_Modul10
                             txt_h1.ErrorNr = 1001
                         End If
                     ElseIf Val(txt_h1.Text) + (Val(txt_n.Text) - 1) * Val(txt_a1.Text) >= Val(txt_h.Text) Then
+                        If txt_h1.ErrorNr = 1001 Then txt_h1.ErrorNr = 0
                         If txt_a1.ErrorNr = 0 Then
                             txt_a1.ErrorNr = 1002
                         End If
                     ElseIf Val(txt_h.Text) - Val(txt_h1.Text) >= 0.7 * Val(txt_h.Text) Then
+                        If txt_h1.ErrorNr = 1001 Then txt_h1.ErrorNr = 0
                         If txt_a1.ErrorNr = 0 Then
                             txt_a1.ErrorNr = 1004
                         End If
