@@ -36,4 +36,25 @@ Public Class Modul10Tests
         Form.Close()
     End Sub
 
+    ' A beam 4 cm wide, narrower than the two edge distances of the sketch's sample screw (2 · 4 · 0,6 =
+    ' 4,8 cm): the sketch still draws one column of screws across the width.
+    <Fact>
+    Public Sub SkizzeSchmalerTraeger()
+        Dim Fehler As Exception = Nothing
+        Dim Melden As Threading.ThreadExceptionEventHandler = Sub(s, e) Fehler = e.Exception
+        AddHandler Application.ThreadException, Melden
+        Try
+            Dim Form = ModulOeffnen(Of frm_Modul10)("Modul10")
+            set_MyTextBoxeOnDefault()
+            Form.txt_tVM.Text = "4"
+            Form.txt_b.Text = "4"
+            Assert.Equal(0, Form.txt_b.ErrorNr)
+            Form.PicSystemImage.Refresh()
+            Form.Close()
+        Finally
+            RemoveHandler Application.ThreadException, Melden
+        End Try
+        Assert.Null(Fehler)
+    End Sub
+
 End Class
