@@ -232,7 +232,10 @@ Partial Public Class frm_Modul13
 
                     Me.Cursor = Cursors.WaitCursor
 
+                    Call get_EingabeParameter()
+                    Call Nachweis_M13_ForAllScrews(NachweisM13)
                     CalculationDone = True
+                    CheckMainNodes(Tree_VM)
 
                     Me.Cursor = Cursors.Default
 

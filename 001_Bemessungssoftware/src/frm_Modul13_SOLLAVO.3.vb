@@ -279,7 +279,10 @@ Partial Public Class frm_Modul13_SOLLAVO
                 If CalculationDone = False Then
                     Me.Cursor = Cursors.WaitCursor
 
+                    get_EingabeParameter()
+                    Nachweis_M13_ForAllScrews(NachweisM13)
                     CalculationDone = True
+                    CheckMainNodes(Tree_VM)
 
                     'Rückänderung Cursor
                     Me.Cursor = Cursors.Default
