@@ -241,17 +241,19 @@ Partial Public Class frm_Modul13
 
                 End If
 
-                ' A node must be selected in Tree_VM here, because its Tag is read as the
-                ' fastener ID for the drawing.
-                CurVM_ID = Tree_VM.SelectedNode.Tag
+                ' The drawing and the results need a selected node in Tree_VM, because its Tag is
+                ' read as the fastener ID.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    CurVM_ID = Tree_VM.SelectedNode.Tag
 
-                Call ModulGrafikInitialisieren(PrintArea)
-                Call InitialisizePrinterPicDisplay(CurSysBMP)
-                ' The bitmap is cleared after initialisation and before painting, so no
-                ' earlier drawing remains.
-                PrintArea.Clear(Color.White)
-                Call PaintGraphikM13(PrintArea, NachweisM13, NameOfCurTBox, True, True, CurVM_ID, True, False)
-                Call ShowSolutions()
+                    Call ModulGrafikInitialisieren(PrintArea)
+                    Call InitialisizePrinterPicDisplay(CurSysBMP)
+                    ' The bitmap is cleared after initialisation and before painting, so no
+                    ' earlier drawing remains.
+                    PrintArea.Clear(Color.White)
+                    Call PaintGraphikM13(PrintArea, NachweisM13, NameOfCurTBox, True, True, CurVM_ID, True, False)
+                    Call ShowSolutions()
+                End If
             End If
 
             ' The print menu items are enabled only on panel 5.

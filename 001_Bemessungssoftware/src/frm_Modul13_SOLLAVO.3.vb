@@ -290,18 +290,20 @@ Partial Public Class frm_Modul13_SOLLAVO
 
                 '14.04.08
                 'Aktuellen Baumknoten einlesen und nur das Bild mit dem Tag ausgeben
-                Dim CurImgIndex As Integer = CInt(Tree_VM.SelectedNode.Tag)
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim CurImgIndex As Integer = CInt(Tree_VM.SelectedNode.Tag)
 
-                'Klassenübergreiffende Variablen Initialisieren
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CurSysBMP)
+                    'Klassenübergreiffende Variablen Initialisieren
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CurSysBMP)
 
-                'Bild löschen
-                PrintArea.Clear(Color.White)
+                    'Bild löschen
+                    PrintArea.Clear(Color.White)
 
-                'Nur das aktuelle Bild anzeigen....
-                PaintGraphikM13(PrintArea, NachweisM13, NameOfCurTBox, True, True, CurImgIndex, True, False)
-                ShowSolutions()
+                    'Nur das aktuelle Bild anzeigen....
+                    PaintGraphikM13(PrintArea, NachweisM13, NameOfCurTBox, True, True, CurImgIndex, True, False)
+                    ShowSolutions()
+                End If
 
             End If
 

@@ -234,25 +234,27 @@ Partial Public Class frm_Modul15
                         Me.Cursor = Cursors.Default
                     End If
 
-                    ' This needs a selected node in Tree_VM. Its Tag is converted to Integer and
-                    ' passed to PaintGraphikM13.
-                    C = CInt(Tree_VM.SelectedNode.Tag)
-                    ModulGrafikInitialisieren(PrintArea)
+                    ' The drawing and the results need a selected node in Tree_VM. Its Tag is
+                    ' converted to Integer and passed to PaintGraphikM13.
+                    If Tree_VM.SelectedNode IsNot Nothing Then
+                        C = CInt(Tree_VM.SelectedNode.Tag)
+                        ModulGrafikInitialisieren(PrintArea)
 
-                    ' Die Drucker-Bitmap muss auf den Querschnitt eingestellt werden, damit beim Clear(white)
-                    ' nicht der Gesamtbereich auf weiß gesetzt wird.
-                    ' Zum Löschen auf weiß ist immer die TRANSFORMIERTE Bitmap anzusprechen.
-                    '---------------------------------
+                        ' Die Drucker-Bitmap muss auf den Querschnitt eingestellt werden, damit beim Clear(white)
+                        ' nicht der Gesamtbereich auf weiß gesetzt wird.
+                        ' Zum Löschen auf weiß ist immer die TRANSFORMIERTE Bitmap anzusprechen.
+                        '---------------------------------
 
-                    InitialisizePrinterPicDisplay(CurSysBMP)
-                    PrintArea.Clear(Color.White)
-                    PaintGraphikM13(PrintArea, _
-                                    NachweisM15, _
-                                    NameOfCurTBox, _
-                                    True, True, _
-                                    C, True, True)
+                        InitialisizePrinterPicDisplay(CurSysBMP)
+                        PrintArea.Clear(Color.White)
+                        PaintGraphikM13(PrintArea, _
+                                        NachweisM15, _
+                                        NameOfCurTBox, _
+                                        True, True, _
+                                        C, True, True)
 
-                    ShowSolutions()
+                        ShowSolutions()
+                    End If
 
             End Select
 
