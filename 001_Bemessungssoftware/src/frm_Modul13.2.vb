@@ -54,7 +54,7 @@ Partial Public Class frm_Modul13
             End If
         Next
         opt22A.Checked = True
-        txt_sSrVar.Text = "opt22A"
+        txt_AlfaSrVar.Text = "opt22A"
 
         For Each CurControl In grp23.Controls
             If TypeOf CurControl Is RadioButton Then
@@ -63,7 +63,7 @@ Partial Public Class frm_Modul13
             End If
         Next
         opt23A.Checked = True
-        txt_sSrVar.Text = "opt23A"
+        txt_eSrVar.Text = "opt23A"
 
         For Each CurControl In grp24.Controls
             If TypeOf CurControl Is RadioButton Then

@@ -85,7 +85,7 @@ Partial Public Class frm_Modul13_SOLLAVO
         Next CurControl
         'Standardradiobutton setzen 
         opt22A.Checked = True
-        txt_sSrVar.Text = "opt22A"
+        txt_AlfaSrVar.Text = "opt22A"
 
 
         '1.0
@@ -99,7 +99,7 @@ Partial Public Class frm_Modul13_SOLLAVO
         Next CurControl
         'Standardradiobutton setzen 
         opt23A.Checked = True
-        txt_sSrVar.Text = "opt23A"
+        txt_eSrVar.Text = "opt23A"
 
         '3.0
         'Bemessungsvariante initialisieren
