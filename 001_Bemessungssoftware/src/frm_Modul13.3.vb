@@ -173,8 +173,7 @@ Partial Public Class frm_Modul13
             If tmpNode Is preNode Then
                 '-do nothing
             Else
-                ' Only screw nodes carry a numeric Tag. For other nodes the tooltip is removed,
-                ' and preNode is not updated.
+                ' Only screw nodes carry a numeric Tag. For other nodes the tooltip is removed.
                 If IsNumeric(tmpNode.Tag) Then
                     Dim index As Integer = CInt(tmpNode.Tag)
                     If SrListe(index).ToolTipText <> "" Then
@@ -185,6 +184,7 @@ Partial Public Class frm_Modul13
                     preNode = tmpNode
                 Else
                     frmMainMDI.ToolTip.RemoveAll()
+                    preNode = tmpNode
                 End If
             End If
         End If

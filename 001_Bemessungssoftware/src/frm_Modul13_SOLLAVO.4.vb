@@ -39,7 +39,7 @@ Partial Public Class frm_Modul13_SOLLAVO
             Exit Sub
         End If
         ' The tooltip is touched only when the pointer moves to another node. Nodes without a
-        ' numeric Tag clear it and are not remembered, so each move over them clears it again.
+        ' numeric Tag clear it.
         If CurSelTree IsNot OldSelTN Then
             If IsNumeric(CurSelTree.Tag) Then
                 Dim index As Integer = CType(CurSelTree.Tag, Integer)
@@ -51,6 +51,7 @@ Partial Public Class frm_Modul13_SOLLAVO
                 OldSelTN = CurSelTree
             Else
                 frmMainMDI.ToolTip.RemoveAll()
+                OldSelTN = CurSelTree
             End If
         End If
     End Sub

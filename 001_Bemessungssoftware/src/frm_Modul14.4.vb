@@ -49,6 +49,7 @@ Partial Public Class frm_Modul14
             OldTreeNodeMouseMove = ExItem
         Else
             frmMainMDI.ToolTip.RemoveAll()
+            OldTreeNodeMouseMove = ExItem
         End If
 
     End Sub

@@ -545,6 +545,7 @@ Partial Public Class frm_Modul14_SOLLAVO
                     n = curNode
                 Else
                     frmMainMDI.ToolTip.RemoveAll()
+                    n = curNode
                 End If
             End If
         End If
