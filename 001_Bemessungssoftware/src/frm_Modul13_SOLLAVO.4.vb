@@ -248,9 +248,8 @@ Partial Public Class frm_Modul13_SOLLAVO
         'Unterschied ob Verbindung ausgewählt worde oder nicht; Logische Größe
         Dim LogSr As Boolean
         Dim SrNr As Integer
-        ' An empty length box means no screw is selected and SrNr stays 0. Otherwise a node must
-        ' be selected, or the Tag read fails.
-        If CType(txt_lSr, TextBox).Text = "" Then
+        ' An empty length box or no selected node means no screw is selected and SrNr stays 0.
+        If CType(txt_lSr, TextBox).Text = "" OrElse Tree_VM.SelectedNode Is Nothing Then
             LogSr = False
         Else
             LogSr = True
