@@ -85,4 +85,26 @@ Public Class Modul14Tests
         Assert.Equal(1.28, StatikNachweis_DIN1052_BiegeKnicken(SG, Q, get_charFestigkeiten(5, 0), 1.3F, Nothing, Nothing), 2)
     End Sub
 
+    ' A saved position whose screw is no longer in the catalogue (here the 8 x 240 read back as 8 x 250):
+    ' the screw boxes are filled, no tree node is selected. Opening the results panel first runs the
+    ' calculation as the screw panel does and shows no screw.
+    <Fact>
+    Public Sub ErgebnisseZuerstOhneSchraubeImKatalog()
+        Dim Form = ModulOeffnen(Of frm_Modul14)("Modul14")
+        set_MyTextBoxeOnDefault()
+        Form.btn_P05.PerformClick()
+        Form.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "VS-08240").VM_Node
+        PositionUebertragen("get_PositionDataSet")
+        Form.Close()
+        CurPosition.T50(4) = "L=250mm"
+        Form = ModulOeffnen(Of frm_Modul14)("Modul14")
+        PositionUebertragen("set_PositionDataSet")
+        Assert.Null(Form.Tree_VM.SelectedNode)
+        Assert.True(Form.btn_P06.Enabled)
+
+        Form.btn_P06.PerformClick()
+        Assert.Equal("Schraubenabstand = 90.0cm", SrListe.Single(Function(s) s.ArtNr = "VS-08240").ToolTipText)
+        Form.Close()
+    End Sub
+
 End Class
