@@ -102,4 +102,25 @@ Public Class Modul13Tests
         Assert.Equal({"200.0", "1560.0", "6.55", "7.20", "0.46", "46", "4", "1"}, {"b1", "A1", "R_hord", "qLast", "w_Qinst_2", "nVM_StkConst", "nVM_Stk3", "nVM_Stk4"}.Select(Function(k) OutputVariables(k)))
     End Sub
 
+    ' A saved position whose screw is no longer in the catalogue (the 8 x 160 read back as 8 x 170): no tree
+    ' node is selected. Opening the results panel first runs the calculation and shows no screw.
+    <Fact>
+    Public Sub ErgebnisseZuerstOhneSchraubeImKatalog()
+        Dim Form = ModulOeffnen(Of frm_Modul13)("Modul13")
+        set_MyTextBoxeOnDefault()
+        Form.btn_P04.PerformClick()
+        Form.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "VS-08160").VM_Node
+        PositionUebertragen("get_PositionDataSet")
+        Form.Close()
+        CurPosition.T50(4) = "L=170mm"
+        Form = ModulOeffnen(Of frm_Modul13)("Modul13")
+        PositionUebertragen("set_PositionDataSet")
+        Assert.Null(Form.Tree_VM.SelectedNode)
+        Assert.True(Form.btn_P05.Enabled)
+
+        Form.btn_P05.PerformClick()
+        Assert.Equal("Schraubenabstand = 2x10.0cm", SrListe.Single(Function(s) s.ArtNr = "VS-08160").ToolTipText)
+        Form.Close()
+    End Sub
+
 End Class
