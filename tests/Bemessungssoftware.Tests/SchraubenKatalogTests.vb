@@ -76,4 +76,20 @@ Public Class SchraubenKatalogTests
         Assert.Equal(9.0F, SrListe.Single(Function(s) s.ArtNr = "TG-08120").b)
     End Sub
 
+    ' The axial resistance of a catalogue screw (density 350, l_ef = 8 cm, k_mod 0,8): set at 90° to the grain
+    ' it carries, set at 30° (below 45°) it carries nothing, characteristic and design value alike, also after
+    ' a calculation at 90°.
+    <Fact>
+    Public Sub SchraubeUnter45GradTraegtAxialNichts()
+        Katalog("Modul14")
+        For Each ArtNr In {"TG-08120", "VS-08240"}
+            Dim Sr = SrListe.Single(Function(s) s.ArtNr = ArtNr)
+            Sr.f_1k = Sr.xf1k * 350 ^ 2 : Sr.f_2k = Sr.xf2k * 350 ^ 2
+            get_R_ax_MELLENIA(Sr, 8, 90, 0.8)
+            Assert.True(Sr.R_axd > 0)
+            get_R_ax_MELLENIA(Sr, 8, 30, 0.8)
+            Assert.Equal({0.0F, 0.0F}, {Sr.R_axk, Sr.R_axd})
+        Next
+    End Sub
+
 End Class
