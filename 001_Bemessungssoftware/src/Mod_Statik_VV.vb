@@ -778,11 +778,11 @@ Module Mod_Statik_VV
 
                     'statisches System:   ein Ende gelenkig, ein Ende eingespannt
 
-                    S0_e_L(1, 1) = 0
+                    S0_e_L(1, 1) = -(2 * .n__i + .n__k) / 6 * Stab.Laenge - .bN_i * L_n__l / Stab.Laenge
                     S0_e_L(2, 1) = -(-Stab.Laenge / 120 * (33 * .p_i + 12 * .p_k) + (-L_F / 2 * (2 - 3 * .aF_i / Stab.Laenge + .aF_i ^ 3 / Stab.Laenge ^ 3)))
                     S0_e_L(3, 1) = 0
 
-                    S0_e_L(4, 1) = -(-(.n__i + .n__k) / 2 * Stab.Laenge - L_n__l)
+                    S0_e_L(4, 1) = -(.n__i + 2 * .n__k) / 6 * Stab.Laenge - .aN_i * L_n__l / Stab.Laenge
                     S0_e_L(5, 1) = -(-Stab.Laenge / 120 * (48 * .p_k + 27 * .p_i) + (-L_F * .aF_i / (2 * Stab.Laenge) * (3 - .aF_i ^ 2 / Stab.Laenge ^ 2)))
                     S0_e_L(6, 1) = -(-Stab.Laenge ^ 2 / 120 * (7 * .p_i + 8 * .p_k) + (-L_F * .aF_i / 2 * (1 - .aF_i ^ 2 / Stab.Laenge ^ 2)))
 
@@ -930,10 +930,10 @@ Module Mod_Statik_VV
 
                 Case 3
                     'statisches System:   ein Ende eingespannt, ein Ende gelenkig
-                    S0_e_L(1, 1) = -(-(.n__i + .n__k) / 2 * Stab.Laenge - L_n__l)
+                    S0_e_L(1, 1) = -(2 * .n__i + .n__k) / 6 * Stab.Laenge - .bN_i * L_n__l / Stab.Laenge
                     S0_e_L(2, 1) = -(-Stab.Laenge / 120 * (48 * .p_i + 27 * .p_k) + (-L_F * .bF_i / (2 * Stab.Laenge)) * (3 - .bF_i ^ 2 / Stab.Laenge ^ 2))
                     S0_e_L(3, 1) = -(Stab.Laenge ^ 2 / 120 * (8 * .p_i + 7 * .p_k) + (L_F * .bF_i / 2) * (1 - .bF_i ^ 2 / Stab.Laenge ^ 2))
-                    S0_e_L(4, 1) = 0
+                    S0_e_L(4, 1) = -(.n__i + 2 * .n__k) / 6 * Stab.Laenge - .aN_i * L_n__l / Stab.Laenge
                     S0_e_L(5, 1) = -(-Stab.Laenge / 120 * (12 * .p_i + 33 * .p_k) + (-L_F / 2 * (2 - 3 * .bF_i / Stab.Laenge + .bF_i ^ 3 / Stab.Laenge ^ 3)))
                     S0_e_L(6, 1) = 0
             End Select
