@@ -104,15 +104,15 @@ Module Mod_Statik_VV_B
         For j = 1 To nSt
             With vvStaebe(j)
                 ' v_i
-                mtx_Kompatibel.mtx(1 + (j - 1) * 6, 1 + (.KnotenI.ID - 1) * 3) = .KnotenI.FG.V * Math.Sin(.Neigung) + .KnotenI.FG.H * Math.Cos(.Neigung)
+                mtx_Kompatibel.mtx(1 + (j - 1) * 6, 1 + (.KnotenI.ID - 1) * 3) = .KnotenI.FG.H
                 ' H_i
-                mtx_Kompatibel.mtx(2 + (j - 1) * 6, 2 + (.KnotenI.ID - 1) * 3) = -.KnotenI.FG.V * Math.Cos(.Neigung) - .KnotenI.FG.H * Math.Sin(.Neigung)
+                mtx_Kompatibel.mtx(2 + (j - 1) * 6, 2 + (.KnotenI.ID - 1) * 3) = -.KnotenI.FG.V
                 ' M_i
                 mtx_Kompatibel.mtx(3 + (j - 1) * 6, 3 + (.KnotenI.ID - 1) * 3) = .KnotenI.FG.M
                 ' v_k
-                mtx_Kompatibel.mtx(4 + (j - 1) * 6, 1 + (.KnotenK.ID - 1) * 3) = .KnotenK.FG.V * Math.Sin(.Neigung) + .KnotenK.FG.H * Math.Cos(.Neigung)
+                mtx_Kompatibel.mtx(4 + (j - 1) * 6, 1 + (.KnotenK.ID - 1) * 3) = .KnotenK.FG.H
                 ' H_k
-                mtx_Kompatibel.mtx(5 + (j - 1) * 6, 2 + (.KnotenK.ID - 1) * 3) = -.KnotenK.FG.V * Math.Cos(.Neigung) - .KnotenK.FG.H * Math.Sin(.Neigung)
+                mtx_Kompatibel.mtx(5 + (j - 1) * 6, 2 + (.KnotenK.ID - 1) * 3) = -.KnotenK.FG.V
                 ' M_k
                 mtx_Kompatibel.mtx(6 + (j - 1) * 6, 3 + (.KnotenK.ID - 1) * 3) = .KnotenK.FG.M
             End With
