@@ -42,4 +42,35 @@ Public Class LoadConfigTests
         Assert.Equal(301, Lastfaelle(1).KLED_ID)
         Assert.Equal(6.0F, Lastfaelle(3).LinkFaktor)
     End Sub
+
+    ' A point load (type 31: 1 x, 2 F) and a linear load (type 21: 1 x1, 4 x2) go to the members they lie on, at
+    ' coordinates from the member start. Positions are measured along the beam from its left end, the positions
+    ' following one another with their lengths: two spans 400 + 300, then the same with a left overhang of 100.
+    <Fact>
+    Public Sub EinzelUndLinienlastenLiegenAufIhrenStaeben()
+        Dim Lasten As New LoadConfig.LoadConfigControl
+        Lasten.MyMaxL = 5 : Lasten.DBCom = DBCom : Lasten.Sprache = Sprache
+        Lasten.InitializeControl(2, 31, "011000")
+        ' The load types are listed in the order of their numbers: 11, 12, 21, ...
+        Lasten.MyTabLoadLine(2).cbo_Typ.SelectedIndex = 2
+        Assert.Equal(21, Lasten.MyTabLoadLine(2).LoadTyp)
+        Lasten.MyTabLoadLine(1).Cells(2).MyText = "10"
+
+        For Each Fall In {New With {.Sys = "011000", .Lx = New Single() {0, 400, 300, 0, 0, 0, 0}, .Versatz = 0.0F},
+                          New With {.Sys = "111000", .Lx = New Single() {100, 400, 300, 0, 0, 0, 0}, .Versatz = 100.0F}}
+            With Lasten.MyTabLoadLine(1) : .Cells(1).MyText = CStr(500 + Fall.Versatz) : End With
+            With Lasten.MyTabLoadLine(2) : .Cells(1).MyText = CStr(150 + Fall.Versatz) : .Cells(4).MyText = CStr(600 + Fall.Versatz) : End With
+            Dim Balken As New StatikBeamPropertiesDlt
+            Balken.MyStatSys = Fall.Sys
+            Balken.LxStab = Fall.Lx
+            SystemDltGenerieren(Balken)
+            Dim Stablasten(0) As StructurenDefinieren.SructurenDefInterface.PrivateStatikStablast
+            StablastenGenerieren(Balken, Lasten, Stablasten)
+
+            Assert.Equal(3, UBound(Stablasten))
+            Assert.Equal(2, Stablasten(1).StabNr) : Assert.Equal(100.0F, Stablasten(1).LastKoordinateLinks) : Assert.Equal(10.0F, Stablasten(1).LastOrdinateLinks)
+            Assert.Equal(1, Stablasten(2).StabNr) : Assert.Equal({150.0F, 400.0F}, {Stablasten(2).LastKoordinateLinks, Stablasten(2).LastKoordinateRechts})
+            Assert.Equal(2, Stablasten(3).StabNr) : Assert.Equal({0.0F, 200.0F}, {Stablasten(3).LastKoordinateLinks, Stablasten(3).LastKoordinateRechts})
+        Next
+    End Sub
 End Class
