@@ -143,4 +143,21 @@ Public Class Eks001Tests
         Form.Close()
     End Sub
 
+    ' Two spans of 4,00 m: the second span's dimension runs between the centres of the drawn supports, which
+    ' the core depth t_V shifts alike (by half a support width at 0, not at all at 100 cm), so its length stays.
+    <Fact>
+    Public Sub BemassungFolgtDenAuflagern()
+        Dim Form = ModulOeffnen(Of frm_Modul_St01)("eks001")
+        set_MyTextBoxeOnDefault()
+        SystemWaehlen(Form, "opt_020")
+        For Each Feld In {"Tab_Stab1", "Tab_Stab2"} : CType(Form.grp11.Controls(Feld), TabCell.TabCell).MyText = "4" : Next
+        Dim Feld2 = Function(tV As String)
+                        Form.txt_tvSp.Text = tV
+                        Form.PicSystemImage.Refresh()
+                        Return BemKetten(2).BasePnt2.X - BemKetten(2).BasePnt1.X
+                    End Function
+        Assert.Equal(Feld2("100"), Feld2("0"), 3)
+        Form.Close()
+    End Sub
+
 End Class
