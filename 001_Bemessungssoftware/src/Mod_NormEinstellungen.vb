@@ -41,8 +41,11 @@ Module Mod_NormEinstellungen
         ' OleDb binds ? placeholders by position; Nothing is sent as an empty string.
         Command.Parameters.AddWithValue("Kennung", If(NormID, ""))
         DBCom.ConProgrDB.Open()
-        Command.ExecuteNonQuery()
-        DBCom.ConProgrDB.Close()
+        Try
+            Command.ExecuteNonQuery()
+        Finally
+            DBCom.ConProgrDB.Close()
+        End Try
 
         NormEinstellungenLesen()
     End Sub
