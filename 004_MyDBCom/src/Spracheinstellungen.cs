@@ -159,11 +159,16 @@ namespace MyDBCom
             var cmd = new OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
             // A null language code is stored as an empty string.
             cmd.Parameters.AddWithValue("@Wert", LandesKennungInput ?? "");
-            // The connection is opened and closed around each statement; an exception leaves it
-            // open and the next Open call throws.
+            // The connection is opened and closed around each statement.
             DBCom.ConProgrDB.Open();
-            cmd.ExecuteNonQuery();
-            DBCom.ConProgrDB.Close();
+            try
+            {
+                cmd.ExecuteNonQuery();
+            }
+            finally
+            {
+                DBCom.ConProgrDB.Close();
+            }
 
             foreach (MenuItem CurMI in MenuItemsVar)
             {
@@ -176,8 +181,14 @@ namespace MyDBCom
             UpdStr = "UPDATE Tab_ProgrammParameter SET Wert='" + Convert.ToString(int_Eingabe) + "' WHERE Parameter='SpracheEingabeID';";
             var com = new OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
             DBCom.ConProgrDB.Open();
-            com.ExecuteNonQuery();
-            DBCom.ConProgrDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                DBCom.ConProgrDB.Close();
+            }
         }
 
         /// <summary>
@@ -193,8 +204,14 @@ namespace MyDBCom
             var cmd = new OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
             cmd.Parameters.AddWithValue("@Wert", LandesKennungOutput ?? "");
             DBCom.ConProgrDB.Open();
-            cmd.ExecuteNonQuery();
-            DBCom.ConProgrDB.Close();
+            try
+            {
+                cmd.ExecuteNonQuery();
+            }
+            finally
+            {
+                DBCom.ConProgrDB.Close();
+            }
 
             foreach (MenuItem CurMI in MenuItemsVar)
             {
@@ -207,8 +224,14 @@ namespace MyDBCom
             UpdStr = "UPDATE Tab_ProgrammParameter SET Wert='" + Convert.ToString(int_Ausgabe) + "' WHERE Parameter='SpracheAusgabeID';";
             var com = new OleDb.OleDbCommand(UpdStr, DBCom.ConProgrDB);
             DBCom.ConProgrDB.Open();
-            com.ExecuteNonQuery();
-            DBCom.ConProgrDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                DBCom.ConProgrDB.Close();
+            }
         }
 
     }
