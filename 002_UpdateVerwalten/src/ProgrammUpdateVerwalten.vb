@@ -662,15 +662,17 @@ Partial Public Class ProgrammUpdateVerwalten
                 Dim wRequest As System.Net.WebRequest = System.Net.WebRequest.Create(VersionsUrl) 'Sende Anfrage an URL
 
                 wRequest.Method = "GET"
-                Dim wResponse As System.Net.WebResponse = wRequest.GetResponse()
+                Using wResponse As System.Net.WebResponse = wRequest.GetResponse()
 
-                Dim sr As New System.IO.StreamReader(wResponse.GetResponseStream()) 'Schreibe Antwort in einen Stream
-                sr.ReadLine()
-                VersionFromUpdate = New Version(sr.ReadLine().Substring(1))
-                'Lies eine Zeile aus dem Stream
+                    Using sr As New System.IO.StreamReader(wResponse.GetResponseStream()) 'Schreibe Antwort in einen Stream
+                        sr.ReadLine()
+                        VersionFromUpdate = New Version(sr.ReadLine().Substring(1))
+                        'Lies eine Zeile aus dem Stream
 
-                sr.Close()
-                wResponse.Close()
+                        sr.Close()
+                    End Using
+                    wResponse.Close()
+                End Using
             Catch ex As Exception
 
             End Try
