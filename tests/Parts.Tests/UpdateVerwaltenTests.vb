@@ -86,4 +86,30 @@ Public Class UpdateVerwaltenTests
         File.Delete(Upd.TempFile)
         Assert.False(Upd.DownloadErfolgreich)
     End Sub
+
+    ' A complete download of a newer version, installed with Yes (message 1026): where the installer
+    ' (UpdateService.exe) cannot be started, the update stays offered and the version file keeps the
+    ' running version.
+    <Fact>
+    Public Sub UpdateBleibtOffenWennDerInstallerNichtStartet()
+        ServerDateien("V1.02.00", "b0da275520918e23dd615e2a747528f1")
+        Dim Upd As ProgrammUpdateVerwalten = Verwalter()
+        Upd.Dial.DBCon = New OleDb.OleDbConnection("Data Source=" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "struc_db.pbdb") & ";")
+        Upd.Dial.LandesKennungInput = "D"
+        Dim Ja As EventHandler = Sub(s, e)
+                                     For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                         If F.Modal Then F.DialogResult = DialogResult.Yes
+                                     Next
+                                 End Sub
+        AddHandler Application.Idle, Ja
+        Try
+            Upd.StarteDownload(Upd.VersionsUrl)
+        Finally
+            RemoveHandler Application.Idle, Ja
+        End Try
+        File.Delete(Upd.TempFile)
+
+        Assert.Equal(ProgrammUpdateVerwalten.SearchResult.Yes, Upd.SearchUpdate())
+        Assert.Contains("<VERSION>V1.0.0</VERSION>", File.ReadAllText(Path.Combine(Ordner, "ver_id_upchkMELLENIA.xml")))
+    End Sub
 End Class
