@@ -339,6 +339,7 @@ Partial Public Class frm_Modul01
 
                 Else
                     frmMainMDI.ToolTip.RemoveAll()
+                    OldNode = NewNode
                 End If
             End If
         End If

@@ -330,8 +330,7 @@ Partial Public Class frm_Modul01_GALDETRA
         Else
             If Not CBool(ClickedNode Is cNode) Then
                 ' A numeric Tag is an index into SrListe. A node with any other Tag clears every
-                ' tooltip of frmMainMDI.ToolTip, and because cNode is not updated there, this
-                ' repeats on each move.
+                ' tooltip of frmMainMDI.ToolTip.
                 If IsNumeric(ClickedNode.Tag) Then
                     NodeIndex = ClickedNode.Tag
                     If SrListe(NodeIndex).ToolTipText <> "" Then
@@ -341,6 +340,7 @@ Partial Public Class frm_Modul01_GALDETRA
 
                     cNode = ClickedNode
                 Else : frmMainMDI.ToolTip.RemoveAll()
+                    cNode = ClickedNode
                 End If
             End If
         End If

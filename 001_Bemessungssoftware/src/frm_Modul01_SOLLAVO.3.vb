@@ -365,6 +365,7 @@ Partial Public Class frm_Modul01_SOLLAVO
                     curNode = Curntnode
                 Else
                     frmMainMDI.ToolTip.RemoveAll()
+                    curNode = Curntnode
                 End If
 
             End If

@@ -465,6 +465,7 @@ Partial Public Class frm_Modul03_PRIROTO
                 aa = myNode
             Else
                 Mod_FormInitialisierung.frmMainMDI.ToolTip.RemoveAll()
+                aa = myNode
             End If
         End If
     End Sub

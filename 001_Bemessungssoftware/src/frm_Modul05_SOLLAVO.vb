@@ -326,6 +326,7 @@ Public Class frm_Modul05_SOLLAVO
                 LastNode = OneNode
             Else
                 frmMainMDI.ToolTip.RemoveAll()
+                LastNode = OneNode
             End If
         End If
     End Sub

@@ -506,6 +506,7 @@ Public Class frm_Modul06_SOLLAVO
                     OldNode = NewNode
                 Else
                     frmMainMDI.ToolTip.RemoveAll()
+                    OldNode = NewNode
                 End If
             End If
         End If
