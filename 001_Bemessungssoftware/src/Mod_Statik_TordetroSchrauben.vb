@@ -55,6 +55,7 @@ Module Mod_Statik_TordetroSchrauben
             Case 514
                 If ALFA < 60 / 180 * Math.PI Then
                     CurSr.R_axk = 0
+                    CurSr.R_axd = 0
                 Else
                     If CurSr.f_2k = 0 Then
                         CurSr.R_axk = 1 * CurSr.d_1 * l_ef
@@ -92,6 +93,7 @@ Module Mod_Statik_TordetroSchrauben
             Case 614
                 If ALFA < 45 / 180 * Math.PI Then
                     CurSr.R_axk = 0
+                    CurSr.R_axd = 0
                 Else
                     ' The caps follow the same 0.8 ratio as for 514, e.g. 11.3 · 0.8 = 9.04. A d_1
                     ' not listed leaves R_axk and R_axd as they were.
