@@ -206,8 +206,14 @@ namespace MyDBCom
             com.Parameters.AddWithValue("@Wert", CurPropertyVal ?? "");
             com.Parameters.AddWithValue("@ProjektEigenschaft", CurPropertyName ?? "");
             ConProjectDB.Open();
-            com.ExecuteNonQuery();
-            ConProjectDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProjectDB.Close();
+            }
         }
 
         /// <summary>
@@ -233,8 +239,14 @@ namespace MyDBCom
             com.Parameters.AddWithValue("@ModulIndex", CurLastData.ModulIndex);
             com.Parameters.AddWithValue("@PositionName", CurLastData.PostionName);
             com.Parameters.AddWithValue("@Inhalt", CurLastData.Inhalt);
-            com.ExecuteNonQuery();
-            ConProgrDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProgrDB.Close();
+            }
         }
 
         /// <summary>
@@ -262,8 +274,14 @@ namespace MyDBCom
             com.Parameters.AddWithValue("@ErgebnisText", CurProjData.CurPosProperties.ErgebnisText ?? "");
             com.Parameters.AddWithValue("@PositionName", CurProjData.CurPosProperties.PositionName ?? "");
             ConProjectDB.Open();
-            com.ExecuteNonQuery();
-            ConProjectDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProjectDB.Close();
+            }
         }
 
         /// <summary>
@@ -315,8 +333,14 @@ namespace MyDBCom
             foreach (string Wert in Werte)
                 com.Parameters.AddWithValue("@p" + com.Parameters.Count, Wert ?? "");
             ConProjectDB.Open();
-            com.ExecuteNonQuery();
-            ConProjectDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProjectDB.Close();
+            }
         }
 
         /// <summary>
@@ -338,8 +362,14 @@ namespace MyDBCom
             com.Parameters.AddWithValue("@PositionName", CurLastData.PostionName ?? "");
             com.Parameters.AddWithValue("@Inhalt", CurLastData.Inhalt ?? "");
             ConDB.Open();
-            com.ExecuteNonQuery();
-            ConDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConDB.Close();
+            }
         }
 
         // Entfernen des Projektdateinamens aus der Projektliste (Flag _Project entfernen)
@@ -348,8 +378,14 @@ namespace MyDBCom
         {
             var com = new OleDb.OleDbCommand("UPDATE Tab_ProjektListe SET Flag=False WHERE Flag=True;", ConProgrDB);
             ConProgrDB.Open();
-            com.ExecuteNonQuery();
-            ConProgrDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProgrDB.Close();
+            }
         }
 
         // Setzen des Projektdateinamens in die Projektliste (Flag _Project setzen)
@@ -361,8 +397,14 @@ namespace MyDBCom
             var com = new OleDb.OleDbCommand("UPDATE Tab_ProjektListe SET Flag=True WHERE ProjektName=?;", ConProgrDB);
             com.Parameters.AddWithValue("@ProjektName", ProjName ?? "");
             ConProgrDB.Open();
-            com.ExecuteNonQuery();
-            ConProgrDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProgrDB.Close();
+            }
         }
 
         // Overload-Deklarationen von set_DataIntoProjektListe
@@ -375,12 +417,18 @@ namespace MyDBCom
             var com = new OleDb.OleDbCommand("DELETE FROM Tab_ProjektListe WHERE ProjektName=?;", ConProgrDB);
             com.Parameters.AddWithValue("@ProjektName", CurProject.ProjectName ?? "");
             ConProgrDB.Open();
-            com.ExecuteNonQuery();
-            com = new OleDb.OleDbCommand("INSERT INTO Tab_ProjektListe (ProjektName, ProjektVerzeichnis) VALUES (?, ?);", ConProgrDB);
-            com.Parameters.AddWithValue("@ProjektName", CurProject.ProjectName ?? "");
-            com.Parameters.AddWithValue("@ProjektVerzeichnis", CurProject.FileName ?? "");
-            com.ExecuteNonQuery();
-            ConProgrDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+                com = new OleDb.OleDbCommand("INSERT INTO Tab_ProjektListe (ProjektName, ProjektVerzeichnis) VALUES (?, ?);", ConProgrDB);
+                com.Parameters.AddWithValue("@ProjektName", CurProject.ProjectName ?? "");
+                com.Parameters.AddWithValue("@ProjektVerzeichnis", CurProject.FileName ?? "");
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProgrDB.Close();
+            }
         }
 
         // Positionsdaten ändern
@@ -399,8 +447,14 @@ namespace MyDBCom
             com.Parameters.AddWithValue("@PosBeschreibung", NewPositionBeschreibung ?? "");
             com.Parameters.AddWithValue("@OldPosName", OldPosName ?? "");
             ConProjectDB.Open();
-            com.ExecuteNonQuery();
-            ConProjectDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProjectDB.Close();
+            }
         }
 
         public void change_PositionNameInPositionen(string OldPosName, string NewPositionName)
@@ -417,8 +471,14 @@ namespace MyDBCom
             com.Parameters.AddWithValue("@PositionName", NewPositionName ?? "");
             com.Parameters.AddWithValue("@OldPosName", OldPosName ?? "");
             ConProjectDB.Open();
-            com.ExecuteNonQuery();
-            ConProjectDB.Close();
+            try
+            {
+                com.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProjectDB.Close();
+            }
         }
 
         // Hilfsfunktionen
@@ -467,13 +527,19 @@ namespace MyDBCom
             string UpdStr = "UPDATE " + Tab_Distributor + " SET Aktiv = False WHERE Aktiv = True;";
             var CurCOM = new OleDb.OleDbCommand(UpdStr, ConProgrDB);
             ConProgrDB.Open();
-            CurCOM.ExecuteNonQuery();
-            UpdStr = "UPDATE " + Tab_Distributor + " SET Aktiv = True WHERE LandesID=?;";
-            // If no row matches ID, the table is left with no active distributor.
-            CurCOM = new OleDb.OleDbCommand(UpdStr, ConProgrDB);
-            CurCOM.Parameters.AddWithValue("@LandesID", ID ?? "");
-            CurCOM.ExecuteNonQuery();
-            ConProgrDB.Close();
+            try
+            {
+                CurCOM.ExecuteNonQuery();
+                UpdStr = "UPDATE " + Tab_Distributor + " SET Aktiv = True WHERE LandesID=?;";
+                // If no row matches ID, the table is left with no active distributor.
+                CurCOM = new OleDb.OleDbCommand(UpdStr, ConProgrDB);
+                CurCOM.Parameters.AddWithValue("@LandesID", ID ?? "");
+                CurCOM.ExecuteNonQuery();
+            }
+            finally
+            {
+                ConProgrDB.Close();
+            }
         }
 
         // neue Methoden für Versionen nach Konzept
@@ -521,8 +587,14 @@ namespace MyDBCom
             CurCom.CommandText = "INSERT INTO " + TableName + " (" + KeyColumnName + ") VALUES (?);";
             CurCom.Parameters.AddWithValue("@NewKeyEntry", NewKeyEntry ?? "");
             DB_Con.Open();
-            CurCom.ExecuteNonQuery();
-            DB_Con.Close();
+            try
+            {
+                CurCom.ExecuteNonQuery();
+            }
+            finally
+            {
+                DB_Con.Close();
+            }
         }
 
         // Löschen der Tabellenzeile
@@ -536,8 +608,14 @@ namespace MyDBCom
             CurCom.CommandText = "DELETE FROM " + TableName + " WHERE " + KeyColumnName + "=?;";
             CurCom.Parameters.AddWithValue("@SelKeyEntry", SelKeyEntry ?? "");
             DB_Con.Open();
-            CurCom.ExecuteNonQuery();
-            DB_Con.Close();
+            try
+            {
+                CurCom.ExecuteNonQuery();
+            }
+            finally
+            {
+                DB_Con.Close();
+            }
         }
     }
 }
