@@ -143,8 +143,11 @@ Public Class frm_EditVM_DB
                 Dim UpdateCommand As OleDbCommand
                 UpdateCommand = New OleDbCommand(CmdString, DBCom.ConVM_DB)
                 DBCom.ConVM_DB.Open()
-                UpdateCommand.ExecuteNonQuery()
-                DBCom.ConVM_DB.Close()
+                Try
+                    UpdateCommand.ExecuteNonQuery()
+                Finally
+                    DBCom.ConVM_DB.Close()
+                End Try
 
                 'Datensatz auch im akt. Eint. updaten
                 WertZuweisung(CInt(Val(SelectedNode.Tag)))
@@ -165,8 +168,11 @@ Public Class frm_EditVM_DB
                                  "" & KommaInPunkt(CStr(Val(txt_b.Text))) & ", " & _
                                  "" & KommaInPunkt(CStr(Val(txt_bKopf.Text))) & "); "
             DBCom.ConVM_DB.Open()
-            AddCommand.ExecuteNonQuery()
-            DBCom.ConVM_DB.Close()
+            Try
+                AddCommand.ExecuteNonQuery()
+            Finally
+                DBCom.ConVM_DB.Close()
+            End Try
 
             'Neuer Node erstellen
             Dim NewNode As TreeNode = SelectedNode.Parent.Nodes.Add("L=" & txt_ls.Text & "mm")
@@ -218,8 +224,11 @@ Public Class frm_EditVM_DB
                                 "l_s=" & KommaInPunkt(CStr(Val(txt_ls.Text))) & ");"
 
         DBCom.ConVM_DB.Open()
-        DelCommand.ExecuteNonQuery()
-        DBCom.ConVM_DB.Close()
+        Try
+            DelCommand.ExecuteNonQuery()
+        Finally
+            DBCom.ConVM_DB.Close()
+        End Try
 
         'Node entfernen
         SelectedNode.Remove()
