@@ -445,8 +445,9 @@ Partial Public Class frm_Modul01
 
                     'Summenpunkt anzeigen im VM. Alle anderen dazugehörigen Unterpunkte bis auf Schraubenanordnung werden aufgeklappt
                     '########################################################
+                    ' Without a selected node in Tree_VM its Tag and the results are skipped.
                     Dim SI As Integer
-                    SI = Tree_VM.SelectedNode.Tag
+                    If Tree_VM.SelectedNode IsNot Nothing Then SI = Tree_VM.SelectedNode.Tag
 
                     'Bilder als Hintergrund austauschen
                     If opt24.Checked Then
@@ -460,7 +461,7 @@ Partial Public Class frm_Modul01
 
 
                     'Berechung im Falle dass
-                    ShowSolutions()
+                    If Tree_VM.SelectedNode IsNot Nothing Then ShowSolutions()
 
                     'Dachflächen darstellen 16.05
                     DachflaechenProjektion()

@@ -247,16 +247,18 @@ Partial Public Class frm_Modul03
                 End If
 
                 ' This requires a selected node in Tree_VM. Its Tag is the member number passed to
-                ' the drawing.
-                Dim BaunteilNr As Integer = CInt(Tree_VM.SelectedNode.Tag)
+                ' the drawing. Without a selected node the drawing and the results are skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim BaunteilNr As Integer = CInt(Tree_VM.SelectedNode.Tag)
 
-                ' The graphics are initialised and the bitmap is cleared to white before painting,
-                ' so nothing from an earlier drawing remains.
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CurSysBMP)
-                PrintArea.Clear(Color.White)
-                PaintGraphikM03(PrintArea, NachweisM03, NameOfCurTBox, True, True, BaunteilNr, True)
-                ShowSolutions()
+                    ' The graphics are initialised and the bitmap is cleared to white before painting,
+                    ' so nothing from an earlier drawing remains.
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CurSysBMP)
+                    PrintArea.Clear(Color.White)
+                    PaintGraphikM03(PrintArea, NachweisM03, NameOfCurTBox, True, True, BaunteilNr, True)
+                    ShowSolutions()
+                End If
             End If
             ' The two menu items are enabled only while panel 5 is shown.
             If CurPanelNr < 5 Then

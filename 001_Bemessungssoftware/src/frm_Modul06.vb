@@ -282,15 +282,18 @@ Public Class frm_Modul06
                     CalculationDone = True
                     Me.Cursor = Cursors.Default
                 End If
-                ' This requires a selected tree node whose Tag holds the screw number.
-                Dim SrNr As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
-                PrintArea.Clear(Color.White)
+                ' This requires a selected tree node whose Tag holds the screw number. Without
+                ' one the drawing and the results are skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim SrNr As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
+                    PrintArea.Clear(Color.White)
 
-                PaintGraphikM06(PrintArea, NachweisM06, NameOfCurTBox, True, True, SrNr, True)
+                    PaintGraphikM06(PrintArea, NachweisM06, NameOfCurTBox, True, True, SrNr, True)
 
-                Call ShowSolutions()
+                    Call ShowSolutions()
+                End If
             End If
 
             'Ausgabefunktionen Menu'

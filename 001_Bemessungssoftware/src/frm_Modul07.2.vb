@@ -442,19 +442,21 @@ Partial Public Class frm_Modul07
                     Me.Cursor = Cursors.Default
                 End If
 
-                ' Requires a selected node in Tree_VM whose Tag converts to Integer. Otherwise
-                ' this conversion throws.
-                Dim NodeIndex As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
+                ' Requires a selected node in Tree_VM whose Tag converts to Integer. Without a
+                ' selected node the drawing and the results are skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim NodeIndex As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
 
-                ' Order matters: prepare the graphics, bind the printer display to CurSysBMP,
-                ' clear to white, and only then draw.
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CurSysBMP)
-                PrintArea.Clear(Color.White)
+                    ' Order matters: prepare the graphics, bind the printer display to CurSysBMP,
+                    ' clear to white, and only then draw.
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CurSysBMP)
+                    PrintArea.Clear(Color.White)
 
-                PaintGraphikM07(PrintArea, NachweisM07, NameOfCurTBox, True, True, NodeIndex, True)
+                    PaintGraphikM07(PrintArea, NachweisM07, NameOfCurTBox, True, True, NodeIndex, True)
 
-                ShowSolutions()
+                    ShowSolutions()
+                End If
             End If
 
 

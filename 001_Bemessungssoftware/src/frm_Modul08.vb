@@ -253,17 +253,19 @@ Partial Public Class frm_Modul08
                     CalculationDone = True                                     'Die Berechnung ist durchgelaufen
                     Me.Cursor = Cursors.Default                                'Mache aus dem Mauszeiger einen Pfeil
                 End If
-                ' A fastener node must be selected in Tree_VM before panel 5 is shown, since its
-                ' Tag is read directly.
-                CurTreeNodeTag = Tree_VM.SelectedNode.Tag
-                ' The print sketch is drawn into CurSysBMP through the field PrintArea, not onto
-                ' the screen. The graphics are initialised, the bitmap is cleared to white and
-                ' then painted with all drawing flags set, before the result text is produced.
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CurSysBMP)
-                PrintArea.Clear(Color.White)
-                PaintGraphikM08(PrintArea, NachweisM08, NameOfCurTBox, True, True, CurTreeNodeTag, True)
-                ShowSolutions()
+                ' The drawing and the results need a fastener node selected in Tree_VM, since its
+                ' Tag is read directly. Without one they are skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    CurTreeNodeTag = Tree_VM.SelectedNode.Tag
+                    ' The print sketch is drawn into CurSysBMP through the field PrintArea, not onto
+                    ' the screen. The graphics are initialised, the bitmap is cleared to white and
+                    ' then painted with all drawing flags set, before the result text is produced.
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CurSysBMP)
+                    PrintArea.Clear(Color.White)
+                    PaintGraphikM08(PrintArea, NachweisM08, NameOfCurTBox, True, True, CurTreeNodeTag, True)
+                    ShowSolutions()
+                End If
             End If
 
             '**************************************

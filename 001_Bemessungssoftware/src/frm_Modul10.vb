@@ -228,16 +228,18 @@ Public Class frm_Modul10
                     Me.Cursor = Cursors.Default
                 End If
 
-                ' A tree node must be selected before panel 5 opens, because SelectedNode is
-                ' Nothing otherwise.
-                Dim ID As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
-                ' The print bitmap is cleared to white, while the screen drawing uses the Control
-                ' colour.
-                PrintArea.Clear(Color.White)
-                PaintGraphikM10(PrintArea, NachweisM10.Eingabe, NameOfCurTBox, True, True, ID, True)
-                ShowSolutions()
+                ' The drawing and the results need a selected tree node. Without one (SelectedNode
+                ' is Nothing) they are skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim ID As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
+                    ' The print bitmap is cleared to white, while the screen drawing uses the Control
+                    ' colour.
+                    PrintArea.Clear(Color.White)
+                    PaintGraphikM10(PrintArea, NachweisM10.Eingabe, NameOfCurTBox, True, True, ID, True)
+                    ShowSolutions()
+                End If
             End If
 
             '// --------------------------------------------------------------------------

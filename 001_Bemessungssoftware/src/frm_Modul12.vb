@@ -234,22 +234,25 @@ Public Class frm_Modul12
                 End If
                 Dim IndexOfCurSr As Integer
                 ' The Tag of the selected node holds the screw's index. The same index is used
-                ' with SrListe in TBoxM12TextChanged.
-                IndexOfCurSr = Tree_VM.SelectedNode.Tag
+                ' with SrListe in TBoxM12TextChanged. Without a selected node the drawing and the
+                ' results are skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    IndexOfCurSr = Tree_VM.SelectedNode.Tag
 
-                '-----------------------------------
-                'PrintPicForDisplay initialisieren
-                '-----------------------------------
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CurSysBMP)
+                    '-----------------------------------
+                    'PrintPicForDisplay initialisieren
+                    '-----------------------------------
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CurSysBMP)
 
-                PrintArea.Clear(Color.White)
-                PaintGraphikM12(PrintArea, NachweisM12, NameOfCurTBox, True, True, IndexOfCurSr, True)
+                    PrintArea.Clear(Color.White)
+                    PaintGraphikM12(PrintArea, NachweisM12, NameOfCurTBox, True, True, IndexOfCurSr, True)
 
-                '----------------------------
-                'Ergebnisse
-                '----------------------------
-                ShowSolutions()
+                    '----------------------------
+                    'Ergebnisse
+                    '----------------------------
+                    ShowSolutions()
+                End If
             End If
             '----------------------
             If CurPanelNr < 5 Then
