@@ -449,19 +449,21 @@ Partial Public Class frm_Modul01_GALDETRA
                     NachweisM01.VarId = Val(get_SelectedRadioButton(P05).Tag)
                 End If
 
-                ' Throws if Tree_VM has no selected node.
-                Dim CurShapeMM4 As Integer = CInt(Tree_VM.SelectedNode.Tag)
-                PrintArea.Clear(Color.White)
+                ' The drawing and the results are skipped if Tree_VM has no selected node.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim CurShapeMM4 As Integer = CInt(Tree_VM.SelectedNode.Tag)
+                    PrintArea.Clear(Color.White)
 
-                If opt24.Checked = True Then
-                    ' Replaces index 1 of BMPCollection, the roof area image added second at load,
-                    ' to suit the roof shape. The order of the Add calls must stay as it is.
-                    BMPCollection(1) = picbox_BereicheSattel.Image
-                Else
-                    BMPCollection(1) = picbox_BereichePult.Image
+                    If opt24.Checked = True Then
+                        ' Replaces index 1 of BMPCollection, the roof area image added second at load,
+                        ' to suit the roof shape. The order of the Add calls must stay as it is.
+                        BMPCollection(1) = picbox_BereicheSattel.Image
+                    Else
+                        BMPCollection(1) = picbox_BereichePult.Image
+                    End If
+
+                    ShowSolutions()
                 End If
-
-                ShowSolutions()
 
             End If
 

@@ -314,21 +314,23 @@ Partial Public Class frm_Modul01_SOLLAVO
                     NachweisM01.VarId = Val(get_SelectedRadioButton(P05).Tag)
                 End If
 
-                ' Tree_VM must have a selected node here, or this line throws.
-                Dim RightNodeId As Integer = Tree_VM.SelectedNode.Tag
+                ' Without a selected node in Tree_VM the drawing and the results are skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim RightNodeId As Integer = Tree_VM.SelectedNode.Tag
 
-                '################################
-                ' Erzeugen der aktualisierten Grafik des Knotens
-                PrintArea.Clear(Color.White)
-                ' Slot 1 of BMPCollection holds the roof-area image. It is swapped for gable or
-                ' mono-pitch before ShowSolutions draws.
-                If opt24.Checked Then
-                    BMPCollection(1) = picbox_BereicheSattel.Image
-                Else
-                    BMPCollection(1) = picbox_BereichePult.Image
+                    '################################
+                    ' Erzeugen der aktualisierten Grafik des Knotens
+                    PrintArea.Clear(Color.White)
+                    ' Slot 1 of BMPCollection holds the roof-area image. It is swapped for gable or
+                    ' mono-pitch before ShowSolutions draws.
+                    If opt24.Checked Then
+                        BMPCollection(1) = picbox_BereicheSattel.Image
+                    Else
+                        BMPCollection(1) = picbox_BereichePult.Image
+                    End If
+
+                    ShowSolutions()
                 End If
-
-                ShowSolutions()
 
             End If
 

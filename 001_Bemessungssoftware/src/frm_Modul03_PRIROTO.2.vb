@@ -347,20 +347,22 @@ Partial Public Class frm_Modul03_PRIROTO
                     CalculationDone = True
                     Me.Cursor = Cursors.Default
                 End If
-                ' Tree_VM must have a selected node here, otherwise SelectedNode is Nothing
-                ' and this throws; its Tag is the value passed to PaintGraphikM03.
-                CurRad_Prt = CInt(Tree_VM.SelectedNode.Tag)
-                'kopiert aus btn_Print.click
-                Call ModulGrafikInitialisieren(PrintArea)
-                Call InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
-                ' The bitmap is cleared after the graphics setup and before painting, so no
-                ' earlier drawing stays under the new one.
-                PrintArea.Clear(Color.White)
-                ' The drawing uses the stored NachweisM03, so it shows the last calculated
-                ' state.
-                Call PaintGraphikM03(PrintArea, NachweisM03, NameOfCurTBox, True, True, CurRad_Prt, True)
+                ' Without a selected node in Tree_VM (SelectedNode is Nothing) the drawing and
+                ' the results are skipped; its Tag is the value passed to PaintGraphikM03.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    CurRad_Prt = CInt(Tree_VM.SelectedNode.Tag)
+                    'kopiert aus btn_Print.click
+                    Call ModulGrafikInitialisieren(PrintArea)
+                    Call InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
+                    ' The bitmap is cleared after the graphics setup and before painting, so no
+                    ' earlier drawing stays under the new one.
+                    PrintArea.Clear(Color.White)
+                    ' The drawing uses the stored NachweisM03, so it shows the last calculated
+                    ' state.
+                    Call PaintGraphikM03(PrintArea, NachweisM03, NameOfCurTBox, True, True, CurRad_Prt, True)
 
-                Call ShowSolutions()
+                    Call ShowSolutions()
+                End If
             End If
 
             ' The two menu items are enabled only on panel 6; the buttons below give at most

@@ -265,16 +265,18 @@ Partial Public Class frm_Modul03_SOLLAVO
                         Me.Cursor = Cursors.Default
                     End If
 
-                    ' Needs a selected node in Tree_VM. Its Tag is the integer passed to
-                    ' PaintGraphikM03 to choose what is drawn.
-                    Dim CurVM_Tag As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
-                    ModulGrafikInitialisieren(PrintArea)
-                    InitialisizePrinterPicDisplay(CurSysBMP)
-                    ' PrintArea draws into the same CurSysBMP on every visit, so the previous
-                    ' drawing is wiped first.
-                    PrintArea.Clear(Color.White)
-                    PaintGraphikM03(PrintArea, NachweisM03, NameOfCurTBox, True, True, CurVM_Tag, True)
-                    ShowSolutions()
+                    ' Needs a selected node in Tree_VM, else the drawing and the results are
+                    ' skipped. Its Tag is the integer passed to PaintGraphikM03 to choose what is drawn.
+                    If Tree_VM.SelectedNode IsNot Nothing Then
+                        Dim CurVM_Tag As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
+                        ModulGrafikInitialisieren(PrintArea)
+                        InitialisizePrinterPicDisplay(CurSysBMP)
+                        ' PrintArea draws into the same CurSysBMP on every visit, so the previous
+                        ' drawing is wiped first.
+                        PrintArea.Clear(Color.White)
+                        PaintGraphikM03(PrintArea, NachweisM03, NameOfCurTBox, True, True, CurVM_Tag, True)
+                        ShowSolutions()
+                    End If
 
             End Select
 

@@ -160,14 +160,17 @@ Public Class frm_Modul05_SOLLAVO
                     CalculationDone = True
                     Me.Cursor = Cursors.Default
                 End If
-                ' Needs a selected tree node whose Tag converts to an Integer.
-                Dim Screwnumber As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CurSysBMP)
-                PrintArea.Clear(Color.White)
-                PaintGraphikM05(PrintArea, NachweisM05, NameOfCurTBox, True, True, Screwnumber, True)
-                'anzeigen der Lösungen
-                ShowSolutions()
+                ' Needs a selected tree node whose Tag converts to an Integer, else the drawing
+                ' and the results are skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim Screwnumber As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CurSysBMP)
+                    PrintArea.Clear(Color.White)
+                    PaintGraphikM05(PrintArea, NachweisM05, NameOfCurTBox, True, True, Screwnumber, True)
+                    'anzeigen der Lösungen
+                    ShowSolutions()
+                End If
             End If
             ' The two main menu items are available only while the result panel is open.
             If CurPanelNr < 5 Then

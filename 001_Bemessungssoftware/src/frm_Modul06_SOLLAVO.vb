@@ -227,14 +227,16 @@ Public Class frm_Modul06_SOLLAVO
                     Me.Cursor = Cursors.Default
                 End If
                 ' -----------------------------------------------------------------------
-                Dim index As Integer = Tree_VM.SelectedNode.Tag
-                ' Draws the screw held in the selected tree node's Tag, so a node must be selected
-                ' before panel 5 opens.
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CurSysBMP)
-                PrintArea.Clear(Color.White)
-                PaintGraphikM06(PrintArea, NachweisM06, NameOfCurTBox, True, True, index, True)
-                ShowSolutions()
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim index As Integer = Tree_VM.SelectedNode.Tag
+                    ' Draws the screw held in the selected tree node's Tag. Without a selected node
+                    ' the drawing and the results are skipped.
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CurSysBMP)
+                    PrintArea.Clear(Color.White)
+                    PaintGraphikM06(PrintArea, NachweisM06, NameOfCurTBox, True, True, index, True)
+                    ShowSolutions()
+                End If
             End If
 
             ' Einstellung der ToolBar

@@ -199,12 +199,14 @@ Public Class frm_Modul08_SOLLAVO
                     CalculationDone = True
                     Cursor = Cursors.Default
                 End If
-                ' Needs a node selected in Tree_VM. Its Tag is the screw number passed to the
-                ' drawing.
-                Dim SrNr As Integer = Tree_VM.SelectedNode.Tag()
-                PrintArea.Clear(Color.White)
-                PaintGraphikM08(PrintArea, NachweisM08, NameOfCurTBox, True, True, SrNr, True)
-                ShowSolutions()
+                ' Needs a node selected in Tree_VM, else the drawing and the results are skipped.
+                ' Its Tag is the screw number passed to the drawing.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim SrNr As Integer = Tree_VM.SelectedNode.Tag()
+                    PrintArea.Clear(Color.White)
+                    PaintGraphikM08(PrintArea, NachweisM08, NameOfCurTBox, True, True, SrNr, True)
+                    ShowSolutions()
+                End If
             End If
 
             'Setzen der LineHead-Menüeinträge in Anhängigkeit vom aktuellen Panel

@@ -232,16 +232,18 @@ Public Class frm_Modul09
                     Me.Cursor = Cursors.Default
                 End If
                 Dim CurTreeID As Integer
-                ' A node must be selected in Tree_VM, otherwise SelectedNode is Nothing and Tag
-                ' cannot be read.
-                CurTreeID = CInt(Tree_VM.SelectedNode.Tag)
+                ' Without a selected node in Tree_VM (SelectedNode is Nothing) the drawing and
+                ' the results are skipped.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    CurTreeID = CInt(Tree_VM.SelectedNode.Tag)
 
-                PrintArea.Clear(Color.White)
-                ModulGrafikInitialisieren(PrintArea)
-                InitialisizePrinterPicDisplay(CurSysBMP)
-                PaintGraphikM09(PrintArea, NachweisM09, NameOfCurTBox, True, True, CurTreeID, True)
+                    PrintArea.Clear(Color.White)
+                    ModulGrafikInitialisieren(PrintArea)
+                    InitialisizePrinterPicDisplay(CurSysBMP)
+                    PaintGraphikM09(PrintArea, NachweisM09, NameOfCurTBox, True, True, CurTreeID, True)
 
-                ShowSolutions()
+                    ShowSolutions()
+                End If
 
             End If
             ' The menu items 0401 and 0402 are enabled only on panel 5.

@@ -253,17 +253,19 @@ Public Class frm_Modul09_SOLLAVO
                 End If
 
 
-                CurNodeTag = CType(Tree_VM.SelectedNode.Tag, Integer)
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    CurNodeTag = CType(Tree_VM.SelectedNode.Tag, Integer)
 
-                'Grafik initialisieren 
-                PrintArea.Clear(Color.White)
-                ' On the result panel the sketch is also drawn into CurSysBMP, apart from the
-                ' on-screen Paint.
-                Call ModulGrafikInitialisieren(PrintArea)
-                Call InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
+                    'Grafik initialisieren 
+                    PrintArea.Clear(Color.White)
+                    ' On the result panel the sketch is also drawn into CurSysBMP, apart from the
+                    ' on-screen Paint.
+                    Call ModulGrafikInitialisieren(PrintArea)
+                    Call InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
 
-                PaintGraphikM09(PrintArea, NachweisM09, NameOfCurTBox, True, True, CurNodeTag, True)
-                ShowSolutions()
+                    PaintGraphikM09(PrintArea, NachweisM09, NameOfCurTBox, True, True, CurNodeTag, True)
+                    ShowSolutions()
+                End If
 
             End If
 

@@ -210,25 +210,28 @@ Public Class frm_Modul10_SOLLAVO
                     Me.Cursor = Cursors.Default
                 End If
 
-                ' This needs a selected tree node whose Tag holds an integer. The value picks the
-                ' column passed to the drawing and to the result output.
-                Dim CurColBIA As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
+                ' This needs a selected tree node whose Tag holds an integer, else the drawing and
+                ' the results are skipped. The value picks the column passed to the drawing and to
+                ' the result output.
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim CurColBIA As Integer = CType(Tree_VM.SelectedNode.Tag, Integer)
 
-                'Initialisieren des Modules auf die Grafik
-                Call ModulGrafikInitialisieren(PrintArea)
+                    'Initialisieren des Modules auf die Grafik
+                    Call ModulGrafikInitialisieren(PrintArea)
 
-                'Initialisieren des Tabulatorsystems für die Grafik
-                Call InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
+                    'Initialisieren des Tabulatorsystems für die Grafik
+                    Call InitialisizePrinterPicDisplay(CType(CurSysBMP, Bitmap))
 
-                'Zeichenfeld löschen und weiß hinterlegen
-                PrintArea.Clear(Color.White)
+                    'Zeichenfeld löschen und weiß hinterlegen
+                    PrintArea.Clear(Color.White)
 
-                'Ausgabe der Grafik
-                Call PaintGraphikM10(PrintArea, _
-                                NachweisM10.Eingabe, NameOfCurTBox, True, True, CurColBIA, True)
+                    'Ausgabe der Grafik
+                    Call PaintGraphikM10(PrintArea, _
+                                    NachweisM10.Eingabe, NameOfCurTBox, True, True, CurColBIA, True)
 
-                'Ausgabe der Lösungen
-                Call ShowSolutions()
+                    'Ausgabe der Lösungen
+                    Call ShowSolutions()
+                End If
 
             End If
             'Menüeinträge Drucken und Drucken-Vorschau aktivieren

@@ -220,18 +220,20 @@ Public Class frm_Modul12_SOLLAVO
                 'Hier werden diese Annahmen getroffen, die jedoch auch im Hauptmenuen im
                 'Ansichtsverlauf möglich sein soll
                 'Achtung. Hierbei werden die Angaben in der Systemskizze gelöscht
-                Dim SrListIndex As Integer = CInt(Tree_VM.SelectedNode.Tag)
-                Mod_GrafikGrundeinstellungen.ModulGrafikInitialisieren(Me.PrintArea)
-                'Initialisierung des Bildschirmausgabebereiches
-                '------------------------------------------------------
-                Mod_AusgabeTabulator.InitialisizePrinterPicDisplay(CurSysBMP)
-                Me.PrintArea.Clear(Color.White)
+                If Tree_VM.SelectedNode IsNot Nothing Then
+                    Dim SrListIndex As Integer = CInt(Tree_VM.SelectedNode.Tag)
+                    Mod_GrafikGrundeinstellungen.ModulGrafikInitialisieren(Me.PrintArea)
+                    'Initialisierung des Bildschirmausgabebereiches
+                    '------------------------------------------------------
+                    Mod_AusgabeTabulator.InitialisizePrinterPicDisplay(CurSysBMP)
+                    Me.PrintArea.Clear(Color.White)
 
-                PaintGraphikM12(Me.PrintArea, NachweisM12, _
-                           Me.NameOfCurTBox, _
-                           True, True, CInt(SrListIndex), True)
+                    PaintGraphikM12(Me.PrintArea, NachweisM12, _
+                               Me.NameOfCurTBox, _
+                               True, True, CInt(SrListIndex), True)
 
-                ShowSolutions()
+                    ShowSolutions()
+                End If
             End If
             ' The menu items 0401 and 0402 are enabled only while the result panel is open.
             If Me.CurPanelNr < 5 Then
