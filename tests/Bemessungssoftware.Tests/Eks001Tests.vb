@@ -122,31 +122,14 @@ Public Class Eks001Tests
         Form.Close()
     End Sub
 
-    ' A pitched two-span rafter (30°, 2 x 4,00 m on plan, C24 10/20): each member is l = 400 / cos 30° = 461,88 cm
-    ' long, E A / l = 476,31 and 3 E I / l³ = 0,22327 kN/cm. The node freedoms enter the system one to one and the
-    ' members turn them: node 1 gets E A / l · cos² + 3 E I / l³ · sin² = 357,29 horizontally and E A / l · sin² +
-    ' 3 E I / l³ · cos² = 119,25 vertically, node 2 twice that vertically and nothing horizontally (held there).
+    ' Two spans of 4,00 m. The second span's dimension runs between the centres of the drawn supports, which the
+    ' core depth t_V shifts alike (by half a support width at 0, not at all at 100 cm), so its length stays.
+    ' Pitched at 30° (C24 10/20), each member is l = 400 / cos 30° = 461,88 cm long, E A / l = 476,31 and
+    ' 3 E I / l³ = 0,22327 kN/cm. The node freedoms enter the system one to one and the members turn them: node 1
+    ' gets E A / l · cos² + 3 E I / l³ · sin² = 357,29 horizontally and E A / l · sin² + 3 E I / l³ · cos² = 119,25
+    ' vertically, node 2 twice that vertically and nothing horizontally (held there).
     <Fact>
-    Public Sub GeneigterTraegerSteifigkeitsmatrix()
-        Dim Form = ModulOeffnen(Of frm_Modul_St01)("eks001")
-        set_MyTextBoxeOnDefault()
-        SystemWaehlen(Form, "opt_020")
-        For Each Feld In {"Tab_Stab1", "Tab_Stab2"} : CType(Form.grp11.Controls(Feld), TabCell.TabCell).MyText = "4" : Next
-        Form.txt_DN.Text = "30" : Form.txt_bSp.Text = "10"
-        Form.btn_P06.PerformClick()
-        Dim K = CType(GetType(frm_Modul_St01).Assembly.GetType("Bemessungssoftware.Mod_Statik_VV").
-            GetField("K_Sys", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Double(,))
-        Assert.Equal(357.29, K(1, 1), 1)
-        Assert.Equal(119.25, K(2, 2), 1)
-        Assert.Equal(0.0, K(4, 4), 5)
-        Assert.Equal(238.49, K(5, 5), 1)
-        Form.Close()
-    End Sub
-
-    ' Two spans of 4,00 m: the second span's dimension runs between the centres of the drawn supports, which
-    ' the core depth t_V shifts alike (by half a support width at 0, not at all at 100 cm), so its length stays.
-    <Fact>
-    Public Sub BemassungFolgtDenAuflagern()
+    Public Sub ZweifeldtraegerBemassungUndGeneigteSteifigkeitsmatrix()
         Dim Form = ModulOeffnen(Of frm_Modul_St01)("eks001")
         set_MyTextBoxeOnDefault()
         SystemWaehlen(Form, "opt_020")
@@ -157,6 +140,15 @@ Public Class Eks001Tests
                         Return BemKetten(2).BasePnt2.X - BemKetten(2).BasePnt1.X
                     End Function
         Assert.Equal(Feld2("100"), Feld2("0"), 3)
+
+        Form.txt_DN.Text = "30" : Form.txt_bSp.Text = "10"
+        Form.btn_P06.PerformClick()
+        Dim K = CType(GetType(frm_Modul_St01).Assembly.GetType("Bemessungssoftware.Mod_Statik_VV").
+            GetField("K_Sys", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Double(,))
+        Assert.Equal(357.29, K(1, 1), 1)
+        Assert.Equal(119.25, K(2, 2), 1)
+        Assert.Equal(0.0, K(4, 4), 5)
+        Assert.Equal(238.49, K(5, 5), 1)
         Form.Close()
     End Sub
 
