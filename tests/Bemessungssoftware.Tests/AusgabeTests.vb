@@ -6,7 +6,7 @@ Imports Bemessungssoftware
 Imports TXTextControl
 Imports TextDarstellungMitTXTextControl
 
-' Jobs 17 and 18, the output of a calculated position: Modul08, C24 12/24 notched to h_e = 16 cm, c = 10 cm,
+' The output of a calculated position (print and preview): Modul08, C24 12/24 notched to h_e = 16 cm, c = 10 cm,
 ' NKL 1, LED mittel, V_d = 12 kN: alpha = 0,67, f_v,d = 0,8 · 0,20 / 1,3 = 0,123 kN/cm²,
 ' R_d = 0,123 · 12 · 16 / 1,5 = 15,75 kN, F_t,90,d = 1,3 · 12 · (3 · (1/3)² - 2 · (1/3)³) = 4,04 kN.
 Public Class AusgabeTests

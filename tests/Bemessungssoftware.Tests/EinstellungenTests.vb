@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports Bemessungssoftware
 
-' The settings jobs (16, 19-22) on copies of the program's databases in a folder of their own, so that
+' The settings on copies of the program's databases in a folder of their own, so that
 ' the languages, the norm, the country and the engineer's file the program keeps stay as they were.
 Public Class EinstellungenTests
     Inherits ProgrammUmgebung
@@ -24,7 +24,7 @@ Public Class EinstellungenTests
         Return Ziel.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).Invoke(Objekt, Werte)
     End Function
 
-    ' Job 19: SpracheEingabeSetzen sets the code and checks the item, writes both settings and ends the
+    ' SpracheEingabeSetzen sets the code and checks the item, writes both settings and ends the
     ' program; at the next start tree, menus, dialog titles and messages come in that language.
     <Fact>
     Public Sub EingabespracheGiltBeimNaechstenStart()
@@ -48,7 +48,7 @@ Public Class EinstellungenTests
         Assert.StartsWith("The language setting", Meldung.get_MsgText("", Nothing, Nothing, 1031))
     End Sub
 
-    ' Job 20: the output language applies at once (load-duration texts; the head form a module's screw
+    ' The output language applies at once (load-duration texts; the head form a module's screw
     ' catalogue hands to its checks stays the German name) and is kept for the next start.
     <Fact>
     Public Sub AusgabespracheGiltSofortUndBleibt()
@@ -64,7 +64,7 @@ Public Class EinstellungenTests
         Assert.Equal("D", Sprache.LandesKennungInput)
     End Sub
 
-    ' Job 21: the norm item's text from the menu table (as MenuInitialisieren sets it) selects the Tab_Code row and its database.
+    ' The norm item's text from the menu table (as MenuInitialisieren sets it) selects the Tab_Code row and its database.
     <Fact>
     Public Sub NormwahlSetztKennungUndDatenbank()
         Dim Text As String = MyDBCom.DBCommands.getDataTableFromDB("SELECT D FROM MELLENIA_Tab_MenuLanguage WHERE MenuItem='MenuItem_050202'", DBCom.ConProgrDB).Rows(0)(0)
@@ -94,7 +94,7 @@ Public Class EinstellungenTests
         Haupt.Dispose()
     End Sub
 
-    ' Job 22: a country button makes that country's distributor row active and shows its links; the
+    ' A country button makes that country's distributor row active and shows its links; the
     ' languages of D are already set, so the program goes on.
     <Fact>
     Public Sub LandWaehltVertriebUndSprache()
@@ -105,7 +105,7 @@ Public Class EinstellungenTests
         Assert.Equal("D", Sprache.LandesKennungOutput)
     End Sub
 
-    ' Job 16: the dialog as Dialog06 sets it up; OK writes sb__01.pbd, the start reads it back.
+    ' The engineer's dialog as Dialog06 sets it up; OK writes sb__01.pbd, the start reads it back.
     Private Function Bearbeiter(ByVal Name As String, ByVal Tel As String, ByVal Fax As String) As String()
         get_ModulProperties("Dialog06")
         SteuerelementeInitialisieren()

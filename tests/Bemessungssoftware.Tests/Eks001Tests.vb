@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Bemessungssoftware
 
-' Job eks001 from its form with the module's rows, shown as a window of its own. Two systems picked in
+' eks001 from its form with the module's rows, shown as a window of its own. Two systems picked in
 ' frm_SelStatSys switch the span cells; the wind pressure (zone 2 inland, h = 12 m: 0,80 kN/m², DIN 1055-4
 ' Tab. B.3) and the snow load (zone 2, A = 500 m: 0,25 + 1,91 · (640/760)² = 1,60 kN/m², DIN 1055-5) show as
 ' the form writes them; the roof form comes back with the position. Loads on a system with overhangs go to

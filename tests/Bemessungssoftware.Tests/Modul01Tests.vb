@@ -1,6 +1,6 @@
 Imports Bemessungssoftware
 
-' Job Modul01 from its form with the module's rows. The form is shown as a window of its own: inside the
+' Modul01 from its form with the module's rows. The form is shown as a window of its own: inside the
 ' main window's panel, which no test shows, it would never load. Duopitch roof 35°, rafters e = 70 cm, 6 m
 ' long, eaves 10 m (A = 120 m²), building 10 m high in wind zone 1 inland (q = 0,65 kN/m²), tiles
 ' g = 0,55 kN/m² (+ 0,03 battens), snow zone 2 at 300 m, pressure-resistant insulation 140 mm (sigma_10 =

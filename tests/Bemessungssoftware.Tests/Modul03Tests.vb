@@ -1,6 +1,6 @@
 Imports Bemessungssoftware
 
-' Job Modul03 from its form with the module's rows (shown as a window of its own, as in Modul01Tests). The
+' Modul03 from its form with the module's rows (shown as a window of its own, as in Modul01Tests). The
 ' controls table's defaults: single shear timber-timber, C24 t1 = 6 cm (head) on C24 t2 = 10 cm, screwed
 ' from one side, not predrilled, force and members parallel to the grain, NKL 1, LED mittel (k_mod 0,8);
 ' V_d = 1,8 kN, N_d = 0. DoTec 8 mm (M_y,k = 2,0 kNcm, thread b from the tip): f_h,k = 0,082 · 350 · 8^-0,3

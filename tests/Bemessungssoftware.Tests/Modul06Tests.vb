@@ -1,6 +1,6 @@
 Imports Bemessungssoftware
 
-' Job Modul06 from its form with the module's rows, shown as a window of its own (inside the main window's
+' Modul06 from its form with the module's rows, shown as a window of its own (inside the main window's
 ' panel, which no test shows, it would never load). A new position takes the controls table's defaults
 ' (HT GL24h 16/40 beam, NT C24 12/24 at 90°, crossed pairs, V_d = 10 kN, NKL 1, LED mittel: the connection
 ' StatikM06Tests checks by hand: two pairs of VG 8x240 carry 13,45 kN, VG 8x360 is too long), P04 checks the

@@ -1,6 +1,6 @@
 Imports Bemessungssoftware
 
-' Job Modul07 from its form with the module's rows (shown as a window of its own). The controls table's
+' Modul07 from its form with the module's rows (shown as a window of its own). The controls table's
 ' defaults: single shear timber-timber, C24 t1 = t2 = 12 cm, parallel screws at alpha = 60° to the joint,
 ' N_d = 3 kN, NKL 1, LED mittel (k_mod 0,8). Lengths: 12 / sin 60° + 4 · 0,8 = 17,06 <= l <= 24 / sin 60°
 ' = 27,71 cm, each side needs l_ef >= 2 · a_2,c / sin 60° = 2 · 3,2 / 0,866 = 7,39 cm.

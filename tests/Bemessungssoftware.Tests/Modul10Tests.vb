@@ -1,6 +1,6 @@
 Imports Bemessungssoftware
 
-' Job Modul10 from its form with the module's rows, shown as a window of its own (inside the main window's
+' Modul10 from its form with the module's rows, shown as a window of its own (inside the main window's
 ' panel, which no test shows, it would never load). A new position takes the controls table's defaults
 ' (C24 12/24, two rows of dowels d = 12 mm, F_90,d = 20 kN, NKL 1, LED mittel: the connection StatikM10Tests
 ' checks by hand), P04 checks the catalogue, the tree selects a screw, P05 shows its result; rows that

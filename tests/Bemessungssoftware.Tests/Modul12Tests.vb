@@ -1,6 +1,6 @@
 Imports Bemessungssoftware
 
-' Job Modul12 from its form with the module's rows, shown as a window of its own (inside the main window's
+' Modul12 from its form with the module's rows, shown as a window of its own (inside the main window's
 ' panel, which no test shows, it would never load). A new position takes the controls table's defaults
 ' (C24 12/24 on an end support 12 x 12 cm, 10 cm overhang, no load nearby, NKL 1, LED mittel); with V_d = 65 kN
 ' it is the support StatikM12Tests checks by hand: two VG 8x200 along the grain carry R_90,d = 68,18 kN,

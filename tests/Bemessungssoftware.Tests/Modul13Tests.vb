@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Bemessungssoftware
 
-' Job Modul13 from its form with the module's rows, shown as a window of its own. A new position takes the
+' Modul13 from its form with the module's rows, shown as a window of its own. A new position takes the
 ' controls table's defaults: beam C24 12/20 with a C24 12/12 layer screwed on top (no boarding), screws at
 ' 45° centred on the joint, from above; g = 1,5 and q = 2,0 kN/m (mittel) on L = 4,5 m, NKL 1.
 ' M_d = (1,35 · 1,5 + 1,5 · 2,0) · 4,5² / 8 = 12,72 kNm. Screw 8 x 160: set 12 / sin 45° - 16 / 2 = 8,97 cm

@@ -1,6 +1,6 @@
 Imports Bemessungssoftware
 
-' Job Modul14 from its form with the module's rows, shown as a window of its own. A new position takes the
+' Modul14 from its form with the module's rows, shown as a window of its own. A new position takes the
 ' controls table's defaults: beam C24 10/24, a C24 plank 8/24 screwed to one side, single screws at 45°
 ' with the head in the plank; g = 1,5 and q = 2,0 kN/m (mittel) on L = 4,5 m, NKL 1. The plank takes
 ' EI_1 / (EI_1 + EI_2) = 8 / 18 = 0,44 of the load, q_d = 0,44 · (1,35 · 1,5 + 1,5 · 2,0) = 2,23 kN/m.

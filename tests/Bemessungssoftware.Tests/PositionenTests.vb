@@ -1,6 +1,6 @@
 Imports Bemessungssoftware
 
-' The position jobs on a project file (helpers in ProjekteTests.vb): new (Dialog03, the module
+' The position commands on a project file (helpers in ProjekteTests.vb): new (Dialog03, the module
 ' opens with its defaults), save as (Dialog05), close, rename through the menu item and the check box of
 ' the position manager, delete after its question; and the code's checks of an empty position name.
 Public Class PositionenTests

@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports Bemessungssoftware
 
-' Job 1: the program start. Sub MAIN runs in an application domain of its own (its forms and globals stay
+' The program start. Sub MAIN runs in an application domain of its own (its forms and globals stay
 ' apart from the other tests), on its own UI thread, against the databases the build made beside the exe.
 ' Once its message loop idles (the start-up project dialog is up) the open windows are read and the loop
 ' is left, or the dialog's "Programm beenden" is pressed.

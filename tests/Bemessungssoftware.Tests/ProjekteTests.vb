@@ -2,7 +2,7 @@ Imports System.IO
 Imports Bemessungssoftware
 Imports MyDBCom
 
-' The project jobs as the menu and the start-up dialog run them (ProjektNeu, ProjektOeffnen,
+' The project commands as the menu and the start-up dialog run them (ProjektNeu, ProjektOeffnen,
 ' SavePosition, the "last project" flag read at the next start), on copies of the program's databases with
 ' the project files beside them in a folder of their own. The modal windows (file dialogs, Dialog03,
 ' message boxes) are answered as a user would.

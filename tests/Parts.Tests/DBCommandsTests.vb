@@ -3,7 +3,7 @@ Imports MyDBCom
 Imports PrivatePositionDataSet = StructurenDefinieren.SructurenDefInterface.PrivatePositionDataSet
 Imports PrivateLastzusammenstellungProperties = StructurenDefinieren.SructurenDefInterface.PrivateLastzusammenstellungProperties
 
-' 004's database jobs (DBCommands, Spracheinstellungen) on copies of the .pbdb files the build makes
+' 004's database access (DBCommands, Spracheinstellungen) on copies of the .pbdb files the build makes
 ' from 001_Bemessungssoftware/db, opened through the OleDb stand-in.
 Public Class DBCommandsTests
     Implements IDisposable

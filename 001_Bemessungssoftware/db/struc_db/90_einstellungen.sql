@@ -1,4 +1,4 @@
--- struc_db: the settings jobs (menu Einstellungen and the country buttons). This file sorts after the
+-- struc_db: the settings (menu Einstellungen and the country buttons). This file sorts after the
 -- files whose rows it changes (30_ui.sql).
 
 -- Norm: NormSelected passes the menu item's text as Tab_Code.Kennung, so the item carries the Kennung in
