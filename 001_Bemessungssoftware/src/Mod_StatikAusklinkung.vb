@@ -244,9 +244,9 @@ Module Mod_StatikAusklinkung
         ' An anchorage shorter than 4*d_1 counts as zero, which makes R_axk zero under the SOLLAVO
         ' formula.
         If AK.SchraubenVerstaerkung.l_ef < (4 * Mod_VM_TreeVerwalten.SrListe(i).d_1) Then AK.SchraubenVerstaerkung.l_ef = 0
-        Dim StrErr As String = "MELLENIA"
+        Dim Fabrikant As String = "MELLENIA"
 
-        Select Case StrErr
+        Select Case Fabrikant
           Case "TORDETRO"
             Mod_VM_TreeVerwalten.SrListe(i).f_1k = get_f_1k_Tordetro(Mod_VM_TreeVerwalten.SrListe(i).VM_Typ, AK.NW_Querschnitt.charWerte.ROH)
 
