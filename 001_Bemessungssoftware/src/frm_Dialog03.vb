@@ -23,7 +23,7 @@ Public Class frm_Dialog03
         btn_OK.Enabled = False
 
 
-        Dim IsInRow As Integer
+        Dim RowIndex As Integer
 
         Dim ctl As Control
         Dim dTable As DataTable
@@ -45,11 +45,11 @@ Public Class frm_Dialog03
                 .Items.Add(drow(Sprache.LandesKennungInput))
                 ' Must stay paired with Items.Add so that SelectedIndex can look up the
                 ' ModulIndex.
-                SelModulIndex(IsInRow) = drow("ModulIndex")
+                SelModulIndex(RowIndex) = drow("ModulIndex")
 
-                If CurMarketModulKey = drow("ModulIndex") Then .SelectedItem = .Items(IsInRow)
+                If CurMarketModulKey = drow("ModulIndex") Then .SelectedItem = .Items(RowIndex)
 
-                IsInRow = IsInRow + 1
+                RowIndex = RowIndex + 1
             End With
         Next
         ' Falls back to the first module when none matches CurMarketModulKey.
