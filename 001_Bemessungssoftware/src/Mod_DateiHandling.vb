@@ -11,14 +11,11 @@ Module Mod_DateiHandling
     ''' This is false both for a missing file and for a path that names a directory.
     ''' </summary>
     Public Function check_IfFileExists(ByVal FilePath As String) As Boolean
-        Dim FinoProject As FileInfo = CType(New FileInfo(FilePath), FileInfo)
-        Return FinoProject.Exists
+        Return New FileInfo(FilePath).Exists
     End Function
 
     Public Function get_FileDirectoryByVal(ByVal FilePath As String) As String
-        Dim myFile As FileInfo
-        myFile = CType(New FileInfo(FilePath), FileInfo)
         ' The file itself does not have to exist to get its directory part.
-        Return myFile.DirectoryName
+        Return New FileInfo(FilePath).DirectoryName
     End Function
 End Module
