@@ -58,10 +58,10 @@ Module Mod_GrafikGrundelementeBauteileTeil3
 
         'Ausgangsdaten auf physikalischem Bildschirm
         '###########################################
-        VektorNorm.X = CType(Pnt_B.X - Pnt_A.X, Single)
+        VektorNorm.X = Pnt_B.X - Pnt_A.X
         ' Y is taken as A - B to turn screen y, which points down, into an upward-positive axis
         ' for the angle.
-        VektorNorm.Y = CType(Pnt_A.Y - Pnt_B.Y, Single)
+        VektorNorm.Y = Pnt_A.Y - Pnt_B.Y
 
         'Vektorlänge bestimmen
         '#####################
@@ -77,8 +77,8 @@ Module Mod_GrafikGrundelementeBauteileTeil3
 
         'Normierter Richtungsvektor
         '##########################
-        VektorNorm.X = CType(VektorNorm.X / VektorLaenge, Single)
-        VektorNorm.Y = CType(VektorNorm.Y / VektorLaenge, Single)
+        VektorNorm.X = VektorNorm.X / VektorLaenge
+        VektorNorm.Y = VektorNorm.Y / VektorLaenge
 
         'Winkel des Vektors zur X-Achse
         '##############################
@@ -86,7 +86,7 @@ Module Mod_GrafikGrundelementeBauteileTeil3
         ' This guards the division for a vertical vector. Atan only yields -90° to 90°, so A to B
         ' and B to A give the same angle.
         If VektorNorm.X = 0 Then
-            SAlphaRad = CType((Pi / 2.0), Single)
+            SAlphaRad = Pi / 2.0
         Else
             SAlphaRad = CType(Atan(VektorNorm.Y / VektorNorm.X), Single)
         End If
@@ -105,10 +105,10 @@ Module Mod_GrafikGrundelementeBauteileTeil3
         '################################
         If Sign(DList.Y) = Sign(dY_BaseLine) Then
             DX_Pfeil.X = 0.0#
-            DX_Pfeil.Y = CType((DList.Y + dY_BaseLine), Single)
+            DX_Pfeil.Y = DList.Y + dY_BaseLine
         Else
             DX_Pfeil.X = 0.0#
-            DX_Pfeil.Y = CType((dY_BaseLine), Single)
+            DX_Pfeil.Y = dY_BaseLine
         End If
 
         ' The extension ticks run 8*PicScale back toward the measured points and overshoot the
@@ -128,17 +128,17 @@ Module Mod_GrafikGrundelementeBauteileTeil3
 
         'Drehe bei Winkel Angle
         '######################
-        Call Display.TranslateTransform(CType(Pnt_A.X, Single), CType(Pnt_A.Y, Single))
-        Call Display.RotateTransform(CType(-SAlpha, Single))
+        Call Display.TranslateTransform(Pnt_A.X, Pnt_A.Y)
+        Call Display.RotateTransform(-SAlpha)
         Call Display.TranslateTransform(DX_Pfeil.X, DX_Pfeil.Y)
 
         'Zentraler Vektor bzw. Drehviertelkreisbogen einsetzen
         '#####################################################
         Dim Punkte(1) As PointF
         ' The dimension line overshoots both ticks by 3*PicScale.
-        Punkte(0).X = CType(-PicScale * 3, Single)
+        Punkte(0).X = -PicScale * 3
         Punkte(0).Y = 0.0#
-        Punkte(1).X = CType((DList.X + (PicScale * 3)), Single)
+        Punkte(1).X = DList.X + (PicScale * 3)
         Punkte(1).Y = 0.0#
 
         'Zeichnen des Vektors - Grundkomponente
@@ -154,26 +154,26 @@ Module Mod_GrafikGrundelementeBauteileTeil3
         Punkte(0).X = 0.0#
         Punkte(1).X = 0.0#
         If (DarstellungsBedingung) Then
-            Punkte(0).Y = CType(-PicScale * 3, Single)
-            Punkte(1).Y = CType(PicScale * 8, Single)
+            Punkte(0).Y = -PicScale * 3
+            Punkte(1).Y = PicScale * 8
         Else
-            Punkte(0).Y = CType(-PicScale * 8, Single)
-            Punkte(1).Y = CType(PicScale * 3, Single)
+            Punkte(0).Y = -PicScale * 8
+            Punkte(1).Y = PicScale * 3
         End If
         Call Display.DrawPolygon(myPen, Punkte)
         Punkte(0).X = DList.X
         Punkte(1).X = DList.X
         Call Display.DrawPolygon(myPen, Punkte)
         ' 45° slashes with half-length 2*PicScale mark both ends.
-        Punkte(0).X = CType((-PicScale * 2), Single)
-        Punkte(0).Y = CType((-PicScale * 2), Single)
-        Punkte(1).X = CType((PicScale * 2), Single)
-        Punkte(1).Y = CType((PicScale * 2), Single)
+        Punkte(0).X = -PicScale * 2
+        Punkte(0).Y = -PicScale * 2
+        Punkte(1).X = PicScale * 2
+        Punkte(1).Y = PicScale * 2
         Call Display.DrawPolygon(myPen, Punkte)
-        Punkte(0).X = CType((DList.X - (PicScale * 2)), Single)
-        Punkte(0).Y = CType((-PicScale * 2), Single)
-        Punkte(1).X = CType((DList.X + (PicScale * 2)), Single)
-        Punkte(1).Y = CType((PicScale * 2), Single)
+        Punkte(0).X = DList.X - (PicScale * 2)
+        Punkte(0).Y = -PicScale * 2
+        Punkte(1).X = DList.X + (PicScale * 2)
+        Punkte(1).Y = PicScale * 2
         Call Display.DrawPolygon(myPen, Punkte)
 
         ' Punkte(1).Y is 2*PicScale here, the lower end of the slash, and is used to place a "T"
@@ -291,12 +291,12 @@ Module Mod_GrafikGrundelementeBauteileTeil3
 
             Else ' Winkelbemaßung richtig dargestellt, falls Bemaßung ungleich Null
                 ' The arc starts d_ALFA_0_GRAD before the first leg and ends at the second leg.
-                .DrawArc(myPen, Rectangle1, d_ALFA_0_GRAD, CType((-(d_ALFA_GRAD + d_ALFA_0_GRAD)), Single))
-                .DrawLine(myPen, CType(R - (PicScale * 3), Single), CType(0.0#, Single), CType(R + (PicScale * 8), Single), CType(0.0#, Single))
-                .DrawLine(myPen, CType(R - (PicScale * 2), Single), CType(-(PicScale * 2), Single), CType(R + (PicScale * 2), Single), CType((PicScale * 2), Single))
-                .RotateTransform(CType(-d_ALFA_GRAD, Single))
-                .DrawLine(myPen, CType(R - (PicScale * 3), Single), CType(0.0#, Single), CType(R + (PicScale * 8), Single), CType(0.0#, Single))
-                .DrawLine(myPen, CType(R - (PicScale * 2), Single), CType(-(PicScale * 2), Single), CType(R + (PicScale * 2), Single), CType((PicScale * 2), Single))
+                .DrawArc(myPen, Rectangle1, d_ALFA_0_GRAD, -(d_ALFA_GRAD + d_ALFA_0_GRAD))
+                .DrawLine(myPen, R - (PicScale * 3), 0.0#, R + (PicScale * 8), 0.0#)
+                .DrawLine(myPen, R - (PicScale * 2), -(PicScale * 2), R + (PicScale * 2), PicScale * 2)
+                .RotateTransform(-d_ALFA_GRAD)
+                .DrawLine(myPen, R - (PicScale * 3), 0.0#, R + (PicScale * 8), 0.0#)
+                .DrawLine(myPen, R - (PicScale * 2), -(PicScale * 2), R + (PicScale * 2), PicScale * 2)
 
                 'Message String definieren und anzeigen
                 '######################################
@@ -312,16 +312,16 @@ Module Mod_GrafikGrundelementeBauteileTeil3
                 ' d_ALFA_GRAD/2 at radius R. They differ only in text rotation, chosen so the
                 ' label stays upright for mid above 180°, below 0° and in between.
                 If (ALFA_0_GRAD + (d_ALFA_GRAD / 2) - 90) > 90 Then
-                    .RotateTransform(CType(((d_ALFA_GRAD / 2) - 90), Single))
-                    .TranslateTransform(0.0#, CType(R, Single))
+                    .RotateTransform((d_ALFA_GRAD / 2) - 90)
+                    .TranslateTransform(0.0#, R)
                     .DrawString(BemText, DrawFont, Brushes, CType(-TextWidth / 2, Single), CType(-1.3 * TextHeight, Single))
                 ElseIf (ALFA_0_GRAD + (d_ALFA_GRAD / 2) - 90) < (-90) Then
-                    .RotateTransform(CType(((d_ALFA_GRAD / 2) + 270), Single))
-                    .TranslateTransform(0.0#, CType(R, Single))
+                    .RotateTransform((d_ALFA_GRAD / 2) + 270)
+                    .TranslateTransform(0.0#, R)
                     .DrawString(BemText, DrawFont, Brushes, CType(-TextWidth / 2, Single), CType(-1.3 * TextHeight, Single))
                 Else
-                    .RotateTransform(CType(((d_ALFA_GRAD / 2) + 90), Single))
-                    .TranslateTransform(0.0#, CType(-R, Single))
+                    .RotateTransform((d_ALFA_GRAD / 2) + 90)
+                    .TranslateTransform(0.0#, -R)
                     .DrawString(BemText, DrawFont, Brushes, CType(-TextWidth / 2, Single), CType(-1.3 * TextHeight, Single))
                 End If
                 QueryString.Dispose()
