@@ -57,7 +57,7 @@ Module Mod_GrafikGrundelementeBauteileTeil1
             PntArY(1).Y = 0
 
             .ResetTransform()
-            .TranslateTransform(CSng(InsPnt.X), CSng(InsPnt.Y))
+            .TranslateTransform(InsPnt.X, InsPnt.Y)
             .RotateTransform(CSng(-Angle))                    'Zeichnung um angegebenenwinkle rote
             .DrawLine(BackRoundColor, PntArY(0), PntArY(1))                                  'Polygonausgabe (Darstellung)
 

@@ -62,7 +62,7 @@ Module Mod_GrafikGrundelementeBauteileTeil2
             End Select
             ' k and d_k are ratios to d_1, so the head scales with the drawn diameter d. d_k is
             ' halved because the head outline spans plus and minus d_k*d about the axis.
-            k = CType(SrListe(VM_Index).k / SrListe(VM_Index).d_1, Single)
+            k = SrListe(VM_Index).k / SrListe(VM_Index).d_1
             d_k = CType(0.5 * SrListe(VM_Index).d_k / SrListe(VM_Index).d_1, Single)
             ' bKopf controls the thread strokes. Zero draws them only beyond 0.6L. A value equal
             ' to l_s draws them along the whole visible shank. Any other value leaves a gap
@@ -86,7 +86,7 @@ Module Mod_GrafikGrundelementeBauteileTeil2
             ' Drawing starts from an identity transform, so InsPnt is taken without any transform
             ' the caller had set.
             .ResetTransform()
-            .TranslateTransform(CType(InsPnt.X, Single), CType(InsPnt.Y, Single))
+            .TranslateTransform(InsPnt.X, InsPnt.Y)
             ' RotateTransform takes degrees, and positive values turn clockwise on screen because
             ' y points down.
             .RotateTransform(CType(GradAngle, Single))
@@ -98,11 +98,11 @@ Module Mod_GrafikGrundelementeBauteileTeil2
                     Punkte(0).X = 0.0#
                     Punkte(0).Y = CType((d_k * d), Single)
                     Punkte(1).X = CType((k * d), Single)
-                    Punkte(1).Y = CType(Punkte(0).Y, Single)
-                    Punkte(2).X = CType(Punkte(1).X, Single)
+                    Punkte(1).Y = Punkte(0).Y
+                    Punkte(2).X = Punkte(1).X
                     Punkte(2).Y = CType(-d_k * d, Single)
-                    Punkte(3).X = CType(Punkte(0).X, Single)
-                    Punkte(3).Y = CType(Punkte(2).Y, Single)
+                    Punkte(3).X = Punkte(0).X
+                    Punkte(3).Y = Punkte(2).Y
 
                 Case 1     'Senkkopfschraube
                     ' The countersunk head keeps full height for the first half of k*d, then
@@ -111,26 +111,26 @@ Module Mod_GrafikGrundelementeBauteileTeil2
                     Punkte(0).X = 0.0#
                     Punkte(0).Y = CType((d_k * d), Single)
                     Punkte(1).X = CType((0.5 * k * d), Single)
-                    Punkte(1).Y = CType(Punkte(0).Y, Single)
+                    Punkte(1).Y = Punkte(0).Y
                     Punkte(2).X = CType((k * d), Single)
                     Punkte(2).Y = CType(0.5 * d, Single)
-                    Punkte(3).X = CType(Punkte(2).X, Single)
-                    Punkte(3).Y = CType(-Punkte(2).Y, Single)
-                    Punkte(4).X = CType(Punkte(1).X, Single)
-                    Punkte(4).Y = CType(-Punkte(1).Y, Single)
-                    Punkte(5).X = CType(Punkte(0).X, Single)
-                    Punkte(5).Y = CType(Punkte(4).Y, Single)
+                    Punkte(3).X = Punkte(2).X
+                    Punkte(3).Y = -Punkte(2).Y
+                    Punkte(4).X = Punkte(1).X
+                    Punkte(4).Y = -Punkte(1).Y
+                    Punkte(5).X = Punkte(0).X
+                    Punkte(5).Y = Punkte(4).Y
 
                 Case 2     'Scheibenkopfschraube
                     ReDim Punkte(3)
                     Punkte(0).X = 0.0#
                     Punkte(0).Y = CType((d_k * d), Single)
                     Punkte(1).X = CType((k * d), Single)
-                    Punkte(1).Y = CType(Punkte(0).Y, Single)
-                    Punkte(2).X = CType(Punkte(1).X, Single)
+                    Punkte(1).Y = Punkte(0).Y
+                    Punkte(2).X = Punkte(1).X
                     Punkte(2).Y = CType(-d_k * d, Single)
-                    Punkte(3).X = CType(Punkte(0).X, Single)
-                    Punkte(3).Y = CType(Punkte(2).Y, Single)
+                    Punkte(3).X = Punkte(0).X
+                    Punkte(3).Y = Punkte(2).Y
 
                     ' The offset is set before DrawPolygon, so it moves this head and everything
                     ' drawn after it. Disc and hex heads end up in -k*d..0 with the shank starting
@@ -143,11 +143,11 @@ Module Mod_GrafikGrundelementeBauteileTeil2
                     Punkte(0).X = 0.0#
                     Punkte(0).Y = CType((d_k * d), Single)
                     Punkte(1).X = CType((k * d), Single)
-                    Punkte(1).Y = CType(Punkte(0).Y, Single)
-                    Punkte(2).X = CType(Punkte(1).X, Single)
+                    Punkte(1).Y = Punkte(0).Y
+                    Punkte(2).X = Punkte(1).X
                     Punkte(2).Y = CType(-d_k * d, Single)
-                    Punkte(3).X = CType(Punkte(0).X, Single)
-                    Punkte(3).Y = CType(Punkte(2).Y, Single)
+                    Punkte(3).X = Punkte(0).X
+                    Punkte(3).Y = Punkte(2).Y
 
                     .TranslateTransform(-(CType(k * d, Single)), 0.0#)
 
@@ -167,24 +167,24 @@ Module Mod_GrafikGrundelementeBauteileTeil2
                 Punkte(0).X = CType(k * d, Single)
                 Punkte(0).Y = CType(0.5 * d, Single)
                 Punkte(1).X = CType((L - d), Single)
-                Punkte(1).Y = CType(Punkte(0).Y, Single)
+                Punkte(1).Y = Punkte(0).Y
                 Punkte(2).X = CType(L, Single)
                 Punkte(2).Y = 0.0#
-                Punkte(3).X = CType(Punkte(1).X, Single)
-                Punkte(3).Y = CType(-Punkte(1).Y, Single)
-                Punkte(4).X = CType(Punkte(0).X, Single)
-                Punkte(4).Y = CType(-Punkte(0).Y, Single)
+                Punkte(3).X = Punkte(1).X
+                Punkte(3).Y = -Punkte(1).Y
+                Punkte(4).X = Punkte(0).X
+                Punkte(4).Y = -Punkte(0).Y
             Else
                 Punkte(0).X = CType(k * d, Single)
                 Punkte(0).Y = CType(0.5 * d, Single)
                 Punkte(1).X = CType(CType(AnteilSichtbar * L, Single), Single)
-                Punkte(1).Y = CType(Punkte(0).Y, Single)
+                Punkte(1).Y = Punkte(0).Y
                 Punkte(2).X = CType(AnteilSichtbar * L, Single)
                 Punkte(2).Y = 0.0#
-                Punkte(3).X = CType(Punkte(1).X, Single)
-                Punkte(3).Y = CType(-Punkte(1).Y, Single)
-                Punkte(4).X = CType(Punkte(0).X, Single)
-                Punkte(4).Y = CType(-Punkte(0).Y, Single)
+                Punkte(3).X = Punkte(1).X
+                Punkte(3).Y = -Punkte(1).Y
+                Punkte(4).X = Punkte(0).X
+                Punkte(4).Y = -Punkte(0).Y
             End If
 
 
@@ -287,7 +287,7 @@ Module Mod_GrafikGrundelementeBauteileTeil2
             .ResetTransform()
             ' The middle part is placed at the midpoint of InsPnt1 and InsPnt2. Each shank is then
             ' drawn from its own insertion point with the same rotation.
-            .TranslateTransform(CType(((CType(InsPnt1.X, Single) + CType(InsPnt2.X, Single)) / 2), Single), CType(((CType(InsPnt1.Y, Single) + CType(InsPnt2.Y, Single)) / 2), Single))
+            .TranslateTransform((InsPnt1.X + InsPnt2.X) / 2, (InsPnt1.Y + InsPnt2.Y) / 2)
             .RotateTransform(CType(GradAngle, Single))
 
             'Darstellung der Mittelachse
@@ -300,7 +300,7 @@ Module Mod_GrafikGrundelementeBauteileTeil2
             Punkte(2).X = Punkte(1).X
             Punkte(2).Y = CType((0.5 * ((d) + d_k)), Single)
             Punkte(3).X = Punkte(0).X
-            Punkte(3).Y = CType(Punkte(2).Y, Single)
+            Punkte(3).Y = Punkte(2).Y
 
             .DrawPolygon(myPen, Punkte)
 
@@ -312,11 +312,11 @@ Module Mod_GrafikGrundelementeBauteileTeil2
                     ' Each pass starts again from an identity transform, so the two shanks do not
                     ' stack their offsets.
                     .ResetTransform()
-                    .TranslateTransform(CType(InsPnt1.X, Single), CType(InsPnt1.Y, Single))
+                    .TranslateTransform(InsPnt1.X, InsPnt1.Y)
                     .RotateTransform(CType(GradAngle, Single))
                 Else
                     .ResetTransform()
-                    .TranslateTransform(CType(InsPnt2.X, Single), CType(InsPnt2.Y, Single))
+                    .TranslateTransform(InsPnt2.X, InsPnt2.Y)
                     .RotateTransform(CType(GradAngle, Single))
                 End If
 
@@ -333,9 +333,9 @@ Module Mod_GrafikGrundelementeBauteileTeil2
                     Punkte(2).X = CType(L, Single)
                     Punkte(2).Y = 0.0#
                     Punkte(3).X = Punkte(1).X
-                    Punkte(3).Y = CType(-Punkte(1).Y, Single)
+                    Punkte(3).Y = -Punkte(1).Y
                     Punkte(4).X = Punkte(0).X
-                    Punkte(4).Y = CType(-Punkte(0).Y, Single)
+                    Punkte(4).Y = -Punkte(0).Y
                 Else
                     Punkte(0).X = CType(d, Single)
                     Punkte(0).Y = CType(0.5 * d, Single)
@@ -344,9 +344,9 @@ Module Mod_GrafikGrundelementeBauteileTeil2
                     Punkte(2).X = CType(AnteilSichtbar * L, Single)
                     Punkte(2).Y = 0.0#
                     Punkte(3).X = Punkte(1).X
-                    Punkte(3).Y = CType(-Punkte(1).Y, Single)
+                    Punkte(3).Y = -Punkte(1).Y
                     Punkte(4).X = Punkte(0).X
-                    Punkte(4).Y = CType(-Punkte(0).Y, Single)
+                    Punkte(4).Y = -Punkte(0).Y
                 End If
 
                 .DrawPolygon(myPen, Punkte)

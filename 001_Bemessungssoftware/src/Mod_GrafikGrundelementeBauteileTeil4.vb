@@ -27,9 +27,9 @@ Module Mod_GrafikGrundelementeBauteileTeil4
         Pnt_R.X = Length
 
         myPnts(0).X = Pnt_R.X - 10
-        myPnts(0).Y = CSng(5)
+        myPnts(0).Y = 5
         myPnts(1).X = Pnt_R.X - 10
-        myPnts(1).Y = CSng(-5)
+        myPnts(1).Y = -5
         myPnts(2) = Pnt_R
         CurrentMatrix = Display.Transform
 
@@ -82,17 +82,17 @@ Module Mod_GrafikGrundelementeBauteileTeil4
             .TranslateTransform(BasePnt.X, BasePnt.Y)
             ' With s = SizeArc, both branches join the same two points, (-s/2, s/2) and (s/2,
             ' -s/2) about BasePnt in this frame, and bulge to opposite sides.
-            .RotateTransform(CType((-Angle + 45), Single))
+            .RotateTransform(-Angle + 45)
 
             'Erstellen des Drehviertelkreisvektors und der Pfeil-Vektoren
             '############################################################
             If DrehungUhr = True Then
 
-                .TranslateTransform(CType((SizeArc / 2), Single), CType((SizeArc / 2), Single))
+                .TranslateTransform(SizeArc / 2, SizeArc / 2)
                 .DrawArc(myPen, Rectangle1, 180.0#, 90.0#)
                 ' This moves to the arc's end at 270° so the arrowhead, pointing along +x, sits
                 ' there. Punkte(2).Y keeps its default 0.
-                .TranslateTransform(CType((0.0#), Single), CType((-SizeArc), Single))
+                .TranslateTransform(0.0#, -SizeArc)
                 Punkte(0).X = -5
                 Punkte(0).Y = 5
                 Punkte(1).X = -5
@@ -102,11 +102,11 @@ Module Mod_GrafikGrundelementeBauteileTeil4
 
             Else
 
-                .TranslateTransform((CType((-SizeArc / 2), Single)), (CType((-SizeArc / 2), Single)))
+                .TranslateTransform((-SizeArc / 2), (-SizeArc / 2))
                 .DrawArc(myPen, Rectangle1, 90.0#, -90.0#)
                 ' This moves to the arc's end at 0°, where the arrowhead points toward -y.
                 ' Punkte(2).X keeps its default 0.
-                .TranslateTransform((CType((SizeArc), Single)), 0)
+                .TranslateTransform((SizeArc), 0)
                 Punkte(0).X = -5
                 Punkte(0).Y = 5
                 Punkte(1).X = 5
@@ -156,7 +156,7 @@ Module Mod_GrafikGrundelementeBauteileTeil4
         '########################################
         With Graph
             .ResetTransform()
-            .TranslateTransform(CType(Pnt_L.X, Single), CType(Pnt_L.Y, Single))
+            .TranslateTransform(Pnt_L.X, Pnt_L.Y)
 
             ' Only "Q" rotates the band. Any other Direction draws it along the screen x axis with
             ' the full element length.
@@ -181,10 +181,10 @@ Module Mod_GrafikGrundelementeBauteileTeil4
             Dim ix As Integer
             For ix = 1 To 4
                 If ix <> 4 Then
-                    .DrawLine(myPen, CType(Punkte(ix - 1).X, Single), CType(Punkte(ix - 1).Y, Single), CType(Punkte(ix).X, Single), CType(Punkte(ix).Y, Single))
+                    .DrawLine(myPen, Punkte(ix - 1).X, Punkte(ix - 1).Y, Punkte(ix).X, Punkte(ix).Y)
                 Else
                     ' The fourth edge closes the outline back to Punkte(0).
-                    .DrawLine(myPen, CType(Punkte(ix - 1).X, Single), CType(Punkte(ix - 1).Y, Single), CType(Punkte(0).X, Single), CType(Punkte(0).Y, Single))
+                    .DrawLine(myPen, Punkte(ix - 1).X, Punkte(ix - 1).Y, Punkte(0).X, Punkte(0).Y)
                 End If
             Next
             .Transform = CurrentMatrix
