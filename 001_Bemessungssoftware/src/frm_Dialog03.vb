@@ -97,8 +97,8 @@ Public Class frm_Dialog03
         CurPosition.CurPosProperties.Description = txt_PositionBeschreibung.Text
 
         ' The position is new or renamed, so earlier calculation results no longer apply.
-        CurPosition.CurPosProperties.StatusBerechnung = 0
-        CurPosition.CurPosProperties.StatusNachweis = 0
+        CurPosition.CurPosProperties.StatusBerechnung = NICHT_BERECHNET
+        CurPosition.CurPosProperties.StatusNachweis = NICHT_NACHGEWIESEN
         CurPosition.CurPosProperties.ErgebnisText = ""
 
         DBCommands.AddTableRow("PositionName", CurPosition.CurPosProperties.PositionName, "Tab_ProjektVerwaltung", DBCom.ConProjectDB)
