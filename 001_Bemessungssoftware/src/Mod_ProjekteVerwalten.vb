@@ -77,7 +77,7 @@ Module Mod_ProjekteVerwalten
 
         If ProjectCopy = False Then
             'Neue Bemessungsverzeichnis-Datenbank erstellen 
-            NeueProjektDatenbankAnlegen(MyPath + "file_temp.pbdb", CurProject.FileName)
+            NeueProjektDatenbankAnlegen(MyPath + PROJECT_TEMPLATE, CurProject.FileName)
             ' Setting Normal clears every attribute, including read-only, that the copy may have
             ' taken over from the template.
             File.SetAttributes(CurProject.FileName, FileAttributes.Normal)

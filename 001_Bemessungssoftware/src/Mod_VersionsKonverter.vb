@@ -69,7 +69,7 @@ Module Mod_VersionsKonverter
         ' Projektdatei sicherheitshalber sichern....
         System.IO.File.Copy(CurProject.FileName, CurProject.FileDirectory & "\" & CurProject.ProjectName & ".bak", True)
         ' Projektdatei durch unberühhrte Vorlage ersetzen....
-        System.IO.File.Copy(MyPath & "file_temp.pbdb", CurProject.FileName, True)
+        System.IO.File.Copy(MyPath & PROJECT_TEMPLATE, CurProject.FileName, True)
         ' Resets the attributes copied over from the template, such as read-only, so the project
         ' file can be written.
         System.IO.File.SetAttributes(CurProject.FileName, System.IO.FileAttributes.Normal)

@@ -86,7 +86,7 @@ Public Class frm_Dialog02
 
         If CurModul.Key = "Dialog02" Then
             'Neues Projekt
-            NeueProjektDatenbankAnlegen(MyPath & "file_temp.pbdb", CurProject.FileName)
+            NeueProjektDatenbankAnlegen(MyPath & PROJECT_TEMPLATE, CurProject.FileName)
             ' Resets attributes taken over from the template file, such as read-only, so the new
             ' project file can be written.
             System.IO.File.SetAttributes(CurProject.FileName, FileAttributes.Normal)
