@@ -181,8 +181,8 @@ Module Mod_StatikM05_Grafik
             For q = 0 To 3
                 ' Model Y points up and screen Y points down, so Y is mirrored about a baseline 48
                 ' * PicScale above the page bottom.
-                PointDyna(q).X = PicScale * 38 + Picture_Scale_Fact * PointStBo(p, q).X
-                PointDyna(q).Y = PageProperties.BruttoHeight - PicScale * 48 - Picture_Scale_Fact * PointStBo(p, q).Y
+                PointDyna(q).X = PicScale * PIC_DistanceLeft + Picture_Scale_Fact * PointStBo(p, q).X
+                PointDyna(q).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - Picture_Scale_Fact * PointStBo(p, q).Y
             Next
 
             'Eigentliche Zeichnung
@@ -225,8 +225,8 @@ Module Mod_StatikM05_Grafik
         For p = 1 To nN_re0_U
             ' The factor -0.5 * (n - 1) + (p - 1) centres the row. For three screws it gives -1, 0
             ' and 1 times a1_N along the member.
-            ScrewPntBoO(i_ob).X = PicScale * 38 + Picture_Scale_Fact * (PointStBo(1, 0).X + 0.5 * HoheDeck / Math.Tan(DnGrad) + M05.Berechnungen.a_0 * Math.Cos(DnGrad) - s_a1_N_Bo * Math.Sin(DnGrad) + (-0.5 * (nN_re0_U - 1) + (p - 1)) * M05.Berechnungen.a1_N * Math.Cos(DnGrad))
-            ScrewPntBoO(i_ob).Y = PageProperties.BruttoHeight - PicScale * 48 - Picture_Scale_Fact * (PointStBo(1, 0).Y + 0.5 * HoheDeck + M05.Berechnungen.a_0 * Math.Sin(DnGrad) + s_a1_N_Bo * Math.Cos(DnGrad) + (-0.5 * (nN_re0_U - 1) + (p - 1)) * M05.Berechnungen.a1_N * Math.Sin(DnGrad))
+            ScrewPntBoO(i_ob).X = PicScale * PIC_DistanceLeft + Picture_Scale_Fact * (PointStBo(1, 0).X + 0.5 * HoheDeck / Math.Tan(DnGrad) + M05.Berechnungen.a_0 * Math.Cos(DnGrad) - s_a1_N_Bo * Math.Sin(DnGrad) + (-0.5 * (nN_re0_U - 1) + (p - 1)) * M05.Berechnungen.a1_N * Math.Cos(DnGrad))
+            ScrewPntBoO(i_ob).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - Picture_Scale_Fact * (PointStBo(1, 0).Y + 0.5 * HoheDeck + M05.Berechnungen.a_0 * Math.Sin(DnGrad) + s_a1_N_Bo * Math.Cos(DnGrad) + (-0.5 * (nN_re0_U - 1) + (p - 1)) * M05.Berechnungen.a1_N * Math.Sin(DnGrad))
 
             draw_SchraubenAnsicht(Display, ScrewPntBoO(i_ob), 90 - DnHalbLinks, Picture_Scale_Fact * l_Schraube_N, Taenge90Bo * Picture_Scale_Fact, 1, -1, 1)
             ' This shifts the stored point back by the s_a1_N_Bo offset subtracted above. The
@@ -261,8 +261,8 @@ Module Mod_StatikM05_Grafik
                 t = t + DeltaT_Links
             End If
             If VonOben = True Then
-                ScrewPntBoU(i_unt).X = PicScale * 38 + Picture_Scale_Fact * (PointStBo(2, 3).X + t * Math.Cos(DnGrad) - s_a1_N_Bo * Math.Sin(DnGrad))
-                ScrewPntBoU(i_unt).Y = PageProperties.BruttoHeight - PicScale * 48 - Picture_Scale_Fact * (PointStBo(2, 3).Y + t * Math.Sin(DnGrad) + s_a1_N_Bo * Math.Cos(DnGrad))
+                ScrewPntBoU(i_unt).X = PicScale * PIC_DistanceLeft + Picture_Scale_Fact * (PointStBo(2, 3).X + t * Math.Cos(DnGrad) - s_a1_N_Bo * Math.Sin(DnGrad))
+                ScrewPntBoU(i_unt).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - Picture_Scale_Fact * (PointStBo(2, 3).Y + t * Math.Sin(DnGrad) + s_a1_N_Bo * Math.Cos(DnGrad))
                 ' Both branches above set the two halves equal, so this ratio is 0.5.
                 draw_SchraubenAnsicht(Display, ScrewPntBoU(i_unt), 90 - DnHalbLinks, Picture_Scale_Fact * l_Schraube_N, Taenge90Bo * Picture_Scale_Fact, s_a1_N_Bo / (s_a1_N_Bo + e_a1_N_Bo), -1, 1)
 
@@ -276,10 +276,10 @@ Module Mod_StatikM05_Grafik
         For p = 1 To nN_li0_U
             ' The factor -(n - 1) + (p - 1) ends the row at the reference point. For three screws
             ' it gives -2, -1 and 0 times a1_V, so the row extends to the left.
-            ScrewPntBoO(i_ob).X = (PicScale * 38 + Picture_Scale_Fact * (PointStBo(1, 0).X + System.Math.Min(HoheDeck, e_a1_V_Bo / 0.7) / Math.Tan(DnGrad) + (-(nN_li0_U - 1) + (p - 1)) * M05.Berechnungen.a1_V))
+            ScrewPntBoO(i_ob).X = (PicScale * PIC_DistanceLeft + Picture_Scale_Fact * (PointStBo(1, 0).X + System.Math.Min(HoheDeck, e_a1_V_Bo / 0.7) / Math.Tan(DnGrad) + (-(nN_li0_U - 1) + (p - 1)) * M05.Berechnungen.a1_V))
             ' Y lies on the line through corner (1,0) at the member angle, lowered by e_a1_V_Bo in
             ' model units.
-            ScrewPntBoO(i_ob).Y = (PageProperties.BruttoHeight - PicScale * 48 - Picture_Scale_Fact * (PointStBo(1, 0).Y)) - (ScrewPntBoO(i_ob).X - (PicScale * 38 + Picture_Scale_Fact * PointStBo(1, 0).X)) * Math.Tan(DnGrad) + Picture_Scale_Fact * (e_a1_V_Bo)
+            ScrewPntBoO(i_ob).Y = (PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - Picture_Scale_Fact * (PointStBo(1, 0).Y)) - (ScrewPntBoO(i_ob).X - (PicScale * PIC_DistanceLeft + Picture_Scale_Fact * PointStBo(1, 0).X)) * Math.Tan(DnGrad) + Picture_Scale_Fact * (e_a1_V_Bo)
 
             draw_SchraubenAnsicht(Display, ScrewPntBoO(i_ob), -90.0#, Picture_Scale_Fact * l_Schraube_V, Taenge90Bo * Picture_Scale_Fact, 1, -1, 1)
             i_ob = i_ob + 1
@@ -304,7 +304,7 @@ Module Mod_StatikM05_Grafik
                 t = t + DeltaT_Links
             End If
             If VonOben = True Then
-                ScrewPntBoU(i_unt).X = PicScale * 38 + Picture_Scale_Fact * (PointStBo(3, 0).X + t)
+                ScrewPntBoU(i_unt).X = PicScale * PIC_DistanceLeft + Picture_Scale_Fact * (PointStBo(3, 0).X + t)
                 ' Section-3 screws share the Y of the last upper-row screw so both views line up.
                 ' This needs at least one screw in the upper row.
                 ScrewPntBoU(i_unt).Y = ScrewPntBoO(nN_re0_U + nN_li0_U - 1).Y
@@ -317,8 +317,8 @@ Module Mod_StatikM05_Grafik
         ' model coordinates, so this conversion must stay after them and run only once.
         For p = 0 To 3
             For q = 0 To 3
-                PointStBo(p, q).X = (PicScale * 38 + Picture_Scale_Fact * PointStBo(p, q).X)
-                PointStBo(p, q).Y = (PageProperties.BruttoHeight - PicScale * 48 - Picture_Scale_Fact * PointStBo(p, q).Y)
+                PointStBo(p, q).X = (PicScale * PIC_DistanceLeft + Picture_Scale_Fact * PointStBo(p, q).X)
+                PointStBo(p, q).Y = (PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - Picture_Scale_Fact * PointStBo(p, q).Y)
             Next
         Next p
 
@@ -343,7 +343,7 @@ Module Mod_StatikM05_Grafik
             .BasePnt2 = PointStBo(3, 2)
             .BemText = M05.Eingabe.h_Kb.ToString("0.0")
             .Angle = 90
-            .Distance = 0.8 * PicScale * 24
+            .Distance = 0.8 * PicScale * BEM_Distance
             .AltPos = "L"c
         End With
 
@@ -363,7 +363,7 @@ Module Mod_StatikM05_Grafik
             .BasePnt2 = PointStBo(2, 2)
             .BemText = M05.Eingabe.h_Sp.ToString("0.0")
             .Angle = -90 + DnHalbLinks
-            .Distance = -0.8 * PicScale * 24
+            .Distance = -0.8 * PicScale * BEM_Distance
             .AltPos = "R"c
         End With
 
@@ -393,7 +393,7 @@ Module Mod_StatikM05_Grafik
                     ' a 150-pixel segment reads "30.0".
                     .BemText = (Math.Sqrt((.BasePnt2.X - .BasePnt1.X) ^ 2 + (.BasePnt2.Y - .BasePnt1.Y) ^ 2) / Picture_Scale_Fact).ToString("0.0")
                     .Angle = DnHalbLinks
-                    .Distance = -0.8 * PicScale * 24
+                    .Distance = -0.8 * PicScale * BEM_Distance
                 End With
             Next
 
@@ -412,7 +412,7 @@ Module Mod_StatikM05_Grafik
                     .BasePnt2.Y = ScrewPntBoU(p - 1).Y - Picture_Scale_Fact * (HoheBoden * Math.Cos(DnGrad))
                     .BemText = (Math.Sqrt((.BasePnt2.X - .BasePnt1.X) ^ 2 + (.BasePnt2.Y - .BasePnt1.Y) ^ 2) / Picture_Scale_Fact).ToString("0.0")
                     .Angle = DnHalbLinks
-                    .Distance = -0.8 * PicScale * 24
+                    .Distance = -0.8 * PicScale * BEM_Distance
                 End With
             Next
 
@@ -423,7 +423,7 @@ Module Mod_StatikM05_Grafik
                 .BasePnt2 = PointStBo(2, 1)
                 .BemText = (Math.Sqrt((.BasePnt2.X - .BasePnt1.X) ^ 2 + (.BasePnt2.Y - .BasePnt1.Y) ^ 2) / Picture_Scale_Fact).ToString("0.0")
                 .Angle = DnHalbLinks
-                .Distance = -0.8 * PicScale * 24
+                .Distance = -0.8 * PicScale * BEM_Distance
                 .AltPos = "R"c
             End With
 
@@ -443,7 +443,7 @@ Module Mod_StatikM05_Grafik
                     .BasePnt2.Y = .BasePnt1.Y
                     .BemText = (Math.Sqrt((.BasePnt2.X - .BasePnt1.X) ^ 2 + (.BasePnt2.Y - .BasePnt1.Y) ^ 2) / Picture_Scale_Fact).ToString("0.0")
                     .Angle = 0
-                    .Distance = 0.8 * PicScale * 24
+                    .Distance = 0.8 * PicScale * BEM_Distance
                 End With
             Next
 
@@ -462,7 +462,7 @@ Module Mod_StatikM05_Grafik
                     .BasePnt2.Y = .BasePnt1.Y
                     .BemText = (Math.Sqrt((.BasePnt2.X - .BasePnt1.X) ^ 2 + (.BasePnt2.Y - .BasePnt1.Y) ^ 2) / Picture_Scale_Fact).ToString("0.0")
                     .Angle = 0
-                    .Distance = 0.8 * PicScale * 24
+                    .Distance = 0.8 * PicScale * BEM_Distance
                 End With
             Next
 
@@ -474,7 +474,7 @@ Module Mod_StatikM05_Grafik
                 .BasePnt2 = PointStBo(3, 3)
                 .BemText = (Math.Sqrt((.BasePnt2.X - .BasePnt1.X) ^ 2 + (.BasePnt2.Y - .BasePnt1.Y) ^ 2) / Picture_Scale_Fact).ToString("0.0")
                 .Angle = 0
-                .Distance = 0.8 * PicScale * 24
+                .Distance = 0.8 * PicScale * BEM_Distance
             End With
         End If
 

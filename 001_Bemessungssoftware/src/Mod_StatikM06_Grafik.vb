@@ -130,8 +130,8 @@ Module Mod_StatikM06_Grafik
         XVersatz = PicScale * 54 + (2 * bn + ht) / (2 * bn + ht + Max(0.5 * bt, 2 * bn * Math.Cos(phir)) + bt / Math.Sin(phir) + 0.5 * bt) * vZ_x
         ReDim P2Liste(3)
 
-        P2Liste(0).X = XVersatz - PicScale * 16
-        P2Liste(0).Y = PicScale * 38
+        P2Liste(0).X = XVersatz - PicScale * PIC_DistanceMiddleLeft
+        P2Liste(0).Y = PicScale * PIC_DistanceTop
 
         P2Liste(1).X = P2Liste(0).X
         ' Without HtRiegel the height must cover the tallest of main beam, inclined joining beam,
@@ -168,7 +168,7 @@ Module Mod_StatikM06_Grafik
         BemKetten(1).BasePnt2 = P2Liste(1)
         BemKetten(1).BemText = (M06.Eingabe.MatHt.t).ToString("0.0")
         BemKetten(1).Angle = 0
-        BemKetten(1).Distance = PicScale * 24
+        BemKetten(1).Distance = PicScale * BEM_Distance
         BemKetten(1).AltPos = "L"
 
         'Teil-balken:
@@ -195,7 +195,7 @@ Module Mod_StatikM06_Grafik
         BemKetten(2).BemText = (M06.Eingabe.MatNt.h).ToString("0.0")
         ' Turns the height dimension perpendicular to the inclined beam. AlfaVi = 0 gives -90.
         BemKetten(2).Angle = -(90 - ((AlfaVi * 180) / Math.PI))
-        BemKetten(2).Distance = PicScale * 24
+        BemKetten(2).Distance = PicScale * BEM_Distance
         BemKetten(2).AltPos = "C"
 
         'ANSICHT 
@@ -260,7 +260,7 @@ Module Mod_StatikM06_Grafik
                 BemKetten(BV1).BasePnt2.Y = P3.Y
                 BemKetten(BV1).BemText = (TBVorwSr).ToString("0.0") & AsymbolSr
                 BemKetten(BV1).Angle = 0
-                BemKetten(BV1).Distance = -PicScale * 24
+                BemKetten(BV1).Distance = -PicScale * BEM_Distance
                 BemKetten(BV1).AltPos = "R"
             Else
                 BV1 = 4
@@ -284,7 +284,7 @@ Module Mod_StatikM06_Grafik
                 BemKetten(BV1).BasePnt1.Y = P3.Y + mstabunten * pZgerNach * Math.Sin(AlfaV)
                 BemKetten(BV1).BemText = (NBVorwSr).ToString("0.0") & AsymbolSr
                 BemKetten(BV1).Angle = (AlfaVi * 180 / Math.PI)
-                BemKetten(BV1).Distance = -(PicScale * 24)
+                BemKetten(BV1).Distance = -(PicScale * BEM_Distance)
                 BemKetten(BV1).AltPos = "L"
             End If
 
@@ -295,16 +295,16 @@ Module Mod_StatikM06_Grafik
 
 
         If M06.Eingabe.HtRiegel Then
-            P2Liste(0).X = XVersatz + PicScale * 32
+            P2Liste(0).X = XVersatz + PicScale * PIC_DistanceMiddleRight
             P2Liste(1).X = P2Liste(0).X + (MstabHorizontal * (Max(0.5 * bt, 2 * bn * Math.Cos(phir)) + bt / Math.Sin(phir) + 0.5 * bt))
         Else
             ' Centres the main beam section (width hn) over the front view width.
-            P2Liste(0).X = (XVersatz + PicScale * 32) + 0.5 * MstabHorizontal * (Max(0.5 * bt, 2 * bn * Math.Cos(phir)) + bt / Math.Sin(phir) + 0.5 * bt) - MstabHorizontal * 0.5 * hn
+            P2Liste(0).X = (XVersatz + PicScale * PIC_DistanceMiddleRight) + 0.5 * MstabHorizontal * (Max(0.5 * bt, 2 * bn * Math.Cos(phir)) + bt / Math.Sin(phir) + 0.5 * bt) - MstabHorizontal * 0.5 * hn
             P2Liste(1).X = P2Liste(0).X + MstabHorizontal * hn
 
         End If
 
-        P2Liste(0).Y = PicScale * 38
+        P2Liste(0).Y = PicScale * PIC_DistanceTop
         P2Liste(1).Y = P2Liste(0).Y
 
         P2Liste(2).X = P2Liste(1).X
@@ -321,7 +321,7 @@ Module Mod_StatikM06_Grafik
             BemKetten(0).BasePnt2 = P2Liste(1)
             BemKetten(0).BemText = (M06.Eingabe.MatHt.h).ToString("0.0")
             BemKetten(0).Angle = 0
-            BemKetten(0).Distance = -PicScale * 24
+            BemKetten(0).Distance = -PicScale * BEM_Distance
             BemKetten(0).AltPos = "L"
         End If
 
@@ -354,7 +354,7 @@ Module Mod_StatikM06_Grafik
         BemKetten(3).BasePnt2 = P2Liste(2)
         BemKetten(3).BemText = (M06.Eingabe.MatNt.t).ToString("0.0")
         BemKetten(3).Angle = -(90 - AlfaH)
-        BemKetten(3).Distance = 1.5 * PicScale * 24
+        BemKetten(3).Distance = 1.5 * PicScale * BEM_Distance
         BemKetten(3).AltPos = "R"
 
         'winkel alfaH einzeichnen:
@@ -461,7 +461,7 @@ Module Mod_StatikM06_Grafik
                 BemKetten(BV1).BemText = b7.ToString("0.0")
                 BemKetten(BV1).Angle = 0
             End If
-            BemKetten(BV1).Distance = 0.75 * PicScale * 24
+            BemKetten(BV1).Distance = 0.75 * PicScale * BEM_Distance
             BemKetten(BV1).AltPos = "L"
 
             For i = 2 To UBound(XListe)
@@ -491,7 +491,7 @@ Module Mod_StatikM06_Grafik
                     End If
                 End If
 
-                BemKetten(BV1).Distance = 0.75 * PicScale * 24
+                BemKetten(BV1).Distance = 0.75 * PicScale * BEM_Distance
                 BemKetten(BV1).AltPos = "C"
             Next
         End If

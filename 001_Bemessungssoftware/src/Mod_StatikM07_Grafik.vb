@@ -249,10 +249,10 @@ Module Mod_StatikM07_Grafik
         ' 54 unit left margin.
         OffsetX = PicScale * 54 + 2 * t1 / (2 * t1 + B_Aussen) * s
 
-        Pkt.X = OffsetX - (PicScale * 16 + t1 * _d)
+        Pkt.X = OffsetX - (PicScale * PIC_DistanceMiddleLeft + t1 * _d)
         ' The reference point is set up from the bottom margin by the part of the drawing below
         ' it.
-        Pkt.Y = PageProperties.BruttoHeight - (PicScale * 48 + h_unten * _d1)
+        Pkt.Y = PageProperties.BruttoHeight - (PicScale * PIC_DistanceBottom + h_unten * _d1)
 
         ReDim PktS(3)
 
@@ -281,7 +281,7 @@ Module Mod_StatikM07_Grafik
             BemKetten(iM).BasePnt2.Y = BemKetten(iM).BasePnt1.Y + a2 * (PktS(1).Y - PktS(0).Y)
             BemKetten(iM).BemText = (a2 * a1c).ToString("0.0")
             BemKetten(iM).Angle = teta / PI * 180 - 90
-            BemKetten(iM).Distance = -PicScale * 24
+            BemKetten(iM).Distance = -PicScale * BEM_Distance
             BemKetten(iM).AltPos = "L"
 
             If LKetten(0) = 3 Then
@@ -292,7 +292,7 @@ Module Mod_StatikM07_Grafik
                 BemKetten(iO).BasePnt2.Y = BemKetten(iO).BasePnt1.Y + a1 * (PktS(1).Y - PktS(0).Y)
                 BemKetten(iO).BemText = (a1 * a1c).ToString("0.0")
                 BemKetten(iO).Angle = teta / PI * 180 - 90
-                BemKetten(iO).Distance = -PicScale * 24
+                BemKetten(iO).Distance = -PicScale * BEM_Distance
                 BemKetten(iO).AltPos = "C"
             End If
 
@@ -303,7 +303,7 @@ Module Mod_StatikM07_Grafik
             BemKetten(iO).BasePnt2.Y = Pkt.Y + PktS(1).Y
             BemKetten(iO).BemText = (a2 * a1c).ToString("0.0")
             BemKetten(iO).Angle = teta / PI * 180 - 90
-            BemKetten(iO).Distance = -PicScale * 24
+            BemKetten(iO).Distance = -PicScale * BEM_Distance
             BemKetten(iO).AltPos = "R"
         End If
 
@@ -390,7 +390,7 @@ Module Mod_StatikM07_Grafik
             BemKetten(LKetten(iM)).BasePnt2.Y = Y_Sr
             BemKetten(LKetten(iM)).BemText = (h_Sr).ToString("0.0")
             BemKetten(LKetten(iM)).Angle = 90
-            BemKetten(LKetten(iM)).Distance = -PicScale * 24
+            BemKetten(LKetten(iM)).Distance = -PicScale * BEM_Distance
             BemKetten(LKetten(iM)).AltPos = "R"
 
             iO = LKetten(iM) + 1
@@ -403,7 +403,7 @@ Module Mod_StatikM07_Grafik
             BemKetten(iO).BasePnt2.Y = BemKetten(iO).BasePnt1.Y
             BemKetten(iO).BemText = (e.a2c).ToString("0.0")
             BemKetten(iO).Angle = 0
-            BemKetten(iO).Distance = PicScale * 24
+            BemKetten(iO).Distance = PicScale * BEM_Distance
             BemKetten(iO).AltPos = "L"
 
             iO = LKetten(iM) + 2
@@ -414,7 +414,7 @@ Module Mod_StatikM07_Grafik
             BemKetten(iO).BasePnt1.Y = BemKetten(iO).BasePnt2.Y
             BemKetten(iO).BemText = (e.a2c).ToString("0.0")
             BemKetten(iO).Angle = 0
-            BemKetten(iO).Distance = PicScale * 24
+            BemKetten(iO).Distance = PicScale * BEM_Distance
             BemKetten(iO).AltPos = "R"
 
             ' Only non-parallel screws have two rows, so only then is the row spacing e.a2 added
@@ -426,7 +426,7 @@ Module Mod_StatikM07_Grafik
                 BemKetten(iO).BasePnt2 = BemKetten(LKetten(0) + 2).BasePnt1
                 BemKetten(iO).BemText = (e.a2).ToString("0.0")
                 BemKetten(iO).Angle = 0
-                BemKetten(iO).Distance = PicScale * 24
+                BemKetten(iO).Distance = PicScale * BEM_Distance
                 BemKetten(iO).AltPos = "C"
             End If
         End If
@@ -447,7 +447,7 @@ Module Mod_StatikM07_Grafik
 
         ' The second view reuses the Y values left from the first view, so both views line up
         ' vertically. Only X is recomputed around the middle member.
-        Pkt.X = OffsetX + (PicScale * 32 + (b + 0.5 * h) * _d)
+        Pkt.X = OffsetX + (PicScale * PIC_DistanceMiddleRight + (b + 0.5 * h) * _d)
         PktH(0).X = -0.5 * h * _d
         PktH(1).X = PktH(0).X
         PktH(1).Y = PktH(2).Y
@@ -476,7 +476,7 @@ Module Mod_StatikM07_Grafik
         BemKetten(iM).BasePnt2.Y = BemKetten(iM).BasePnt1.Y
         BemKetten(iM).BemText = BemT2
         BemKetten(iM).Angle = 0
-        BemKetten(iM).Distance = PicScale * 24
+        BemKetten(iM).Distance = PicScale * BEM_Distance
         BemKetten(iM).AltPos = "L"
 
         iM = LKetten(0) + LKetten(1) + 1
@@ -488,7 +488,7 @@ Module Mod_StatikM07_Grafik
         BemKetten(iM).BasePnt2.Y = BemKetten(iM).BasePnt1.Y
         BemKetten(iM).BemText = BemT
         BemKetten(iM).Angle = 0
-        BemKetten(iM).Distance = PicScale * 24
+        BemKetten(iM).Distance = PicScale * BEM_Distance
         BemKetten(iM).AltPos = "C"
 
         Mitten.X = Pkt.X + (PktH(0).X + PktH(3).X) / 2
@@ -513,7 +513,7 @@ Module Mod_StatikM07_Grafik
             BemKetten(iM).BasePnt2.Y = BemKetten(iM).BasePnt1.Y
             BemKetten(iM).BemText = BemT2
             BemKetten(iM).Angle = 0
-            BemKetten(iM).Distance = PicScale * 24
+            BemKetten(iM).Distance = PicScale * BEM_Distance
             BemKetten(iM).AltPos = "R"
 
             Mitten.X = Pkt.X + (PktH(0).X + PktH(3).X) / 2

@@ -91,7 +91,7 @@ Module Mod_StatikM08_Grafik
         ReDim PNT_Landsteg(5)
         ' The side-view outline is traced leftward from x_Base, with Y decreasing upward: bottom
         ' line, notch slope, notch length 2c, then up h_e to the top.
-        PNT_Landsteg(0).X = x_Base - PicScale * 16 : PNT_Landsteg(0).Y = PageProperties.BruttoHeight - PicScale * 48
+        PNT_Landsteg(0).X = x_Base - PicScale * PIC_DistanceMiddleLeft : PNT_Landsteg(0).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom
         PNT_Landsteg(1).X = PNT_Landsteg(0).X - h * ScaleX
         PNT_Landsteg(1).Y = PNT_Landsteg(0).Y
         PNT_Landsteg(2).X = PNT_Landsteg(1).X - a * ScaleX
@@ -108,17 +108,17 @@ Module Mod_StatikM08_Grafik
 
         draw_Balkenabschnitt(Display, Pnt0, 0, PNT_Landsteg, "22222S", MyColorTimberSH, MyColorBlack)
         With BemKetten(0)
-            .NameOfTextBox = "txt_h_e" : .BasePnt1 = PNT_Landsteg(3) : .BasePnt2 = PNT_Landsteg(4) : .BemText = Geo.Eingabe.h_e.ToString("0.0") : .Angle = 90 : .Distance = -PicScale * 24 : .AltPos = "L"
+            .NameOfTextBox = "txt_h_e" : .BasePnt1 = PNT_Landsteg(3) : .BasePnt2 = PNT_Landsteg(4) : .BemText = Geo.Eingabe.h_e.ToString("0.0") : .Angle = 90 : .Distance = -PicScale * BEM_Distance : .AltPos = "L"
         End With
         With BemKetten(1)
-            .NameOfTextBox = "txt_c" : .BasePnt1.X = (PNT_Landsteg(3).X + PNT_Landsteg(2).X) / 2 : .BasePnt1.Y = PNT_Landsteg(1).Y : .BasePnt2 = PNT_Landsteg(1) : .BemText = Geo.Eingabe.c.ToString("0.0") : .Angle = 0 : .Distance = PicScale * 24 : .AltPos = "L"
+            .NameOfTextBox = "txt_c" : .BasePnt1.X = (PNT_Landsteg(3).X + PNT_Landsteg(2).X) / 2 : .BasePnt1.Y = PNT_Landsteg(1).Y : .BasePnt2 = PNT_Landsteg(1) : .BemText = Geo.Eingabe.c.ToString("0.0") : .Angle = 0 : .Distance = PicScale * BEM_Distance : .AltPos = "L"
         End With
         With BemKetten(2)
-            .NameOfTextBox = "txt_h" : .BasePnt1 = PNT_Landsteg(0) : .BasePnt2 = PNT_Landsteg(5) : .BemText = Geo.Eingabe.h.ToString("0.0") : .Angle = 90 : .Distance = PicScale * 24 : .AltPos = "C"
+            .NameOfTextBox = "txt_h" : .BasePnt1 = PNT_Landsteg(0) : .BasePnt2 = PNT_Landsteg(5) : .BemText = Geo.Eingabe.h.ToString("0.0") : .Angle = 90 : .Distance = PicScale * BEM_Distance : .AltPos = "C"
         End With
         If SelSr = True Then
             With BemKetten(4)
-                .NameOfTextBox = "" : .BasePnt1 = PNT_Landsteg(1) : .BasePnt2 = PNT_Browse : .BemText = (Geo.SchraubenVerstaerkung.a_1c * d_VM).ToString("0.0") : .Angle = 0 : .Distance = PicScale * 24 : .AltPos = "R"
+                .NameOfTextBox = "" : .BasePnt1 = PNT_Landsteg(1) : .BasePnt2 = PNT_Browse : .BemText = (Geo.SchraubenVerstaerkung.a_1c * d_VM).ToString("0.0") : .Angle = 0 : .Distance = PicScale * BEM_Distance : .AltPos = "R"
             End With
         End If
 
@@ -136,7 +136,7 @@ Module Mod_StatikM08_Grafik
         ' Reuses the first four points for the cross-section rectangle. Preserve keeps point 0's
         ' Y, so both views share the same bottom line.
         ReDim Preserve PNT_Landsteg(3)
-        PNT_Landsteg(0).X = x_Base + PicScale * 32
+        PNT_Landsteg(0).X = x_Base + PicScale * PIC_DistanceMiddleRight
         PNT_Landsteg(0).Y = PNT_Landsteg(0).Y
         PNT_Landsteg(1).X = PNT_Landsteg(0).X
         PNT_Landsteg(1).Y = PNT_Landsteg(0).Y - h * ScaleY
@@ -145,7 +145,7 @@ Module Mod_StatikM08_Grafik
         PNT_Landsteg(3).X = PNT_Landsteg(2).X
         PNT_Landsteg(3).Y = PNT_Landsteg(0).Y
         With BemKetten(3)
-            .NameOfTextBox = "txt_b" : .BasePnt1 = PNT_Landsteg(0) : .BasePnt2 = PNT_Landsteg(3) : .BemText = Geo.Eingabe.b.ToString("0.0") : .Angle = 0 : .Distance = PicScale * 24 : .AltPos = "C"
+            .NameOfTextBox = "txt_b" : .BasePnt1 = PNT_Landsteg(0) : .BasePnt2 = PNT_Landsteg(3) : .BemText = Geo.Eingabe.b.ToString("0.0") : .Angle = 0 : .Distance = PicScale * BEM_Distance : .AltPos = "C"
         End With
 
         draw_Balkenabschnitt(Display, Pnt0, 0, PNT_Landsteg, "2222", MyColorTimberHH, MyColorBlack)
@@ -169,7 +169,7 @@ Module Mod_StatikM08_Grafik
         If SelSr = True Then
             With BemKetten(5)
                 ' Dimension texts divide by ScaleX to show model lengths, not drawing lengths.
-                .NameOfTextBox = "" : .BasePnt1 = PNT_Landsteg(1) : .BasePnt2.X = PNT_Browse.X : .BasePnt2.Y = PNT_Landsteg(1).Y : .BemText = (h_e_schraube / ScaleX).ToString("0.0") : .Angle = 0 : .Distance = -PicScale * 24 : .AltPos = "L"
+                .NameOfTextBox = "" : .BasePnt1 = PNT_Landsteg(1) : .BasePnt2.X = PNT_Browse.X : .BasePnt2.Y = PNT_Landsteg(1).Y : .BemText = (h_e_schraube / ScaleX).ToString("0.0") : .Angle = 0 : .Distance = -PicScale * BEM_Distance : .AltPos = "L"
             End With
         End If
         draw_SchraubenAnsicht(Display, PNT_Browse, -90, l_VM * ScaleX, d_VM * ScaleY, 1, -1, 1)
@@ -180,14 +180,14 @@ Module Mod_StatikM08_Grafik
                 ' Each spacing chain starts where the previous one ends, forming one continuous
                 ' string that begins at chain 5.
                 With BemKetten(5 + s)
-                    .NameOfTextBox = "" : .BasePnt1 = BemKetten(4 + s).BasePnt2 : .BasePnt2.X = PNT_Browse.X : .BasePnt2.Y = BemKetten(4 + s).BasePnt2.Y : .BemText = (h_e_links / ScaleX).ToString("0.0") : .Angle = 0 : .Distance = -PicScale * 24 : .AltPos = "C"
+                    .NameOfTextBox = "" : .BasePnt1 = BemKetten(4 + s).BasePnt2 : .BasePnt2.X = PNT_Browse.X : .BasePnt2.Y = BemKetten(4 + s).BasePnt2.Y : .BemText = (h_e_links / ScaleX).ToString("0.0") : .Angle = 0 : .Distance = -PicScale * BEM_Distance : .AltPos = "C"
                 End With
             End If
         Next s
         If SelSr = True Then
             ' The last chain closes the string from the last screw to the right edge.
             With BemKetten(5 + Anz_VM)
-                .NameOfTextBox = "" : .BasePnt1 = BemKetten(4 + Anz_VM).BasePnt2 : .BasePnt2 = PNT_Landsteg(2) : .BemText = (h_e_schraube / ScaleX).ToString("0.0") : .Angle = 0 : .Distance = -PicScale * 24 : .AltPos = "R"
+                .NameOfTextBox = "" : .BasePnt1 = BemKetten(4 + Anz_VM).BasePnt2 : .BasePnt2 = PNT_Landsteg(2) : .BemText = (h_e_schraube / ScaleX).ToString("0.0") : .Angle = 0 : .Distance = -PicScale * BEM_Distance : .AltPos = "R"
             End With
         End If
         ' This runs last, once every chain slot used above has been filled.

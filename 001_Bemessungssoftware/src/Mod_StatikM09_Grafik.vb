@@ -295,7 +295,7 @@ Module Mod_StatikM09_Grafik
 
         '... Balkenquerschnitt zeichnen (myPoints neu belegen) ...
         ReDim Preserve myPoints(3)
-        myPoints(0).X = xMax + Mod_GrafikGrundeinstellungen.PicScale * 32
+        myPoints(0).X = xMax + Mod_GrafikGrundeinstellungen.PicScale * PIC_DistanceMiddleRight
         myPoints(0).Y = myPoints(0).Y
         myPoints(1).X = myPoints(0).X
         myPoints(1).Y = myPoints(0).Y - (h) * scale_h

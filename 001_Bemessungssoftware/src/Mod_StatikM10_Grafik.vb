@@ -231,7 +231,7 @@ Module Mod_StatikM10_Grafik
         ' Labels show the entered Geo values, not the defaults drawn.
         BemKetten(0).BemText = Geo.h.ToString("0.0")
         BemKetten(0).Angle = 90
-        BemKetten(0).Distance = PicScale * 24
+        BemKetten(0).Distance = PicScale * BEM_Distance
         BemKetten(0).AltPos = "L"c
 
         '-------------------------------------------------------
@@ -244,7 +244,7 @@ Module Mod_StatikM10_Grafik
         BemKetten(1).BasePnt2.Y = BemKetten(1).BasePnt1.Y
         BemKetten(1).BemText = Geo.a_r.ToString("0.0")
         BemKetten(1).Angle = 0
-        BemKetten(1).Distance = PicScale * 24
+        BemKetten(1).Distance = PicScale * BEM_Distance
         BemKetten(1).AltPos = "L"c
 
         'Abstaende h_1 und a_1
@@ -257,7 +257,7 @@ Module Mod_StatikM10_Grafik
         BemKetten(2).BasePnt2 = Pkt(6)
         BemKetten(2).BemText = Geo.h_1.ToString("0.0")
         BemKetten(2).Angle = 90
-        BemKetten(2).Distance = -PicScale * 24
+        BemKetten(2).Distance = -PicScale * BEM_Distance
         BemKetten(2).AltPos = "R"c
 
         BemKetten(5).NameOfTextBox = "txt_a1"
@@ -267,7 +267,7 @@ Module Mod_StatikM10_Grafik
         BemKetten(5).BasePnt2 = BemKetten(2).BasePnt1
         BemKetten(5).BemText = Geo.a_1.ToString("0.0")
         BemKetten(5).Angle = 90
-        BemKetten(5).Distance = -PicScale * 24
+        BemKetten(5).Distance = -PicScale * BEM_Distance
         BemKetten(5).AltPos = "L"c
 
         'Ansicht des Nachweises im 1. Durchlauf
@@ -325,7 +325,7 @@ Module Mod_StatikM10_Grafik
         BemKetten(4).BasePnt2.Y = Pkt(0).Y
         BemKetten(4).BemText = Geo.t_VM.ToString("0.0")
         BemKetten(4).Angle = 0
-        BemKetten(4).Distance = PicScale * 24
+        BemKetten(4).Distance = PicScale * BEM_Distance
         BemKetten(4).AltPos = "L"c
 
         'Ueberstand/Auflager der Loeschertruecke
@@ -365,7 +365,7 @@ Module Mod_StatikM10_Grafik
         BemKetten(3).BasePnt2.Y = Pkt(0).Y
         BemKetten(3).BemText = Geo.b.ToString("0.0")
         BemKetten(3).Angle = 0
-        BemKetten(3).Distance = PicScale * 24
+        BemKetten(3).Distance = PicScale * BEM_Distance
         BemKetten(3).AltPos = "L"c
 
         If einseitig = False Then
@@ -450,7 +450,7 @@ Module Mod_StatikM10_Grafik
                     BemKetten(ii).BasePnt2 = KPt2
                     BemKetten(ii).BemText = Statik_VM_akt.a1.ToString("0.0")
                     BemKetten(ii).Angle = 0
-                    BemKetten(ii).Distance = -PicScale * 24
+                    BemKetten(ii).Distance = -PicScale * BEM_Distance
                     BemKetten(ii).AltPos = "C"c
 
                 End If
@@ -510,7 +510,7 @@ Module Mod_StatikM10_Grafik
                     BemKetten(ii).BasePnt2 = KPt2
                     BemKetten(ii).BemText = Statik_VM_akt.a1.ToString("0.0")
                     BemKetten(ii).Angle = 0
-                    BemKetten(ii).Distance = -PicScale * 24
+                    BemKetten(ii).Distance = -PicScale * BEM_Distance
                     BemKetten(ii).AltPos = "C"c
 
                 End If
@@ -562,7 +562,7 @@ Module Mod_StatikM10_Grafik
             BemKetten(ii).BasePnt2.Y = BemKetten(ii).BasePnt1.Y
             BemKetten(ii).BemText = Statik_VM_akt.a2c.ToString("0.0")
             BemKetten(ii).Angle = 0
-            BemKetten(ii).Distance = -PicScale * 24
+            BemKetten(ii).Distance = -PicScale * BEM_Distance
             BemKetten(ii).AltPos = "L"c
 
         End If
@@ -586,7 +586,7 @@ Module Mod_StatikM10_Grafik
                 BemKetten(ii).BasePnt2.Y = BemKetten(ii).BasePnt1.Y
                 BemKetten(ii).BemText = Statik_VM_akt.a2.ToString("0.0")
                 BemKetten(ii).Angle = 0
-                BemKetten(ii).Distance = -PicScale * 24
+                BemKetten(ii).Distance = -PicScale * BEM_Distance
                 BemKetten(ii).AltPos = "C"c
 
             End If
@@ -605,7 +605,7 @@ Module Mod_StatikM10_Grafik
             BemKetten(ii).BasePnt2.Y = BemKetten(ii).BasePnt1.Y
             BemKetten(ii).BemText = Statik_VM_akt.a2c.ToString("0.0")
             BemKetten(ii).Angle = 0
-            BemKetten(ii).Distance = -PicScale * 24
+            BemKetten(ii).Distance = -PicScale * BEM_Distance
             BemKetten(ii).AltPos = "R"c
 
         End If

@@ -159,9 +159,9 @@ Module Mod_StatikM12_Grafik
         'Schritt 1A Abschlussbalken:
         'Setzen der Startkoord am linken unteren Punkt des Abschlussbalkens
         'Abschlussbalken wird als Teillast beschrieben
-        BalkenPoints(0).X = x_k_y_min - PicScale * 16
+        BalkenPoints(0).X = x_k_y_min - PicScale * PIC_DistanceMiddleLeft
         ' The top edge leaves a 48*PicScale margin below the beam plus the 0.2*hT block.
-        BalkenPoints(0).Y = CType(PageProperties.BruttoHeight - PicScale * 48 - lTot_x * 1.2 * hT, Single)
+        BalkenPoints(0).Y = CType(PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - lTot_x * 1.2 * hT, Single)
         BalkenPoints(1).X = BalkenPoints(0).X
         BalkenPoints(1).Y = BalkenPoints(0).Y + lTot_x * hT
         BalkenPoints(2).X = BalkenPoints(1).X - lTot * yTot_y
@@ -188,7 +188,7 @@ Module Mod_StatikM12_Grafik
         BemKetten(3).BasePnt2 = BalkenPoints(0)
         BemKetten(3).BemText = M12.Input.hT.ToString("0.0")
         BemKetten(3).Angle = 90.0!
-        BemKetten(3).Distance = PicScale * 24
+        BemKetten(3).Distance = PicScale * BEM_Distance
         BemKetten(3).AltPos = "R"c
 
 
@@ -213,7 +213,7 @@ Module Mod_StatikM12_Grafik
         BemKetten(0).BasePnt2 = BalkenPoints(1)
         BemKetten(0).BemText = M12.Input.lLager.ToString("0.0")
         BemKetten(0).Angle = 0.0!
-        BemKetten(0).Distance = PicScale * 24
+        BemKetten(0).Distance = PicScale * BEM_Distance
         BemKetten(0).AltPos = "L"c
 
         BemKetten(1).NameOfTextBox = "txt_dl_Lager"
@@ -229,7 +229,7 @@ Module Mod_StatikM12_Grafik
         ' The text shows the input value, not a placeholder used for drawing.
         BemKetten(1).BemText = M12.Input.dl_Lager.ToString("0.0")
         BemKetten(1).Angle = 0.0!
-        BemKetten(1).Distance = PicScale * 24
+        BemKetten(1).Distance = PicScale * BEM_Distance
         BemKetten(1).AltPos = "R"c
 
 
@@ -279,7 +279,7 @@ Module Mod_StatikM12_Grafik
                 BemKetten(5 + j).Angle = 0.0!
                 ' A negative distance places these chains on the opposite side from the input
                 ' dimensions.
-                BemKetten(5 + j).Distance = PicScale * 24 * -1
+                BemKetten(5 + j).Distance = PicScale * BEM_Distance * -1
                 BemKetten(5 + j).AltPos = "C"c
             End If
         Next
@@ -293,7 +293,7 @@ Module Mod_StatikM12_Grafik
 
             'Linker Balken unterhalb in seinem Abschlussbereich
             BalkenPoints(0).X = BalkenPoints(0).X - L1 * yTot_y
-            BalkenPoints(0).Y = CType(PageProperties.BruttoHeight - PicScale * 48 - lTot_x * 1.2 * hT, Single)
+            BalkenPoints(0).Y = CType(PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - lTot_x * 1.2 * hT, Single)
             BalkenPoints(1).X = BalkenPoints(0).X - l_Auflager * yTot_y
             BalkenPoints(1).Y = BalkenPoints(0).Y
             BalkenPoints(2).X = BalkenPoints(1).X
@@ -323,7 +323,7 @@ Module Mod_StatikM12_Grafik
             BemKetten(5).BemText = "0.0"
         End If
         BemKetten(5).Angle = 0.0!
-        BemKetten(5).Distance = -PicScale * 24
+        BemKetten(5).Distance = -PicScale * BEM_Distance
         BemKetten(5).AltPos = "R"c
 
         '******************************************************************************
@@ -332,8 +332,8 @@ Module Mod_StatikM12_Grafik
         '******************************************************************************
 
         'Schritt 4A: Setzen des Balkensbasepoints
-        BalkenPoints(0).X = x_k_y_min + PicScale * 32
-        BalkenPoints(0).Y = CType(PageProperties.BruttoHeight - PicScale * 48 - lTot_x * 1.2 * hT, Single)
+        BalkenPoints(0).X = x_k_y_min + PicScale * PIC_DistanceMiddleRight
+        BalkenPoints(0).Y = CType(PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - lTot_x * 1.2 * hT, Single)
         BalkenPoints(1).X = BalkenPoints(0).X + yTot_y * bT
         BalkenPoints(1).Y = BalkenPoints(0).Y
         BalkenPoints(2).X = BalkenPoints(1).X
@@ -390,7 +390,7 @@ Module Mod_StatikM12_Grafik
                 End If
                 BemKetten(5 + M12.Calcul.n0 + j).BasePnt1.Y = EdgePoint.Y
                 BemKetten(5 + M12.Calcul.n0 + j).Angle = 0.0!
-                BemKetten(5 + M12.Calcul.n0 + j).Distance = -PicScale * 24
+                BemKetten(5 + M12.Calcul.n0 + j).Distance = -PicScale * BEM_Distance
                 BemKetten(5 + M12.Calcul.n0 + j).AltPos = "C"c
 
                 ' After the last screw a closing dimension to the right beam face is added, with
@@ -405,7 +405,7 @@ Module Mod_StatikM12_Grafik
                     BemKetten(SrSymMassInd).BemText = (0.5 * dL + aSymSr.a2c).ToString("0.0")
                     BemKetten(SrSymMassInd).BasePnt2.Y = EdgePoint.Y
                     BemKetten(SrSymMassInd).Angle = 0.0!
-                    BemKetten(SrSymMassInd).Distance = -PicScale * 24
+                    BemKetten(SrSymMassInd).Distance = -PicScale * BEM_Distance
                     BemKetten(SrSymMassInd).AltPos = "C"c
 
                 End If
@@ -417,7 +417,7 @@ Module Mod_StatikM12_Grafik
         BemKetten(2).BasePnt2 = BalkenPoints(2)
         BemKetten(2).BemText = M12.Input.bLager.ToString("0.0")
         BemKetten(2).Angle = 0.0!
-        BemKetten(2).Distance = PicScale * 24
+        BemKetten(2).Distance = PicScale * BEM_Distance
         BemKetten(2).AltPos = "R"c
 
         BemKetten(4).NameOfTextBox = "txt_bT"
@@ -429,7 +429,7 @@ Module Mod_StatikM12_Grafik
         BemKetten(4).BasePnt2.Y = BalkenPoints(3).Y
         BemKetten(4).BemText = M12.Input.bT.ToString("0.0")
         BemKetten(4).Angle = 0.0!
-        BemKetten(4).Distance = 1.75 * PicScale * 24
+        BemKetten(4).Distance = 1.75 * PicScale * BEM_Distance
         BemKetten(4).AltPos = "R"c
 
 

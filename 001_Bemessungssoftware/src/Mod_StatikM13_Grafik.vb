@@ -219,8 +219,8 @@ Module Mod_StatikM13_Grafik
         Dim SH2(3) As System.Drawing.PointF
         For j = 0 To GesamtB
 
-            SH(0).X = Bt1 - PicScale * 16
-            SH(0).Y = PageProperties.BruttoHeight - PicScale * 48 - PaintScale_y * 1.15 * TQH + dltH
+            SH(0).X = Bt1 - PicScale * PIC_DistanceMiddleLeft
+            SH(0).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - PaintScale_y * 1.15 * TQH + dltH
 
             SH(1).X = SH(0).X
             SH(1).Y = SH(0).Y + PaintScale_y * PaintPositionH(j)
@@ -263,7 +263,7 @@ Module Mod_StatikM13_Grafik
                 .BasePnt2 = SH(0)
                 .BemText = ""
                 .Angle = 90
-                .Distance = PicScale * 24
+                .Distance = PicScale * BEM_Distance
                 .AltPos = "C"
             End With
 
@@ -296,7 +296,7 @@ Module Mod_StatikM13_Grafik
             VBemker = SH(3).X
 
             'Breite der HBT Teile
-            SH(0).X = Bt1 + PicScale * 32 + PaintScale_x * (Bmax_BT1 - h(j)) / 2
+            SH(0).X = Bt1 + PicScale * PIC_DistanceMiddleRight + PaintScale_x * (Bmax_BT1 - h(j)) / 2
             SH(1).X = SH(0).X
             SH(2).X = SH(1).X + h(j) * PaintScale_x
             SH(3).X = SH(2).X
@@ -324,11 +324,11 @@ Module Mod_StatikM13_Grafik
             If j / 2 < (GesamtB) / 2 Then   '1. Hälfte, von links nach rechts
                 BemKetten(i).BasePnt1 = SH(0)
                 BemKetten(i).BasePnt2 = SH(3)
-                BemKetten(i).Distance = -(j + 2) * 0.75 * PicScale * 24 '24px=10mm =ca. 0.8cm
+                BemKetten(i).Distance = -(j + 2) * 0.75 * PicScale * BEM_Distance '24px=10mm =ca. 0.8cm
             Else 'Teilstücke > 1. Hälfte: von rechts nach links
                 BemKetten(i).BasePnt1 = SH(1)
                 BemKetten(i).BasePnt2 = SH(2)
-                BemKetten(i).Distance = (j - Math.Floor(GesamtB / 2)) * 0.75 * PicScale * 24   '24px=10mm =ca. 0.8cm
+                BemKetten(i).Distance = (j - Math.Floor(GesamtB / 2)) * 0.75 * PicScale * BEM_Distance   '24px=10mm =ca. 0.8cm
             End If
             BemKetten(i).BemText = ""
             BemKetten(i).Angle = 0
@@ -379,14 +379,14 @@ Module Mod_StatikM13_Grafik
         'Basispunkt Schraube linkes Ende, untere Schraubenreihe oder obere Schraubenreihe
         'SchraubenPnt.x = Schraube für linkes Ende; SchraubenPnt.y = angelegter Punkt des HBV für rechstes Ende
 
-        LastPnt.Y = PageProperties.BruttoHeight - PicScale * 48 - PaintScale_y * (1.15 * TQH)
+        LastPnt.Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - PaintScale_y * (1.15 * TQH)
 
         ' With OrtSelect 0 the screw starts at the top edge and is moved down by VMrefPntX*sin.
         ' With OrtSelect 1, (1.15 - 1)*TQH puts it at the bottom edge and the sign flip moves it
         ' up.
-        SchraubenPnt.Y = PageProperties.BruttoHeight - PicScale * 48 - PaintScale_y * ((1.15 - OrtSelect) * TQH - (-1) ^ OrtSelect * VMrefPntX * Math.Sin(VMwinkel2))
+        SchraubenPnt.Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - PaintScale_y * ((1.15 - OrtSelect) * TQH - (-1) ^ OrtSelect * VMrefPntX * Math.Sin(VMwinkel2))
         ' The group of rows, (n90 - 1)*LiDav wide, is centred on the widest layer.
-        PosRefPnt = Bt1 + PicScale * 32 + PaintScale_x * (Bmax_BT1 - (n90 - 1) * LiDav) / 2
+        PosRefPnt = Bt1 + PicScale * PIC_DistanceMiddleRight + PaintScale_x * (Bmax_BT1 - (n90 - 1) * LiDav) / 2
         'Verschiebung des Systempunktes (Anfangspunkt der Verschraubung zwischen HBT1 vom rechten Rand des HBT2)
 
         'Darstellung der VM in der Grafikansicht
@@ -401,7 +401,7 @@ Module Mod_StatikM13_Grafik
             ' 3 rows at 5 gives 5.0.
             BemKetten(i).BemText = (0.5 * ((h(0) - (n90 - 1) * LiDav))).ToString("0.0")
             BemKetten(i).Angle = 0
-            BemKetten(i).Distance = -0.75 * PicScale * 24
+            BemKetten(i).Distance = -0.75 * PicScale * BEM_Distance
             BemKetten(i).AltPos = "L"
         End If
 
@@ -422,7 +422,7 @@ Module Mod_StatikM13_Grafik
                 BemKetten(i1).BasePnt2.Y = BemKetten(i1).BasePnt1.Y
                 BemKetten(i1).BemText = LiDav.ToString("0.0")
                 BemKetten(i1).Angle = 0
-                BemKetten(i1).Distance = -0.75 * PicScale * 24
+                BemKetten(i1).Distance = -0.75 * PicScale * BEM_Distance
                 BemKetten(i1).AltPos = "C"
             End If
         Next i
@@ -435,14 +435,14 @@ Module Mod_StatikM13_Grafik
             BemKetten(i).BasePnt2.Y = BemKetten(i).BasePnt1.Y
             BemKetten(i).BemText = (0.5 * (h(0) - (n90 - 1) * LiDav)).ToString("0.0")
             BemKetten(i).Angle = 0
-            BemKetten(i).Distance = -0.75 * PicScale * 24
+            BemKetten(i).Distance = -0.75 * PicScale * BEM_Distance
             BemKetten(i).AltPos = "R"
         End If
 
         ' The first screw sits e1cDav from the right end of the right piece. When flipped by
         ' OrtSelect its head lies at the other end, so it is moved by the projected length
         ' VMangleY.
-        SchraubenPnt.X = Bt1 - PicScale * 16 - PaintScale_x * (e1cDav + OrtSelect * VMangleY)
+        SchraubenPnt.X = Bt1 - PicScale * PIC_DistanceMiddleLeft - PaintScale_x * (e1cDav + OrtSelect * VMangleY)
 
         'Zeichnen von Anordnungsparameter, wenn nur eine Reihe verbunden ist und wenn auch mehrere reihen verbunden sind
 
@@ -456,7 +456,7 @@ Module Mod_StatikM13_Grafik
             BemKetten(i).BasePnt2.Y = BemKetten(i).BasePnt1.Y
             BemKetten(i).BemText = (e1cDav + VMangleY).ToString("0.0")
             BemKetten(i).Angle = 0
-            BemKetten(i).Distance = -0.75 * PicScale * 24
+            BemKetten(i).Distance = -0.75 * PicScale * BEM_Distance
             BemKetten(i).AltPos = "R"
         End If
 
@@ -471,13 +471,13 @@ Module Mod_StatikM13_Grafik
             BemKetten(i).BasePnt2 = BemKetten(i - 1).BasePnt1
             BemKetten(i).BemText = e1Dav.ToString("0.0")
             BemKetten(i).Angle = 0
-            BemKetten(i).Distance = -0.75 * PicScale * 24
+            BemKetten(i).Distance = -0.75 * PicScale * BEM_Distance
             BemKetten(i).AltPos = "L"
         End If
 
         ' The left end of the left piece is 2.05*U from the right edge. The screws there are
         ' mirrored (VMwinkel instead of 180 - VMwinkel) and sit e1cDav in from that end.
-        SchraubenPnt.X = Bt1 - PicScale * 16 - PaintScale_x * (2.05 * (2 * e1cDav + e1Dav + VMangleY) - e1cDav - OrtSelect * VMangleY)
+        SchraubenPnt.X = Bt1 - PicScale * PIC_DistanceMiddleLeft - PaintScale_x * (2.05 * (2 * e1cDav + e1Dav + VMangleY) - e1cDav - OrtSelect * VMangleY)
         draw_SchraubenAnsicht(Display, SchraubenPnt, VMwinkel + OrtSelect * 180, TQL * PaintScale, tiefe * PaintScale, 1, file, PaintScale)
         If SelSr Then
             i = 2 * (GesamtB + 1) + n90 + 3
@@ -488,7 +488,7 @@ Module Mod_StatikM13_Grafik
             BemKetten(i).BasePnt2.Y = LastPnt.Y
             BemKetten(i).BemText = (e1cDav + VMangleY).ToString("0.0")
             BemKetten(i).Angle = 0
-            BemKetten(i).Distance = -0.75 * PicScale * 24
+            BemKetten(i).Distance = -0.75 * PicScale * BEM_Distance
             BemKetten(i).AltPos = "L"
         End If
 
@@ -503,7 +503,7 @@ Module Mod_StatikM13_Grafik
             BemKetten(i).BasePnt2.Y = LastPnt.Y
             BemKetten(i).BemText = e1Dav.ToString("0.0")
             BemKetten(i).Angle = 0
-            BemKetten(i).Distance = -0.75 * PicScale * 24
+            BemKetten(i).Distance = -0.75 * PicScale * BEM_Distance
             BemKetten(i).AltPos = "R"
         End If
 
@@ -519,7 +519,7 @@ Module Mod_StatikM13_Grafik
             BemKetten(i).BasePnt2 = BemKetten(2 * (GesamtB + 1) + n90 + 2).BasePnt1
             BemKetten(i).BemText = (LSys - 2).ToString("0") & "x" & e1Dav.ToString("0.0") & "-" & (M13.Eingabe.L_Sys - 2 * (e1cDav + VMangleY + (LSys - 1) * e1Dav)).ToString("0.0") & "-" & (LSys - 2).ToString("0") & "x" & e1Dav.ToString("0.0")
             BemKetten(i).Angle = 0
-            BemKetten(i).Distance = -0.75 * PicScale * 24
+            BemKetten(i).Distance = -0.75 * PicScale * BEM_Distance
             BemKetten(i).AltPos = "C"
         End If
 #End Region
@@ -537,14 +537,14 @@ Module Mod_StatikM13_Grafik
         BemKetten(i).BasePnt2 = BemKetten(0).BasePnt1
         BemKetten(i).BemText = tsp.ToString("0.0")
         BemKetten(i).Angle = 90
-        BemKetten(i).Distance = PicScale * 24
+        BemKetten(i).Distance = PicScale * BEM_Distance
         BemKetten(i).AltPos = "T"
 
         'Trennflächen zeichnen
         ReDim SH(2)
         SH(0).X = VBemker
         ' Each triangle has its tip on the bottom edge at the outer end of a piece.
-        SH(0).Y = PageProperties.BruttoHeight - PicScale * 48 - PaintScale_y * 0.15 * TQH
+        SH(0).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - PaintScale_y * 0.15 * TQH
         SH(1).X = SH(0).X + PaintScale_x * 0.15 * 0.6 * TQH
         SH(1).Y = SH(0).Y + PaintScale_x * 0.15 * TQH
         SH(2).X = SH(0).X - PaintScale_x * 0.15 * 0.6 * TQH
@@ -574,7 +574,7 @@ Module Mod_StatikM13_Grafik
             BemKetten(i).BasePnt2.Y = LastPnt.Y
             BemKetten(i).BemText = M13.Eingabe.L_Sys.ToString("0")
             BemKetten(i).Angle = 0
-            BemKetten(i).Distance = -1.5 * PicScale * 24
+            BemKetten(i).Distance = -1.5 * PicScale * BEM_Distance
             BemKetten(i).AltPos = "C"
         End If
 
@@ -585,7 +585,7 @@ Module Mod_StatikM13_Grafik
         'Festlegung der Darstellung, mit Lastbezogener Darstellung oder mit normaler Farbe
         If M13.Eingabe.Var_Bem = 0 Then
             TrennPnt1.X = VBemker
-            TrennPnt1.Y = PageProperties.BruttoHeight - PicScale * 48 - PaintScale_y * 1.15 * TQH - 2.25 * PicScale * 24
+            TrennPnt1.Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - PaintScale_y * 1.15 * TQH - 2.25 * PicScale * 24
             TrennPnt2.X = VBemker + PaintScale_x * (2 * e1cDav + e1Dav + VMangleY)
             TrennPnt2.Y = TrennPnt1.Y
             ' The load is highlighted while one of the load fields is being edited.

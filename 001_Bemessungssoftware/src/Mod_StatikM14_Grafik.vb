@@ -262,8 +262,8 @@ Module Mod_StatikM14_Grafik
 
         ReDim PointArrayF(3)
 
-        PointArrayF(0).X = PntX1 - PicScale * 16
-        PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * 48 - DySr * 1.15 * hmax
+        PointArrayF(0).X = PntX1 - PicScale * PIC_DistanceMiddleLeft
+        PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * 1.15 * hmax
         PointArrayF(1).X = PointArrayF(0).X
         PointArrayF(1).Y = PointArrayF(0).Y + DySr * hmax
         PointArrayF(2).X = PointArrayF(1).X - (1.5 * d_sr + e_sr) * DxSr
@@ -286,10 +286,10 @@ Module Mod_StatikM14_Grafik
 
         PntX3 = PointArrayF(3).X
 
-        PointArrayF(0).X = PntX1 - PicScale * 16
+        PointArrayF(0).X = PntX1 - PicScale * PIC_DistanceMiddleLeft
         ' The second outline is hmin high and centred in the hmax one, so both member heights
         ' show.
-        PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * 48 - DySr * (1.15 * hmax - 0.5 * (hmax - hmin))
+        PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * (1.15 * hmax - 0.5 * (hmax - hmin))
         PointArrayF(1).X = PointArrayF(0).X
         PointArrayF(1).Y = PointArrayF(0).Y + DySr * hmin
         PointArrayF(2).X = PointArrayF(1).X - (1.5 * d_sr + e_sr) * DxSr
@@ -312,12 +312,12 @@ Module Mod_StatikM14_Grafik
         ' spans these two.
         PntX3 = PointArrayF(3).X
 
-        AY = PageProperties.BruttoHeight - PicScale * 48 - DySr * 1.15 * hmax
+        AY = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * 1.15 * hmax
 
         Dim NbInd As Integer = 4
         BemKetten(NbInd).NameOfTextBox = "txt_LSys"
 
-        BemKetten(NbInd).BasePnt1.Y = PageProperties.BruttoHeight - PicScale * 48 - DySr * 1.15 * hmax
+        BemKetten(NbInd).BasePnt1.Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * 1.15 * hmax
         BemKetten(NbInd).BasePnt1.X = PntX3
         BemKetten(NbInd).BasePnt2.X = PntX2
         BemKetten(NbInd).BasePnt2.Y = BemKetten(NbInd).BasePnt1.Y
@@ -328,7 +328,7 @@ Module Mod_StatikM14_Grafik
 
         'Mittelholz
         PointArrayF(0).X = PntX1 + PicScale * 1.5 * 32 + DxSr * t2
-        PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * 48 - DySr * (1.15 * hmax - 0.5 * (hmax - h1))
+        PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * (1.15 * hmax - 0.5 * (hmax - h1))
         PointArrayF(1).X = PointArrayF(0).X + DxSr * t1
         PointArrayF(1).Y = PointArrayF(0).Y
         PointArrayF(2).X = PointArrayF(1).X
@@ -356,7 +356,7 @@ Module Mod_StatikM14_Grafik
         BemKetten(NbIdxt1).BasePnt2 = PointArrayF(2)
         BemKetten(NbIdxt1).BemText = nt1
         BemKetten(NbIdxt1).Angle = 0
-        BemKetten(NbIdxt1).Distance = PicScale * 24
+        BemKetten(NbIdxt1).Distance = PicScale * BEM_Distance
         BemKetten(NbIdxt1).AltPos = "C"c
 
         'Anschlussholz 1.Seite
@@ -364,7 +364,7 @@ Module Mod_StatikM14_Grafik
 
             ' PointArrayF(0).X is still the left edge of the middle timber, so this member extends
             ' leftward from it.
-            PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * 48 - DySr * (1.15 * hmax - 0.5 * (hmax - h2))
+            PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * (1.15 * hmax - 0.5 * (hmax - h2))
             PointArrayF(1).X = PointArrayF(0).X - DxSr * t2
             PointArrayF(1).Y = PointArrayF(0).Y
             PointArrayF(2).X = PointArrayF(1).X
@@ -379,7 +379,7 @@ Module Mod_StatikM14_Grafik
             ReDim PointArray1F(7)
 
             PointArray1F(0).X = PointArrayF(0).X
-            PointArray1F(0).Y = PageProperties.BruttoHeight - PicScale * 48 - DySr * (1.15 * hmax - 0.5 * (hmax - M14.Para.Stahl.Querschnittswerte.h))
+            PointArray1F(0).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * (1.15 * hmax - 0.5 * (hmax - M14.Para.Stahl.Querschnittswerte.h))
 
             PointArray1F(1).X = PointArray1F(0).X - DxSr * M14.Para.Stahl.Querschnittswerte.b
             PointArray1F(1).Y = PointArray1F(0).Y
@@ -429,7 +429,7 @@ Module Mod_StatikM14_Grafik
         BemKetten(ND3).BasePnt2 = PointArrayF(3)
         BemKetten(ND3).BemText = nt2
         BemKetten(ND3).Angle = 0
-        BemKetten(ND3).Distance = PicScale * 24
+        BemKetten(ND3).Distance = PicScale * BEM_Distance
         BemKetten(ND3).AltPos = "C"c
 
         If M14.Eingabe.nBauteile = 2 Then
@@ -446,7 +446,7 @@ Module Mod_StatikM14_Grafik
             BemKetten(ND4).BasePnt2 = PointArrayF(2)
             BemKetten(ND4).BemText = nt2
             BemKetten(ND4).Angle = 0
-            BemKetten(ND4).Distance = PicScale * 24
+            BemKetten(ND4).Distance = PicScale * BEM_Distance
             BemKetten(ND4).AltPos = "C"c
 
         End If
@@ -461,7 +461,7 @@ Module Mod_StatikM14_Grafik
 
         ' Ys is the vertical centre of the outline, which spans 1.15*hmax to 0.15*hmax above the
         ' base.
-        Ys = PageProperties.BruttoHeight - PicScale * 48 - DySr * 0.65 * hmax
+        Ys = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * 0.65 * hmax
 
         MyPen1 = New Pen(Color.Black)
 
@@ -528,7 +528,7 @@ Module Mod_StatikM14_Grafik
 
                 BemKetten(Cpt1).NameOfTextBox = ""
                 BemKetten(Cpt1).BasePnt1.X = aPnt.X
-                BemKetten(Cpt1).BasePnt1.Y = PageProperties.BruttoHeight - PicScale * 48 + DySr * 0.15 * hmax
+                BemKetten(Cpt1).BasePnt1.Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom + DySr * 0.15 * hmax
                 BemKetten(Cpt1).BasePnt2.X = aPnt.X + DxSr * dDiffSr
                 BemKetten(Cpt1).BasePnt2.Y = BemKetten(Cpt1).BasePnt1.Y
                 BemKetten(Cpt1).BemText = dDiffSr.ToString("0.0")
@@ -636,7 +636,7 @@ Module Mod_StatikM14_Grafik
                 Mod_GrafikGrundelementeBauteileTeil2.draw_SchraubenAnsicht(Display, aPnt, i * (180 - ALFA_grad), l_s * PsKopf, rSr * PsKopf, 1, GroupNumber, PsKopf)
             End If
             ' This X equals PntX3, so the height chain runs along the left edge of the side view.
-            PointArrayF(R).X = PntX1 - PicScale * 16 - 2.05 * (1.5 * d_sr + e_sr) * DxSr
+            PointArrayF(R).X = PntX1 - PicScale * PIC_DistanceMiddleLeft - 2.05 * (1.5 * d_sr + e_sr) * DxSr
 
         Next
 
@@ -657,9 +657,9 @@ Module Mod_StatikM14_Grafik
 
         End If
 
-        PointArrayF(0).X = PntX1 - PicScale * 16 - 2.05 * (1.5 * d_sr + e_sr) * DxSr
+        PointArrayF(0).X = PntX1 - PicScale * PIC_DistanceMiddleLeft - 2.05 * (1.5 * d_sr + e_sr) * DxSr
         PointArrayF(0).Y = Pny1
-        PointArrayF(R + 1).X = PntX1 - PicScale * 16 - 2.05 * (1.5 * d_sr + e_sr) * DxSr
+        PointArrayF(R + 1).X = PntX1 - PicScale * PIC_DistanceMiddleLeft - 2.05 * (1.5 * d_sr + e_sr) * DxSr
         PointArrayF(R + 1).Y = Pny2
 
         ' Screen Y grows downward. Without RichtungVH the row i=-1 lies below the row i=1, so the
@@ -692,7 +692,7 @@ Module Mod_StatikM14_Grafik
                     BemKetten(nbIdx).BemText = (2 * HSr).ToString("0.0")
                 End If
                 BemKetten(nbIdx).Angle = 90
-                BemKetten(nbIdx).Distance = -PicScale * 24
+                BemKetten(nbIdx).Distance = -PicScale * BEM_Distance
                 BemKetten(nbIdx).AltPos = "C"c
             Next
 
@@ -702,7 +702,7 @@ Module Mod_StatikM14_Grafik
         ' vertically.
         ReDim PointArrayF(2)
         PointArrayF(0).X = PntX3
-        PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * 48 - DySr * 0.15 * hmax
+        PointArrayF(0).Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * 0.15 * hmax
         PointArrayF(1).X = PointArrayF(0).X + DxSr * 0.15 * 0.6 * hmax
         PointArrayF(1).Y = PointArrayF(0).Y + DxSr * 0.15 * hmax
         PointArrayF(2).X = PointArrayF(0).X - DxSr * 0.15 * 0.6 * hmax
@@ -716,7 +716,7 @@ Module Mod_StatikM14_Grafik
 
         ' Linke Lastbemasssung
         nAX.X = PntX3
-        nAX.Y = PageProperties.BruttoHeight - PicScale * 48 - DySr * 1.15 * hmax - 2.25 * PicScale * 24
+        nAX.Y = PageProperties.BruttoHeight - PicScale * PIC_DistanceBottom - DySr * 1.15 * hmax - 2.25 * PicScale * 24
         nAY.X = PntX3 + DxSr * (1.5 * d_sr + e_sr)
         nAY.Y = nAX.Y
 
