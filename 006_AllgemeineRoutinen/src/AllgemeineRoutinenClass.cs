@@ -224,7 +224,7 @@ namespace AllgemeineRoutinen
         {
             // Nummer is 1-based. The check only guards the upper end, so a Nummer of 0 or less
             // throws on the index. An empty TextKette yields one empty part.
-            string[] Splitted = (string[])Strings.Split(TextKette, TrennZeichen.ToString(), -1, CompareMethod.Binary);
+            string[] Splitted = Strings.Split(TextKette, TrennZeichen.ToString(), -1, CompareMethod.Binary);
             if (checked(Splitted.GetUpperBound(0) + 1) < Nummer)
             {
                 return "";
