@@ -374,9 +374,9 @@ Module Mod_PositionenVerwalten
                     TmpIndex = Microsoft.VisualBasic.Right(CurTextBox.Linked, 2)
                     Select Case Microsoft.VisualBasic.Left(CurTextBox.Linked, 3)
                         Case "T10"
-                            ' InputTyp 2 also moves the value to the matching radio button or
+                            ' EINGABE_PARA also moves the value to the matching radio button or
                             ' combo box before the text is set.
-                            If CurTextBox.InputTyp = 2 Then
+                            If CurTextBox.InputTyp = EINGABE_PARA Then
                                 set_ValueToSearchedControl(CurTextBox, CurPosition.T10(TmpIndex))
                             End If
                             ' aktualisiert fehler von Schleppzeiger
@@ -389,7 +389,7 @@ Module Mod_PositionenVerwalten
                             End If
                             CType(CurTextBox, TextBox).Text = CurPosition.T10(TmpIndex)
                         Case "T50"
-                            If CurTextBox.InputTyp = 2 Then
+                            If CurTextBox.InputTyp = EINGABE_PARA Then
                                 set_ValueToSearchedControl(CurTextBox, CurPosition.T50(TmpIndex))
                             End If
                             If CType(CurTextBox, TextBox).Text = CurPosition.T50(TmpIndex) Then
@@ -401,7 +401,7 @@ Module Mod_PositionenVerwalten
                             End If
                             CType(CurTextBox, TextBox).Text = CurPosition.T50(TmpIndex)
                         Case "MEM"
-                            If CurTextBox.InputTyp = 2 Then
+                            If CurTextBox.InputTyp = EINGABE_PARA Then
                                 set_ValueToSearchedControl(CurTextBox, CurPosition.MEMO(TmpIndex))
                             End If
                             If CType(CurTextBox, TextBox).Text = CurPosition.MEMO(TmpIndex) Then

@@ -374,12 +374,12 @@ Partial Public Class frm_Modul01_GALDETRA
         ' txt_Pakete skips TextBoxesChange.
         If CurControl.Name <> "txt_Pakete" Then TextBoxesChange(CurControl)
 
-        ' InputTyp 0 is direct user input and updates the calculation. Every other type only
+        ' EINGABE_ZAHL is direct user input and updates the calculation. Every other type only
         ' rereads the text parameters.
         If CheckCurrentTextBox Then
             Select Case CurControl.InputTyp
                 ' Nur für Benutzereingabe (updating berechnung), nicht für andere Controls
-                Case 0
+                Case EINGABE_ZAHL
                     ' ****  ACHTUNG ACHTUNG  ****
                     ' wenn opt42 gewählt ist und txt_Sig10 = a Then schreibe fehlermeldung
                     ' Fehlermeldung soll dann rot und blinkend im Ausgabefenster erscheinen
@@ -496,12 +496,12 @@ Partial Public Class frm_Modul01_GALDETRA
 
         End If     'IF  CheckCurrentTextBox = True Then
 
-        ' InputTyp 2 gets no error mark.
-        If Not CurControl.InputTyp = 2 Then SET_ErrorProvider(CurControl, CurControl.ErrorNr)
-        ' Any edit outside InputTyp 1, txt_Pakete and the four screw boxes clears the screw
+        ' EINGABE_PARA boxes get no error mark.
+        If Not CurControl.InputTyp = EINGABE_PARA Then SET_ErrorProvider(CurControl, CurControl.ErrorNr)
+        ' Any edit outside EINGABE_TEXT boxes, txt_Pakete and the four screw boxes clears the screw
         ' selection, collapses the tree and marks the results stale. The four boxes are exempt
         ' here, so clearing them on the next line does not start this reset again.
-        If Not (CurControl.InputTyp = 1 Or CurControl.Name = "txt_Pakete" Or _
+        If Not (CurControl.InputTyp = EINGABE_TEXT Or CurControl.Name = "txt_Pakete" Or _
             CurControl.Name = "txt_dSr" Or CurControl.Name = "txt_lSr" Or CurControl.Name = "txt_SrTyp" Or _
             CurControl.Name = "txt_Kopfform") Then
             txt_dSr.Text = "" : txt_lSr.Text = "" : txt_Kopfform.Text = "" : txt_SrTyp.Text = ""

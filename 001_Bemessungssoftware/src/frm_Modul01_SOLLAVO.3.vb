@@ -408,7 +408,7 @@ Partial Public Class frm_Modul01_SOLLAVO
 
         If CheckCurrentTextBox = True Then
 
-            If curCTRL.InputTyp = 0 Then
+            If curCTRL.InputTyp = EINGABE_ZAHL Then
 
                 If curCTRL.Name = "txt_HueNN" Or curCTRL.Name = "txt_s" Then
 
@@ -556,16 +556,16 @@ Partial Public Class frm_Modul01_SOLLAVO
         End If
 
 
-        ' InputTyp 2 boxes do not refresh their own error marker here.
-        If curCTRL.InputTyp <> 2 Then
+        ' Parameter boxes (EINGABE_PARA) do not refresh their own error marker here.
+        If curCTRL.InputTyp <> EINGABE_PARA Then
             Call SET_ErrorProvider(curCTRL, curCTRL.ErrorNr)
         End If
 
 
-        ' Any edit outside the screw fields, txt_Pakete and InputTyp 1 boxes invalidates the screw
+        ' Any edit outside the screw fields, txt_Pakete and text boxes (EINGABE_TEXT) invalidates the screw
         ' choice. It clears the four screw fields, collapses the tree and resets CalculationDone,
         ' so the next complete selection recalculates all screws.
-        If curCTRL.InputTyp <> 1 And _
+        If curCTRL.InputTyp <> EINGABE_TEXT And _
             curCTRL.Name <> "txt_Pakete" And _
             curCTRL.Name <> "txt_dSr" And _
             curCTRL.Name <> "txt_lSr" And _

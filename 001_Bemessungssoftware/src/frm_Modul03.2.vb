@@ -207,7 +207,7 @@ Partial Public Class frm_Modul03
 
         If CheckCurrentTextBox Then
 
-            If CurTBox.InputTyp = 0 Then
+            If CurTBox.InputTyp = EINGABE_ZAHL Then
                 If CurTBox.Name = "txt_V_d" Or CurTBox.Name = "txt_N_d" Then
                     ' A zero V_d together with a zero N_d flags both boxes with 301. The code sets
                     ' 301 only where no other error is present and clears only 301, so other error

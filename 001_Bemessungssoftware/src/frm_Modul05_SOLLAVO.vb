@@ -362,7 +362,7 @@ Public Class frm_Modul05_SOLLAVO
         TextBoxesChange(OneTxtBox)
 
         If CheckCurrentTextBox Then
-            If OneTxtBox.InputTyp = 0 Then
+            If OneTxtBox.InputTyp = EINGABE_ZAHL Then
 
             End If
             'testen, ob ein Schraubenmaterial gewählt wurde

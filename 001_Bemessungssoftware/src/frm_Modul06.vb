@@ -559,7 +559,7 @@ Public Class frm_Modul06
 
 
         If CheckCurrentTextBox Then
-            If tmpTextBox.InputTyp = 0 Then
+            If tmpTextBox.InputTyp = EINGABE_ZAHL Then
                 If tmpTextBox.Name = "txt_AlfaH" Then
                     ' An angle of 50 or less enables the orientation choice, and a larger angle
                     ' disables it. Either transition resets the choice to opt23A. Repeated changes

@@ -551,7 +551,7 @@ Public Class frm_Modul06_SOLLAVO
         ' eingeben wurden bzw. vorhanden sind
         '##########################################################
         If CheckCurrentTextBox Then
-            If CurTBox.InputTyp = 0 AndAlso CurTBox.Name = "txt_AlfaH" Then
+            If CurTBox.InputTyp = EINGABE_ZAHL AndAlso CurTBox.Name = "txt_AlfaH" Then
                 ' Orientation can only be chosen for AlfaH up to 50, e.g. 45 yes and 60 no. opt23A
                 ' is forced only when the state actually flips.
                 If Val(txt_AlfaH.Text) <= 50 Then

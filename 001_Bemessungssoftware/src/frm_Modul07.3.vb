@@ -244,7 +244,7 @@ Partial Public Class frm_Modul07
         Call TextBoxesChange(MyTB)
 
         If CheckCurrentTextBox = True Then
-            If MyTB.InputTyp = 0 Then
+            If MyTB.InputTyp = EINGABE_ZAHL Then
 
                 If MyTB.Name = "txt_V_d" Or MyTB.Name = "txt_N_d" Then
                     ' At least one of the two loads must be non-zero. Code 301 is only set when no

@@ -423,7 +423,7 @@ Partial Public Class frm_Modul08
 
         If CheckCurrentTextBox Then
 
-            If tmpTBox.InputTyp = 0 Then
+            If tmpTBox.InputTyp = EINGABE_ZAHL Then
                 If ((tmpTBox.Name = "txt_h") Or (tmpTBox.Name = "txt_h_e")) Then                           'Checke, ob beide Höhen gültig sind
                     ' Error 801 marks a height h_e below 0.3·h, and error 802 marks an h_e that is
                     ' not smaller than h. Example: h = 40 needs h_e of at least 12 and below 40. A

@@ -338,7 +338,7 @@ Public Class frm_Modul08_SOLLAVO
 
         If CheckCurrentTextBox = True Then
 
-            If curTextBox.InputTyp = 0 Then
+            If curTextBox.InputTyp = EINGABE_ZAHL Then
 
                 If curTextBox.Name = "txt_h" Or curTextBox.Name = "txt_h_e" Then
                     'Konsistenzprüfung  0.3 * h <= h_e < h 

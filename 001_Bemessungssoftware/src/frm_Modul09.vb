@@ -350,7 +350,7 @@ Public Class frm_Modul09
         If CheckCurrentTextBox Then
 
             ' Besonderer Fall M09
-            If CurTBox.InputTyp = 0 Then
+            If CurTBox.InputTyp = EINGABE_ZAHL Then
                 ' txt_h{Gesamthöhe),  txt_h_ro  =>   txt_h_d (innerer Hebelsarm)
                 If CurTBox.Name = "txt_h" Or CurTBox.Name = "txt_h_ro" Then
                     ' h_ro must be at least h/4; for example, h = 40 requires h_ro ≥ 10. A code is

@@ -396,7 +396,7 @@ Public Class frm_Modul09_SOLLAVO
             '       907     L_V < L_A   
             '’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’’
 
-            If CurTextBoxM09.InputTyp = 0 Then
+            If CurTextBoxM09.InputTyp = EINGABE_ZAHL Then
                 ' Each rule sets its own code only while the box has no error, and clears only its
                 ' own code. An error from another rule on the same box is therefore never
                 ' overwritten. Example: h = 40 and h_ro = 8 gives 8 < 10, so the code is 901.

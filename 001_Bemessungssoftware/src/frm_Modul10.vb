@@ -414,7 +414,7 @@ Public Class frm_Modul10
         If CheckCurrentTextBox Then
             '// Info-Grafik updaten
             '// Festlegen der Additional Error Numbers
-            If CurTB.InputTyp = 0 Then
+            If CurTB.InputTyp = EINGABE_ZAHL Then
 
                 If CurTB.Name = "txt_n" Then
                     ' With a single row there is no row spacing, so a1 is emptied, disabled and no

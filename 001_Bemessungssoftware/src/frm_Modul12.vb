@@ -445,7 +445,7 @@ Public Class frm_Modul12
             '-------------------------------------
             ' bLager grösser als bTbox
             '--------------------------------------
-            If CurTBox.InputTyp = 0 AndAlso CurTBox.Name = "txt_bT" Then
+            If CurTBox.InputTyp = EINGABE_ZAHL AndAlso CurTBox.Name = "txt_bT" Then
                 ' With no member width, bLager gets the open limit 999.9. Otherwise bLager may
                 ' be at most bT, inclusive, e.g. bT = 120 allows bLager = 120. bLager is
                 ' checked again at once because its limit has changed.

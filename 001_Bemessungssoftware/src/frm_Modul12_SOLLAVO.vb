@@ -444,7 +444,7 @@ Public Class frm_Modul12_SOLLAVO
 
         'Sofern gerade getextet wurde, werden folgende Funktionen ausgeführt:
         If Mod_FormInitialisierung.CheckCurrentTextBox = True Then
-            If CurTBox.InputTyp = 0 Then 'zahleingabe
+            If CurTBox.InputTyp = EINGABE_ZAHL Then 'zahleingabe
                 ' The bearing width may not exceed the member width. Example: bT = 120 allows
                 ' bLager up to 120 inclusive. With bT empty or 0 the limit is 999.9, exclusive.
                 If CurTBox.Name = "txt_bT" Then
