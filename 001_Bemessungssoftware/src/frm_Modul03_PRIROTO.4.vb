@@ -182,7 +182,7 @@ Partial Public Class frm_Modul03_PRIROTO
     Private Sub DefBereichMindestbauteildicke(ByVal MatIndex As Integer, ByVal TBox As MyControls.MyTextBox)
         Dim MinDefiniton As Single
 
-        MinDefiniton = Bemessungssoftware.Mod_Statik_DIN_AnhangF.get_MaterialMindestdicke(CInt(MatIndex)) * 10.0!
+        MinDefiniton = Bemessungssoftware.Mod_Statik_DIN_AnhangF.get_MaterialMindestdicke(MatIndex) * 10.0!
         TBox.MinDef = MinDefiniton
         TBox.MinDefInclude = True
         Mod_TextBoxVerwaltung.TextBoxesChange(TBox)
@@ -481,12 +481,12 @@ Partial Public Class frm_Modul03_PRIROTO
             Else
                 ' A checked button keeps its selected colour. Only unchecked buttons get the hover
                 ' colour.
-                OldButton.BackColor = Color.FromArgb(CInt(0), CInt(255), CInt(255))
+                OldButton.BackColor = Color.FromArgb(0, 255, 255)
             End If
         End If
 
         If Not MyButton.Checked Then
-            MyButton.BackColor = Color.FromArgb(CInt(192), CInt(255), CInt(255))
+            MyButton.BackColor = Color.FromArgb(192, 255, 255)
         End If
 
         OldButton = MyButton
@@ -500,7 +500,7 @@ Partial Public Class frm_Modul03_PRIROTO
         If Not OldButton.Checked Then
             OldButton.BackColor = System.Drawing.SystemColors.Control
         Else
-            OldButton.BackColor = Color.FromArgb(CInt(0), CInt(255), CInt(255))
+            OldButton.BackColor = Color.FromArgb(0, 255, 255)
         End If
         OldButton = Nothing
 

@@ -46,7 +46,7 @@ Public Class frm_Modul10
         Next item
         ' The hidden box is set explicitly because no CheckedChanged fires if opt_NKL1 was already
         ' checked.
-        CType(opt_NKL1, RadioButton).Checked = True
+        opt_NKL1.Checked = True
         txt_NKL.Text = "opt_NKL1"
 
         '// Festlegen der Werte der Radio - Buttons (Ständig, Lang, Mittel, Kurz, sehr kurz)
@@ -57,7 +57,7 @@ Public Class frm_Modul10
             End If
         Next item
         ' Set explicitly for the same reason as txt_NKL.
-        CType(opt_LED1, RadioButton).Checked = True
+        opt_LED1.Checked = True
         txt_LED.Text = "opt_LED1"
 
         '// ListeMaterialInitialisieren
@@ -77,7 +77,7 @@ Public Class frm_Modul10
             End If
         Next item
         ' Set explicitly for the same reason as txt_NKL.
-        CType(opt_1s, RadioButton).Checked = True
+        opt_1s.Checked = True
         txt_AnzahlBauteil.Text = "opt_1s"
 
         '// Belegen der lokalen Handler
@@ -722,7 +722,7 @@ Public Class frm_Modul10
         '// --------------------------------------------------------------------------------
         '// Inhalte der Anzeigeform löschen
         '// --------------------------------------------------------------------------------
-        SolutionGraphicObj.Clear(CType(PicErgebnis, PictureBox).BackColor)
+        SolutionGraphicObj.Clear(PicErgebnis.BackColor)
 
         Call SendOutputToDisplay(SolutionGraphicObj, SequenzFormelText)
         SolutionGraphicObj.Dispose()

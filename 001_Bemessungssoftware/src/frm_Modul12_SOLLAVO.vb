@@ -230,7 +230,7 @@ Public Class frm_Modul12_SOLLAVO
 
                     PaintGraphikM12(Me.PrintArea, NachweisM12, _
                                Me.NameOfCurTBox, _
-                               True, True, CInt(SrListIndex), True)
+                               True, True, SrListIndex, True)
 
                     ShowSolutions()
                 End If

@@ -22,7 +22,7 @@ Partial Public Class frm_Modul13_SOLLAVO
 
         If CheckCurrentTextBox = True Then
             'Infobox mit Selektierten Informationen füllen
-            SET_SelectedTreeNodeIntoInfoBoxes(Tree_VM.SelectedNode, CType(txt_SrTyp, MyControls.MyTextBox), CType(txt_Kopfform, MyControls.MyTextBox), CType(txt_dSr, MyControls.MyTextBox), CType(txt_lSr, MyControls.MyTextBox))
+            SET_SelectedTreeNodeIntoInfoBoxes(Tree_VM.SelectedNode, txt_SrTyp, txt_Kopfform, txt_dSr, txt_lSr)
             PicSystemImage.Invalidate()
         End If
     End Sub
@@ -97,8 +97,7 @@ Partial Public Class frm_Modul13_SOLLAVO
 
                 ' Non-numeric text throws here. The value indexes PropertiesEinwirkungen directly.
                 Dim i As Integer = CType(CType(myTxtBox, TextBox).Text, Integer)
-                Dim cmItem As System.Windows.Forms.Button = LKbtn
-                With CType(cmItem, Button)
+                With LKbtn
                     ' The tag holds four fields split on "|": ID, LED, menu text and list number.
                     ' btnKLED_TextChanged reads fields 0, 2 and 3, and get_KLED_fromButton reads
                     ' field 1. Set the tag before the text so anything reacting to the text change
@@ -118,7 +117,7 @@ Partial Public Class frm_Modul13_SOLLAVO
 
             If (CType(myTxtBox, Control).Name = "txt_SrTyp" Or CType(myTxtBox, Control).Name = "txt_Kopfform" Or CType(myTxtBox, Control).Name = "txt_dSr" Or CType(myTxtBox, Control).Name = "txt_lSr") And
                 Not (CType(txt_SrTyp, TextBox).Text = "" Or CType(txt_Kopfform, TextBox).Text = "" Or CType(txt_dSr, TextBox).Text = "" Or CType(txt_lSr, TextBox).Text = "") Then
-                Dim NodeToBeSelected As TreeNode = get_TreeNodeToBeSelected(Tree_VM, CType(txt_SrTyp, MyControls.MyTextBox), CType(txt_Kopfform, MyControls.MyTextBox), CType(txt_dSr, MyControls.MyTextBox), CType(txt_lSr, MyControls.MyTextBox))
+                Dim NodeToBeSelected As TreeNode = get_TreeNodeToBeSelected(Tree_VM, txt_SrTyp, txt_Kopfform, txt_dSr, txt_lSr)
                 If Not IsNothing(NodeToBeSelected) Then
                     get_EingabeParameter()
                     'FallsText z.B. eingegeben wird und somit die TreeSelection-Routine aufgerufen wird, obwohl diese danach erst weiter nach unten soll, wird dieser EnsureVisible-Aufruf zu einer "Fehlbedienung" für den User.

@@ -413,13 +413,13 @@ Partial Public Class frm_Modul14_SOLLAVO
 
         ' ErrorNr and MustInput are cleared first, so SET_ErrorProvider shows no error for these
         ' fields.
-        CType(txt_b2, MyControls.MyTextBox).ErrorNr = 0
-        CType(txt_b2, MyControls.MyTextBox).MustInput = False
-        SET_ErrorProvider(CType(txt_b2, MyControls.MyTextBox), CType(txt_b2, MyControls.MyTextBox).ErrorNr)
+        txt_b2.ErrorNr = 0
+        txt_b2.MustInput = False
+        SET_ErrorProvider(txt_b2, txt_b2.ErrorNr)
 
-        CType(txt_h2, MyControls.MyTextBox).ErrorNr = 0
-        CType(txt_h2, MyControls.MyTextBox).MustInput = False
-        SET_ErrorProvider(CType(txt_h2, MyControls.MyTextBox), CType(txt_h2, MyControls.MyTextBox).ErrorNr)
+        txt_h2.ErrorNr = 0
+        txt_h2.MustInput = False
+        SET_ErrorProvider(txt_h2, txt_h2.ErrorNr)
 
     End Sub
     Private Sub AnordnungVM_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs)

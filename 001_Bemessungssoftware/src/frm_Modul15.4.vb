@@ -33,7 +33,7 @@ Partial Public Class frm_Modul15
             If IsNumeric(aktNode.Tag) And aktNode.Nodes.Count = 0 Then
                 ID = CInt(aktNode.Tag)
                 If SrListe(ID).ToolTipText <> "" Then
-                    frmMainMDI.ToolTip.SetToolTip(CType(Tree_VM, TreeView), SrListe(ID).ToolTipText)
+                    frmMainMDI.ToolTip.SetToolTip(Tree_VM, SrListe(ID).ToolTipText)
                 Else
                     frmMainMDI.ToolTip.RemoveAll()
                 End If

@@ -426,7 +426,7 @@ Partial Public Class frm_Modul_St01
 
     Private Sub TBoxSt01TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim CurTBox As MyControls.MyTextBox = CType(sender, MyControls.MyTextBox)
-        TextBoxesChange(CType(CurTBox, MyControls.MyTextBox))
+        TextBoxesChange(CurTBox)
 
         If CurTBox.Name = "txt_StSys" Then
             If CurTBox.Text = "" Then
@@ -447,10 +447,10 @@ Partial Public Class frm_Modul_St01
         If CurTBox.Name = "txt_HueNN" And Not opt_s6.Checked Then optSchneelast_Changed(get_SelectedRadioButton(grp31), e)
         CalculationDone = False
 
-        SET_ErrorProvider(CType(CurTBox, MyControls.MyTextBox), _
-                          CType(CurTBox, MyControls.MyTextBox).ErrorNr)
+        SET_ErrorProvider(CurTBox, _
+                          CurTBox.ErrorNr)
 
-        continueCheck(CType(CurTBox, MyControls.MyTextBox).GrpIndex)
+        continueCheck(CurTBox.GrpIndex)
 
         ' Invalidating triggers PicSystemImage_Paint, which re-runs get_EingabeParameter after
         ' every text change.
@@ -461,12 +461,11 @@ Partial Public Class frm_Modul_St01
         Dim CurTBox As MyControls.MyTextBox = CType(sender, MyControls.MyTextBox)
         NameOfCurTBox = CurTBox.Name
         PicSystemImage.Invalidate()
-        TextBoxesEnter(CType(CurTBox, MyControls.MyTextBox))
+        TextBoxesEnter(CurTBox)
     End Sub
 
     Private Sub TBoxSt01Leave(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim CurTBox As MyControls.MyTextBox = CType(sender, MyControls.MyTextBox)
-        TextBoxesLeave(CType(CurTBox, MyControls.MyTextBox))
+        TextBoxesLeave(CType(sender, MyControls.MyTextBox))
         NameOfCurTBox = ""
     End Sub
 
