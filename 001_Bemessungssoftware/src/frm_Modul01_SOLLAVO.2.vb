@@ -452,7 +452,7 @@ Partial Public Class frm_Modul01_SOLLAVO
                 Eingabe.MatIndexGL = 136
             Else
                 Eingabe.MatGLisNH = False
-                Eingabe.MatName = opt_Mat2GL.Text
+                Eingabe.MatName = opt_Mat3GL.Text
                 MatIndexGL = get_SelectedRadioButton(P_GL_P7).Tag
                 Eingabe.bGL = 20
                 Eingabe.hGL = Val(MatIndexGL) / 10
