@@ -502,8 +502,9 @@ Partial Public Class frm_Modul13_SOLLAVO
                 txt_sSrVar.Text = CurOpt.Name
             End If
             RadioButtonCheckedChanced(CurOpt)
-            ' Only opt21C keeps the depth box; any other choice clears and locks txt_sSr.
+            ' Only opt21C opens the depth box; any other choice clears and locks txt_sSr.
             If Me.opt21C.Checked Then
+                txt_sSr.Enabled = True
             Else
                 txt_sSr.Text = ""
                 'Textbox sperren

@@ -123,4 +123,22 @@ Public Class Modul13Tests
         Form.Close()
     End Sub
 
+    ' The SOLLAVO edition's form of Modul13 on the same rows: its load locks the depth box, and the option
+    ' given depth opens it again.
+    <Fact>
+    Public Sub SollavoVorgegebeneTiefe()
+        get_ModulProperties("Modul13")
+        CurModul.CurForm.Dispose() : CurModul.CurForm = New frm_Modul13_SOLLAVO
+        CurCalModul = CurModul
+        SteuerelementeInitialisieren()
+        Dim Form = CType(CurCalModul.CurForm, frm_Modul13_SOLLAVO)
+        Form.Show()
+        Assert.False(Form.txt_sSr.Enabled)
+        Form.btn_P02.PerformClick()
+        Form.opt21C.PerformClick()
+        Assert.Equal("opt21C", Form.txt_sSrVar.Text)
+        Assert.True(Form.txt_sSr.Enabled)
+        Form.Close()
+    End Sub
+
 End Class
