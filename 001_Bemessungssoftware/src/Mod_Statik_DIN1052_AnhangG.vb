@@ -327,7 +327,7 @@ Module Mod_Statik_DIN1052_AnhangG
         CurCon.BemWerte(2).Gleichung = "G2"
 
         If _
-        BETA1 * (1 + 4 * NUE1 * (tV / t1) ^ 2) + 2 * BETA1 ^ 2 * (1 + t2 / t1 + (t2 / t1) ^ 2 + 4 * (tV / t1) + 8 * (tV / t1) ^ 2 + 4 * (tV / t1) * (t2 / t1) - 2 * NUE1 * (tV / t1) ^ 2) + BETA1 ^ 3 * (t2 / t1) ^ 2 - BETA1 * (1 + 4 * (tV / t1) + t2 / t1) < 0 _
+        BETA1 * (1 - 4 * NUE1 * (tV / t1) ^ 2) + 2 * BETA1 ^ 2 * (1 + t2 / t1 + (t2 / t1) ^ 2 + 4 * (tV / t1) + 8 * (tV / t1) ^ 2 + 4 * (tV / t1) * (t2 / t1) - 2 * NUE1 * (tV / t1) ^ 2) + BETA1 ^ 3 * (t2 / t1) ^ 2 < 0 _
         Then
             CurCon.BemWerte(3).R_d = 0
         Else
