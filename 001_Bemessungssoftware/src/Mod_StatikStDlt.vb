@@ -454,7 +454,7 @@ Module Mod_StatikStDlt
     ''' one character per position, which case belongs to that position. BeamVLoads and each
     ''' StabLasten must already be allocated by the caller, since nothing here resizes them.
     ''' </summary>
-    Public Sub EinheitslastfaelleVLastGenerieren(ByVal BeamProperties As StatikBeamPropertiesDlt, ByRef BeamVLoads() As Mod_Statik_VV_A.StatikVVErgebnisseEinzellastfälle)
+    Public Sub EinheitslastfaelleVLastGenerieren(ByRef BeamProperties As StatikBeamPropertiesDlt, ByRef BeamVLoads() As Mod_Statik_VV_A.StatikVVErgebnisseEinzellastfälle)
         'q
         Dim v As Integer
         Dim k_Curr As Integer

@@ -35,12 +35,18 @@ Public Class LoadConfigTests
         Assert.Equal(2, Stablasten(3).StabNr) : Assert.Equal(4.0F, Stablasten(3).LastOrdinateLinks)
         Assert.Equal(0, Stablasten(3).Gruppe)
 
+        ' One unit load case per span (cases 0 and 1); each load case links to the case of its span.
+        Dim Einheitslasten(1) As Mod_Statik_VV_A.StatikVVErgebnisseEinzellastfälle
+        For i As Integer = 0 To 1 : ReDim Einheitslasten(i).StabLasten(2) : Next
+        EinheitslastfaelleVLastGenerieren(Balken, Einheitslasten)
+        Assert.Equal("001000", Balken.MyLinkLoadID)
         Dim Lastfaelle(0) As Mod_Statik_VV_A.StatikVVErgebnisseEinzellastfälle
         GleichstreckenlastenGenerieren(Balken, Lasten, Lastfaelle)
         Assert.Equal(3, UBound(Lastfaelle))
         Assert.Equal(2.5F, Lastfaelle(1).LinkFaktor) : Assert.Equal(2, Lastfaelle(1).GrpID)
         Assert.Equal(301, Lastfaelle(1).KLED_ID)
         Assert.Equal(6.0F, Lastfaelle(3).LinkFaktor)
+        Assert.Equal({0, 1, 1}, {Lastfaelle(1).LinkID, Lastfaelle(2).LinkID, Lastfaelle(3).LinkID})
     End Sub
 
     ' A point load (type 31: 1 x, 2 F) and a linear load (type 21: 1 x1, 4 x2) go to the members they lie on, at
