@@ -900,8 +900,13 @@ Module Mod_StatikM14_Berechnung
             StatikM03.Connection.VM.ALFA_VM_GRAD = 90
             ScherkraftBerechnungM03_ForSelectedScrew(StatikM03, CurVM)
             ' The whole connection is replaced by the M03 result, including any changes that
-            ' routine made to it.
+            ' routine made to it. Where the screwed timber went in as M03's Holz1, the two members
+            ' go back to their own places, Holz1 the reinforcement and Holz2 the screwed timber.
             M14.Para = StatikM03.Connection
+            If M14.Eingabe.nBauteile = 1 And Not (M14.Eingabe.RichtungVH And M14.Eingabe.VerstaerkungHolz) Then
+                M14.Para.Holz1 = StatikM03.Connection.Holz2
+                M14.Para.Holz2 = StatikM03.Connection.Holz1
+            End If
             M14.Ergebnisse.R_90d = StatikM03.Connection.R_ges.R_d
         Else
             ' MainParas must hold the current screw before get_R_ax_Schraube reads it.

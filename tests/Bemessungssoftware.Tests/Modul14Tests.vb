@@ -85,6 +85,28 @@ Public Class Modul14Tests
         Assert.Equal(1.28, StatikNachweis_DIN1052_BiegeKnicken(SG, Q, get_charFestigkeiten(5, 0), 1.3F, Nothing, Nothing), 2)
     End Sub
 
+    ' Screws at 90° with the head in the beam: M03 takes the beam as its first member, the plank 8/24 stays
+    ' member 1 of Modul14 for every screw of the list, f_1 = 0,44 and q_d = 2,23 kN/m. The TG 6 x 120 has
+    ' R_90,d = 1,30 kN from M03, e = 130 / 2,23 = 58 cm, in the list as in the results.
+    <Fact>
+    Public Sub Schrauben90GradKopfImBalken()
+        Dim Form = ModulOeffnen(Of frm_Modul14)("Modul14")
+        set_MyTextBoxeOnDefault()
+        Form.opt32C.PerformClick()
+        Form.opt33B.PerformClick()
+        Form.btn_P05.PerformClick()
+        Dim Sr = SrListe.Single(Function(s) s.ArtNr = "TG-06120")
+        Assert.Equal("Schraubenabstand = 58.0cm", Sr.ToolTipText)
+
+        Form.Tree_VM.SelectedNode = Sr.VM_Node
+        Form.btn_P06.PerformClick()
+        Assert.Equal(8.ToString("0.0"), OutputVariables("b1"))
+        Assert.Equal(0.44.ToString("0.00"), OutputVariables("f_q1"))
+        Assert.Equal(1.3.ToString("0.00"), OutputVariables("R_90d"))
+        Assert.Equal(58.ToString("0.0"), OutputVariables("eVM"))
+        Form.Close()
+    End Sub
+
     ' A saved position whose screw is no longer in the catalogue (here the 8 x 240 read back as 8 x 250):
     ' the screw boxes are filled, no tree node is selected. Opening the results panel first runs the
     ' calculation as the screw panel does and shows no screw.
