@@ -710,7 +710,7 @@ Module Mod_StatikM14_Berechnung
                             M14.Para.VM.VMKopf.ROH_Mat = M14.Para.Holz1.MatProp.charWerte.ROH
                             M14.Para.VM.VMSpitze.ROH_Mat = M14.Para.Holz2.MatProp.charWerte.ROH
                             M14.Para.VM.VMKopf.k_mod = M14.Ergebnisse.k_mod1_q
-                            M14.Para.VM.VMSpitze.k_mod = M14.Ergebnisse.k_mod1_q
+                            M14.Para.VM.VMSpitze.k_mod = M14.Ergebnisse.k_mod2_q
                         Else ' StHoVe
                             ' With steel the head part has no length or density. Only the tip in
                             ' timber is anchored, and its length is l_s less the steel thickness
