@@ -52,7 +52,8 @@ Public Class Modul14Tests
     End Sub
 
     ' Screws of d_1 > 0,8. Steel U 240 with g = 3 and q = 4 kN/m and a TG 10 x 100 at 90°: the beam keeps
-    ' its own k_mod 0,8, f_m,d = 0,8 · 2,4 / 1,3 = 1,48 and f_v,d = 0,8 · 0,2 / 1,3 = 0,12 kN/cm²; e = 48 cm
+    ' its own k_mod 0,8, f_m,d = 0,8 · 2,4 / 1,3 = 1,48 and f_v,d = 0,8 · 0,2 / 1,3 = 0,12 kN/cm², its shear
+    ' τ = 1,5 · 3,25 / 240 = 0,020 is 0,16 of it (with k_mod 1 of the steel 0,13); e = 48 cm
     ' is drawn as 10 screws with the end distances raised to 10 d = 10 cm and spacings (450 - 20) / 9 =
     ' 47,8 cm. The net section of the 10/24 beam with a 10 mm screw at 45° through the 8 cm plank: hole
     ' length 24 - 8 / sin 45° = 12,69, 4,49 off the centroid, which moves by 4,49 · 12,69 / (240 - 12,69)
@@ -69,6 +70,7 @@ Public Class Modul14Tests
         Form.btn_P06.PerformClick()
         Assert.Equal(1.48.ToString("0.00"), OutputVariables("f_md2"))
         Assert.Equal(0.12.ToString("0.00"), OutputVariables("f_vd2"))
+        Assert.Equal(0.16.ToString("0.00"), OutputVariables("mue_V2"))
         Assert.Equal(48.ToString("0.0"), OutputVariables("eVM"))
         Assert.Equal({10.ToString("0.0"), 47.8.ToString("0.0")}, {BemKetten(5).BemText, BemKetten(6).BemText})
         Form.Close()
