@@ -74,7 +74,8 @@ Public Class frm_DIN1055LZ
 
         SqlCom = "SELECT Lev01.Lev01Text, " & TabName & ".* FROM " & _
                     TabName & " INNER JOIN Lev01 ON " & _
-                    TabName & ".Lev01ID = Lev01.Lev01ID;"
+                    TabName & ".Lev01ID = Lev01.Lev01ID " & _
+                    "ORDER BY " & TabName & ".Lev01ID, Lev02ID, Lev03ID, Lev04ID;"
         Table = MyDBCom.DBCommands.getDataTableFromDB(SqlCom, DBCom.ConNormLastannahmenDB)
 
 

@@ -74,4 +74,29 @@ Public Class Modul01Tests
         Form.Close()
     End Sub
 
+    ' The DIN 1055 load picker (eksM910/911) builds its tree from T5 rows joined with Lev01; the rows are
+    ' stored out of order here (a later group and a later child first), as a database may return them.
+    <Fact>
+    Public Sub LastannahmenBaumAusUngeordnetenZeilen()
+        Dim Datei As String = IO.Path.Combine(DatenbankenKopieren(), "file_temp.pbdb")
+        DBCom.ConNormLastannahmenDB = New OleDb.OleDbConnection("Data Source=" & Datei & ";" & DBCom.DB_PROVIDER)
+        Dim Befehl As New OleDb.OleDbCommand("", DBCom.ConNormLastannahmenDB)
+        DBCom.ConNormLastannahmenDB.Open()
+        For Each Satz In {"CREATE TABLE Lev01 (Lev01ID INTEGER PRIMARY KEY, Lev01Text TEXT);",
+                         "CREATE TABLE T5 (Lev01ID INTEGER, Lev02ID INTEGER, Lev02Text TEXT, Lev03ID INTEGER, Lev03Text TEXT, Lev04ID INTEGER, Lev04Text TEXT, LZ TEXT, Verweis TEXT);",
+                         "INSERT INTO Lev01 VALUES (1, 'Dächer'), (2, 'Decken');",
+                         "INSERT INTO T5 (Lev01ID, Lev02ID, Lev02Text, LZ, Verweis) VALUES (2, NULL, NULL, '2', 'D'), (1, 2, 'Flachdach', '1', 'F'), (1, 1, 'Steildach', '3', 'S');"}
+            Befehl.CommandText = Satz : Befehl.ExecuteNonQuery()
+        Next
+        DBCom.ConNormLastannahmenDB.Close()
+
+        Using Form As New frm_DIN1055LZ
+            Form.get_LZStructureIntoTree(5)
+            Assert.Equal({"Dächer", "Decken"}, Form.TreeLZ.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+            Assert.Equal({"Steildach", "Flachdach"}, Form.TreeLZ.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+            Assert.Equal("3|S", Form.TreeLZ.Nodes(0).Nodes(0).Tag)
+            Assert.Equal("2|D", Form.TreeLZ.Nodes(1).Tag)
+        End Using
+    End Sub
+
 End Class
