@@ -21,10 +21,12 @@ Public Class frm_DruckVorschauMitTXTextControl
 #End Region
     Private Sub TextControlInitialisieren()
 
-        ' Sizes the text control from whichever form is active; Resize and Paint repeat this so
-        ' the control follows the window.
-        _width = Form.ActiveForm.Width - 24
-        _height = Form.ActiveForm.Height - 88
+        ' Sizes the text control from whichever form is active, or from the main window while the
+        ' application is not in the foreground; Resize and Paint repeat this so the control follows
+        ' the window.
+        Dim AktivesFenster As Form = If(Form.ActiveForm, frmMainMDI)
+        _width = AktivesFenster.Width - 24
+        _height = AktivesFenster.Height - 88
 
         xTextControl_Ausgabe.Width = _width
         xTextControl_Ausgabe.Height = _height

@@ -96,6 +96,26 @@ Public Class AusgabeTests
         Assert.Contains("15.75", Rtf)
     End Sub
 
+    ' The preview opened while no window of the program is active (another program in the foreground).
+    <Fact>
+    Public Sub VorschauOhneAktivesFenster()
+        Dim Modul = ModulOeffnen(Of frm_Modul08)("Modul08")
+        OutputVariables = New Specialized.StringDictionary()
+        OutputVariables.Add("R_d", "15.75")
+        Dim Rtf As String = Nothing
+        Beantworte(Function(f) TypeOf f Is frm_DruckVorschauMitTXTextControl,
+                   Sub(f)
+                       Rtf = Gespeichert(CType(f, frm_DruckVorschauMitTXTextControl).xTextControl_Ausgabe, StreamType.RichTextFormat)
+                       f.Close()
+                   End Sub)
+        Modul.Hide()
+        Dim Bis As Date = Now.AddSeconds(10)
+        Do While Form.ActiveForm IsNot Nothing AndAlso Now < Bis : Application.DoEvents() : Loop
+        Assert.Null(Form.ActiveForm)
+        GetType(frm_MainMDI).GetMethod("MenuItem6_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+        Assert.Contains("15.75", Rtf)
+    End Sub
+
     ' Printing with no calculation open (no position, or one closed) stops at message 1008 and draws nothing.
     <Fact>
     Public Sub DruckenOhneBerechnungZeigtNurDenHinweis()
