@@ -76,6 +76,20 @@ Public Class SchraubenKatalogTests
         Assert.Equal(9.0F, SrListe.Single(Function(s) s.ArtNr = "TG-08120").b)
     End Sub
 
+    ' The upper thread length is checked against the screw length (DoTec 8x120: 120 mm) as it is typed.
+    <Fact>
+    Public Sub ObereGewindelaengeUeberDerSchraubenlaengeIstEinFehler()
+        CurCalModul.Key = "Modul14"
+        Using Editor As New frm_EditVM_DB
+            Editor.Show()
+            Editor.Tree_VM.SelectedNode = get_TreeNodeByFullPath(Editor.Tree_VM, "DoTec\Senkkopf\d=8mm\L=120mm")
+            Editor.txt_bKopf.Text = "150"
+            Assert.NotEqual(0, Editor.txt_bKopf.ErrorNr)
+            Editor.txt_bKopf.Text = "100"
+            Assert.Equal(0, Editor.txt_bKopf.ErrorNr)
+        End Using
+    End Sub
+
     ' The axial resistance of a catalogue screw (density 350, l_ef = 8 cm, k_mod 0,8): set at 90° to the grain
     ' it carries, set at 30° (below 45°) it carries nothing, characteristic and design value alike, also after
     ' a calculation at 90°.
