@@ -106,8 +106,8 @@ Module Mod_StatikM03_Berechnung
 			Else
 				' Math.Acos returns NaN once the quotient leaves -1..1. Example: a sine of 0.9
 				' with ALFA_VM_GRAD = 60 (cosine 0.5) gives 1.8.
-				M03.Connection.VM.VMKopf.ParaWT.ALFA_Grad = Math.Acos(Math.Sin(M03.Connection.ALFA_RAD + M03.Connection.ALFA_XY_RAD) / Math.Cos(M03.Connection.VM.ALFA_VM_GRAD / 180 * Math.PI))
-				M03.Connection.VM.VMSchaft.ParaWT.ALFA_Grad = Math.Acos(Math.Sin(M03.Connection.ALFA_XY_RAD) / Math.Cos(M03.Connection.VM.ALFA_VM_GRAD / 180 * Math.PI))
+				M03.Connection.VM.VMKopf.ParaWT.ALFA_Grad = Math.Acos(Math.Sin(M03.Connection.ALFA_RAD + M03.Connection.ALFA_XY_RAD) / Math.Cos(M03.Connection.VM.ALFA_VM_GRAD / 180 * Math.PI)) * 180 / Math.PI
+				M03.Connection.VM.VMSchaft.ParaWT.ALFA_Grad = Math.Acos(Math.Sin(M03.Connection.ALFA_XY_RAD) / Math.Cos(M03.Connection.VM.ALFA_VM_GRAD / 180 * Math.PI)) * 180 / Math.PI
 			End If
 
 		End If

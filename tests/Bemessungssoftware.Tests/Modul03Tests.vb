@@ -39,4 +39,15 @@ Public Class Modul03Tests
         Form.Close()
     End Sub
 
+    ' A screw (group 5) set at 60° with force and members along the grain: head and shaft lie at
+    ' acos(sin 0° / cos 60°) = 90° to the grain, in degrees as in the 90° case.
+    <Fact>
+    Public Sub SchraegeSchraubeGibtWinkelInGrad()
+        Dim M03 As Statik_M03
+        M03.Connection.VM.MainParas.VM_Grp = 5
+        M03.Connection.VM.ALFA_VM_GRAD = 60
+        WinkelEinstellungenM03(M03)
+        Assert.Equal({"90.0", "90.0"}, {M03.Connection.VM.VMKopf.ParaWT.ALFA_Grad.ToString("0.0"), M03.Connection.VM.VMSchaft.ParaWT.ALFA_Grad.ToString("0.0")})
+    End Sub
+
 End Class
