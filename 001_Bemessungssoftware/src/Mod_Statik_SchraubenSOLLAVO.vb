@@ -88,6 +88,7 @@ Module Mod_Statik_SchraubenSOLLAVO
             EtaS_H = 1
         Else
             EtaS_H = 0.5 * (1 + 0.49 * (in_Ghalf - 0.2) + in_Ghalf ^ 2)
+            EtaS_H = 1 / (EtaS_H + Math.Sqrt(EtaS_H ^ 2 - in_Ghalf ^ 2))
         End If
 
         get_RdDruck_SFSWT = EtaS_H * A / 1.1

@@ -106,4 +106,13 @@ Public Class SchraubenKatalogTests
         Next
     End Sub
 
+    ' The compression resistance of a WT screw 6,5 mm (core 4 mm, 9,05 kN / 1,1) over its free length:
+    ' unreduced up to a relative slenderness of 0,2, then reduced by the buckling factor chi of curve c,
+    ' e.g. freeL 40: lambda 0,745, phi 0,911, chi = 1 / (0,911 + sqrt(0,911² - 0,745²)) = 0,697.
+    <Fact>
+    Public Sub DruckwiderstandDerWTSchraubeSinktMitDerFreienLaenge()
+        Assert.Equal({"8.23", "8.13", "5.73", "2.61"},
+                     {10, 12, 40, 80}.Select(Function(L) get_RdDruck_SFSWT(0.65F, L).ToString("0.00")).ToArray())
+    End Sub
+
 End Class
