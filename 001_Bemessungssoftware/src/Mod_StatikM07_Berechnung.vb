@@ -60,8 +60,9 @@ Module Mod_StatikM07_Berechnung
     For i = 0 To UBound(SrListe)
       M07.Sr.MainParas = SrListe(i)
 
-      ' In steel-timber joints, cylinder-head screws are rejected without further checks.
-      If M07.V_Typ = "SH" And SrListe(i).Kopfform = "Zylinderkopf" Then
+      ' In steel-timber and steel-timber-steel joints, cylinder-head screws are rejected without
+      ' further checks.
+      If (M07.V_Typ = "SH" Or M07.V_Typ = "SHS") And SrListe(i).Kopfform = "Zylinderkopf" Then
         ExtragetTest = False
       Else
         ExtragetTest = True
@@ -225,7 +226,7 @@ Module Mod_StatikM07_Berechnung
           If (M07.Sr.Min_tSH > M07.Holz1.t) Or (M07.Sr.Min_tSH > M07.Holz2.t) Then NichterFuellbareLaenge = False
         End If
 
-      Case "SH"    'Fall-02-Stahl-Holz
+      Case "SH", "SHS"    'Fall-02-Stahl-Holz, Fall-05-S: each screw goes from one steel plate into Holz1
 
         If M07.ScherflaechenMultiplikator = 2 Then
           M07.Sr.Max_L = (M07.Stahl.t + M07.Holz1.t / 2) / Math.Sin(M07.Sr.ALFA_VM_RAD) - M07.Sr.Setztiefe
@@ -317,8 +318,6 @@ Module Mod_StatikM07_Berechnung
         M07.Sr.VMSpitze.k_mod = M07.Holz1.MatProp.k_mod
 
         If M07.Sr.Min_tSH > M07.Holz1.t Then NichterFuellbareLaenge = False
-
-      Case "SHS"    'Fall-05-S
 
     End Select
 

@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Bemessungssoftware
 
 ' Modul07 from its form with the module's rows (shown as a window of its own). The controls table's
@@ -87,6 +88,40 @@ Public Class Modul07Tests
         Assert.Equal({"GL28h", "4.92", "4.92", "4.92"},
                      {Form7.dd_FKLBauteil2.Text, OutputVariables("R_cd_Kopf"), OutputVariables("R_axd_Kopf"), OutputVariables("R_axd")})
         Form7.Close()
+    End Sub
+
+    ' Steel-timber-steel (which the form does not offer) on the form's steel-timber input (plate 4 mm, timber
+    ' t2 = 24 cm): each screw goes from one plate into the timber, cylinder heads are refused on the plates, so
+    ' the marks, the lengths (24,4 / sin 60° = 28,17 cm, 0,4 / sin 60° + 4 · 0,8 = 3,66 cm for the first screw
+    ' that fits) and its resistance are those of steel-timber.
+    <Fact>
+    Public Sub StahlHolzStahlWieStahlHolzJeSchraube()
+        Dim Form = ModulOeffnen(Of frm_Modul07)("Modul07")
+        set_MyTextBoxeOnDefault()
+        Form.opt14.Checked = True
+        Form.txt_t2.Text = "24"
+        Form.txt_tSt.Text = "0.4"
+        GetType(frm_Modul07).GetMethod("get_EingabeParameter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, Nothing)
+        Dim Eingabe = CType(GetType(frm_Modul07).GetField("NachweisM07", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form), StatikM07)
+        Dim Marken = Function(V_Typ As String)
+                         Dim M07 = Eingabe
+                         M07.V_Typ = V_Typ
+                         Nachweis_M07_ForAllScrews(M07)
+                         Return SrListe.Select(Function(s) s.VM_Node.ImageIndex).ToArray()
+                     End Function
+        Dim Schraube = Function(V_Typ As String, Sr As PrivateVM_Parameter)
+                           Dim M07 = Eingabe
+                           M07.V_Typ = V_Typ
+                           M07.Sr.MainParas = Sr
+                           Nachweis_M07_SelectedScrew(M07)
+                           Return {M07.Sr.Max_L.ToString("0.00"), M07.Sr.Min_L.ToString("0.00"), M07.R_d.ToString("0.00")}
+                       End Function
+        Dim SH = Marken("SH")
+        Dim Passt = SrListe.First(Function(s) s.VM_Node.ImageIndex = 0)
+        Assert.Equal(SH, Marken("SHS"))
+        Assert.Equal({"28.17", "3.66"}, Schraube("SH", Passt).Take(2))
+        Assert.Equal(Schraube("SH", Passt), Schraube("SHS", Passt))
+        Form.Close()
     End Sub
 
 End Class
