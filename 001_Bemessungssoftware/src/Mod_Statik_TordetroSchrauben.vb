@@ -16,19 +16,26 @@ Module Mod_Statik_TordetroSchrauben
                         CurSr.R_axk = Math.Min((1 * CurSr.d_1 * l_ef), (1 * (CurSr.d_k ^ 2)))
                     End If
                 End If
+                CurSr.R_axd = k_mod / 1.3 * CurSr.R_axk
                 Select Case CurSr.d_1
                     Case 0.5
                         CurSr.R_axk = Math.Min(CurSr.R_axk, 7)
+                        CurSr.R_axd = Math.Min(CurSr.R_axd, 5.6)
                     Case 0.6
                         CurSr.R_axk = Math.Min(CurSr.R_axk, 10)
+                        CurSr.R_axd = Math.Min(CurSr.R_axd, 8)
                     Case 0.7
                         CurSr.R_axk = Math.Min(CurSr.R_axk, 12)
+                        CurSr.R_axd = Math.Min(CurSr.R_axd, 9.6)
                     Case 0.8
                         CurSr.R_axk = Math.Min(CurSr.R_axk, 15)
+                        CurSr.R_axd = Math.Min(CurSr.R_axd, 12)
                     Case 1
                         CurSr.R_axk = Math.Min(CurSr.R_axk, 24)
+                        CurSr.R_axd = Math.Min(CurSr.R_axd, 19.2)
                     Case 1.2
                         CurSr.R_axk = Math.Min(CurSr.R_axk, 34)
+                        CurSr.R_axd = Math.Min(CurSr.R_axd, 27.2)
                 End Select
             Case 614
                 If ALFA < 45 / 180 * Math.PI Then

@@ -115,4 +115,15 @@ Public Class SchraubenKatalogTests
                      {10, 12, 40, 80}.Select(Function(L) get_RdDruck_SFSWT(0.65F, L).ToString("0.00")).ToArray())
     End Sub
 
+    ' The design value of a TORDETRO screw 514, d 8 mm, at 90° with k_mod 0,8: R_axd = 0,8 / 1,3 · 0,8 · l_ef,
+    ' so 3,94 for l_ef 8; for l_ef 30 (14,77) the design cap 12 (0,8 · 15) governs.
+    <Fact>
+    Public Sub TordetroSchraube514ErhaeltIhrenBemessungswert()
+        Dim Sr As New PrivateVM_Parameter With {.VM_ID = 514, .d_1 = 0.8F}
+        get_R_axd_TORDETRO(Sr, 0.8, 8, 90)
+        Assert.Equal("3.94", Sr.R_axd.ToString("0.00"))
+        get_R_axd_TORDETRO(Sr, 0.8, 30, 90)
+        Assert.Equal(12.0F, Sr.R_axd)
+    End Sub
+
 End Class
