@@ -259,10 +259,8 @@ Module Mod_Statik_TordetroSchrauben
         '################################################################################
         Dim RdDruck() As Single = New Single() {10.78, 8.92, 7.33, 6.05, 5.04, 4.25, 3.62, 3.11, 2.7, 2.37, 2.09, 1.86, 0.0}
         '--> Tab für d_ki = 22 mm und c = 90°
-        Dim n As Integer = Fix((freeL - 8) / 2)
-        ' Fix truncates toward zero, so any freeL between 6 and 10 gives n = 0. A freeL just below
-        ' 8 is therefore extended beyond RdDruck(0), and only freeL of 6 or less returns
-        ' RdDruck(0) directly.
+        Dim n As Integer = Int((freeL - 8) / 2)
+        ' Int rounds down, so any freeL below 8 returns RdDruck(0).
         If n < 0 Then Return RdDruck(0)
         If n = 11 Then Return RdDruck(11)
         ' From freeL 32 upward the result is 0.
@@ -278,7 +276,7 @@ Module Mod_Statik_TordetroSchrauben
         '################################################################################
         Dim RdDruck() As Single = New Single() {4.19, 3.09, 2.36, 1.85, 1.49, 1.23, 1.03, 0.87, 0.75, 0.65, 0.57, 0.51, 0.45, 0.4, 0.0}
         '--> Tab für d_ki = 22 mm und c = 90°
-        Dim n As Integer = Fix((freeL - 8) / 2)
+        Dim n As Integer = Int((freeL - 8) / 2)
         If n < 0 Then Return RdDruck(0)
         ' n = 14 returns the final 0.0 entry, so from freeL 36 upward the result is 0.
         If n = 14 Then Return RdDruck(14)

@@ -126,4 +126,11 @@ Public Class SchraubenKatalogTests
         Assert.Equal(12.0F, Sr.R_axd)
     End Sub
 
+    ' The compression tables of ASSY ISOTOP and ASSY VG start at freeL 8: a shorter free length gets the first
+    ' value, never more.
+    <Fact>
+    Public Sub DruckwiderstandUnterDerKleinstenFreienLaengeIstDerErsteTabellenwert()
+        Assert.Equal({10.78F, 4.19F}, {get_RdDruck_WUERTHASSYISOTOP(7), get_RdDruck_WUERTHASSYVG(7)})
+    End Sub
+
 End Class
