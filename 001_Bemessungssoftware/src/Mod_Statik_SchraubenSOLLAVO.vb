@@ -33,9 +33,8 @@ Module Mod_Statik_SchraubenSOLLAVO
         Dim v1, v2, freeL_OpenTF As Single
         Dim R As Single() = {7.14, 6.55, 5.99, 5.2, 4.6, 4.05, 3.55, 3.1, 2.65, 2.35, 2.1, 1.85, 1.65, 1.55, 1.4, 1.25, 1.15, 1.05, 0}
         freeL_OpenTF = freeL - 6
-        ' Fix truncates toward zero, so v is negative only when freeL is 4 or less. For freeL
-        ' between 4 and 6 the interpolation below runs with v = 0 and a negative offset.
-        v = CInt(Fix(freeL_OpenTF / 2))
+        ' Int rounds down, so any freeL below 6 returns R(0).
+        v = CInt(Int(freeL_OpenTF / 2))
         If v < 0 Then
             Return R(0)
         ElseIf v = 17 Then

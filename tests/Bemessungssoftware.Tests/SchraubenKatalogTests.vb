@@ -133,4 +133,10 @@ Public Class SchraubenKatalogTests
         Assert.Equal({10.78F, 4.19F}, {get_RdDruck_WUERTHASSYISOTOP(7), get_RdDruck_WUERTHASSYVG(7)})
     End Sub
 
+    ' Likewise the TWIN UD table, which starts at freeL 6.
+    <Fact>
+    Public Sub DruckwiderstandDerTwinUDUnterDerKleinstenFreienLaengeIstDerErsteTabellenwert()
+        Assert.Equal(7.14F, get_RdDruck_SFSTWINUD(5))
+    End Sub
+
 End Class
