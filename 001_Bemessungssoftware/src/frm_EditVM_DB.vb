@@ -150,7 +150,8 @@ Public Class frm_EditVM_DB
                 End Try
 
                 'Datensatz auch im akt. Eint. updaten
-                WertZuweisung(CInt(Val(SelectedNode.Tag)))
+                Dim KeyNode As TreeNode = get_NodeOfKey(True)
+                If KeyNode IsNot Nothing Then WertZuweisung(CInt(Val(KeyNode.Tag)))
             End If
         Else
             'Datensatz hinzufügen
@@ -175,9 +176,11 @@ Public Class frm_EditVM_DB
             End Try
 
             'Neuer Node erstellen
-            Dim NewNode As TreeNode = SelectedNode.Parent.Nodes.Add("L=" & txt_ls.Text & "mm")
-            ' The new node was added under the parent of the last selected node, so a screw must
-            ' have been selected before a new record can be saved.
+            ' The new node goes under the diameter node of the key written. A key whose diameter the
+            ' tree does not show gets no node and no SrListe entry, as the tree read anew shows it nowhere.
+            Dim DNode As TreeNode = get_NodeOfKey(False)
+            If DNode Is Nothing Then Exit Sub
+            Dim NewNode As TreeNode = DNode.Nodes.Add("L=" & txt_ls.Text & "mm")
             NewNode.ImageIndex = 0
 
             'Array mit Schrauben vergrößern und neue Pos. aufnehmen
@@ -231,9 +234,31 @@ Public Class frm_EditVM_DB
         End Try
 
         'Node entfernen
-        SelectedNode.Remove()
+        Dim KeyNode As TreeNode = get_NodeOfKey(True)
+        If KeyNode IsNot Nothing Then KeyNode.Remove()
 
     End Sub
+
+    ''' <summary>
+    ''' The tree node of the key in the boxes (SrTyp, Kopfform, d_1): with Laenge the node of the
+    ''' length l_s, without it the diameter node; Nothing where the tree shows no such node.
+    ''' </summary>
+    Private Function get_NodeOfKey(ByVal Laenge As Boolean) As TreeNode
+        Dim TypNode As TreeNode, FormNode As TreeNode, dNode As TreeNode, lNode As TreeNode
+        For Each TypNode In Tree_VM.Nodes
+            For Each FormNode In TypNode.Nodes
+                For Each dNode In FormNode.Nodes
+                    If CStr(TypNode.Tag) = txt_Type.Text And CStr(FormNode.Tag) = txt_KopfForm.Text And Val(dNode.Tag) = Val(txt_d1.Text) Then
+                        If Not Laenge Then Return dNode
+                        For Each lNode In dNode.Nodes
+                            If SrListe(CInt(lNode.Tag)).l_s = CSng(Val(txt_ls.Text) / 10) Then Return lNode
+                        Next lNode
+                    End If
+                Next dNode
+            Next FormNode
+        Next TypNode
+        Return Nothing
+    End Function
 
 #End Region
 

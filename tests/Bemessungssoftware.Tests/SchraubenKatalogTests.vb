@@ -76,6 +76,42 @@ Public Class SchraubenKatalogTests
         Assert.Equal(9.0F, SrListe.Single(Function(s) s.ArtNr = "TG-08120").b)
     End Sub
 
+    ' A screw typed in with no screw chosen in the tree (DoTec 8x130 countersunk): saving adds its node under
+    ' its diameter and its list entry, deleting it by the same key removes the node again.
+    <Fact>
+    Public Sub EditorFuegtHinzuUndLoeschtOhneGewaehlteSchraube()
+        DatenbankenKopieren()
+        CurCalModul.Key = "Modul14"
+        Using Editor As New frm_EditVM_DB
+            Editor.Show()
+            Editor.txt_ArtNr.Text = "TG-08130" : Editor.txt_Type.Text = "DoTec" : Editor.txt_KopfForm.Text = "SEK"
+            Editor.txt_d1.Text = "8" : Editor.txt_ls.Text = "130"
+            Editor.btn_11.PerformClick()
+            Dim Neu = get_TreeNodeByFullPath(Editor.Tree_VM, "DoTec\Senkkopf\d=8mm\L=130mm")
+            Assert.Equal("TG-08130", SrListe(CInt(Neu.Tag)).ArtNr)
+            Editor.btn_12.PerformClick()
+            Assert.Null(get_TreeNodeByFullPath(Editor.Tree_VM, "DoTec\Senkkopf\d=8mm\L=130mm"))
+        End Using
+    End Sub
+
+    ' DoTec 8x120 chosen, its length typed over to 160 and a thread length of 90 mm saved: the update reaches
+    ' the 8x160 screw, in the database and so in the list, and the 8x120 entry keeps its own values.
+    <Fact>
+    Public Sub EditorAendertDieSchraubeDesEingegebenenSchluessels()
+        DatenbankenKopieren()
+        CurCalModul.Key = "Modul14"
+        Using Editor As New frm_EditVM_DB
+            Editor.Show()
+            Dim Gewaehlt = get_TreeNodeByFullPath(Editor.Tree_VM, "DoTec\Senkkopf\d=8mm\L=120mm")
+            Editor.Tree_VM.SelectedNode = Gewaehlt
+            Editor.txt_ls.Text = "160" : Editor.txt_b.Text = "90"
+            Beantworte(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) f.DialogResult = DialogResult.Yes)
+            Editor.btn_11.PerformClick()
+            Assert.Equal({12.0F, 8.0F}, {SrListe(CInt(Gewaehlt.Tag)).l_s, SrListe(CInt(Gewaehlt.Tag)).b})
+            Assert.Equal(9.0F, SrListe(CInt(get_TreeNodeByFullPath(Editor.Tree_VM, "DoTec\Senkkopf\d=8mm\L=160mm").Tag)).b)
+        End Using
+    End Sub
+
     ' The upper thread length is checked against the screw length (DoTec 8x120: 120 mm) as it is typed.
     <Fact>
     Public Sub ObereGewindelaengeUeberDerSchraubenlaengeIstEinFehler()
