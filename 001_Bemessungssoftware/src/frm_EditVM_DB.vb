@@ -6,6 +6,7 @@ Public Class frm_EditVM_DB
     Private SelectedNode As TreeNode
     Private NameOfCurTBox As String
     Private ColOfMyControlInV9001 As New ArrayList
+    Private SrListeModul() As PrivateVM_Parameter
 
     Public Sub New()
         MyBase.New()
@@ -20,6 +21,8 @@ Public Class frm_EditVM_DB
     Private Sub frm_EditVM_DB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim CurControl As Control
 
+        ' The tree below fills SrListe anew; the open module's list, which its tree indexes, comes back on closing.
+        SrListeModul = SrListe
         VM_TreeInitialisieren(Me.Tree_VM, "SELECT * FROM Tab_SrTyp;")
 
         For Each CurControl In Me.Controls
@@ -43,6 +46,10 @@ Public Class frm_EditVM_DB
         ' The hidden box holds the SrListe index of the shown screw.
         txt_CurNr.Text = ""
 
+    End Sub
+
+    Private Sub frm_EditVM_DB_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        SrListe = SrListeModul
     End Sub
 
 #End Region

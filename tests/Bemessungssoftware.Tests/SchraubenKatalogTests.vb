@@ -112,6 +112,19 @@ Public Class SchraubenKatalogTests
         End Using
     End Sub
 
+    ' The fastener database editor opened over module 14 and closed again: the module's tree still leads to
+    ' its own screws, DoTec 8x120 with its yield moment of 2,0 kNcm.
+    <Fact>
+    Public Sub ModulBehaeltSeineSchraubenNachDemEditor()
+        Dim Modul = ModulOeffnen(Of frm_Modul14)("Modul14")
+        Using Editor As New frm_EditVM_DB
+            Editor.Show()
+            Editor.Close()
+        End Using
+        Dim Sr = SrListe(CInt(get_TreeNodeByFullPath(Modul.Tree_VM, "DoTec\Senkkopf\d=8mm\L=120mm").Tag))
+        Assert.Equal({"TG-08120", "2"}, {Sr.ArtNr, CStr(Sr.M_yk)})
+    End Sub
+
     ' The upper thread length is checked against the screw length (DoTec 8x120: 120 mm) as it is typed.
     <Fact>
     Public Sub ObereGewindelaengeUeberDerSchraubenlaengeIstEinFehler()
