@@ -134,12 +134,14 @@ Module Mod_StatikM14_Berechnung
         Dim TempToolTip As String
         Dim CurMsg As Integer
         Dim i As Integer
-        ' The depth the form gave: SchraubenBerechnenM14 writes a computed depth into Setztiefe for VM_ID 472.
+        ' The depth the form gave: SchraubenBerechnenM14 writes a computed depth into Setztiefe for VM_ID 472,
+        ' so each screw starts again from it.
         Dim Setztiefe As Single = M14.Para.VM.Setztiefe
 
         get_MaterialParameterM14(M14)
         SchnittkraefteM14(M14)
         For i = LBound(SrListe) To UBound(SrListe)
+            M14.Para.VM.Setztiefe = Setztiefe
             If SrListe(i).VM_Grp = 5 And Setztiefe <> 0 And SrListe(i).Kopfform <> "Zylinderkopf" Then
                 Temp = False
             Else

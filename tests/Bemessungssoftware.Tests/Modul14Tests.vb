@@ -109,6 +109,21 @@ Public Class Modul14Tests
         Form.Close()
     End Sub
 
+    ' A screw of VM_ID 472 sets its own depth (the 8 x 160 as such: min(8 / sin 45°, 12 / cos 45°) - 16 / 2 =
+    ' 3,31); the 8 x 240 after it in the list keeps the form's depth 0 and its spacing of 90 cm.
+    <Fact>
+    Public Sub TiefeDerSchraube472GiltNurFuerSie()
+        Dim Form = ModulOeffnen(Of frm_Modul14)("Modul14")
+        set_MyTextBoxeOnDefault()
+        Dim Schraube472 = SrListe.Single(Function(s) s.ArtNr = "VS-08160")
+        Schraube472.VM_ID = 472
+        Schraube472.VM_Node = New TreeNode()
+        SrListe = {Schraube472}.Concat(SrListe).ToArray()
+        Form.btn_P05.PerformClick()
+        Assert.Equal("Schraubenabstand = 90.0cm", SrListe.Single(Function(s) s.ArtNr = "VS-08240").ToolTipText)
+        Form.Close()
+    End Sub
+
     ' A saved position whose screw is no longer in the catalogue (here the 8 x 240 read back as 8 x 250):
     ' the screw boxes are filled, no tree node is selected. Opening the results panel first runs the
     ' calculation as the screw panel does and shows no screw.
