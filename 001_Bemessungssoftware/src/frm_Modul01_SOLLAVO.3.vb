@@ -398,7 +398,7 @@ Partial Public Class frm_Modul01_SOLLAVO
     Private Sub TBoxM01TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim curCTRL As MyTextBox = CType(sender, MyTextBox)
 
-        Dim KoerperFlag As Boolean
+        Dim KoerperFlag As Boolean = True
         Dim SchneehoehePassendesDach As Boolean
 
         '--> Bereinigung Eingabe, wenn erlaubt
