@@ -368,7 +368,7 @@ Partial Public Class frm_Modul01_GALDETRA
         ' CHANGE Date: 03.01.2008
 
         Dim CurControl As MyTextBox = CType(sender, MyTextBox)
-        Dim trueInt As Boolean = False
+        Dim trueInt As Boolean = True
         Dim isEnabled As Boolean
 
         ' txt_Pakete skips TextBoxesChange.
