@@ -74,10 +74,10 @@ Public Class frm_DruckVorschauMitTXTextControl
             For Each HeaderFooter As TXTextControl.HeaderFooter In xSection.HeadersAndFooters
                 For Each oTextField As TXTextControl.ApplicationField In HeaderFooter.ApplicationFields
                     ' Parameters(0) holds the merge field name given in the template.
-                    If oTextField.TypeName = "MERGEFIELD" And oTextField.Parameters(0) = "PROJEKT_POSITION" Then
+                    If oTextField.TypeName = "MERGEFIELD" AndAlso oTextField.Parameters(0) = "PROJEKT_POSITION" Then
                         oTextField.Text = CurProject.ProjectName & " [" & CurPosition.CurPosProperties.PositionName & "]"
                     End If
-                    If oTextField.TypeName = "MERGEFIELD" And oTextField.Parameters(0) = "PROGRAMM_NAME" Then
+                    If oTextField.TypeName = "MERGEFIELD" AndAlso oTextField.Parameters(0) = "PROGRAMM_NAME" Then
                         oTextField.Text = PROGRAMM_NAME
                     End If
                 Next

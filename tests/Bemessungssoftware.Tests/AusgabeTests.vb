@@ -1,5 +1,6 @@
 Imports System.Drawing
 Imports System.IO
+Imports System.IO.Compression
 Imports System.Reflection
 Imports System.Threading
 Imports Bemessungssoftware
@@ -113,6 +114,33 @@ Public Class AusgabeTests
         Do While Form.ActiveForm IsNot Nothing AndAlso Now < Bis : Application.DoEvents() : Loop
         Assert.Null(Form.ActiveForm)
         GetType(frm_MainMDI).GetMethod("MenuItem6_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+        Assert.Contains("15.75", Rtf)
+    End Sub
+
+    ' A template whose footer holds a print date (a field without parameters) beside the page number.
+    <Fact>
+    Public Sub VorlageMitDruckdatum()
+        Dim Vorlage As String = Path.Combine(DatenbankenKopieren(), "TemplateMELLENIA.docx")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TemplateMELLENIA.docx"), Vorlage)
+        Using Zip As New ZipArchive(File.Open(Vorlage, FileMode.Open), ZipArchiveMode.Update)
+            Dim Fuss As String
+            Using Leser As New StreamReader(Zip.GetEntry("word/footer1.xml").Open()) : Fuss = Leser.ReadToEnd() : End Using
+            Zip.GetEntry("word/footer1.xml").Delete()
+            Using Schreiber As New StreamWriter(Zip.CreateEntry("word/footer1.xml").Open())
+                Schreiber.Write(Fuss.Replace("<w:fldSimple w:instr="" PAGE "">", "<w:fldSimple w:instr="" PRINTDATE ""><w:r><w:t>01.01.2026</w:t></w:r></w:fldSimple><w:fldSimple w:instr="" PAGE "">"))
+            End Using
+        End Using
+        ModulOeffnen(Of frm_Modul08)("Modul08")
+        OutputVariables = New Specialized.StringDictionary()
+        OutputVariables.Add("R_d", "15.75")
+        Dim Rtf As String = Nothing
+        Beantworte(Function(f) TypeOf f Is frm_DruckVorschauMitTXTextControl,
+                   Sub(f)
+                       Rtf = Gespeichert(CType(f, frm_DruckVorschauMitTXTextControl).xTextControl_Ausgabe, StreamType.RichTextFormat)
+                       f.Close()
+                   End Sub)
+        GetType(frm_MainMDI).GetMethod("MenuItem6_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+        Assert.Contains("PRINTDATE", Rtf)
         Assert.Contains("15.75", Rtf)
     End Sub
 
