@@ -643,6 +643,7 @@ Module Mod_StatikStDlt
             ReDim Preserve BeamLoads(UBound(BeamLoads) + 1)
 
             Dim p As Integer = UBound(BeamLoads)
+            ReDim BeamLoads(p).StabLasten(BeamProperties.SystemDlt.nStaebe)
 
             ' The last digit of the load type is its direction: 1 vertical (case HN), 2 normal to the member (case MG).
             BeamLoads(p).Direction = If(CurLoadConfig.MyTabLoadLine(k).LoadTyp Mod 10 = 2, 2, 0)
@@ -652,9 +653,10 @@ Module Mod_StatikStDlt
                 Case 0
                     'HN
                     Dim h As Integer
-                    ' The character taken from MyLastStabNr is converted implicitly to Integer; a
-                    ' non-digit raises InvalidCastException.
-                    h = Mid(BeamProperties.MyLastStabNr, j, 1)
+                    ' LxStab(j) is position j + 1, whose member number is that character of
+                    ' MyLastStabNr. It is converted implicitly to Integer; a non-digit raises
+                    ' InvalidCastException.
+                    h = Mid(BeamProperties.MyLastStabNr, j + 1, 1)
                     ' For HN the axial part is P * sin and the transverse part is P * cos. VN
                     ' instead gives an axial part of -P * cos and a transverse part of P * sin.
                     ' With P = 10 at 30 degrees, HN gives 5 and 8.66, and VN gives -8.66 and 5.
@@ -664,7 +666,7 @@ Module Mod_StatikStDlt
                 Case 1
                     'VN
                     Dim h As Integer
-                    h = Mid(BeamProperties.MyLastStabNr, j, 1)
+                    h = Mid(BeamProperties.MyLastStabNr, j + 1, 1)
                     BeamLoads(p).StabLasten(h).N_i = -TempStr * Val(CurLoadConfig.MyTabLoadLine(k).T(2)) * Math.Cos(BeamProperties.DN1_Rad)
                     BeamLoads(p).StabLasten(h).F_i = TempStr * Val(CurLoadConfig.MyTabLoadLine(k).T(2)) * Math.Sin(BeamProperties.DN1_Rad)
 
@@ -672,13 +674,13 @@ Module Mod_StatikStDlt
                     'MG
 
                     Dim h As Integer
-                    h = Mid(BeamProperties.MyLastStabNr, j, 1)
+                    h = Mid(BeamProperties.MyLastStabNr, j + 1, 1)
                     BeamLoads(p).StabLasten(h).F_i = TempStr * Val(CurLoadConfig.MyTabLoadLine(k).T(2))
 
             End Select
 
             Dim j2 As Integer
-            j2 = Mid(BeamProperties.MyLastStabNr, j, 1)
+            j2 = Mid(BeamProperties.MyLastStabNr, j + 1, 1)
 
             ' b is the distance from the load to the member end and a is the remainder, so a + b =
             ' LxStab(j). For a member ending at sumX = 6 with LxStab(j) = 3 and a load at 5, b = 1
@@ -755,6 +757,7 @@ Module Mod_StatikStDlt
                 ReDim Preserve BeamLoads(UBound(BeamLoads) + 1)
 
                 Dim p As Integer = UBound(BeamLoads)
+                ReDim BeamLoads(p).StabLasten(BeamProperties.SystemDlt.nStaebe)
 
                 BeamLoads(p).Direction = If(CurLoadConfig.MyTabLoadLine(k).LoadTyp Mod 10 = 2, 2, 0)
 
@@ -762,14 +765,14 @@ Module Mod_StatikStDlt
                     Case 0
                         'HN
                         Dim h As Integer
-                        h = Mid(BeamProperties.MyLastStabNr, j, 1)
+                        h = Mid(BeamProperties.MyLastStabNr, j + 1, 1)
                         BeamLoads(p).StabLasten(h).N_i = TempStr * Val(CurLoadConfig.MyTabLoadLine(k).T(2)) * Math.Sin(BeamProperties.DN1_Rad)
                         BeamLoads(p).StabLasten(h).F_i = TempStr * Val(CurLoadConfig.MyTabLoadLine(k).T(2)) * Math.Cos(BeamProperties.DN1_Rad)
 
                     Case 1
                         'VN
                         Dim h As Integer
-                        h = Mid(BeamProperties.MyLastStabNr, j, 1)
+                        h = Mid(BeamProperties.MyLastStabNr, j + 1, 1)
                         BeamLoads(p).StabLasten(h).N_i = -TempStr * Val(CurLoadConfig.MyTabLoadLine(k).T(2)) * Math.Cos(BeamProperties.DN1_Rad)
                         BeamLoads(p).StabLasten(h).F_i = TempStr * Val(CurLoadConfig.MyTabLoadLine(k).T(2)) * Math.Sin(BeamProperties.DN1_Rad)
 
@@ -777,13 +780,13 @@ Module Mod_StatikStDlt
                         'MG
 
                         Dim h As Integer
-                        h = Mid(BeamProperties.MyLastStabNr, j, 1)
+                        h = Mid(BeamProperties.MyLastStabNr, j + 1, 1)
                         BeamLoads(p).StabLasten(h).F_i = TempStr * Val(CurLoadConfig.MyTabLoadLine(k).T(2))
 
                 End Select
 
                 Dim j2 As Integer
-                j2 = Mid(BeamProperties.MyLastStabNr, j, 1)
+                j2 = Mid(BeamProperties.MyLastStabNr, j + 1, 1)
 
                 BeamLoads(p).KLED_ID = CurLoadConfig.MyTabLoadLine(k).KLED_ID
                 BeamLoads(p).GrpID = CurLoadConfig.MyTabLoadLine(k).GrpID

@@ -79,4 +79,33 @@ Public Class LoadConfigTests
             Assert.Equal(2, Stablasten(3).StabNr) : Assert.Equal({0.0F, 200.0F}, {Stablasten(3).LastKoordinateLinks, Stablasten(3).LastKoordinateRechts})
         Next
     End Sub
+
+    ' Point loads (type 31: 1 x, 2 F) become load cases on the member they lie on, numbered as frm_Modul_St01
+    ' numbers them: left overhang 100 (on member 1), spans 400 + 300. A load of 10 at 50 on the overhang, one of
+    ' 4 at 600 in the second span, 200 before its end; linear loads likewise.
+    <Fact>
+    Public Sub EinzellastenWerdenLastfaelleIhrerStaebe()
+        Dim Lasten As New LoadConfig.LoadConfigControl
+        Lasten.MyMaxL = 5 : Lasten.DBCom = DBCom : Lasten.Sprache = Sprache
+        Lasten.InitializeControl(2, 31, "111000")
+        With Lasten.MyTabLoadLine(1) : .Cells(1).MyText = "50" : .Cells(2).MyText = "10" : End With
+        With Lasten.MyTabLoadLine(2) : .Cells(1).MyText = "600" : .Cells(2).MyText = "4" : End With
+        Dim Balken As New StatikBeamPropertiesDlt
+        Balken.MyStatSys = "111000" : Balken.MyLastStabNr = "112000"
+        Balken.LxStab = New Single() {100, 400, 300, 0, 0, 0, 0} : Balken.LxGes = 800
+        SystemDltGenerieren(Balken)
+        Dim Lastfaelle(0) As Mod_Statik_VV_A.StatikVVErgebnisseEinzellastfälle
+        EinzellastenGenerieren(Balken, Lasten, Lastfaelle)
+
+        Assert.Equal(2, UBound(Lastfaelle))
+        Assert.Equal(10.0F, Lastfaelle(1).StabLasten(1).F_i)
+        With Lastfaelle(2).StabLasten(2) : Assert.Equal({4.0F, 100.0F, 200.0F}, {.F_i, .aF_i, .bF_i}) : End With
+
+        ' The same rows as linear loads (type 21), from 50 to 80 and from 600 to 700.
+        For k As Integer = 1 To 2 : Lasten.MyTabLoadLine(k).cbo_Typ.SelectedIndex = 2 : Next
+        Lasten.MyTabLoadLine(1).Cells(4).MyText = "80" : Lasten.MyTabLoadLine(2).Cells(4).MyText = "700"
+        Dim Linienlasten(0) As Mod_Statik_VV_A.StatikVVErgebnisseEinzellastfälle
+        TrpezlastenGenerieren(Balken, Lasten, Linienlasten)
+        Assert.Equal({10.0F, 4.0F}, {Linienlasten(1).StabLasten(1).F_i, Linienlasten(2).StabLasten(2).F_i})
+    End Sub
 End Class
