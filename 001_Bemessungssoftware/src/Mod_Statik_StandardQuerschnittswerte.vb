@@ -98,8 +98,10 @@ Module Mod_Statik_StandardQuerschnittswerte
                             ' which gives the smaller modulus.
                             Querschnitt.minWy_n = Querschnitt.Iy_n / (Querschnitt.h / 2 + y_dueb)
                             Querschnitt.minWz_n = Querschnitt.Iz_n / (Querschnitt.b / 2 + z_dueb)
-                            Querschnitt.Sy_n = 0.5 * B * (Querschnitt.h / 2 - y_dueb) ^ 2
-                            Querschnitt.Sz_n = 0.5 * H * (Querschnitt.b / 2 - z_dueb) ^ 2
+                            ' The part beyond the shifted axis, away from the hole, keeps the full
+                            ' section width, as in Sy and Sz above.
+                            Querschnitt.Sy_n = 0.5 * Querschnitt.b * (Querschnitt.h / 2 - y_dueb) ^ 2
+                            Querschnitt.Sz_n = 0.5 * Querschnitt.h * (Querschnitt.b / 2 - z_dueb) ^ 2
                         Else
                             Querschnitt.A_n = Querschnitt.A
                             Querschnitt.Iy_n = Querschnitt.Iy

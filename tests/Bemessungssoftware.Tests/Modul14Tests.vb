@@ -81,6 +81,8 @@ Public Class Modul14Tests
         Dim l_ef = 24 - 8 / Math.Sin(Math.PI / 4)
         get_NettoQuerschnittsParameter(Q, SrListe.Single(Function(s) s.ArtNr = "TG-10240"), 45, 0.5 * l_ef * Math.Cos(Math.PI / 4), 0.5 * l_ef * Math.Sin(Math.PI / 4), l_ef)
         Assert.Equal(911, Q.minWy_n, 0)
+        ' The part beyond the shifted axes keeps the full section: 0,5 · 10 · (12 - 0,25)² = 690, 0,5 · 24 · (5 - 0,25)² = 271.
+        Assert.Equal({690.0, 271.0}, {Math.Round(Q.Sy_n), Math.Round(Q.Sz_n)})
         ' τ = Q / 160 in both directions of a 10/24 section.
         Dim SG As StatikParameterSchnittgroessen
         SG.k_mod_M = 0.8 : SG.k_mod_Q = 0.8 : SG.Qz = 0.8F * 0.8F * 0.2F / 1.3F * 160 : SG.Qy = SG.Qz
