@@ -318,8 +318,9 @@ Module Mod_Statik_DIN1052_Abs12_8
             .MainParas.d_k = 3.5
           End If
 
-          ' The value is π/3. Screw angles below it give zero capacity here.
-          If .VMSpitze.ParaWT.BETA_Grad < 1.0471975511965976 Then
+          ' BETA_Grad is in degrees, as every caller sets it. Screw angles below 60° give zero
+          ' capacity here, as in get_R_ax_TORDETRO.
+          If .VMSpitze.ParaWT.BETA_Grad < 60 Then
             'bereits in get_kMod erfolgt
             .MainParas.R_axk = 0
             .MainParas.R_axd = 0

@@ -124,4 +124,16 @@ Public Class Modul07Tests
         Form.Close()
     End Sub
 
+    ' A WT screw (514) whose tip lies at 30° to the grain, below the 60° its rule asks, carries nothing; the
+    ' modules hand the angle over in degrees.
+    <Fact>
+    Public Sub WTSchraubeUnter60GradZurFaserTraegtNichts()
+        Dim Sr As StatikParameterVerbindungsmittelDimensionierung
+        Sr.MainParas.VM_ID = 514 : Sr.MainParas.d_1 = 1
+        Sr.VMKopf.MatID = 1000
+        Sr.VMSpitze.k_mod = 0.8 : Sr.VMSpitze.L_ef = 10 : Sr.VMSpitze.ParaWT.BETA_Grad = 30
+        get_R_ax_Schraube(Sr)
+        Assert.Equal({0.0F, 0.0F}, {Sr.MainParas.R_axk, Sr.MainParas.R_axd})
+    End Sub
+
 End Class
