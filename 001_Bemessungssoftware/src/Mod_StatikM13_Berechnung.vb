@@ -1065,9 +1065,11 @@ Module Mod_StatikM13_Berechnung
                                   5 * CurSr.d_1 / Math.Sin(M13.QuerschnittsWerte_t0.TQS(0).VM.VM_ParaM03.ALFA_VM_GRAD / 180 * Math.PI))
                 End If
             End If
+        Else
+            ' An unlisted VM_ID has no spacing rules here, so no further row is added for it.
+            Return False
         End If
 
-        ' An unlisted VM_ID passes and leaves M13.aVM unchanged.
         Return True
     End Function
 End Module

@@ -141,4 +141,25 @@ Public Class Modul13Tests
         Form.Close()
     End Sub
 
+    ' Screws at right angles to the joint, q = 100 kN/m, which the beam cannot carry with any joint. The
+    ' partially threaded 8 x 160 (type DoTec, which the spacing rules have no case for) fails with one row at
+    ' the least spacing and gets no second row, so its check ends, unfit.
+    <Fact>
+    Public Sub SenkrechteSchrauben()
+        Dim Form = ModulOeffnen(Of frm_Modul13)("Modul13")
+        set_MyTextBoxeOnDefault()
+        Form.btn_P02.PerformClick()
+        Form.opt22B.PerformClick()
+        Form.txt_q.Text = "100"
+        GetType(frm_Modul13).GetMethod("get_EingabeParameter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, Nothing)
+        Dim M13 As StatikM13 = GetType(frm_Modul13).GetField("NachweisM13", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
+        ' On a thread of its own, so that a check that does not end fails the test instead of holding up the run.
+        Dim Pruefen As New Threading.Thread(Sub() Nachweis_M13_SelectedScrew(SrListe.Single(Function(s) s.ArtNr = "TG-08160"), M13)) With {.IsBackground = True}
+        Pruefen.Start()
+        Assert.True(Pruefen.Join(TimeSpan.FromMinutes(1)))
+        Form.btn_P04.PerformClick()
+        Assert.Equal(1, SrListe.Single(Function(s) s.ArtNr = "TG-08160").VM_Node.ImageIndex)
+        Form.Close()
+    End Sub
+
 End Class
