@@ -846,9 +846,10 @@ Module Mod_StatikM13_Berechnung
                         Select Case M13.QuerschnittsWerte_t0.QuerschnittID
                             Case 103
                                 get_R_ax(CurSr, M13.QuerschnittsWerte_t0.TQS(t1).VM.VM_ParaM03, M13.QuerschnittsWerte_t0.TQS(t2).CharWerte.ROH, M13.Spannungen_t0(t2).k_mod_V, M13.QuerschnittsWerte_t0.TQS(t1).CharWerte.ROH, M13.Spannungen_t0(t1).k_mod_V)
-                                ' The axial capacity is projected onto the joint by Sin(alpha).
-                                ' Example: R_axd = 10 at 45 degrees gives 7.07.
-                                M13.QuerschnittsWerte_t0.TQS(t1).VM.R_horVMd = CurSr.R_axd * Math.Sin(M13.QuerschnittsWerte_t0.TQS(t1).VM.VM_ParaM03.ALFA_VM_GRAD / 180 * Math.PI)
+                                ' The axial capacity is projected onto the joint by Cos(alpha),
+                                ' alpha being the angle between screw and joint. Example: R_axd =
+                                ' 10 at 60 degrees gives 5.
+                                M13.QuerschnittsWerte_t0.TQS(t1).VM.R_horVMd = CurSr.R_axd * Math.Cos(M13.QuerschnittsWerte_t0.TQS(t1).VM.VM_ParaM03.ALFA_VM_GRAD / 180 * Math.PI)
                                 M13.QuerschnittsWerte_t0.TQS(t2).VM.R_horVMd = M13.QuerschnittsWerte_t0.TQS(t1).VM.R_horVMd
                         End Select
                     End If

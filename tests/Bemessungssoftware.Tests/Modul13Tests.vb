@@ -6,7 +6,7 @@ Imports Bemessungssoftware
 ' 45° centred on the joint, from above; g = 1,5 and q = 2,0 kN/m (mittel) on L = 4,5 m, NKL 1.
 ' M_d = (1,35 · 1,5 + 1,5 · 2,0) · 4,5² / 8 = 12,72 kNm. Screw 8 x 160: set 12 / sin 45° - 16 / 2 = 8,97 cm
 ' deep, l_ef = 8,0 cm in each layer; R_ax,k = 0,98 · 0,8 · 8,0 / (sin² 45° + 4/3 cos² 45°) = 5,38 kN,
-' R_ax,d = 0,8 · 5,38 / 1,3 = 3,31 kN, R_d = R_ax,d · sin 45° = 2,34 kN; K_ser = 780 · 8^0,2 · 80^0,4 N/mm
+' R_ax,d = 0,8 · 5,38 / 1,3 = 3,31 kN, R_d = R_ax,d · cos 45° = 2,34 kN; K_ser = 780 · 8^0,2 · 80^0,4 N/mm
 ' = 68,23 kN/cm, K_u = 2/3 K_ser. Two rows 10 cm apart (5 cm per screw): gamma_1 = 1 / (1 + pi² · 1100 ·
 ' 144 · 5 / (45,48 · 450²)) = 0,54, a_1 = 12,08 cm, (EI)_ef = 27,26 · 10^6 kNcm², F_d = gamma_1 · E · A_1 ·
 ' a_1 · 5 · V_d / (EI)_ef = 2,15 kN = 0,92 R_d. 8 x 360 is longer than both layers along the screw; the
@@ -159,6 +159,23 @@ Public Class Modul13Tests
         Assert.True(Pruefen.Join(TimeSpan.FromMinutes(1)))
         Form.btn_P04.PerformClick()
         Assert.Equal(1, SrListe.Single(Function(s) s.ArtNr = "TG-08160").VM_Node.ImageIndex)
+        Form.Close()
+    End Sub
+
+    ' A free angle of 60° between screws and joint: the 8 x 160 is set 12 / sin 60° - 16 / 2 = 5,86 cm deep,
+    ' l_ef = 8,0 cm; R_ax,k = 0,98 · 0,8 · 8,0 / (sin² 60° + 4/3 cos² 60°) = 5,79 kN, R_ax,d = 0,8 · 5,79 / 1,3
+    ' = 3,56 kN, along the joint R_d = R_ax,d · cos 60° = 1,78 kN.
+    <Fact>
+    Public Sub FreierWinkel()
+        Dim Form = ModulOeffnen(Of frm_Modul13)("Modul13")
+        set_MyTextBoxeOnDefault()
+        Form.btn_P02.PerformClick()
+        Form.opt22C.PerformClick()
+        Form.txt_AlfaSr.Text = "60"
+        Form.btn_P04.PerformClick()
+        Form.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "VS-08160").VM_Node
+        Form.btn_P05.PerformClick()
+        Assert.Equal({"3.56", "1.78"}, {"R_axd", "R_d"}.Select(Function(k) OutputVariables(k)))
         Form.Close()
     End Sub
 

@@ -198,7 +198,7 @@ INSERT INTO Tab_TextCodeForOutput (TextKey, TextCode) VALUES ('M13-D-DIN1052-08'
 [LINE][TXTID]M13-V-0013[/TXTID]|(EI)[TIEF]ef[/TIEF] =|[VAR]EI_TFK[/VAR]; [VAR]EI_GTK[/VAR]| kNcm²[/LINE]
 [LINE][TXTID]AUS-0003[/TXTID]|l[TIEF]ef,1[/TIEF]; l[TIEF]ef,2[/TIEF] =|[VAR]l_effKopf[/VAR]; [VAR]l_effSpitze[/VAR]| cm[/LINE]
 [LINE][TXTID]AUS-0005[/TXTID]|R[TIEF]ax,k[/TIEF]; R[TIEF]ax,d[/TIEF] =|[VAR]R_axk[/VAR]; [VAR]R_axd[/VAR]| kN[/LINE]
-[LINE][TXTID]M13-V-0014[/TXTID]|R[TIEF]d[/TIEF] = R[TIEF]ax,d[/TIEF] · sin [SYM]a[/SYM] =|[VAR]R_d[/VAR]| kN[/LINE]
+[LINE][TXTID]M13-V-0014[/TXTID]|R[TIEF]d[/TIEF] = R[TIEF]ax,d[/TIEF] · cos [SYM]a[/SYM] =|[VAR]R_d[/VAR]| kN[/LINE]
 [LINE][TXTID]M13-V-0015[/TXTID]|F[TIEF]d[/TIEF]; F[TIEF]d[/TIEF] / R[TIEF]d[/TIEF] =|[VAR]F_VM1[/VAR]; [VAR]mue_VM1[/VAR]| kN[/LINE]
 [LINE][TXTID]M13-V-0016[/TXTID]|M; N; V:|[VAR]mue_M1[/VAR]; [VAR]mue_N1[/VAR]; [VAR]mue_V1[/VAR]|[/LINE]
 [LINE][TXTID]M13-V-0017[/TXTID]|M; N; V:|[VAR]mue_M2[/VAR]; [VAR]mue_N2[/VAR]; [VAR]mue_V2[/VAR]|[/LINE]
