@@ -785,7 +785,7 @@ Module Mod_StatikM13_Berechnung
                         .Connection.Holz2.MatProp.k_mod = M13.Spannungen_t0(t2).k_mod_V
                         .Connection.Holz2.MatProp.charWerte = M13.QuerschnittsWerte_t0.TQS(t2).CharWerte
 
-                        .Connection.VM = M13.QuerschnittsWerte_t0.TQS(1).VM.VM_ParaM03
+                        .Connection.VM = M13.QuerschnittsWerte_t0.TQS(0).VM.VM_ParaM03
 
                         .LED = M13.Eingabe.IndexLED
                         .NKL = M13.Eingabe.IndexNKL

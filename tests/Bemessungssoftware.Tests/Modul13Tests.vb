@@ -143,7 +143,9 @@ Public Class Modul13Tests
 
     ' Screws at right angles to the joint, q = 100 kN/m, which the beam cannot carry with any joint. The
     ' partially threaded 8 x 160 (type DoTec, which the spacing rules have no case for) fails with one row at
-    ' the least spacing and gets no second row, so its check ends, unfit.
+    ' the least spacing and gets no second row, so its check ends, unfit. The 8 x 160 with thread all along is
+    ' set 12 - 16 / 2 = 4 cm deep: 8 cm of it in the layer and 8 cm in the beam, also in the shear joint,
+    ' R_ax,k = 0,98 · 0,8 · 8 = 6,27 kN.
     <Fact>
     Public Sub SenkrechteSchrauben()
         Dim Form = ModulOeffnen(Of frm_Modul13)("Modul13")
@@ -159,6 +161,10 @@ Public Class Modul13Tests
         Assert.True(Pruefen.Join(TimeSpan.FromMinutes(1)))
         Form.btn_P04.PerformClick()
         Assert.Equal(1, SrListe.Single(Function(s) s.ArtNr = "TG-08160").VM_Node.ImageIndex)
+
+        Form.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "VG-08160").VM_Node
+        Form.btn_P05.PerformClick()
+        Assert.Equal({"4.0", "8.0", "8.0", "6.27"}, {"s_VM", "l_ef1_1", "l_ef2_1", "R_axk"}.Select(Function(k) OutputVariables(k)))
         Form.Close()
     End Sub
 
