@@ -324,9 +324,10 @@ Partial Public Class frm_Modul13
 
 
             ' Each variant number is the Tag of the checked button in its group. Val returns 0
-            ' for a Tag that is not numeric.
+            ' for a Tag that is not numeric. The angle is the one in txt_AlfaSr, the option's
+            ' or the one typed for the free angle (whose option's Tag is 0).
             .Eingabe.Var_sVM = Val(get_SelectedRadioButton(grp21).Tag)
-            .Eingabe.Var_AlfaVM = Val(get_SelectedRadioButton(grp22).Tag)
+            .Eingabe.Var_AlfaVM = Val(txt_AlfaSr.Text)
             .Eingabe.Var_eVM = Val(get_SelectedRadioButton(grp23).Tag)
             .Eingabe.e0_VM = Val(txt_eSr.Text)
             .Eingabe.Var_Bem = Val(get_SelectedRadioButton(grp31).Tag)

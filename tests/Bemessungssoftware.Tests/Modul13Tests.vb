@@ -170,7 +170,9 @@ Public Class Modul13Tests
 
     ' A free angle of 60° between screws and joint: the 8 x 160 is set 12 / sin 60° - 16 / 2 = 5,86 cm deep,
     ' l_ef = 8,0 cm; R_ax,k = 0,98 · 0,8 · 8,0 / (sin² 60° + 4/3 cos² 60°) = 5,79 kN, R_ax,d = 0,8 · 5,79 / 1,3
-    ' = 3,56 kN, along the joint R_d = R_ax,d · cos 60° = 1,78 kN.
+    ' = 3,56 kN, along the joint R_d = R_ax,d · cos 60° = 1,78 kN. The printout names the angle typed; pairs
+    ' of screws 5 cm apart from a_1c = 10 · 0,8 / sin 60° = 9,24 cm plus the screw's length along the beam,
+    ' 16 · cos 60° = 8 cm: 2 · 2 · (1 + floor((225 - 17,24) / 5)) = 168 screws.
     <Fact>
     Public Sub FreierWinkel()
         Dim Form = ModulOeffnen(Of frm_Modul13)("Modul13")
@@ -181,7 +183,7 @@ Public Class Modul13Tests
         Form.btn_P04.PerformClick()
         Form.Tree_VM.SelectedNode = SrListe.Single(Function(s) s.ArtNr = "VS-08160").VM_Node
         Form.btn_P05.PerformClick()
-        Assert.Equal({"3.56", "1.78"}, {"R_axd", "R_d"}.Select(Function(k) OutputVariables(k)))
+        Assert.Equal({"3.56", "1.78", "60", "168"}, {"R_axd", "R_d", "ALFA_SR", "nVM_StkConst"}.Select(Function(k) OutputVariables(k)))
         Form.Close()
     End Sub
 
