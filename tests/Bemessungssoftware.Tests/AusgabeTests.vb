@@ -109,7 +109,8 @@ Public Class AusgabeTests
                        Rtf = Gespeichert(CType(f, frm_DruckVorschauMitTXTextControl).xTextControl_Ausgabe, StreamType.RichTextFormat)
                        f.Close()
                    End Sub)
-        Modul.Hide()
+        ' The module and the windows a test before left shown (the project's) are hidden, so that none is active.
+        For Each F As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList() : F.Hide() : Next
         Dim Bis As Date = Now.AddSeconds(10)
         Do While Form.ActiveForm IsNot Nothing AndAlso Now < Bis : Application.DoEvents() : Loop
         Assert.Null(Form.ActiveForm)
