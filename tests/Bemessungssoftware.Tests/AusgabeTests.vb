@@ -70,29 +70,36 @@ Public Class AusgabeTests
         File.Delete(Datei)
     End Function
 
-    ' A dialog such as the engineer's (menu 0301) loads its own module rows into CurModul; the preview (menu
-    ' 0402) still renders the open calculation's output description (CurCalModul.PrintKey). The calculation's
-    ' form is open, as in the program: its Load puts the sketch the preview saves as pic0.bmp into BMPCollection.
-    <Fact>
-    Public Sub VorschauNachEinemDialogZeigtDieOffeneBerechnung()
-        ModulOeffnen(Of frm_Modul08)("Modul08")
+    ' The preview (menu 0402) of a result R_d = 15.75, saved as RTF once it shows, and closed.
+    Private Shared Function VorschauRtf() As String
         OutputVariables = New Specialized.StringDictionary()
         OutputVariables.Add("R_d", "15.75")
-        Beantworte(Function(f) TypeOf f Is frm_Sachbearbeiter, Sub(f) CType(f, frm_Sachbearbeiter).btn_Cancel.PerformClick())
-        GetType(frm_MainMDI).GetMethod("SACHBEARBEITER_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
         Dim Rtf As String = Nothing
         Beantworte(Function(f) TypeOf f Is frm_DruckVorschauMitTXTextControl,
                    Sub(f)
                        Rtf = Gespeichert(CType(f, frm_DruckVorschauMitTXTextControl).xTextControl_Ausgabe, StreamType.RichTextFormat)
                        f.Close()
                    End Sub)
+        GetType(frm_MainMDI).GetMethod("MenuItem6_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+        Return Rtf
+    End Function
+
+    ' A dialog such as the engineer's (menu 0301) loads its own module rows into CurModul; the preview (menu
+    ' 0402) still renders the open calculation's output description (CurCalModul.PrintKey). The calculation's
+    ' form is open, as in the program: its Load puts the sketch the preview saves as pic0.bmp into BMPCollection.
+    <Fact>
+    Public Sub VorschauNachEinemDialogZeigtDieOffeneBerechnung()
+        ModulOeffnen(Of frm_Modul08)("Modul08")
+        Beantworte(Function(f) TypeOf f Is frm_Sachbearbeiter, Sub(f) CType(f, frm_Sachbearbeiter).btn_Cancel.PerformClick())
+        GetType(frm_MainMDI).GetMethod("SACHBEARBEITER_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
         ' The preview takes its size from the active window, as the main window is in the program: once it is
         ' this one, the window manager has no focus change left that could take it away during the preview's start.
+        Dim Rtf As String
         Using Hauptfenster As New Form()
             Hauptfenster.Show()
             Dim Bis As Date = Now.AddSeconds(10)
             Do While Form.ActiveForm IsNot Hauptfenster AndAlso Now < Bis : Hauptfenster.Activate() : Application.DoEvents() : Loop
-            GetType(frm_MainMDI).GetMethod("MenuItem6_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+            Rtf = VorschauRtf()
         End Using
         Assert.Contains("15.75", Rtf)
     End Sub
@@ -101,20 +108,12 @@ Public Class AusgabeTests
     <Fact>
     Public Sub VorschauOhneAktivesFenster()
         Dim Modul = ModulOeffnen(Of frm_Modul08)("Modul08")
-        OutputVariables = New Specialized.StringDictionary()
-        OutputVariables.Add("R_d", "15.75")
-        Dim Rtf As String = Nothing
-        Beantworte(Function(f) TypeOf f Is frm_DruckVorschauMitTXTextControl,
-                   Sub(f)
-                       Rtf = Gespeichert(CType(f, frm_DruckVorschauMitTXTextControl).xTextControl_Ausgabe, StreamType.RichTextFormat)
-                       f.Close()
-                   End Sub)
         ' The module and the windows a test before left shown (the project's) are hidden, so that none is active.
         For Each F As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList() : F.Hide() : Next
         Dim Bis As Date = Now.AddSeconds(10)
         Do While Form.ActiveForm IsNot Nothing AndAlso Now < Bis : Application.DoEvents() : Loop
         Assert.Null(Form.ActiveForm)
-        GetType(frm_MainMDI).GetMethod("MenuItem6_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+        Dim Rtf As String = VorschauRtf()
         Assert.Contains("15.75", Rtf)
     End Sub
 
@@ -132,15 +131,7 @@ Public Class AusgabeTests
             End Using
         End Using
         ModulOeffnen(Of frm_Modul08)("Modul08")
-        OutputVariables = New Specialized.StringDictionary()
-        OutputVariables.Add("R_d", "15.75")
-        Dim Rtf As String = Nothing
-        Beantworte(Function(f) TypeOf f Is frm_DruckVorschauMitTXTextControl,
-                   Sub(f)
-                       Rtf = Gespeichert(CType(f, frm_DruckVorschauMitTXTextControl).xTextControl_Ausgabe, StreamType.RichTextFormat)
-                       f.Close()
-                   End Sub)
-        GetType(frm_MainMDI).GetMethod("MenuItem6_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmMainMDI, {Nothing, EventArgs.Empty})
+        Dim Rtf As String = VorschauRtf()
         Assert.Contains("PRINTDATE", Rtf)
         Assert.Contains("15.75", Rtf)
     End Sub
