@@ -5,8 +5,8 @@ Namespace Global.LoadConfig
     ''' holds its load type (kind and direction, Tab_LoadConfigTyp), its load group (Tab_LoadGrp),
     ''' its action with its load-duration class (Tab_Einwirkungen) and the cells T(0) to T(7) as
     ''' Mod_StatikStDlt reads them: T(0) the name, T(1) to T(6) the ordinate for each position of the
-    ''' static system, T(7) the factor. Point and linear loads use T(1), T(2) and T(4) as the text of
-    ''' their load type says.
+    ''' static system, T(7) the factor. Point loads use T(1) and T(2), linear loads T(1), T(2), T(4)
+    ''' and T(5), as the text of their load type says.
     ''' </summary>
     Public Class LoadConfigControl
         Inherits System.Windows.Forms.UserControl

@@ -313,8 +313,8 @@ Module Mod_StatikStDlt
                     ' Infinity rather than throwing.
                     dx = x2 - x1
 
-                    y1 = Val(CurLoadConfig.MyTabLoadLine(k).T(1))
-                    y2 = Val(CurLoadConfig.MyTabLoadLine(k).T(4))
+                    y1 = Val(CurLoadConfig.MyTabLoadLine(k).T(2))
+                    y2 = Val(CurLoadConfig.MyTabLoadLine(k).T(5))
 
                     dy = y2 - y1
 
@@ -343,10 +343,10 @@ Module Mod_StatikStDlt
                                 MyLoads(k2).StabNr = iStab
 
                                 MyLoads(k2).LastKoordinateLinks = Math.Max(0, x1 - MyPosX)
-                                MyLoads(k2).LastOrdinateLinks = y1 + (MyLoads(k2).LastKoordinateLinks - x1) * dy / dx
+                                MyLoads(k2).LastOrdinateLinks = y1 + (MyLoads(k2).LastKoordinateLinks + MyPosX - x1) * dy / dx
 
                                 MyLoads(k2).LastKoordinateRechts = Math.Min(BeamProperties.LxStab(i - 1), x2 - MyPosX)
-                                MyLoads(k2).LastOrdinateRechts = y1 + (MyLoads(k2).LastKoordinateRechts - x1) * dy / dx
+                                MyLoads(k2).LastOrdinateRechts = y1 + (MyLoads(k2).LastKoordinateRechts + MyPosX - x1) * dy / dx
 
                                 If MyLoads(k2).LastOrdinateLinks = Val(CurLoadConfig.MyTabLoadLine(k).T(7)) Then
                                     MyLoads(k2).LastFaktor = -1

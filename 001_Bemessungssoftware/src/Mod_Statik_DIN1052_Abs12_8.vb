@@ -476,7 +476,7 @@ Module Mod_Statik_DIN1052_Abs12_8
                 get_R_ax_TORDETRO(TempSr, .VMKopf.L_ef / (.VMSpitze.L_ef + .VMKopf.L_ef) * .VMSchaft.L_ef, .VMSchaft.ParaWT.BETA_Grad, .VMSchaft.k_mod, 1)
                 If .VMKopf.Druck Then
                   .VMSchaft.R_td = 0
-                  .VMSchaft.R_cd = System.Math.Min(TempSr.R_axd, get_TORDETRO_VG_Rkid(.VMSchaft.ROH_Mat, .MainParas.d_1))
+                  .VMSchaft.R_cd = System.Math.Min(TempSr.R_axd, 0.8 * get_TORDETRO_VG_Rkid(.VMSchaft.ROH_Mat, .MainParas.d_1))
                 Else
                   .VMSchaft.R_td = TempSr.R_axd
                   .VMSchaft.R_cd = 0
@@ -601,7 +601,7 @@ Module Mod_Statik_DIN1052_Abs12_8
                   Dim VM_Spitze_TEMP As PrivateVM_Parameter
 
                   VM_Spitze_TEMP = CurSr.MainParas
-                  get_R_ax_MELLENIA(VM_Spitze_TEMP, System.Math.Min(.VMKopf.L_ef - VM_Spitze_TEMP.k, 1150 * ((10 * VM_Spitze_TEMP.d_1 / .VMKopf.ROH_Mat) ^ 1.1)), .VMKopf.ParaWT.BETA_Grad, .VMKopf.k_mod, 1)
+                  get_R_ax_MELLENIA(VM_Spitze_TEMP, System.Math.Min(.VMSchaft.L_ef, 1150 * ((10 * VM_Spitze_TEMP.d_1 / .VMSchaft.ROH_Mat) ^ 1.1)), .VMSchaft.ParaWT.BETA_Grad, .VMSchaft.k_mod, 1)
                   .VMSchaft.R_cd = System.Math.Min(TempSr.R_axd, VM_Spitze_TEMP.R_axd)
                   .VMSchaft.R_td = 0
 

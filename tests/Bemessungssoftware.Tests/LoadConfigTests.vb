@@ -49,9 +49,10 @@ Public Class LoadConfigTests
         Assert.Equal({0, 1, 1}, {Lastfaelle(1).LinkID, Lastfaelle(2).LinkID, Lastfaelle(3).LinkID})
     End Sub
 
-    ' A point load (type 31: 1 x, 2 F) and a linear load (type 21: 1 x1, 4 x2) go to the members they lie on, at
-    ' coordinates from the member start. Positions are measured along the beam from its left end, the positions
-    ' following one another with their lengths: two spans 400 + 300, then the same with a left overhang of 100.
+    ' A point load (type 31: 1 x, 2 F) and a linear load (type 21: 1 x1, 2 q1, 4 x2, 5 q2) go to the members they
+    ' lie on, at coordinates from the member start. Positions are measured along the beam from its left end, the
+    ' positions following one another with their lengths: two spans 400 + 300, then the same with a left overhang
+    ' of 100. The linear load runs from 2 at 150 to 6.5 at 600, so it is 4.5 where the spans meet at 400.
     <Fact>
     Public Sub EinzelUndLinienlastenLiegenAufIhrenStaeben()
         Dim Lasten As New LoadConfig.LoadConfigControl
@@ -61,6 +62,7 @@ Public Class LoadConfigTests
         Lasten.MyTabLoadLine(2).cbo_Typ.SelectedIndex = 2
         Assert.Equal(21, Lasten.MyTabLoadLine(2).LoadTyp)
         Lasten.MyTabLoadLine(1).Cells(2).MyText = "10"
+        With Lasten.MyTabLoadLine(2) : .Cells(2).MyText = "2" : .Cells(5).MyText = "6.5" : End With
 
         For Each Fall In {New With {.Sys = "011000", .Lx = New Single() {0, 400, 300, 0, 0, 0, 0}, .Versatz = 0.0F},
                           New With {.Sys = "111000", .Lx = New Single() {100, 400, 300, 0, 0, 0, 0}, .Versatz = 100.0F}}
@@ -77,6 +79,7 @@ Public Class LoadConfigTests
             Assert.Equal(2, Stablasten(1).StabNr) : Assert.Equal(100.0F, Stablasten(1).LastKoordinateLinks) : Assert.Equal(10.0F, Stablasten(1).LastOrdinateLinks)
             Assert.Equal(1, Stablasten(2).StabNr) : Assert.Equal({150.0F, 400.0F}, {Stablasten(2).LastKoordinateLinks, Stablasten(2).LastKoordinateRechts})
             Assert.Equal(2, Stablasten(3).StabNr) : Assert.Equal({0.0F, 200.0F}, {Stablasten(3).LastKoordinateLinks, Stablasten(3).LastKoordinateRechts})
+            Assert.Equal({"2.00", "4.50", "4.50", "6.50"}, {Stablasten(2).LastOrdinateLinks, Stablasten(2).LastOrdinateRechts, Stablasten(3).LastOrdinateLinks, Stablasten(3).LastOrdinateRechts}.Select(Function(q) q.ToString("0.00")))
         Next
     End Sub
 

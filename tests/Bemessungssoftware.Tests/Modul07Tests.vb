@@ -136,4 +136,30 @@ Public Class Modul07Tests
         Assert.Equal({0.0F, 0.0F}, {Sr.MainParas.R_axk, Sr.MainParas.R_axd})
     End Sub
 
+    ' Screws d 8 mm through three members (density 350, k_mod 0,8, 90° to the grain): the shaft in member 2
+    ' takes its own length and density. 614, head in compression, tip in tension: the shaft's share next to the
+    ' head (20 cm, 9,65 kN) is capped at 0,8 · R_ki,d = 0,8 · 10,2 = 8,16. 695, all in compression, head 5 cm:
+    ' the shaft (10 cm, 4,82 kN) is limited by its own 10 cm, not by the head's 5 - 1 cm.
+    <Fact>
+    Public Sub DreiteiligeSchraubeImDruckRechnetDenSchaftMitSeinenWerten()
+        Dim Sr As StatikParameterVerbindungsmittelDimensionierung
+        Sr.MainParas.d_1 = 0.8F : Sr.MainParas.k = 1 : Sr.MainParas.xf1k = 0.000008F : Sr.MainParas.g_M = 1.3F
+        Sr.VMKopf.ROH_Mat = 350 : Sr.VMSchaft.ROH_Mat = 350 : Sr.VMSpitze.ROH_Mat = 350
+        Sr.VMKopf.k_mod = 0.8 : Sr.VMSchaft.k_mod = 0.8 : Sr.VMSpitze.k_mod = 0.8
+        Sr.VMKopf.ParaWT.BETA_Grad = 90 : Sr.VMSchaft.ParaWT.BETA_Grad = 90 : Sr.VMSpitze.ParaWT.BETA_Grad = 90
+
+        Dim Schraube614 = Sr
+        Schraube614.MainParas.VM_ID = 614
+        Schraube614.VMKopf.L_ef = 10 : Schraube614.VMSchaft.L_ef = 40 : Schraube614.VMSpitze.L_ef = 10
+        Schraube614.VMKopf.Druck = True
+        get_R_ax_Schraube(Schraube614)
+        Assert.Equal("8.16", Schraube614.VMSchaft.R_cd.ToString("0.00"))
+
+        Sr.MainParas.VM_ID = 695
+        Sr.VMKopf.L_ef = 5 : Sr.VMSchaft.L_ef = 10 : Sr.VMSpitze.L_ef = 10
+        Sr.VMKopf.Druck = True : Sr.VMSchaft.Druck = True : Sr.VMSpitze.Druck = True
+        get_R_ax_Schraube(Sr)
+        Assert.Equal("4.82", Sr.VMSchaft.R_cd.ToString("0.00"))
+    End Sub
+
 End Class

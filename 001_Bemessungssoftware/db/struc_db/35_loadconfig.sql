@@ -15,7 +15,7 @@ INSERT INTO Tab_Language (TextIndex, D, GB, I, F) VALUES
    'Type de charge|Groupe|Action|Désignation|Console g.|Travée 1|Travée 2|Travée 3|Travée 4|Console d.|Facteur|'),
   ('LoadCfgTyp11', 'Gleichlast vertikal', 'Uniform load, vertical', 'Carico uniforme, verticale', 'Charge uniforme, verticale'),
   ('LoadCfgTyp12', 'Gleichlast rechtwinklig zur Stabachse', 'Uniform load, normal to the member', 'Carico uniforme, normale all''asta', 'Charge uniforme, normale à la barre'),
-  ('LoadCfgTyp21', 'Linienlast vertikal (1: x1, 4: x2)', 'Linear load, vertical (1: x1, 4: x2)', 'Carico lineare, verticale (1: x1, 4: x2)', 'Charge linéaire, verticale (1: x1, 4: x2)'),
-  ('LoadCfgTyp22', 'Linienlast rechtwinklig (1: x1, 4: x2)', 'Linear load, normal (1: x1, 4: x2)', 'Carico lineare, normale (1: x1, 4: x2)', 'Charge linéaire, normale (1: x1, 4: x2)'),
+  ('LoadCfgTyp21', 'Linienlast vertikal (1: x1, 2: q1, 4: x2, 5: q2)', 'Linear load, vertical (1: x1, 2: q1, 4: x2, 5: q2)', 'Carico lineare, verticale (1: x1, 2: q1, 4: x2, 5: q2)', 'Charge linéaire, verticale (1: x1, 2: q1, 4: x2, 5: q2)'),
+  ('LoadCfgTyp22', 'Linienlast rechtwinklig (1: x1, 2: q1, 4: x2, 5: q2)', 'Linear load, normal (1: x1, 2: q1, 4: x2, 5: q2)', 'Carico lineare, normale (1: x1, 2: q1, 4: x2, 5: q2)', 'Charge linéaire, normale (1: x1, 2: q1, 4: x2, 5: q2)'),
   ('LoadCfgTyp31', 'Einzellast vertikal (1: x, 2: F)', 'Point load, vertical (1: x, 2: F)', 'Carico concentrato, verticale (1: x, 2: F)', 'Charge ponctuelle, verticale (1: x, 2: F)'),
   ('LoadCfgTyp32', 'Einzellast rechtwinklig (1: x, 2: F)', 'Point load, normal (1: x, 2: F)', 'Carico concentrato, normale (1: x, 2: F)', 'Charge ponctuelle, normale (1: x, 2: F)');
